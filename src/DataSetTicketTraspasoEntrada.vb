@@ -1,0 +1,2 @@
+Partial Class DataSetTicketTraspasoEntrada
+End Class

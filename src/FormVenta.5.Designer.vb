@@ -1,0 +1,4 @@
+Partial Class FormVenta
+    Inherits System.Windows.Forms.Form
+
+End Class

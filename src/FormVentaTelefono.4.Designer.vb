@@ -1,0 +1,4 @@
+Partial Class FormVentaTelefono
+    Inherits System.Windows.Forms.Form
+
+End Class
