@@ -548,3 +548,14 @@ Public Class BusquedaGrid
 
 
 End Class
+
+'Columnas del listado de artículos que se busca (id, nombre)
+Public Enum enumListadoArticulo
+    ID_PRODUCTO = 0
+    PRODUCTO_NOMBRE = 2
+End Enum
+
+'Valores de BusquedaGrid.Forma: la ventana a la que se regresa lo elegido
+Public Enum enumFormasBuscar
+    NIVELES_PRODUCCION = 34
+End Enum

@@ -33,6 +33,13 @@ Public Class CaptureForm
         DrawPicture(ConvertSampleToBitmap(Sample))
     End Sub
 
+    Protected Function ConvertSampleToBitmap(ByVal Sample As DPFP.Sample) As Bitmap     ''Convierte la muestra en imagen
+        Dim convertor As New DPFP.Capture.SampleConversion()
+        Dim bitmap As Bitmap = Nothing
+        convertor.ConvertToPicture(Sample, bitmap)
+        Return bitmap
+    End Function
+
     ''' <summary>
     ''' Returns Nothing unless the extractor reports Good feedback, so callers must check for
     ''' Nothing before matching.

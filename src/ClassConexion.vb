@@ -316,7 +316,7 @@ Public Class ClassConexion
 
     Public Sub PermisosBotones(ByVal Forma As Form, ByVal Insertar As ToolStripButton, ByVal Guardar As ToolStripButton, ByVal Eliminar As ToolStripButton, ByVal Excel As ToolStripButton)
         Dim Consulta As MySqlDataReader
-        Consulta = consulta(" Select F.ID_FORMA, ENTRAR, INSERTAR, GUARDAR, ELIMINAR, EXCEL from forma f  " &
+        Consulta = Me.consulta(" Select F.ID_FORMA, ENTRAR, INSERTAR, GUARDAR, ELIMINAR, EXCEL from forma f  " &
                             " inner join perfildetalle p on (f.ID_FORMA = p.ID_FORMA)  " &
                             " inner join usuario u on (U.ID_PERFIL = p.ID_PERFIL) " &
                             " where FORMA = '" & Forma.Name & "' and ID_USUARIO = " & IDUsuario & "  ;")
@@ -353,7 +353,7 @@ Public Class ClassConexion
 
     Public Sub BotonActivarPerfil(ByVal boton As Button)
         Dim Consulta As MySqlDataReader
-        Consulta = consulta("Select F.ID_FORMA, ENTRAR from forma f  " &
+        Consulta = Me.consulta("Select F.ID_FORMA, ENTRAR from forma f  " &
                             " inner join perfildetalle p on (f.ID_FORMA = p.ID_FORMA)  " &
                             " inner join usuario u on (U.ID_PERFIL = p.ID_PERFIL) " &
                             " where FORMA = 'FormAltaPerfiles' and ID_USUARIO = " & IDUsuario & "  ;")
@@ -380,7 +380,7 @@ Public Class ClassConexion
         funciones = New ClassFunciones
         Dim Consulta As MySqlDataReader
         Dim ID_Perfil As Integer
-        Consulta = consulta("select U.NOMBRE, P.ID_PERFIL from usuario U inner join perfil P on (p.ID_PERFIL = U.ID_PERFIL) where U.ID_USUARIO=" & IDUsuario & ";")
+        Consulta = Me.consulta("select U.NOMBRE, P.ID_PERFIL from usuario U inner join perfil P on (p.ID_PERFIL = U.ID_PERFIL) where U.ID_USUARIO=" & IDUsuario & ";")
         If Consulta.HasRows Then
             Consulta.Read()
             ID_Perfil = Consulta.GetValue(1)
@@ -389,7 +389,7 @@ Public Class ClassConexion
         End If
         Consulta.Close()
         Desconecta()
-        Consulta = consulta("select ID_FORMA, ENTRAR from perfildetalle where ID_PERFIL=" & ID_Perfil & " order by ID_FORMA;")
+        Consulta = Me.consulta("select ID_FORMA, ENTRAR from perfildetalle where ID_PERFIL=" & ID_Perfil & " order by ID_FORMA;")
         If Consulta.HasRows Then
             Dim ID_Forma As String
             Dim ID_Entrar As Integer
@@ -411,7 +411,7 @@ Public Class ClassConexion
         Dim dataReader As MySqlDataReader = Nothing
         Dim isRecord As Boolean = False
         Try
-            dataReader = consulta(Consulta)
+            dataReader = Me.consulta(Consulta)
             If dataReader.HasRows Then
                 dataReader.Read()
                 isRecord = True
@@ -434,7 +434,7 @@ Public Class ClassConexion
         Dim dr As MySqlDataReader = Nothing
         Try
             Dim result As String = ""
-            dr = consulta(Consulta)
+            dr = Me.consulta(Consulta)
             If dr.HasRows Then
                 dr.Read()
                 If dr.GetValue(0) IsNot DBNull.Value Then

@@ -1091,7 +1091,7 @@ Public Class ClassFunciones
 
         Dim objeto As New Control
 
-        For Each formapadre As Form In My.Application.OpenForms
+        For Each formapadre As Form In Application.OpenForms
             objeto = New Control
             objeto = formapadre
             objeto.Name = Trim(formapadre.Name)
@@ -1248,7 +1248,7 @@ Public Class ClassFunciones
         Dim Res As Boolean = False
         Res = False
 
-        For Each F As Form In My.Application.OpenForms
+        For Each F As Form In Application.OpenForms
             ' Names are compared after trimming. True if any open form has that name.
             If Trim(F.Name) = Trim(Myform.Name) Then
                 Res = True

@@ -15,6 +15,10 @@ Partial Public Class ClassPedidoAutomaticoNuevo
 	Private DatagridPedidosEspecial As DataGridView
 	Private especial As Integer
 	Private ID_PEDIDO As Integer
+	Public Detergente As Boolean = False
+	Private id_sucursaltmp As Integer
+	Private mensajeSucursal As String
+	Private dt_pedidotmp As New DataTable
 	Private Enum TipoAumento
 		Porcentaje = 1
 		Cantidad = 2

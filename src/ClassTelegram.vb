@@ -7,8 +7,8 @@ Imports MySql.Data.MySqlClient
 Public Class ClassTelegram
 
     Dim cnx As New ClassConexion
-    Dim peticion As New System.Net.HttpWebRequest
-    Dim respuesta As New System.Net.HttpWebResponse
+    Dim peticion As System.Net.HttpWebRequest
+    Dim respuesta As System.Net.HttpWebResponse
     Dim token, destino, mensaje As String
 
     Public prOperativo As String = ""

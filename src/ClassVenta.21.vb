@@ -3,7 +3,6 @@ Imports MySql.Data.MySqlClient
 Imports System.Data
 Partial Public Class ClassVenta
     '***************************************************************************************************************'
-    Dim Parametros As CrystalDecisions.Shared.ParameterFields
 
     '''''''''' ELIMINAR VENTA PENDIENTE '''''''''''''
     Public Sub ActualizarVentaPendiente(Optional ByVal tabla As String = "", Optional ByVal id_tabla As String = "", Optional ByVal id_tablasuc As String = "", Optional ByVal detalle As String = "")

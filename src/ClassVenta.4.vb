@@ -2,7 +2,6 @@ Imports MySql.Data.MySqlClient
 Imports WindowsApplication1.ClassConexion
 Imports System.IO
 Imports WindowsApplication1.ModuloVariablesGlobales
-Imports Interop
 Imports Gma.QrCodeNet.Encoding
 Imports Gma.QrCodeNet.Encoding.Windows.Render
 Imports System.Drawing.Imaging

@@ -351,4 +351,44 @@ Partial Public Class ClassVenta
 
     End Sub
 
+    'Cantidad con letra como la imprimen los tickets, p. ej. 123.50 -> CIENTO VEINTITRES PESOS 50/100 M.N.
+    Public Function CantidadALetras(ByVal numero As Object) As String
+        Dim valor As Decimal = Math.Round(CDec(numero), 2)
+        Dim signo As String = If(valor < 0, "MENOS ", "")
+        valor = Math.Abs(valor)
+        Dim entero As Long = CLng(Math.Truncate(valor))
+        Dim centavos As Integer = CInt((valor - entero) * 100)
+        Dim letras As String
+        If entero = 0 Then
+            letras = "CERO PESOS"
+        ElseIf entero = 1 Then
+            letras = "UN PESO"
+        Else
+            letras = EnteroALetras(entero) & If(entero Mod 1000000 = 0, " DE PESOS", " PESOS")
+        End If
+        Return signo & letras & " " & centavos.ToString("00") & "/100 M.N."
+    End Function
+
+    Private Function EnteroALetras(ByVal n As Long) As String
+        Dim unidades() As String = {"", "UN", "DOS", "TRES", "CUATRO", "CINCO", "SEIS", "SIETE", "OCHO", "NUEVE", "DIEZ", "ONCE", "DOCE", "TRECE", "CATORCE", "QUINCE",
+                                    "DIECISEIS", "DIECISIETE", "DIECIOCHO", "DIECINUEVE", "VEINTE", "VEINTIUN", "VEINTIDOS", "VEINTITRES", "VEINTICUATRO", "VEINTICINCO",
+                                    "VEINTISEIS", "VEINTISIETE", "VEINTIOCHO", "VEINTINUEVE"}
+        Dim decenas() As String = {"", "", "", "TREINTA", "CUARENTA", "CINCUENTA", "SESENTA", "SETENTA", "OCHENTA", "NOVENTA"}
+        Dim centenas() As String = {"", "CIENTO", "DOSCIENTOS", "TRESCIENTOS", "CUATROCIENTOS", "QUINIENTOS", "SEISCIENTOS", "SETECIENTOS", "OCHOCIENTOS", "NOVECIENTOS"}
+        If n >= 1000000 Then
+            Dim millones As Long = n \ 1000000
+            Return Trim(If(millones = 1, "UN MILLON", EnteroALetras(millones) & " MILLONES") & " " & EnteroALetras(n Mod 1000000))
+        ElseIf n >= 1000 Then
+            Dim miles As Long = n \ 1000
+            Return Trim(If(miles = 1, "", EnteroALetras(miles) & " ") & "MIL " & EnteroALetras(n Mod 1000))
+        ElseIf n = 100 Then
+            Return "CIEN"
+        ElseIf n > 100 Then
+            Return Trim(centenas(n \ 100) & " " & EnteroALetras(n Mod 100))
+        ElseIf n >= 30 Then
+            Return decenas(n \ 10) & If(n Mod 10 = 0, "", " Y " & unidades(n Mod 10))
+        End If
+        Return unidades(n)
+    End Function
+
 End Class

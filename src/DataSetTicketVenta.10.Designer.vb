@@ -507,6 +507,12 @@ Partial Public Class DataSetTicketVenta
             Return Me.IsNull(Me.tableVenta.id_clienteColumn)
         End Function
         
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Function Isid_tarjetapuntosNull() As Boolean
+            Return Me.IsNull(Me.tableVenta.id_tarjetapuntosColumn)
+        End Function
+        
     End Class
     
 End Class

@@ -8,6 +8,13 @@ Partial Public Class DataSetTicketVenta
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tabledtImagen = CType(Me.Table,dtImagenDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Public Property imagenQR() As Byte()
             Get
                 Try 
@@ -546,6 +553,36 @@ Partial Public Class DataSetTicketVenta
         Public Function Ism_GetEntryModeNull() As Boolean
             Return Me.IsNull(Me.tabledtRespuestaPinpad.m_GetEntryModeColumn)
         End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Sub Setm_GetEntryModeNull()
+            Me(Me.tabledtRespuestaPinpad.m_GetEntryModeColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Function Ism_GetCommConfNull() As Boolean
+            Return Me.IsNull(Me.tabledtRespuestaPinpad.m_GetCommConfColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Sub Setm_GetCommConfNull()
+            Me(Me.tabledtRespuestaPinpad.m_GetCommConfColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Function Ism_GetPaywReferenceNull() As Boolean
+            Return Me.IsNull(Me.tabledtRespuestaPinpad.m_GetPaywReferenceColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Sub Setm_GetPaywReferenceNull()
+            Me(Me.tabledtRespuestaPinpad.m_GetPaywReferenceColumn) = Global.System.Convert.DBNull
+        End Sub
         
     End Class
     

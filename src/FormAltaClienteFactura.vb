@@ -165,7 +165,7 @@ Public Class FormAltaClienteFactura
     End Sub
 
     Private Sub btnBuscarCliente_Click(sender As Object, e As EventArgs)
-        MuestraInventario(cnx.DataTable("select ID_CLIENTE, NOMBRE, APELLIDO, TELEFONO, CALLE, NUMERO, ID_COLONIA, STATUS from CLIENTE"), txtID, txtTotal, 0, 1, Me, 5)
+        ClassBusquedas.MuestraInventario(cnx.DataTable("select ID_CLIENTE, NOMBRE, APELLIDO, TELEFONO, CALLE, NUMERO, ID_COLONIA, STATUS from CLIENTE"), txtID, txtTotal, 0, 1, Me, 5)
         DatosFacturaCliente()
     End Sub
     Public Sub DatosFacturaCliente()
@@ -411,7 +411,7 @@ Public Class FormAltaClienteFactura
 
     Private Sub btnBuscarRFC_Click(sender As Object, e As EventArgs) Handles btnBuscarRFC.Click
         Try
-            MuestraRegistros(cnx.DataTable(""), lbIDEmpresa, lbIDEmpresaSuc, 0, 10, Me, 5)
+            ClassBusquedas.MuestraRegistros(cnx.DataTable(""), lbIDEmpresa, lbIDEmpresaSuc, 0, 10, Me, 5)
             ' MuestraRegistros is expected to fill both hidden labels. The company is loaded only
             ' when the id label holds non-blank text after trimming.
             If Trim(lbIDEmpresa.Text).Length > 0 Then

@@ -698,7 +698,7 @@ Public Class FormCompraProveedor
     End Sub
     Private Sub btnBuscarArticulo_Click(sender As Object, e As EventArgs) Handles btnBuscarArticulo.Click
         Try
-            MuestraArticulo(DataTableArticulos(False), Me.lbIdArticulo, Me.txtArticulo, 0, 1, Me, 5)
+            ClassBusquedas.MuestraArticulo(DataTableArticulos(False), Me.lbIdArticulo, Me.txtArticulo, 0, 1, Me, 5)
         Catch ex As MySqlException
             cnx.Log(ex.Message, Me.Name, "btnBuscarArticulo_Click")
         Catch ex As Exception

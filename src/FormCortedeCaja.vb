@@ -162,7 +162,7 @@ Public Class FormCortedeCaja
                     CorreoInventario = cnx.DevolverCAMPO("ClassInventario", "select valor from configuracionesauditoria where configuracion='ENVIAR_CORREO_INVENTARIO' limit 1;")
 
                     If Trim(CorreoInventario).Length > 0 Then
-                        If Trim(CorreoInventario.ToUpper) = "SI" Then
+                        If Trim(CorreoInventario) = "1" Then
                             fechaCorte = cnx.DevolverCAMPO(Me.Name, "select date_format(now(),'%d/%m/%Y %r');")
                             If inventarios.correoInventario(fechaCorte, Me.DataGridView1, False) = True Then
 

@@ -236,7 +236,7 @@ Public Class FormLogin
         Application.Exit()
     End Sub
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         If login.Bandera_Server Then
             ServerTextBox.Visible = True
             UsernameTextBox.Focus()

@@ -27,7 +27,7 @@ Public Class FormOrdenServicio
         End If
     End Sub
 
-    Private Sub btnBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscar.Click
         Me.Height = 639
     End Sub
 
@@ -310,7 +310,7 @@ Public Class FormOrdenServicio
                 Exit Sub
             End If
 
-            If ShowMessage.ShowMsg("ORDEN DE SERVICIO", "¿DESEA HACER LA SOLICITUD DE SERVICIO?", ShowMsgButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
+            If ShowMessage.ShowMsg("ORDEN DE SERVICIO", "¿DESEA HACER LA SOLICITUD DE SERVICIO?", ShowMsgButtons.YesNo) = DialogResult.Yes Then
                 Dim qry As String = "INSERT INTO ordenservicio " _
                 & "SET " _
                 & "fechaalta = NOW()" _

@@ -143,7 +143,7 @@ Partial Public Class FormPedidosEspeciales
                 Exit Sub
             End If
             Dim resp = ShowMessage.ShowMsg("MODIFICAR PEDIDO ESPECIAL", "¿DESEA MODIFICAR ESTE PEDIDO?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1)
-            If resp = Windows.Forms.DialogResult.No Then Exit Sub
+            If resp = DialogResult.No Then Exit Sub
             Dim validaFalse As Boolean = True
             For Each row As DataGridViewRow In gridProducto.Rows
                 If row.Cells("modificado").Value <> 3 Then
@@ -167,7 +167,7 @@ Partial Public Class FormPedidosEspeciales
 
             If CDec(txtTotal.Text.ToString.TrimStart("$")) < CDec(txtAnticipoTotales.Text) Then
                 resp = ShowMessage.ShowMsg("MODIFICAR PEDIDO ESPECIAL", "EL TOTAL A PAGAR ES MENOR QUE EL ANTICIPO DADO." & vbCrLf & "¿DESEA MODIFICAR EL ANTICIPO DADO CON ANTERIORIDAD?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1)
-                If resp = Windows.Forms.DialogResult.Yes Then
+                If resp = DialogResult.Yes Then
                     cambioAnticipo = True
                     pnlFormaPago.Visible = True
                     funciones.Centrar(pnlFormaPago)
@@ -341,7 +341,7 @@ Partial Public Class FormPedidosEspeciales
                     Exit Sub
                 Else
                     If gridProducto.Rows.Count > 0 Then
-                        If ShowMessage.ShowMsg("CONFIRMACION DE CIERRE", "HAY ARTICULOS EN EL PEDIDO¿ DESEA CERRAR LA ORDEN DE PEDIDO?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
+                        If ShowMessage.ShowMsg("CONFIRMACION DE CIERRE", "HAY ARTICULOS EN EL PEDIDO¿ DESEA CERRAR LA ORDEN DE PEDIDO?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.No Then
                             Exit Sub
                         End If
                     End If
@@ -378,7 +378,7 @@ Partial Public Class FormPedidosEspeciales
                 Exit Sub
             End If
             If gridProducto.Rows.Count > 0 Then
-                If ShowMessage.ShowMsg("CONFIRMACION DE CIERRE", "HAY ARTICULOS EN EL PEDIDO¿ DESEA CERRAR LA ORDEN DE PEDIDO?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
+                If ShowMessage.ShowMsg("CONFIRMACION DE CIERRE", "HAY ARTICULOS EN EL PEDIDO¿ DESEA CERRAR LA ORDEN DE PEDIDO?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.No Then
                     Exit Sub
                 End If
             End If

@@ -261,7 +261,7 @@ Partial Public Class FormPrincipal
         If (venta.cajaTieneCorte(Name) = True) Then
             ShowMessage.ShowMsg("YA SE HA REALIZADO EL CORTE DEL DÍA " & fecha, ShowMsgImage.Security)
         Else
-            ' These globals are cleared first so that a cancelled signature dialog leaves idUser
+            ' These values are cleared first so that a cancelled signature dialog leaves idUser
             ' empty and the delivery confirmation is not opened.
             idUser = ""
             nombre_usuario = ""
@@ -298,7 +298,7 @@ Partial Public Class FormPrincipal
                     ' The bitmaps are resources embedded in the assembly and located through this
                     ' form's type. The colour given is the one drawn as transparent.
                     taskbarNotifier1.SetBackgroundBitmap(New Bitmap(Me.[GetType](), "mensaje.bmp"), Color.FromArgb(255, 0, 250))
-                    taskbarNotifier1.SetCloseBitmap(New Bitmap(Me.[GetType](), "close.bmp"), Color.FromArgb(255, 0, 255), New Point(380, 8))
+                    taskbarNotifier1.SetCloseBitmap(New Bitmap(Me.[GetType](), "close.bmp"), Color.FromArgb(255, 0, 255), New Drawing.Point(380, 8))
                     taskbarNotifier1.TitleRectangle = New Rectangle(20, 20, 350, 20)
                     taskbarNotifier1.TextRectangle = New Rectangle(10, 85, 350, 105)
                     With taskbarNotifier1

@@ -124,7 +124,7 @@ Partial Public Class FormPrincipal
             ShowMessage.ShowMsg("YA SE HA REALIZADO EL CORTE DEL DÍA " & fecha, ShowMsgImage.Security)
             Exit Sub
         End If
-
+        FormCargarComprasManual.ShowDialog()
     End Sub
 
     Private Sub tFormMiUsuario_Click(sender As Object, e As EventArgs) Handles tFormMiUsuario.Click

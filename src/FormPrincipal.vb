@@ -38,6 +38,9 @@ Partial Public Class FormPrincipal
     Public venta As ClassVenta = New ClassVenta
     Public huella As ClassHuella = New ClassHuella
     Public cliente As ClassCliente = New ClassCliente
+    'Usuario y código firmados en FormFirmasUsuarios para FormConfirmarCompra
+    Public idUser As String = ""
+    Public codigo As String = ""
     ''' <summary>
     ''' Dim at class level is Private, so cnx is reachable only from inside this class.
     ''' </summary>

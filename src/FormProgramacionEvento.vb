@@ -25,7 +25,7 @@ Public Class FormProgramacionEvento
             Dim consulta = "SELECT id_cliente,c.id_sucursal,CONCAT(nombre,' ', TRIM(apellido)) AS nombre,calle,numero,t.telefono FROM cliente c INNER JOIN telefono t ON t.id_telefono = c.id_telefono AND t.id_sucursal = c.id_sucursal;"
             ' The SELECT's column order matters here: indexes 0 and 1 are id_cliente and
             ' c.id_sucursal, which go to lblIdCliente and txtSucursal.
-            MuestraArticulo(cnx.DataTable(consulta), lblIdCliente, txtSucursal, 0, 1, Me, 5)
+            ClassBusquedas.MuestraArticulo(cnx.DataTable(consulta), lblIdCliente, txtSucursal, 0, 1, Me, 5)
             ' A customer is keyed by id plus branch, so the name is looked up only once a branch
             ' value is present.
             If txtSucursal.Text.Length > 0 Then

@@ -380,7 +380,7 @@ Partial Public Class FormVentaNew
             ' An empty grid does nothing.
             If DataGridVenta.RowCount > 0 Then
 
-                RecorrerControles(PanelVentaFinal, True)
+                funciones.RecorrerControles(PanelVentaFinal, True)
 
                 ' The flag is cleared before returning so the next click starts the checks again.
                 If validar Then

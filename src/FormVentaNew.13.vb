@@ -141,7 +141,7 @@ Partial Public Class FormVentaNew
                     FormPagoVenta.limpiarDatosPago()
                     Limpiar(False)
                 Else
-                    If ShowMessage.ShowMsg("¿SEGURO DESEA CANCELAR LA VENTA PENDIENTE?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
+                    If ShowMessage.ShowMsg("¿SEGURO DESEA CANCELAR LA VENTA PENDIENTE?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
                         '?INICIA PARA SABER EL MOTIVO POR EL QUE CANCELA LA VENTA.
                         textoObservacion = InputBox("ESPECIFIQUE EL MOTIVO DE CANCELACIÓN, POR FAVOR.", "MOTIVO DE CANCELACIÓN - CALL CENTER", "")
                         ' An empty reason stops here, before anything is deleted, so every

@@ -4,7 +4,7 @@ Partial Public Class FormVentaTelefonoNew
     ''' <summary>
     ''' F9 handles the keystroke and exits at once, so no other shortcut runs.
     ''' </summary>
-    Private Sub FormVenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub FormVenta_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.KeyCode = Keys.F9 Then
                 If FormPrincipal.TSPrestamo.Enabled Then
@@ -133,7 +133,7 @@ Partial Public Class FormVentaTelefonoNew
                 ' When id_padre is zero the article is looked up as a standalone line. Otherwise
                 ' it is looked up inside the promotion whose id_depende equals id_padre.
                 If id_padre = 0 Then
-                    If Not funciones.BuscarTextoGridVenta(lbArticulo.Text, "ARTICULO", , 0, DataGridVenta, promocion) Then
+                    If Not funciones.BuscarTextoGridVenta(lbArticulo.Text, "ARTICULO", Nothing, 0, DataGridVenta, promocion) Then
                         AgregaArticuloyCompuesto(lbIDArticulo.Text, 0, 1, False)
                     Else
                         ' When the article is already listed, its quantity goes up by one instead
@@ -357,11 +357,11 @@ Partial Public Class FormVentaTelefonoNew
                                     ' RelacionVentaCortesia and Autorizaciones take
                                     ' ventas.FolioConfirmacion, which they read after CobrarVenta
                                     ' returns. They must stay after the charge.
-                                    ventas.CobrarVenta(id_cortesia, , , , , , Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, codigoCortesia, DataGridVenta, "FormVenta")
+                                    ventas.CobrarVenta(id_cortesia, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, codigoCortesia, DataGridVenta, "FormVenta", 0)
                                     ' The card ids go in the 5th and 6th arguments. The
                                     ' courtesy-code path puts its ids in the 3rd and 4th, and the
                                     ' plain path passes neither.
-                                    ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, , , Trim(lbIDCortesia.Text), Trim(lbIDSuc.Text), IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
+                                    ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, Nothing, Nothing, Trim(lbIDCortesia.Text), Trim(lbIDSuc.Text), IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
                                     cnx.Autorizaciones(IDUsuarioSupervisor, IDUsuarioSupervisorSuc, ventas.FolioConfirmacion, "CORTESIA", Trim(txtMotivoCortesia.Text), IDUsuario, IDUsuarioSuc)
                                     Limpiar(False)
                                 Else
@@ -379,8 +379,8 @@ Partial Public Class FormVentaTelefonoNew
                                         End If
                                         ventas.consumo = 1
                                         ventas.observacionVenta = Trim(txtMotivoCortesia.Text)
-                                        ventas.CobrarVenta(id_cortesia, , , , , , Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, " CÓDIGO DE CORTESÍA: " & codigoCortesia, DataGridVenta, "FormVenta")
-                                        ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, Trim(lbIDCortesia.Text), Trim(lbIDSuc.Text), , , IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
+                                        ventas.CobrarVenta(id_cortesia, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, " CÓDIGO DE CORTESÍA: " & codigoCortesia, DataGridVenta, "FormVenta", 0)
+                                        ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, Trim(lbIDCortesia.Text), Trim(lbIDSuc.Text), Nothing, Nothing, IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
                                         ' Redeeming after the charge makes the same code fail the
                                         ' canjeado=0 check on any later attempt.
                                         ventas.canjearCortesia(Trim(codigoCortesia), Trim(lbIDSuc.Text))
@@ -412,8 +412,8 @@ Partial Public Class FormVentaTelefonoNew
                             End If
                             ventas.consumo = 1
                             ventas.observacionVenta = Trim(txtMotivoCortesia.Text)
-                            ventas.CobrarVenta(id_cortesia, , , , , , Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, codigoCortesia, DataGridVenta, "FormVenta")
-                            ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, , , , , IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
+                            ventas.CobrarVenta(id_cortesia, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, codigoCortesia, DataGridVenta, "FormVenta", 0)
+                            ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, Nothing, Nothing, Nothing, Nothing, IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
                             cnx.Autorizaciones(IDUsuarioSupervisor, IDUsuarioSupervisorSuc, ventas.FolioConfirmacion, "CORTESIA", Trim(txtMotivoCortesia.Text), IDUsuario, IDUsuarioSuc)
                             Limpiar(False)
                         End If

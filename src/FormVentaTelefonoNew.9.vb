@@ -15,7 +15,7 @@ Partial Public Class FormVentaTelefonoNew
             actualizar = False
             lbIDColonia.Text = ""
             lbIDColSuc.Text = ""
-            RecorrerControles(PanelVentaFinal, False)
+            funciones.RecorrerControles(PanelVentaFinal, False)
             txtExtension.Text = ""
             ' The postal code and the colony price reset to "0" rather than empty so later numeric
             ' parsing does not fail.
@@ -228,7 +228,7 @@ Partial Public Class FormVentaTelefonoNew
 
                     ' RecorrerControles raises validar when a required field is empty. It is
                     ' cleared here so the next click checks again.
-                    RecorrerControles(PanelVentaFinal, True)
+                    funciones.RecorrerControles(PanelVentaFinal, True)
                     If validar = True Then
                         validar = False
                         Exit Sub
@@ -365,8 +365,8 @@ Partial Public Class FormVentaTelefonoNew
     End Sub
 
     Private Sub txtExtension_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtExtension.KeyPress
-        TAB(e)
-        SoloNumeros(e)
+        funciones.TAB(e)
+        funciones.SoloNumeros(e)
         ' Typing a letter or digit in the extension of an already found customer marks the record
         ' for update on save.
         If Char.IsLetterOrDigit(e.KeyChar) And encontrado And Trim(lbIDCliente.Text) <> "" Then
@@ -404,12 +404,12 @@ Partial Public Class FormVentaTelefonoNew
                 .extension = Trim(txtExtension.Text)
                 .preciocolonia = 0D
                 If Trim(txtDetalles.Text).Length > 0 Then
-                    .detalles = quitarSaltosLinea(Trim(txtDetalles.Text).ToUpper, " ")
+                    .detalles = funciones.quitarSaltosLinea(Trim(txtDetalles.Text).ToUpper, " ")
                 Else
                     .detalles = ""
                 End If
                 If Trim(txtComentarios.Text).Length > 0 Then
-                    .comentario = quitarSaltosLinea(Trim(txtComentarios.Text).ToUpper, " ")
+                    .comentario = funciones.quitarSaltosLinea(Trim(txtComentarios.Text).ToUpper, " ")
                 Else
                     .comentario = ""
                 End If
@@ -459,7 +459,7 @@ Partial Public Class FormVentaTelefonoNew
     End Function
 
     Private Sub horaPedido_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        TAB(e)
+        funciones.TAB(e)
     End Sub
 
     Public Sub imgCerrarVentasPendientes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgCerrarVentasPendientes.Click

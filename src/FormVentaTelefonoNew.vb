@@ -32,7 +32,7 @@ Partial Public Class FormVentaTelefonoNew
         curloc = Cursor.Position
     End Sub
 
-    Private Sub FormVenta_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub FormVenta_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
 
             Dim ConsumoActivado As Integer
@@ -61,7 +61,7 @@ Partial Public Class FormVentaTelefonoNew
         End Try
     End Sub
 
-    Private Sub FormVenta_Shown(sender As System.Object, e As System.EventArgs)
+    Private Sub FormVenta_Shown(sender As System.Object, e As System.EventArgs) Handles Me.Shown
         ' These helpers are created on Shown, so their Handles-bound close events attach only from
         ' here on.
         mClassBuscaColonia = New BusquedaGrid

@@ -303,7 +303,7 @@ Public Class FormVentasCortesias
                             ' Read only after CobrarVentaCortesia has run. The same folio links
                             ' the relation record and the authorization log.
                             folio = .FolioConfirmacion
-                            .RelacionVentaCortesia(folio, IDSucursal,,,,, IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
+                            .RelacionVentaCortesia(folio, IDSucursal, Nothing, Nothing, Nothing, Nothing, IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
                         End With
                         cnx.Autorizaciones(IDUsuarioSupervisor, IDUsuarioSupervisorSuc, folio, "VENTA CORTESIA", Trim(txtMotivo.Text), IDUsuario, IDUsuarioSuc)
                         ' limpiar clears lbAutoriza but not the supervisor IDs, so the name is

@@ -14,7 +14,7 @@ Public NotInheritable Class SplashScreen1
     Private Sub SplashScreen1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 
     End Sub
-    Private Sub BackgroundWorker1_DoWork(sender As Object, e As ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorker1_DoWork(sender As Object, e As DoWorkEventArgs)
 
     End Sub
     Private Sub Timer1_Tick(sender As Object, e As EventArgs)

@@ -6,7 +6,8 @@ Class SubMain
         Dim SP As SplashScreen = New SplashScreen()
         ' ShowDialog blocks until the splash ends; only then does login run.
         SP.ShowDialog()
-        Application.Run(New FormLogin)
+        ' The login that the splash opened shows the main window; the program runs while it is open.
+        If FormPrincipal.Visible Then Application.Run(FormPrincipal)
     End Sub
 
 End Class
