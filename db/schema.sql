@@ -264,6 +264,7 @@ CREATE TABLE IF NOT EXISTS autorizaciones (
 CREATE TABLE IF NOT EXISTS aviso (
   id_aviso INT NOT NULL,
   id_sucursal INT NOT NULL,
+  aviso TEXT NULL DEFAULT '',
   fecha_fin DATE NULL DEFAULT NULL,
   fecha_inicio DATE NULL DEFAULT NULL,
   status TINYINT NOT NULL DEFAULT 1,
@@ -879,6 +880,7 @@ CREATE TABLE IF NOT EXISTS denominacionesretiros (
 
 CREATE TABLE IF NOT EXISTS departamentos (
   id_departamentos INT NOT NULL,
+  correo VARCHAR(255) NULL DEFAULT '',
   nombre VARCHAR(100) NULL DEFAULT '',
   servicio TINYINT(1) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
@@ -1413,9 +1415,15 @@ CREATE TABLE IF NOT EXISTS lote (
 );
 
 CREATE TABLE IF NOT EXISTS medicion (
-  id_medicion INT NOT NULL,
+  id_medicion INT NOT NULL AUTO_INCREMENT,
+  agua DECIMAL(14,4) NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
+  gas DECIMAL(14,4) NULL DEFAULT 0,
   id_sucursal INT NULL DEFAULT NULL,
+  id_usuario INT NULL DEFAULT NULL,
+  id_usuariosucursal INT NULL DEFAULT NULL,
+  luz DECIMAL(14,4) NULL DEFAULT 0,
+  status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_medicion)
 );
 
@@ -1672,15 +1680,16 @@ CREATE TABLE IF NOT EXISTS plataforma_articulo_precio (
 );
 
 CREATE TABLE IF NOT EXISTS prestamo (
-  id_prestamo INT NOT NULL,
-  id_sucursal INT NOT NULL,
+  id_prestamo INT NOT NULL AUTO_INCREMENT,
+  id_sucursal INT NULL DEFAULT NULL,
   cobrado TINYINT(1) NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_usuarioprestamo INT NULL DEFAULT NULL,
   id_usuarioprestamosucursal INT NULL DEFAULT NULL,
   montoprestamo DECIMAL(12,2) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
-  PRIMARY KEY (id_prestamo, id_sucursal)
+  PRIMARY KEY (id_prestamo),
+  KEY (id_sucursal)
 );
 
 CREATE TABLE IF NOT EXISTS produccionsucursal (
@@ -1993,7 +2002,6 @@ CREATE TABLE IF NOT EXISTS tarjetapuntos (
   id_clientesucursal INT NULL DEFAULT NULL,
   id_sucursalactualiza INT NULL DEFAULT NULL,
   movimientos INT NULL DEFAULT 0,
-  nombre VARCHAR(100) NULL DEFAULT '',
   numero VARCHAR(30) NULL DEFAULT NULL,
   saldo DECIMAL(12,2) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,

@@ -139,7 +139,10 @@ INSERT IGNORE INTO configuracionesauditoria (id_configuracionesauditoria, config
 (114, 'URL PARA QR EN TICKET', 'http://127.0.0.1/'),
 (115, 'USA PINPAD', '0'),
 (116, 'USUARIO PINPAD', ''),
-(117, 'VENTAS NO TE BAJES', '0');
+(117, 'VENTAS NO TE BAJES', '0'),
+(118, 'SUCURSALES APLICA PLATAFORMA PLATAFORMA EXTERNA', '1'),
+(119, 'PRODUCTOS PLATAFORMA PLATAFORMA EXTERNA', '1,2,202');
+INSERT IGNORE INTO variablessistemaglobales (id_variablessistemaglobales, configuracion, valor, status) VALUES (1, 'ROLLOS PARA VENTA', 100, 1);
 
 -- Catalogues whose ids and flags the code names (db-inventory.md, appendix B).
 INSERT IGNORE INTO tipoventa (id_tipoventa, tipo, mostrador, domicilio, consumo, cortesia, status) VALUES
@@ -204,6 +207,8 @@ INSERT IGNORE INTO articulodetalle (id_articulo, id_familia, id_tipoarticulo, id
   (6, NULL, 2, 1, 60, 1), (987, NULL, 2, 2, 500, 1);
 INSERT IGNORE INTO compuestodetalle (id_compuestodetalle, id_articulocompuesto, id_articulo, cantidad, status, fechaalta) VALUES
   (1, 1, 6, 1, 1, NOW());
+INSERT IGNORE INTO plataforma_articulo_precio (id_plataforma, id_articulo, precio, porcentaje, status) VALUES
+  (3, 1, 170, 0, 1), (3, 2, 95, 0, 1), (3, 202, 30, 0, 1);
 INSERT IGNORE INTO articuloporsucursal (id_articulo, id_sucursal, status) VALUES
   (1, 1, 1), (2, 1, 1), (4, 1, 1), (202, 1, 1), (5, 1, 1);
 INSERT IGNORE INTO articulopreciosucursal (id_articulo, id_sucursal, preciocompra, precioventa, status) VALUES
@@ -480,3 +485,6 @@ INSERT IGNORE INTO perfildetalle (id_perfildetalle, id_perfil, id_ventana, id_ve
 (165,2,82,NULL,1,1,1,1,1,1),
 (166,2,83,NULL,1,1,1,1,1,1),
 (167,1,9,1,1,1,1,1,1,1);
+
+-- Department that receives maintenance service orders (FormOrdenServicio).
+INSERT IGNORE INTO departamentos (id_departamentos, nombre, correo, servicio, status) VALUES (1, 'MANTENIMIENTO', 'mantenimiento@localhost', 1, 1);

@@ -20,6 +20,10 @@ log_bin_trust_function_creators = 1
 old_mode = NO_NULL_COLLATION_IDS
 bind-address = 127.0.0.1'
 
+if ! command -v mysqld >/dev/null; then
+    apt-get update -q && DEBIAN_FRONTEND=noninteractive apt-get install -y -q mariadb-server mariadb-client
+fi
+
 ROOT=(mysql --protocol=socket -uroot)
 running() { mysqladmin --protocol=socket -uroot ping >/dev/null 2>&1; }
 

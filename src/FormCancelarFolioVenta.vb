@@ -61,7 +61,7 @@ Public Class FormCancelarFolioVenta
     ''' Marks the loaded sale for cancellation with the reason in SucesosID/IDSucesosMotivo.
     ''' </summary>
     Public Function cancelarFolio() As Boolean
-        Return ventas.cancelacionFolioPendiente(CInt(txtFolio.Text), txtCliente.Text, txtTipoVenta.Text, txtFechaHora.Text, txtSucursal.Text, IDSucesosMotivo)
+        Return ventas.cancelacionFolioPendiente(CInt(txtFolio.Text), txtCliente.Text, txtTipoVenta.Text, txtFechaHora.Text, txtSucursal.Text)
     End Function
 
     Private Sub txtFolio_KeyDown(sender As Object, e As KeyEventArgs) Handles txtFolio.KeyDown

@@ -195,7 +195,7 @@ Public Class FormLogin
                             'marzo 26/2014 Validacion de permisos por perfil
                             'PERMISOS
 
-                            FormPrincipal.dtHora.Text = cnx.DevolverCAMPO("FormPrincipal", "select now();")
+                            FormPrincipal.dtHora.Value = cnx.DevolverCAMPO("FormPrincipal", "select now();")
                             FormPrincipal.ToolStripFecha.Text = fecha
                             nSucursalCompleto = cnx.DevolverCAMPO(Me.Name, "select nombre from sucursal where id_sucursal = " & IDSucursal & " and status=1 limit 1; ")
                             FormPrincipal.ToolStripNombreSucursal.Text = nSucursalCompleto
