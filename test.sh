@@ -7,8 +7,13 @@ bash db/setup.sh
 dotnet build tests/Tests.vbproj -nologo -v q -clp:NoSummary
 out=tests/bin/Debug/net48
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+# The outside programs and servers' stand-ins (stubs/); under xunit Application.StartupPath is the runner's folder.
+bash stubs/programas/instalar.sh "$out" "$(dirname "$runner")"
+(bash stubs/telegram/start.sh >/tmp/servicios-telegram.log 2>&1 &)
+(bash stubs/smtp/start.sh >/tmp/servicios-smtp.log 2>&1 &)
+for i in $(seq 60); do (echo >/dev/tcp/127.0.0.1/8081) 2>/dev/null && (echo >/dev/tcp/127.0.0.1/465) 2>/dev/null && break; sleep 1; done
 export MONO_IOMAP=all
-cmd=(mono "$runner" "$out/Tests.dll" -noshadow -parallel none)
+cmd=(timeout 2400 mono "$runner" "$out/Tests.dll" -noshadow -parallel none)
 if [ -z "$DISPLAY" ]; then cmd=(xvfb-run -a -s "-screen 0 1366x768x24" "${cmd[@]}"); fi
 set +e
 "${cmd[@]}" | tee /tmp/xunit.out

@@ -38,7 +38,7 @@ CREATE TABLE IF NOT EXISTS anticipos (
   id_usuariosucursal INT NULL DEFAULT NULL,
   id_usuariosucursalactualiza INT NULL DEFAULT NULL,
   idunico VARCHAR(32) NULL DEFAULT '',
-  oxxo TINYINT(1) NULL DEFAULT 0,
+  oxxo TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_anticipos),
   KEY (id_sucursal)
@@ -54,11 +54,11 @@ CREATE TABLE IF NOT EXISTS articulo (
   id_articulo INT NOT NULL AUTO_INCREMENT,
   actualizacion DATETIME NULL DEFAULT NULL,
   clave VARCHAR(30) NULL DEFAULT '',
-  cobro TINYINT(1) NULL DEFAULT 0,
-  compraproveedorsuc TINYINT(1) NULL DEFAULT 0,
-  compuesto TINYINT(1) NULL DEFAULT 0,
+  cobro TINYINT NULL DEFAULT 0,
+  compraproveedorsuc TINYINT NULL DEFAULT 0,
+  compuesto TINYINT NULL DEFAULT 0,
   consumo DECIMAL(14,4) NULL DEFAULT 0,
-  costo TINYINT(1) NULL DEFAULT 0,
+  costo TINYINT NULL DEFAULT 0,
   descripcion_ticket VARCHAR(100) NULL DEFAULT NULL,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_familia INT NULL DEFAULT NULL,
@@ -72,13 +72,13 @@ CREATE TABLE IF NOT EXISTS articulo (
   nombre VARCHAR(100) NULL DEFAULT '',
   orden INT NULL DEFAULT 0,
   orden_ticket VARCHAR(100) NULL DEFAULT '',
-  paracambio TINYINT(1) NULL DEFAULT 0,
+  paracambio TINYINT NULL DEFAULT 0,
   precioventa DECIMAL(12,2) NULL DEFAULT NULL,
-  produccion TINYINT(1) NULL DEFAULT 0,
-  produccionsucursal TINYINT(1) NULL DEFAULT 0,
+  produccion TINYINT NULL DEFAULT 0,
+  produccionsucursal TINYINT NULL DEFAULT 0,
   puntos DECIMAL(10,2) NULL DEFAULT NULL,
   status TINYINT NOT NULL DEFAULT 1,
-  venta TINYINT(1) NULL DEFAULT 0,
+  venta TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_articulo)
 );
 
@@ -106,7 +106,7 @@ CREATE TABLE IF NOT EXISTS articulodetalle (
 CREATE TABLE IF NOT EXISTS articuloinventariosucursal (
   id_articulo INT NOT NULL,
   id_sucursalinventario INT NOT NULL,
-  reporte TINYINT(1) NULL DEFAULT 0,
+  reporte TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_articulo, id_sucursalinventario)
 );
@@ -196,7 +196,7 @@ CREATE TABLE IF NOT EXISTS asistencias (
   id_empleadosucursal INT NULL DEFAULT NULL,
   id_sucursal INT NULL DEFAULT NULL,
   id_sucursalactualiza INT NULL DEFAULT NULL,
-  retardo TINYINT(1) NULL DEFAULT 0,
+  retardo TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_asistencia)
 );
@@ -279,8 +279,8 @@ CREATE TABLE IF NOT EXISTS aviso_detalle (
   id_avisosucursal INT NULL DEFAULT NULL,
   id_empleado INT NULL DEFAULT NULL,
   id_empleadosucursal INT NULL DEFAULT NULL,
-  leido TINYINT(1) NULL DEFAULT 0,
-  quitar TINYINT(1) NULL DEFAULT 0,
+  leido TINYINT NULL DEFAULT 0,
+  quitar TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   id_aviso_detalle INT NOT NULL AUTO_INCREMENT,
   PRIMARY KEY (id_aviso_detalle)
@@ -304,7 +304,7 @@ CREATE TABLE IF NOT EXISTS caja (
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
   cajainicio DECIMAL(12,2) NULL DEFAULT 0,
-  corte TINYINT(1) NULL DEFAULT 0,
+  corte TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fechacorte DATETIME NULL DEFAULT NULL,
   id_autoriza INT NULL DEFAULT NULL,
@@ -349,7 +349,7 @@ CREATE TABLE IF NOT EXISTS cajaturno (
   diferencia DECIMAL(12,2) NULL DEFAULT 0,
   diferenciantb DECIMAL(12,2) NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
-  finturno TINYINT(1) NULL DEFAULT 0,
+  finturno TINYINT NULL DEFAULT 0,
   horafinturno DATETIME NULL DEFAULT NULL,
   id_autoriza INT NULL DEFAULT NULL,
   id_autorizasucursal INT NULL DEFAULT NULL,
@@ -361,20 +361,20 @@ CREATE TABLE IF NOT EXISTS cajaturno (
   operacion_terminal VARCHAR(50) NULL DEFAULT '',
   punteroinicial DECIMAL(12,2) NULL DEFAULT 0,
   punteroinicialntb DECIMAL(12,2) NULL DEFAULT 0,
-  retiropuntero TINYINT(1) NULL DEFAULT 0,
+  retiropuntero TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   totalretiros DECIMAL(12,2) NULL DEFAULT 0,
   totalretirosntb DECIMAL(12,2) NULL DEFAULT 0,
   totalsistema DECIMAL(12,2) NULL DEFAULT 0,
   totalsistemantb DECIMAL(12,2) NULL DEFAULT 0,
-  ultimoretiro TINYINT(1) NULL DEFAULT 0,
+  ultimoretiro TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_cajaturno),
   KEY (id_sucursal)
 );
 
 CREATE TABLE IF NOT EXISTS catalogos (
   id_catalogos INT NOT NULL,
-  administrativo TINYINT(1) NULL DEFAULT 0,
+  administrativo TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_catalogos)
 );
@@ -524,7 +524,7 @@ CREATE TABLE IF NOT EXISTS compra (
   actualizacion DATETIME NULL DEFAULT NULL,
   descuento DECIMAL(12,2) NULL DEFAULT 0,
   factura VARCHAR(100) NULL DEFAULT '',
-  facturado TINYINT(1) NULL DEFAULT 0,
+  facturado TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fechacancela DATETIME NULL DEFAULT NULL,
   folio VARCHAR(100) NULL DEFAULT '',
@@ -574,7 +574,7 @@ CREATE TABLE IF NOT EXISTS compragasto (
   id_compragasto INT NOT NULL AUTO_INCREMENT,
   descuento DECIMAL(12,2) NULL DEFAULT 0,
   factura VARCHAR(100) NULL DEFAULT '',
-  facturado TINYINT(1) NULL DEFAULT 0,
+  facturado TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fechacancela DATETIME NULL DEFAULT NULL,
   fechapago DATE NULL DEFAULT NULL,
@@ -702,12 +702,12 @@ CREATE TABLE IF NOT EXISTS configuracionesauditoria (
 CREATE TABLE IF NOT EXISTS consultasql (
   id_consultasql INT NOT NULL AUTO_INCREMENT,
   consulta TEXT NULL DEFAULT '',
-  enviado TINYINT(1) NULL DEFAULT 0,
+  enviado TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fechaenviado DATETIME NULL DEFAULT NULL,
   id_sucursal INT NULL DEFAULT NULL,
   id_sucursalenviar INT NULL DEFAULT NULL,
-  local TINYINT(1) NULL DEFAULT 0,
+  local TINYINT NULL DEFAULT 0,
   tabla VARCHAR(50) NULL DEFAULT '',
   PRIMARY KEY (id_consultasql)
 );
@@ -737,13 +737,13 @@ CREATE TABLE IF NOT EXISTS contrarecibodetalles (
 );
 
 CREATE TABLE IF NOT EXISTS correosync (
-  alertarmediciones TINYINT(1) NULL DEFAULT 0,
+  alertarmediciones TINYINT NULL DEFAULT 0,
   correo VARCHAR(100) NULL DEFAULT '',
-  cortediariofinal TINYINT(1) NULL DEFAULT 0,
-  diferenciadinero TINYINT(1) NULL DEFAULT 0,
-  diferenciainventario TINYINT(1) NULL DEFAULT 0,
+  cortediariofinal TINYINT NULL DEFAULT 0,
+  diferenciadinero TINYINT NULL DEFAULT 0,
+  diferenciainventario TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
-  ventasinexistenciasuc TINYINT(1) NULL DEFAULT 0,
+  ventasinexistenciasuc TINYINT NULL DEFAULT 0,
   id_correosync INT NOT NULL AUTO_INCREMENT,
   PRIMARY KEY (id_correosync)
 );
@@ -793,7 +793,7 @@ CREATE TABLE IF NOT EXISTS cortedetalle (
 CREATE TABLE IF NOT EXISTS cortesia (
   id_cortesia INT NOT NULL,
   id_sucursal INT NOT NULL,
-  canjeado TINYINT(1) NULL DEFAULT 0,
+  canjeado TINYINT NULL DEFAULT 0,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
   codigo VARCHAR(20) NULL DEFAULT '',
   empresa VARCHAR(100) NULL DEFAULT NULL,
@@ -805,7 +805,7 @@ CREATE TABLE IF NOT EXISTS cortesia (
   id_usuarioautoriza INT NULL DEFAULT NULL,
   id_usuarioautorizasucursal INT NULL DEFAULT NULL,
   id_venta INT NULL DEFAULT NULL,
-  impreso TINYINT(1) NULL DEFAULT 0,
+  impreso TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_cortesia, id_sucursal)
 );
@@ -839,7 +839,7 @@ CREATE TABLE IF NOT EXISTS criterios_aceptacion (
 CREATE TABLE IF NOT EXISTS cuentaporpagar (
   id_cuentaporpagar INT NOT NULL AUTO_INCREMENT,
   actualizacion DATETIME NULL DEFAULT NULL,
-  contrarecibo TINYINT(1) NULL DEFAULT 0,
+  contrarecibo TINYINT NULL DEFAULT 0,
   descuento DECIMAL(12,2) NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fechaautoriza DATETIME NULL DEFAULT NULL,
@@ -855,7 +855,7 @@ CREATE TABLE IF NOT EXISTS cuentaporpagar (
   id_usuariopaga INT NULL DEFAULT NULL,
   importe DECIMAL(12,2) NULL DEFAULT 0,
   iva DECIMAL(12,2) NULL DEFAULT 0,
-  pagado TINYINT(1) NULL DEFAULT 0,
+  pagado TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   total DECIMAL(12,2) NULL DEFAULT 0,
   PRIMARY KEY (id_cuentaporpagar)
@@ -882,7 +882,7 @@ CREATE TABLE IF NOT EXISTS departamentos (
   id_departamentos INT NOT NULL,
   correo VARCHAR(255) NULL DEFAULT '',
   nombre VARCHAR(100) NULL DEFAULT '',
-  servicio TINYINT(1) NULL DEFAULT 0,
+  servicio TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_departamentos)
 );
@@ -893,7 +893,7 @@ CREATE TABLE IF NOT EXISTS descansospendientes (
   id_empleado INT NULL DEFAULT NULL,
   id_empleadosucursal INT NULL DEFAULT NULL,
   id_sucursal INT NULL DEFAULT NULL,
-  pendiente TINYINT(1) NULL DEFAULT 0,
+  pendiente TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_descansospendiente)
 );
@@ -918,7 +918,7 @@ CREATE TABLE IF NOT EXISTS dias_pronostico (
   diapronostico VARCHAR(100) NULL DEFAULT '',
   diasincluye VARCHAR(255) NULL DEFAULT '',
   id_sucursal INT NULL DEFAULT NULL,
-  pedidoautomatico TINYINT(1) NULL DEFAULT 0,
+  pedidoautomatico TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_pronostico)
 );
@@ -934,7 +934,7 @@ CREATE TABLE IF NOT EXISTS diasfestivos_detalle (
   id_festivo INT NOT NULL,
   id_articulo INT NOT NULL,
   aumento DECIMAL(14,4) NULL DEFAULT 0,
-  esgeneral TINYINT(1) NULL DEFAULT 0,
+  esgeneral TINYINT NULL DEFAULT 0,
   tipoaumento VARCHAR(100) NULL DEFAULT '',
   PRIMARY KEY (id_festivo, id_articulo)
 );
@@ -943,7 +943,7 @@ CREATE TABLE IF NOT EXISTS direccion_web (
   calle VARCHAR(100) NULL DEFAULT '',
   colfracc VARCHAR(100) NULL DEFAULT '',
   cp VARCHAR(100) NULL DEFAULT '',
-  direccion_principal TINYINT(1) NULL DEFAULT 0,
+  direccion_principal TINYINT NULL DEFAULT 0,
   etiqueta VARCHAR(100) NULL DEFAULT '',
   id_cliente_web INT NULL DEFAULT NULL,
   id_sis_colonia INT NULL DEFAULT NULL,
@@ -1004,7 +1004,7 @@ CREATE TABLE IF NOT EXISTS faltante (
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
-  cobrado TINYINT(1) NULL DEFAULT 0,
+  cobrado TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fechacobro DATETIME NULL DEFAULT NULL,
   fechafaltante DATETIME NULL DEFAULT NULL,
@@ -1017,7 +1017,7 @@ CREATE TABLE IF NOT EXISTS faltante (
   id_usuariocobrasucursal INT NULL DEFAULT NULL,
   id_usuariosucursal INT NULL DEFAULT NULL,
   observacionfaltante TEXT NULL DEFAULT '',
-  sobrante TINYINT(1) NULL DEFAULT 0,
+  sobrante TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   tipofaltante TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_faltante),
@@ -1042,9 +1042,9 @@ CREATE TABLE IF NOT EXISTS faltantedetallepago (
 
 CREATE TABLE IF NOT EXISTS familia (
   id_familia INT NOT NULL,
-  bebida TINYINT(1) NULL DEFAULT 0,
-  consumo TINYINT(1) NULL DEFAULT 0,
-  extra TINYINT(1) NULL DEFAULT 0,
+  bebida TINYINT NULL DEFAULT 0,
+  consumo TINYINT NULL DEFAULT 0,
+  extra TINYINT NULL DEFAULT 0,
   familia VARCHAR(100) NULL DEFAULT NULL,
   id_linea INT NULL DEFAULT NULL,
   orden VARCHAR(100) NULL DEFAULT '',
@@ -1117,13 +1117,13 @@ CREATE TABLE IF NOT EXISTS grupostelegram (
 CREATE TABLE IF NOT EXISTS historial_acidez (
   id_historial_acidez INT NOT NULL AUTO_INCREMENT,
   acidez DECIMAL(14,4) NULL DEFAULT 0,
-  cambio TINYINT(1) NULL DEFAULT 0,
+  cambio TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_freidora INT NULL DEFAULT NULL,
   id_sucursal INT NULL DEFAULT NULL,
   id_usuario INT NULL DEFAULT NULL,
   id_usuariosucursal INT NULL DEFAULT NULL,
-  relleno TINYINT(1) NULL DEFAULT 0,
+  relleno TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_historial_acidez)
 );
 
@@ -1241,7 +1241,7 @@ CREATE TABLE IF NOT EXISTS incidencias_sucursal (
 CREATE TABLE IF NOT EXISTS inventario (
   id_inventario INT NOT NULL AUTO_INCREMENT,
   actualizacion DATETIME NULL DEFAULT NULL,
-  aviso TINYINT(1) NULL DEFAULT 0,
+  aviso TINYINT NULL DEFAULT 0,
   existencia DECIMAL(14,4) NULL DEFAULT NULL,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
@@ -1252,7 +1252,7 @@ CREATE TABLE IF NOT EXISTS inventario (
   minimo DECIMAL(14,4) NULL DEFAULT 0,
   minimo_automatico DECIMAL(14,4) NULL DEFAULT 0,
   porcentaje_extra DECIMAL(14,4) NULL DEFAULT 0,
-  recordar TINYINT(1) NULL DEFAULT 0,
+  recordar TINYINT NULL DEFAULT 0,
   reorden DECIMAL(14,4) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_inventario)
@@ -1273,8 +1273,8 @@ CREATE TABLE IF NOT EXISTS inventariofisico (
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
   captura DECIMAL(14,4) NULL DEFAULT NULL,
-  costo TINYINT(1) NULL DEFAULT NULL,
-  enviado TINYINT(1) NULL DEFAULT 0,
+  costo TINYINT NULL DEFAULT NULL,
+  enviado TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fisico DECIMAL(14,4) NULL DEFAULT 0,
   id_articulo INT NULL DEFAULT NULL,
@@ -1310,8 +1310,8 @@ CREATE TABLE IF NOT EXISTS inventariomovimientodetalle (
   id_inventariomovimiento INT NULL DEFAULT NULL,
   id_inventariomovimientosucursal INT NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
-  produccion TINYINT(1) NULL DEFAULT 0,
-  conversion TINYINT(1) NULL DEFAULT 0,
+  produccion TINYINT NULL DEFAULT 0,
+  conversion TINYINT NULL DEFAULT 0,
   cantidad DECIMAL(14,4) NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
   fechaalta DATETIME NULL DEFAULT NULL,
@@ -1333,7 +1333,7 @@ CREATE TABLE IF NOT EXISTS inventariomovimientodetalleprecio (
   id_inventariomovimientodetalle INT NULL DEFAULT NULL,
   id_inventariomovimientodetallesucursal INT NULL DEFAULT NULL,
   id_sucursal INT NULL DEFAULT NULL,
-  movimientoentrada TINYINT(1) NULL DEFAULT 0,
+  movimientoentrada TINYINT NULL DEFAULT 0,
   preciounitario DECIMAL(12,2) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   id_inventariomovimientodetalleprecio INT NOT NULL AUTO_INCREMENT,
@@ -1528,7 +1528,7 @@ CREATE TABLE IF NOT EXISTS pedidoespecial (
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
   anticipo DECIMAL(12,2) NULL DEFAULT 0,
-  callcenter TINYINT(1) NULL DEFAULT 0,
+  callcenter TINYINT NULL DEFAULT 0,
   detalles TEXT NULL DEFAULT '',
   efectivo DECIMAL(12,2) NULL DEFAULT 0,
   entregado TINYINT NULL DEFAULT 0,
@@ -1544,11 +1544,11 @@ CREATE TABLE IF NOT EXISTS pedidoespecial (
   id_usuariosucursalactualiza INT NULL DEFAULT NULL,
   idunico VARCHAR(32) NULL DEFAULT '',
   observaciones TEXT NULL DEFAULT '',
-  pagado TINYINT(1) NULL DEFAULT 0,
+  pagado TINYINT NULL DEFAULT 0,
   pagototal DECIMAL(12,2) NULL DEFAULT 0,
   recordatorio TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
-  surtido TINYINT(1) NULL DEFAULT 0,
+  surtido TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_pedidoespecial),
   KEY (id_sucursal)
 );
@@ -1556,7 +1556,7 @@ CREATE TABLE IF NOT EXISTS pedidoespecial (
 CREATE TABLE IF NOT EXISTS pedidoespecialdetalle (
   actualizacion DATETIME NULL DEFAULT NULL,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
-  costo TINYINT(1) NULL DEFAULT 0,
+  costo DECIMAL(12,2) NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
   id_pedidoespecial INT NULL DEFAULT NULL,
@@ -1583,9 +1583,9 @@ CREATE TABLE IF NOT EXISTS pedidosucursal (
   id_pedidosucursal INT NOT NULL AUTO_INCREMENT,
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
-  automatico TINYINT(1) NULL DEFAULT 0,
-  enviado TINYINT(1) NULL DEFAULT 0,
-  especial TINYINT(1) NULL DEFAULT 0,
+  automatico TINYINT NULL DEFAULT 0,
+  enviado TINYINT NULL DEFAULT 0,
+  especial TINYINT NULL DEFAULT 0,
   extra TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_sucursalactualiza INT NULL DEFAULT NULL,
@@ -1594,8 +1594,8 @@ CREATE TABLE IF NOT EXISTS pedidosucursal (
   id_usuariosucursal INT NULL DEFAULT NULL,
   idunico VARCHAR(32) NULL DEFAULT '',
   status TINYINT NOT NULL DEFAULT 1,
-  supervisor TINYINT(1) NULL DEFAULT 0,
-  surtido TINYINT(1) NULL DEFAULT 0,
+  supervisor TINYINT NULL DEFAULT 0,
+  surtido TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_pedidosucursal),
   KEY (id_sucursal)
 );
@@ -1603,10 +1603,10 @@ CREATE TABLE IF NOT EXISTS pedidosucursal (
 CREATE TABLE IF NOT EXISTS pedidosucursaldetalle (
   actualizacion DATETIME NULL DEFAULT NULL,
   articulocantidadextra DECIMAL(14,4) NULL DEFAULT 0,
-  articuloextra TINYINT(1) NULL DEFAULT 0,
+  articuloextra TINYINT NULL DEFAULT 0,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
   cantidadsugerida DECIMAL(14,4) NULL DEFAULT 0,
-  enviado TINYINT(1) NULL DEFAULT 0,
+  enviado TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
   id_pedidosucursal INT NULL DEFAULT NULL,
@@ -1622,8 +1622,8 @@ CREATE TABLE IF NOT EXISTS pedidosucursaldetalle (
   porcentaje_extra DECIMAL(14,4) NULL DEFAULT 0,
   rango DECIMAL(14,4) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
-  supervisor TINYINT(1) NULL DEFAULT 0,
-  surtido TINYINT(1) NULL DEFAULT 0,
+  supervisor TINYINT NULL DEFAULT 0,
+  surtido TINYINT NULL DEFAULT 0,
   total DECIMAL(12,2) NULL DEFAULT 0,
   unidad VARCHAR(50) NULL DEFAULT '',
   id_pedidosucursaldetalle INT NOT NULL AUTO_INCREMENT,
@@ -1644,15 +1644,15 @@ CREATE TABLE IF NOT EXISTS perfil (
 CREATE TABLE IF NOT EXISTS perfildetalle (
   id_perfildetalle INT NOT NULL AUTO_INCREMENT,
   actualizacion DATETIME NULL DEFAULT NULL,
-  eliminar TINYINT(1) NULL DEFAULT 0,
-  entrar TINYINT(1) NULL DEFAULT 0,
-  excel TINYINT(1) NULL DEFAULT 0,
-  guardar TINYINT(1) NULL DEFAULT 0,
+  eliminar TINYINT NULL DEFAULT 0,
+  entrar TINYINT NULL DEFAULT 0,
+  excel TINYINT NULL DEFAULT 0,
+  guardar TINYINT NULL DEFAULT 0,
   id_forma INT NULL DEFAULT NULL,
   id_perfil INT NULL DEFAULT NULL,
   id_ventana INT NULL DEFAULT NULL,
   id_ventanadetalle INT NULL DEFAULT NULL,
-  insertar TINYINT(1) NULL DEFAULT 0,
+  insertar TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_perfildetalle)
 );
@@ -1682,7 +1682,7 @@ CREATE TABLE IF NOT EXISTS plataforma_articulo_precio (
 CREATE TABLE IF NOT EXISTS prestamo (
   id_prestamo INT NOT NULL AUTO_INCREMENT,
   id_sucursal INT NULL DEFAULT NULL,
-  cobrado TINYINT(1) NULL DEFAULT 0,
+  cobrado TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_usuarioprestamo INT NULL DEFAULT NULL,
   id_usuarioprestamosucursal INT NULL DEFAULT NULL,
@@ -1717,22 +1717,22 @@ CREATE TABLE IF NOT EXISTS programacionevento (
 
 CREATE TABLE IF NOT EXISTS promocion (
   id_promocion INT NOT NULL,
-  aplicahora TINYINT(1) NULL DEFAULT 0,
+  aplicahora TINYINT NULL DEFAULT 0,
   cantidadespecial DECIMAL(14,4) NULL DEFAULT 0,
   cantidadxticket INT NULL DEFAULT 0,
   compraminima DECIMAL(12,2) NULL DEFAULT 0,
   descuento DECIMAL(12,2) NULL DEFAULT 0,
-  especial TINYINT(1) NULL DEFAULT 0,
+  especial TINYINT NULL DEFAULT 0,
   fechafin DATETIME NULL DEFAULT NULL,
   fechainicio DATE NULL DEFAULT NULL,
   horafin TIME NULL DEFAULT NULL,
   horainicio TIME NULL DEFAULT NULL,
   imagen LONGBLOB NULL DEFAULT NULL,
-  ligadoarticulo TINYINT(1) NULL DEFAULT 0,
+  ligadoarticulo TINYINT NULL DEFAULT 0,
   mostdom TINYINT NULL DEFAULT 0,
   nombre VARCHAR(100) NULL DEFAULT '',
   precio DECIMAL(12,2) NULL DEFAULT 0,
-  solotarjeta TINYINT(1) NULL DEFAULT 0,
+  solotarjeta TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_promocion)
 );
@@ -1774,9 +1774,9 @@ CREATE TABLE IF NOT EXISTS proveedor (
   factura VARCHAR(100) NULL DEFAULT '',
   folio INT NULL DEFAULT 0,
   homoclave VARCHAR(100) NULL DEFAULT '',
-  insumo TINYINT(1) NULL DEFAULT 0,
+  insumo TINYINT NULL DEFAULT 0,
   nombre VARCHAR(100) NULL DEFAULT '',
-  proveedorsucursal TINYINT(1) NULL DEFAULT 0,
+  proveedorsucursal TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_proveedor)
 );
@@ -1812,7 +1812,7 @@ CREATE TABLE IF NOT EXISTS punterodetalle (
   id_denominacion INT NULL DEFAULT NULL,
   id_puntero INT NULL DEFAULT NULL,
   id_sucursal INT NULL DEFAULT NULL,
-  notebajes TINYINT(1) NULL DEFAULT 0,
+  notebajes TINYINT NULL DEFAULT 0,
   id_punterodetalle INT NOT NULL AUTO_INCREMENT,
   PRIMARY KEY (id_punterodetalle)
 );
@@ -1889,7 +1889,7 @@ CREATE TABLE IF NOT EXISTS sucesos (
   id_suceso INT NOT NULL AUTO_INCREMENT,
   id_sucursal INT NULL DEFAULT NULL,
   detalles TEXT NULL DEFAULT '',
-  enviado TINYINT(1) NULL DEFAULT 0,
+  enviado TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   forma VARCHAR(100) NULL DEFAULT '',
   id_criterioaceptacion INT NULL DEFAULT NULL,
@@ -1912,24 +1912,24 @@ CREATE TABLE IF NOT EXISTS sucesos_motivos (
 
 CREATE TABLE IF NOT EXISTS sucursal (
   id_sucursal INT NOT NULL,
-  activa TINYINT(1) NULL DEFAULT 0,
+  activa TINYINT NULL DEFAULT 0,
   calle VARCHAR(100) NULL DEFAULT '',
   clave VARCHAR(20) NULL DEFAULT '',
   horasalida TIME NULL DEFAULT NULL,
   id_colonia INT NULL DEFAULT NULL,
   id_coloniasucursal INT NULL DEFAULT NULL,
-  invperpetuo TINYINT(1) NULL DEFAULT 0,
+  invperpetuo TINYINT NULL DEFAULT 0,
   ip VARCHAR(45) NULL DEFAULT '',
   nombre VARCHAR(100) NULL DEFAULT '',
   numero VARCHAR(100) NULL DEFAULT '',
   numeroint VARCHAR(100) NULL DEFAULT NULL,
   puntero DECIMAL(12,2) NULL DEFAULT 0,
   punterontb DECIMAL(12,2) NULL DEFAULT 0,
-  servidor TINYINT(1) NULL DEFAULT 0,
+  servidor TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   telefono VARCHAR(30) NULL DEFAULT '',
-  usapantalla TINYINT(1) NULL DEFAULT 0,
-  venta TINYINT(1) NULL DEFAULT 0,
+  usapantalla TINYINT NULL DEFAULT 0,
+  venta TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_sucursal)
 );
 
@@ -1975,13 +1975,13 @@ CREATE TABLE IF NOT EXISTS sucursaltarjeta (
   id_sucursaltarjeta INT NOT NULL,
   id_sucursal INT NULL DEFAULT NULL,
   status TINYINT NOT NULL DEFAULT 1,
-  tarjeta TINYINT(1) NULL DEFAULT 0,
+  tarjeta TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_sucursaltarjeta)
 );
 
 CREATE TABLE IF NOT EXISTS surtido_pedidoautomatico (
   id_sucursal INT NOT NULL,
-  domingo TINYINT(1) NULL DEFAULT 0,
+  domingo TINYINT NULL DEFAULT 0,
   jueves VARCHAR(100) NULL DEFAULT '',
   lunes VARCHAR(100) NULL DEFAULT '',
   martes VARCHAR(100) NULL DEFAULT '',
@@ -1995,7 +1995,7 @@ CREATE TABLE IF NOT EXISTS tarjetapuntos (
   id_tarjetapuntos INT NOT NULL AUTO_INCREMENT,
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
-  clave TINYINT(1) NULL DEFAULT 0,
+  clave TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fechamovimiento DATETIME NULL DEFAULT NULL,
   id_cliente INT NULL DEFAULT NULL,
@@ -2012,7 +2012,7 @@ CREATE TABLE IF NOT EXISTS tarjetapuntos (
 CREATE TABLE IF NOT EXISTS tarjetapuntosmovimiento (
   actualizacion DATETIME NULL DEFAULT NULL,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
-  costo TINYINT(1) NULL DEFAULT 0,
+  costo TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
   id_sucursal INT NULL DEFAULT NULL,
@@ -2051,7 +2051,7 @@ CREATE TABLE IF NOT EXISTS telefono_web (
   id_telefono_web INT NOT NULL,
   id_cliente_web INT NULL DEFAULT NULL,
   telefono VARCHAR(100) NULL DEFAULT '',
-  telefono_principal TINYINT(1) NULL DEFAULT 0,
+  telefono_principal TINYINT NULL DEFAULT 0,
   tipo VARCHAR(100) NULL DEFAULT '',
   PRIMARY KEY (id_telefono_web)
 );
@@ -2095,7 +2095,7 @@ CREATE TABLE IF NOT EXISTS tipo_suceso (
 
 CREATE TABLE IF NOT EXISTS tipoarticulo (
   id_tipoarticulo INT NOT NULL,
-  costo TINYINT(1) NULL DEFAULT 0,
+  costo TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   tipo VARCHAR(100) NULL DEFAULT '',
   PRIMARY KEY (id_tipoarticulo)
@@ -2103,13 +2103,13 @@ CREATE TABLE IF NOT EXISTS tipoarticulo (
 
 CREATE TABLE IF NOT EXISTS tipodescuento (
   id_tipodescuento INT NOT NULL,
-  dinero TINYINT(1) NULL DEFAULT 0,
+  dinero TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_tipodescuento)
 );
 
 CREATE TABLE IF NOT EXISTS tipoinventario (
   id_tipoinventario INT NOT NULL,
-  dias TINYINT(1) NULL DEFAULT 0,
+  dias TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   tipo VARCHAR(100) NULL DEFAULT '',
   PRIMARY KEY (id_tipoinventario)
@@ -2130,23 +2130,23 @@ CREATE TABLE IF NOT EXISTS tipomovimientocaja (
 
 CREATE TABLE IF NOT EXISTS tipomovimientoinventario (
   id_tipomovimientoinventario INT NOT NULL,
-  ajuste TINYINT(1) NULL DEFAULT 0,
-  compra TINYINT(1) NULL DEFAULT 0,
-  comprainterna TINYINT(1) NULL DEFAULT 0,
-  inventarioinicial TINYINT(1) NULL DEFAULT 0,
-  merma TINYINT(1) NULL DEFAULT 0,
-  produccion TINYINT(1) NULL DEFAULT 0,
+  ajuste TINYINT NULL DEFAULT 0,
+  compra TINYINT NULL DEFAULT 0,
+  comprainterna TINYINT NULL DEFAULT 0,
+  inventarioinicial TINYINT NULL DEFAULT 0,
+  merma TINYINT NULL DEFAULT 0,
+  produccion TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   tipo VARCHAR(100) NULL DEFAULT '',
   tipooperacion TINYINT NULL DEFAULT 0,
-  traspaso TINYINT(1) NULL DEFAULT 0,
-  venta TINYINT(1) NULL DEFAULT 0,
+  traspaso TINYINT NULL DEFAULT 0,
+  venta TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_tipomovimientoinventario)
 );
 
 CREATE TABLE IF NOT EXISTS tipopagocompra (
   id_tipopagocompra INT NOT NULL,
-  contado TINYINT(1) NULL DEFAULT 0,
+  contado TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_tipopagocompra)
 );
 
@@ -2164,24 +2164,24 @@ CREATE TABLE IF NOT EXISTS tiposalida (
 
 CREATE TABLE IF NOT EXISTS tipousuario (
   id_tipousuario INT NOT NULL,
-  administrativo TINYINT(1) NULL DEFAULT 0,
-  cajero TINYINT(1) NULL DEFAULT 0,
-  coordinadorsucursal TINYINT(1) NULL DEFAULT 0,
-  coordinadorsucursalsuplente TINYINT(1) NULL DEFAULT 0,
-  repartidor TINYINT(1) NULL DEFAULT 0,
+  administrativo TINYINT NULL DEFAULT 0,
+  cajero TINYINT NULL DEFAULT 0,
+  coordinadorsucursal TINYINT NULL DEFAULT 0,
+  coordinadorsucursalsuplente TINYINT NULL DEFAULT 0,
+  repartidor TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
-  stimer TINYINT(1) NULL DEFAULT 0,
-  supervisor TINYINT(1) NULL DEFAULT 0,
+  stimer TINYINT NULL DEFAULT 0,
+  supervisor TINYINT NULL DEFAULT 0,
   tipo VARCHAR(100) NULL DEFAULT '',
   PRIMARY KEY (id_tipousuario)
 );
 
 CREATE TABLE IF NOT EXISTS tipoventa (
   id_tipoventa INT NOT NULL,
-  consumo TINYINT(1) NULL DEFAULT 0,
-  cortesia TINYINT(1) NULL DEFAULT 0,
-  domicilio TINYINT(1) NULL DEFAULT 0,
-  mostrador TINYINT(1) NULL DEFAULT 0,
+  consumo TINYINT NULL DEFAULT 0,
+  cortesia TINYINT NULL DEFAULT 0,
+  domicilio TINYINT NULL DEFAULT 0,
+  mostrador TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   tipo VARCHAR(100) NULL DEFAULT '',
   PRIMARY KEY (id_tipoventa)
@@ -2294,12 +2294,12 @@ CREATE TABLE IF NOT EXISTS venta (
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
   alias_cliente VARCHAR(100) NULL DEFAULT NULL,
-  armado TINYINT(1) NULL DEFAULT 0,
+  armado TINYINT NULL DEFAULT 0,
   descuentopuntos DECIMAL(12,2) NULL DEFAULT 0,
   direccion TEXT NULL DEFAULT '',
   efectivo DECIMAL(12,2) NULL DEFAULT 0,
-  esrappi TINYINT(1) NULL DEFAULT 0,
-  esventaapp TINYINT(1) NULL DEFAULT 0,
+  esrappi TINYINT NULL DEFAULT 0,
+  esventaapp TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_caja INT NULL DEFAULT NULL,
   id_cajasucursal INT NULL DEFAULT NULL,
@@ -2318,15 +2318,15 @@ CREATE TABLE IF NOT EXISTS venta (
   id_usuario INT NULL DEFAULT NULL,
   id_usuariosucursal INT NULL DEFAULT NULL,
   id_ventaweb INT NULL DEFAULT 0,
-  notebajes TINYINT(1) NULL DEFAULT 0,
+  notebajes TINYINT NULL DEFAULT 0,
   observacion TEXT NULL DEFAULT '',
   pagototal DECIMAL(12,2) NULL DEFAULT 0,
-  parallevar TINYINT(1) NULL DEFAULT 0,
-  pasoporel TINYINT(1) NULL DEFAULT 0,
-  pedido_mas_tarde TINYINT(1) NULL DEFAULT 0,
+  parallevar TINYINT NULL DEFAULT 0,
+  pasoporel TINYINT NULL DEFAULT 0,
+  pedido_mas_tarde TINYINT NULL DEFAULT 0,
   saldopuntos DECIMAL(12,2) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
-  todopagado TINYINT(1) NULL DEFAULT 0,
+  todopagado TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_venta),
   KEY (id_sucursal)
 );
@@ -2336,7 +2336,7 @@ CREATE TABLE IF NOT EXISTS ventadetalle (
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
-  costo TINYINT(1) NULL DEFAULT 0,
+  costo TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
   id_articulopromo INT NULL DEFAULT NULL,
@@ -2345,7 +2345,7 @@ CREATE TABLE IF NOT EXISTS ventadetalle (
   id_venta INT NULL DEFAULT NULL,
   id_ventasucursal INT NULL DEFAULT NULL,
   observacion TEXT NULL DEFAULT NULL,
-  produccion TINYINT(1) NULL DEFAULT 0,
+  produccion TINYINT NULL DEFAULT 0,
   puntos DECIMAL(14,4) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_ventadetalle),
@@ -2377,7 +2377,7 @@ CREATE TABLE IF NOT EXISTS ventadetallesub (
   actualizacion DATETIME NULL DEFAULT NULL,
   cambio INT NULL DEFAULT 0,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
-  costo TINYINT(1) NULL DEFAULT 0,
+  costo TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
   id_ventadetalle INT NULL DEFAULT NULL,
@@ -2402,8 +2402,8 @@ CREATE TABLE IF NOT EXISTS ventainterna (
   id_usuarioventasucursal INT NULL DEFAULT NULL,
   pagototal DECIMAL(12,2) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
-  surtido TINYINT(1) NULL DEFAULT 0,
-  traspaso TINYINT(1) NULL DEFAULT 0,
+  surtido TINYINT NULL DEFAULT 0,
+  traspaso TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_ventainterna),
   KEY (id_sucursal)
 );
@@ -2450,7 +2450,7 @@ CREATE TABLE IF NOT EXISTS ventana (
   id_ventana INT NOT NULL,
   formname VARCHAR(100) NULL DEFAULT '',
   id_catalogo INT NULL DEFAULT NULL,
-  principal TINYINT(1) NULL DEFAULT 0,
+  principal TINYINT NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   PRIMARY KEY (id_ventana)
 );
@@ -2467,13 +2467,13 @@ CREATE TABLE IF NOT EXISTS ventatmp (
   id_sucursal INT NULL DEFAULT NULL,
   actualizacion DATETIME NULL DEFAULT NULL,
   alias_cliente VARCHAR(100) NULL DEFAULT NULL,
-  cobrado TINYINT(1) NULL DEFAULT 0,
+  cobrado TINYINT NULL DEFAULT 0,
   descuentopuntos DECIMAL(12,2) NULL DEFAULT 0,
   detalle TEXT NULL DEFAULT '',
   direccion TEXT NULL DEFAULT '',
   efectivo DECIMAL(12,2) NULL DEFAULT 0,
-  enviado_por_telefono TINYINT(1) NULL DEFAULT 0,
-  esventaapp TINYINT(1) NULL DEFAULT 0,
+  enviado_por_telefono TINYINT NULL DEFAULT 0,
+  esventaapp TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   fechaentrega DATETIME NULL DEFAULT NULL,
   fechaproduccion DATETIME NULL DEFAULT NULL,
@@ -2495,16 +2495,16 @@ CREATE TABLE IF NOT EXISTS ventatmp (
   id_usuario INT NULL DEFAULT NULL,
   id_usuariosucursal INT NULL DEFAULT NULL,
   id_ventaweb INT NULL DEFAULT 0,
-  notebajes TINYINT(1) NULL DEFAULT 0,
+  notebajes TINYINT NULL DEFAULT 0,
   observacion TEXT NULL DEFAULT '',
   pagototal DECIMAL(12,2) NULL DEFAULT 0,
-  pasoporel TINYINT(1) NULL DEFAULT 0,
-  pedido_mas_tarde TINYINT(1) NULL DEFAULT 0,
-  recibido TINYINT(1) NULL DEFAULT 0,
+  pasoporel TINYINT NULL DEFAULT 0,
+  pedido_mas_tarde TINYINT NULL DEFAULT 0,
+  recibido TINYINT NULL DEFAULT 0,
   saldopuntos DECIMAL(12,2) NULL DEFAULT 0,
   status TINYINT NOT NULL DEFAULT 1,
   tabla VARCHAR(100) NULL DEFAULT '',
-  todopagado TINYINT(1) NULL DEFAULT 0,
+  todopagado TINYINT NULL DEFAULT 0,
   PRIMARY KEY (id_venta),
   KEY (id_sucursal)
 );
@@ -2513,7 +2513,7 @@ CREATE TABLE IF NOT EXISTS ventatmpdetalle (
   id_ventadetalle INT NOT NULL AUTO_INCREMENT,
   id_sucursal INT NULL DEFAULT NULL,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
-  costo TINYINT(1) NULL DEFAULT 0,
+  costo TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
   id_articulopromo INT NULL DEFAULT NULL,
@@ -2550,7 +2550,7 @@ CREATE TABLE IF NOT EXISTS ventatmpdetallesub (
   id_sucursal INT NULL DEFAULT NULL,
   cambio INT NULL DEFAULT 0,
   cantidad DECIMAL(14,4) NULL DEFAULT 0,
-  costo TINYINT(1) NULL DEFAULT 0,
+  costo TINYINT NULL DEFAULT 0,
   fechaalta DATETIME NULL DEFAULT NULL,
   id_articulo INT NULL DEFAULT NULL,
   id_ventadetalle INT NULL DEFAULT NULL,

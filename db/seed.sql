@@ -76,7 +76,7 @@ INSERT IGNORE INTO configuracionesauditoria (id_configuracionesauditoria, config
 (51, 'DIAS AVISO CAMBIO DE ACEITE', '1'),
 (52, 'DIAS PEDIDO AUTOMATICO ACEITE', '1'),
 (53, 'DIAS_PEDIDO', '4'),
-(54, 'ENVIAR_CORREO_INVENTARIO', 'SI'),
+(54, 'ENVIAR_CORREO_INVENTARIO', '1'),
 (55, 'ENVIO CORREO PEDIDO ACEITE', '0'),
 (56, 'ENVIO PEDIDO AUTOMATICO ACEITE', '2000-01-01'),
 (57, 'FECHA ULTIMO PEDIDO MANUAL ALMACEN', '2000-01-01'),
@@ -225,6 +225,18 @@ INSERT IGNORE INTO proveedor (id_proveedor, nombre, folio, factura, homoclave, i
   (1, 'PROVEEDOR DE REFRESCOS', '', 0, '', 0, 1, 1);
 INSERT IGNORE INTO articuloproveedor (id_proveedor, id_articulo, status) VALUES (1, 202, 1);
 INSERT IGNORE INTO articuloproveedorprecio (id_proveedor, id_articulo, precio, status) VALUES (1, 202, 12, 1);
+-- The reason asked before a transfer out (FormMotivoSucesos lists the types keyed by the form's name).
+INSERT IGNORE INTO criterios_aceptacion (id_criterioaceptacion, tipo_informe) VALUES (1, 'DIARIO');
+INSERT IGNORE INTO tipo_suceso (id_tiposuceso, clave, descripcion, id_criterioaceptacion, sistema) VALUES
+  (1, 'FormVentasInternas', 'TRASPASO DE SALIDA', 1, 'SISTEMA PUNTO DE VENTA');
+INSERT IGNORE INTO sucesos_motivos (id_motivo, id_tiposuceso, motivo) VALUES (1, 1, 'ENVIO DE MERCANCIA');
+-- The events the shift cut and the final day cut record (FormCorteParcial, FormCortedeCaja read them by the form's name).
+INSERT IGNORE INTO tipo_suceso (id_tiposuceso, clave, descripcion, id_criterioaceptacion, sistema) VALUES
+  (2, 'FormCorteParcial', 'CORTE DE CAJA PARCIAL', 1, 'SISTEMA PUNTO DE VENTA'),
+  (3, 'FormCortedeCaja', 'DIFERENCIA DE DINERO EN CORTE DE CAJA', 1, 'SISTEMA PUNTO DE VENTA'),
+  (4, 'FormCortedeCaja', 'DIFERENCIA DE INVENTARIO EN CORTE DE CAJA', 1, 'SISTEMA PUNTO DE VENTA');
+INSERT IGNORE INTO sucesos_motivos (id_motivo, id_tiposuceso, motivo) VALUES (2, 2, 'CORTE DE CAJA PARCIAL'),
+  (3, 3, 'DIFERENCIA DE DINERO'), (4, 4, 'DIFERENCIA DE INVENTARIO');
 INSERT IGNORE INTO freidoras (id_freidora, id_sucursal, numero, tamano, diasparapedido, numero_latas_pedir, status) VALUES
   (1, 1, 1, 'GRANDE', 7, 1, 1);
 

@@ -10,14 +10,11 @@ CNF=/etc/mysql/mariadb.conf.d/99-lannenex.cnf
 STAMP=/var/lib/mysql/lannenex-db.md5
 
 # Table names are written in any case by the code; GROUP BY with plain columns, quoted numbers
-# and TIME compared with '' need a non-strict sql_mode; functions are created by a plain user;
-# MySql.Data 6.9 reads every collation id of SHOW COLLATION (none may be NULL) and knows utf8mb4
-# but not utf8mb3, so "utf8" must mean utf8mb4.
+# and TIME compared with '' need a non-strict sql_mode; functions are created by a plain user.
 WANT='[mysqld]
 lower_case_table_names = 1
 sql_mode = NO_ENGINE_SUBSTITUTION
 log_bin_trust_function_creators = 1
-old_mode = NO_NULL_COLLATION_IDS
 bind-address = 127.0.0.1'
 
 if ! command -v mysqld >/dev/null; then

@@ -87,7 +87,7 @@ Public Class ClassTelegram
             System.Net.ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
             ' This is a GET request with all values in the query string. token, destino and
             ' mensaje must already be set by configuraMensaje.
-            peticion = CType(System.Net.WebRequest.Create("https://api.telegram.org/bot" & token & "/sendMessage?chat_id=" & destino & "&text=" & mensaje), System.Net.HttpWebRequest)
+            peticion = CType(System.Net.WebRequest.Create(My.Settings.TelegramApi & "bot" & token & "/sendMessage?chat_id=" & destino & "&text=" & mensaje), System.Net.HttpWebRequest)
             ' The response body is not read. An error status raises a WebException, which the
             ' catch below logs.
             respuesta = CType(peticion.GetResponse, System.Net.HttpWebResponse)

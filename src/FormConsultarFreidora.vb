@@ -60,7 +60,7 @@ Public Class FormConsultarFreidora
         If bBuscarProximoPedido2 = False Then
             ' The next order date is the oil change date plus the days. For example, 1 March plus
             ' 15 days gives 16 March.
-            dtpProximoPedido.Text = dtpUltimoPedido.Value.AddDays(Convert.ToInt32(txtDiasParaPedir.Value))
+            dtpProximoPedido.Value = dtpUltimoPedido.Value.AddDays(Convert.ToInt32(txtDiasParaPedir.Value))
         Else
             bBuscarProximoPedido2 = False
             bBuscarProximoPedido = False
@@ -69,7 +69,7 @@ Public Class FormConsultarFreidora
 
     Private Sub dtpUltimoPedido_ValueChanged(sender As Object, e As EventArgs) Handles dtpUltimoPedido.ValueChanged
         If bBuscarProximoPedido = False Then
-            dtpProximoPedido.Text = dtpUltimoPedido.Value.AddDays(Convert.ToInt32(txtDiasParaPedir.Value))
+            dtpProximoPedido.Value = dtpUltimoPedido.Value.AddDays(Convert.ToInt32(txtDiasParaPedir.Value))
         Else
             bBuscarProximoPedido = False
             bBuscarProximoPedido2 = False
@@ -98,8 +98,8 @@ Public Class FormConsultarFreidora
                 txtPedirLatas.Value = CInt(myReader.GetValue(2))
                 ' Setting this date runs its ValueChanged handler with the old days value, so the
                 ' next line writes the stored next-order date back afterwards.
-                dtpUltimoPedido.Text = myReader.GetValue(3)
-                dtpProximoPedido.Text = myReader.GetValue(4)
+                dtpUltimoPedido.Value = myReader.GetValue(3)
+                dtpProximoPedido.Value = myReader.GetValue(4)
                 ' Set only after the stored dates are loaded, so the ValueChanged raised by the
                 ' next line keeps the stored next-order date instead of recalculating it.
                 ' Whichever handler skips the recalculation clears both flags.
@@ -149,7 +149,7 @@ Public Class FormConsultarFreidora
         cmbFreidora.Enabled = False
         ' Days were reset to 1 above, so when the handler runs, the next order date becomes today
         ' plus one day.
-        dtpUltimoPedido.Text = Now.Date
+        dtpUltimoPedido.Value = Now.Date
         dtpUltimoPedido.Enabled = False
     End Sub
 

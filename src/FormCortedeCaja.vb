@@ -275,7 +275,7 @@ Public Class FormCortedeCaja
             Dim MensajeMostrador As String = ""
             Dim mensajeTelefono As String = ""
             If gridCorteCaja.Rows.Count > 0 Then
-                For Each x In gridCorteCaja.Rows
+                For Each x As DataGridViewRow In gridCorteCaja.Rows
                     dineroMostrador += CDec(x.Cells(1).Value)
                 Next
             End If

@@ -150,7 +150,7 @@ Public Class FormFreidoras
     ''' </summary>
     Private Sub dtpUltimoPedido_ValueChanged(sender As Object, e As EventArgs) Handles dtpUltimoPedido.ValueChanged
         If Not bBuscarProximoPedido2 Then
-            dtpProximoPedido.Text = dtpUltimoPedido.Value.AddDays(Convert.ToInt32(txtDiasParaPedir.Value))
+            dtpProximoPedido.Value = dtpUltimoPedido.Value.AddDays(Convert.ToInt32(txtDiasParaPedir.Value))
         Else
             bBuscarProximoPedido2 = False
             bBuscarProximoPedido = False
@@ -159,7 +159,7 @@ Public Class FormFreidoras
 
     Private Sub txtDiasParaPedir_ValueChanged(sender As Object, e As EventArgs) Handles txtDiasParaPedir.ValueChanged
         If Not bBuscarProximoPedido Then
-            dtpProximoPedido.Text = dtpUltimoPedido.Value.AddDays(Convert.ToInt32(txtDiasParaPedir.Value))
+            dtpProximoPedido.Value = dtpUltimoPedido.Value.AddDays(Convert.ToInt32(txtDiasParaPedir.Value))
         Else
             bBuscarProximoPedido = False
             bBuscarProximoPedido2 = False
@@ -188,8 +188,8 @@ Public Class FormFreidoras
                 txtPedirLatas.Value = CInt(mdr.GetValue(2))
                 ' This assignment still triggers a recalculation using the old days value. The
                 ' next line then replaces that result with the stored date.
-                dtpUltimoPedido.Text = mdr.GetValue(3)
-                dtpProximoPedido.Text = mdr.GetValue(4)
+                dtpUltimoPedido.Value = mdr.GetValue(3)
+                dtpProximoPedido.Value = mdr.GetValue(4)
                 ' The flags must be set after both dates and before the days value, so the days
                 ' change does not recompute the stored next order date.
                 bBuscarProximoPedido = True
@@ -224,7 +224,7 @@ Public Class FormFreidoras
         txtDiasParaPedir.Value = 1
 
         cmbFreidora.SelectedIndex = 0
-        dtpUltimoPedido.Text = Now.Date
+        dtpUltimoPedido.Value = Now.Date
 
     End Sub
 

@@ -291,7 +291,7 @@ Public Class FormPagoVenta
                 If pos >= 0 Then
                     ' The cash row's hidden IMPORTEREAL becomes what non-cash rows leave of the
                     ' sale, so with the numbers above it holds 200, not the 250 handed over.
-                    gridPagos.Item("importereal", pos).Value = totalRestaEfectivo
+                    gridPagos.Item("IMPORTEREAL", pos).Value = totalRestaEfectivo
                 End If
             Else
                 ' When non-cash amounts go past sale plus commission, every row is dropped, cash

@@ -60,7 +60,7 @@ Public Class FormPedidoAutomatico
             Dim sucursal As Integer = 17
             ' The first pass checks supplier 17 and the second checks 16, matching the array
             ' indexes.
-            For x = 0 To 1
+            For x As Integer = 0 To 1
                 SucursalPedido = cnx.DevolverCAMPO(Me.Name, "Select id_pedidosucursal From pedidosucursal Where id_sucursalpedido = " & sucursal & " And id_sucursal = " & IDSucursal & " and date(Fechaalta) = '" + funciones.ConvertirFechaaMysql(dtpFecha.Value) + "' and status = 1 and extra = 0")
                 SucursalPedido2(x) = SucursalPedido
                 sucursal = 16
@@ -144,7 +144,7 @@ Public Class FormPedidoAutomatico
                     ' regenerating, so a rerun does not duplicate them. Supplied or extra orders
                     ' stay.
                     cnx.manipuladorDatos("update pedidosucursal set status = 0, id_sucursalactualiza = " & IDSucursal & " Where id_sucursalpedido = " & PedidoAutomatico.SucursalProveedor & " And id_sucursal = " & IDSucursal & " and date(Fechaalta) = '" & funciones.ConvertirFechaaMysql(dtpFecha.Value) & "' and extra = 0 and surtido = 0", False)
-                    For x = 0 To dia.Length - 1
+                    For x As Integer = 0 To dia.Length - 1
                         If Not dia(x) Is Nothing Then
                             dia(x) = funciones.ConvertirFechaaMysql(dia(x))
                             PedidoAutomatico.setPedidoDetalles(dia(x), True, pedidoTipoSurtido, funciones.ConvertirFechaHoraaMysql(fecha), NumeroPedidos)
@@ -168,7 +168,7 @@ Public Class FormPedidoAutomatico
                     ' The pass above rewrote dia in MySQL format and may have replaced a day, and
                     ' pedidoTipoSurtido was reset to 0. Both are rebuilt before the second
                     ' supplier.
-                    For x = 0 To dia.Length - 1
+                    For x As Integer = 0 To dia.Length - 1
                         dia(x) = Nothing
                     Next
                     dia = NumPedidos()
@@ -176,7 +176,7 @@ Public Class FormPedidoAutomatico
                 Next
             Else
                 cnx.manipuladorDatos("update pedidosucursal set status = 0, id_sucursalactualiza = " & IDSucursal & " Where id_sucursalpedido = " & PedidoAutomatico.SucursalProveedor & " And id_sucursal = " & IDSucursal & " and date(Fechaalta) = '" & funciones.ConvertirFechaaMysql(dtpFecha.Value) & "' and extra = 0 and surtido = 0", False)
-                For X = 0 To dia.Length - 1
+                For X As Integer = 0 To dia.Length - 1
                     If Not dia(X) Is Nothing Then
                         dia(X) = funciones.ConvertirFechaaMysql(dia(X))
                         PedidoAutomatico.setPedidoDetalles(dia(X), True, pedidoTipoSurtido, funciones.ConvertirFechaHoraaMysql(fecha), NumeroPedidos)
@@ -211,7 +211,7 @@ Public Class FormPedidoAutomatico
     ''' second supplier.
     ''' </summary>
     Private Function CantidadPedido(ByVal dias() As String)
-        For x = 0 To dias.Length - 1
+        For x As Integer = 0 To dias.Length - 1
             If Not dias(x) Is Nothing Then
                 NumeroPedidos = NumeroPedidos + 1
             End If
@@ -256,7 +256,7 @@ Public Class FormPedidoAutomatico
             If fecha.DayOfWeek = 4 Then
                 PedidoComplemento.Detergente = True
             End If
-            For x = 0 To 6
+            For x As Integer = 0 To 6
                 If existe = 1 Then
                     fecha = fecha.AddDays(1)
                     dia(x) = fecha
@@ -344,7 +344,7 @@ Public Class FormPedidoAutomatico
             TSGenerar.Visible = False
             Exit Sub
         End If
-        For x = 0 To 1
+        For x As Integer = 0 To 1
             SucursalPedido = cnx.DevolverCAMPO(Me.Name, "Select id_pedidosucursal From pedidosucursal Where id_sucursalpedido = " & sucursal & " And id_sucursal = " & IDSucursal & " and date(Fechaalta) = '" & funciones.ConvertirFechaaMysql(dtpFecha.Value) & "' and status = 1 and extra = 0")
             SucursalPedido2(x) = SucursalPedido
             sucursal = 16

@@ -258,7 +258,7 @@ Partial Public Class FormPedidosEspeciales
             If PagoFinal >= 0 Then
                 pocision = funciones.regresarPosicion(1, "id_tipopagoventa", gridPagos)
                 If pocision >= 0 Then
-                    gridPagos.Item("importereal", pocision).Value = PagoFinal
+                    gridPagos.Item("IMPORTEREAL", pocision).Value = PagoFinal
 
                 End If
             Else

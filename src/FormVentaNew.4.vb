@@ -130,11 +130,11 @@ Partial Public Class FormVentaNew
 
                                 funciones.BuscarGridVentaCambio(id_producto_cambio, "ID_ARTICULO", "ID_DEPENDE_EXTRA", id_padre, IDPromo, DataGridVenta, promocion, False)
 
-                                If DataGridVenta.Item("cantidadproducto", DataGridVenta.CurrentRow.Index).Value > 1 Then
-                                    cantidadExtra = DataGridVenta.Item("cantidadproducto", DataGridVenta.CurrentRow.Index).Value / DataGridVenta.Item("cantidadproducto", DataGridVenta.CurrentRow.Index).Value
+                                If DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value > 1 Then
+                                    cantidadExtra = DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value / DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
 
                                 Else
-                                    cantidadExtra = DataGridVenta.Item("cantidadproducto", DataGridVenta.CurrentRow.Index).Value
+                                    cantidadExtra = DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
 
                                 End If
 
@@ -288,7 +288,7 @@ Partial Public Class FormVentaNew
                                     ' Any other current row is increased without that check.
                                     If DataGridVenta.Item("compuesto", DataGridVenta.CurrentRow.Index).Value.ToString() = "padre" Then
 
-                                        cantidad_detalle = DataGridVenta.Item("cantidad", DataGridVenta.CurrentRow.Index).Value
+                                        cantidad_detalle = DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value
 
                                         If cantidadPromo > cantidad_detalle Then
                                             AumentaDisminuyeCantidad(1, True)

@@ -144,7 +144,7 @@ Partial Public Class FormVentaNew
 
                     If cdr.HasRows Then
                         DataGridVenta.Columns("cantidad_extra_detalle").Visible = True
-                        DataGridVenta.Columns("articulo").Width = 205
+                        DataGridVenta.Columns("Articulo").Width = 205
                         Do While cdr.Read()
                             ventas.VentaTable.Rows.Add(Nothing, Nothing, cdr.GetValue(0), cdr.GetValue(1), 0, 0, "hijo", id_padre, Nothing, cdr.GetValue(2), 0, Convert.ToInt32(promocion), id_promo, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, especial, Nothing, cdr.GetValue(2) * cantidad, id_articulo_foreach)
                         Loop

@@ -42,7 +42,7 @@ Partial Public Class FormVentaNew
 
                     ContArtHijo = DataGridVenta.Item("cantidad_extra", DataGridVenta.CurrentRow.Index).Value
                 Else
-                    ContArtHijo = DataGridVenta.Item("cantidad", DataGridVenta.CurrentRow.Index).Value
+                    ContArtHijo = DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value
                 End If
                 If suma = True Then
                     For i As Integer = 0 To DataGridVenta.RowCount - 1
@@ -206,11 +206,11 @@ Partial Public Class FormVentaNew
                             ' grow. A nonzero CANTIDADXTICKET also caps the result. For example,
                             ' with a cap of 4, a current value of 3 and cantidadProducto 1, a step
                             ' of 1 gives 4, and the next step is refused.
-                            If DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value < totalAplica Then
+                            If DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value < totalAplica Then
                                 If cantidadXTicket = 0 Then
-                                    DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
-                                ElseIf DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value + cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value <= cantidadXTicket Then
-                                    DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
+                                    DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
+                                ElseIf DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value + cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value <= cantidadXTicket Then
+                                    DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
                                 Else
                                     ShowMsg("SE LLEGO AL LIMITE DE " & SolicitudArticulo & " PERMITIDOS", ShowMsgImage.Info)
                                 End If
@@ -221,9 +221,9 @@ Partial Public Class FormVentaNew
                                 If Not aplica = "" Then
                                     ShowMsg("SE LLEGO AL LIMITE DE " & SolicitudArticulo & " PERMITIDOS", ShowMsgImage.Info)
                                 ElseIf cantidadXTicket = 0 Then
-                                    DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
-                                ElseIf DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value + cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value <= cantidadXTicket Then
-                                    DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
+                                    DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
+                                ElseIf DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value + cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value <= cantidadXTicket Then
+                                    DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
                                 Else
                                     ShowMsg("SE LLEGO AL LIMITE DE " & SolicitudArticulo & " PERMITIDOS", ShowMsgImage.Info)
                                 End If
@@ -231,7 +231,7 @@ Partial Public Class FormVentaNew
                         Else
                         End If
                     Else
-                        DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
+                        DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value
                     End If
                     DataGridVenta.Item(4, DataGridVenta.CurrentRow.Index).Value = DataGridVenta.Item(0, DataGridVenta.CurrentRow.Index).Value * DataGridVenta.Item(5, DataGridVenta.CurrentRow.Index).Value
                     ' Child rows of a non-special parent follow it, each by the step times its

@@ -418,7 +418,7 @@ Partial Class FormVentaNew
         DataGridViewCellStyle20.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DataGridVenta.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle20
         Me.DataGridVenta.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        Me.DataGridVenta.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Cantidad, Me.cantidad_extra, Me.cantidad_extra_detalle, Me.ID_ARTICULO, Me.Articulo, Me.Precio, Me.PRECIOUNITARIO, Me.compuesto, Me.id_depende, Me.id_cambio, Me.cantidadProducto, Me.puntos, Me.promo, Me.id_promocion, Me.observacion, Me.COMPRAMINIMA, Me.APLICA, Me.Cortesia_Promo, Me.IDUserConsumo, Me.IDUserConsumoSuc, Me.existencia, Me.especial, Me.cantidadespecial, Me.id_depende_extra, Me.CANTIDADXTICKET})
+        Me.DataGridVenta.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Cantidad, Me.cantidad_extra, Me.ID_ARTICULO, Me.Articulo, Me.Precio, Me.PRECIOUNITARIO, Me.compuesto, Me.id_depende, Me.id_cambio, Me.cantidadProducto, Me.puntos, Me.promo, Me.id_promocion, Me.observacion, Me.COMPRAMINIMA, Me.APLICA, Me.Cortesia_Promo, Me.IDUserConsumo, Me.IDUserConsumoSuc, Me.existencia, Me.especial, Me.cantidadespecial, Me.cantidad_extra_detalle, Me.id_depende_extra, Me.CANTIDADXTICKET})
         Me.DataGridVenta.Location = New System.Drawing.Point(2, 1)
         Me.DataGridVenta.MultiSelect = False
         Me.DataGridVenta.Name = "DataGridVenta"

@@ -228,19 +228,19 @@ fin_padre_real:
                             ' of the eligible padre rows. For example, padres total 3, CANTIDAD 2,
                             ' cantidadProducto 1 and cantidad 1 give 3, and the next press is
                             ' refused.
-                            If DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value < cant_padre_extra Then
+                            If DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value < cant_padre_extra Then
 
                                 ' A CANTIDADXTICKET of 0 (empty cell) means no per-ticket cap, so
                                 ' the step is added without a check.
                                 If CANTIDADXTICKET = 0 Then
-                                    DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value)
+                                    DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value)
                                 Else
                                     ' The cap is tested against the quantity after the step. With
                                     ' a limit of 4, CANTIDAD 3, cantidadProducto 2 and cantidad 1,
                                     ' the result would be 5, so nothing changes and the message is
                                     ' shown.
-                                    If DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value + (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value) <= CANTIDADXTICKET Then
-                                        DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value)
+                                    If DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value + (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value) <= CANTIDADXTICKET Then
+                                        DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value)
                                     Else
                                         ShowMessage.ShowMsg("SE LLEGO AL LIMITE DE " & articulo & " PERMITIDOS", ShowMsgImage.Info)
                                     End If
@@ -256,11 +256,11 @@ fin_padre_real:
                                 Else
                                     If CANTIDADXTICKET = 0 Then
                                         'sumamos o restamos una cantidad del padre REAL
-                                        DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value)
+                                        DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value)
                                     Else
-                                        If DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value + (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value) <= CANTIDADXTICKET Then
+                                        If DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value + (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value) <= CANTIDADXTICKET Then
                                             'sumamos o restamos una cantidad del padre REAL
-                                            DataGridVenta.Item("CANTIDAD", DataGridVenta.CurrentRow.Index).Value += (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value)
+                                            DataGridVenta.Item("Cantidad", DataGridVenta.CurrentRow.Index).Value += (cantidad * DataGridVenta.Item("cantidadProducto", DataGridVenta.CurrentRow.Index).Value)
                                         Else
                                             ShowMessage.ShowMsg("SE LLEGO AL LIMITE DE " & articulo & " PERMITIDOS", ShowMsgImage.Info)
                                         End If

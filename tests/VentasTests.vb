@@ -1,50 +1,83 @@
-Imports MySql.Data.MySqlClient
-
-' The counter sale (FormVentaNew) driven through its own buttons and charged through its own
-' CobrarVenta, against the seeded database. Needs MariaDB (db/setup.sh) and a display (Xvfb).
+' The counter sale (FormVentaNew) driven through its own buttons and charged through the payment
+' forms (FormSeleccionTipoPago, FormPagoVenta), against the seeded database. Needs MariaDB
+' (db/setup.sh) and a display (Xvfb).
 Public Class VentasTests
 
-    Private Shared Function Campo(sql As String) As Object
-        Using cn As New MySqlConnection("User ID=lannenex;Password=YOUR_PASSWORD;Host=127.0.0.1;Database=lannenex;")
-            cn.Open()
-            Using cmd As New MySqlCommand(sql, cn)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
+    ''' <summary>Branch 1 with an open cash box and shift of today.</summary>
+    Private Shared Sub CajaAbierta()
+        Sesion()
+        Campo("INSERT INTO caja SET id_sucursal=1, corte=0, status=1, fechaalta=NOW(), id_usuario=1, id_usuariosucursal=1")
+        IDCaja = CInt(Campo("SELECT MAX(id_caja) FROM caja"))
+        IDCajaSuc = 1
+        Campo("INSERT INTO cajaturno SET id_sucursal=1, status=1, finturno=0, fechaalta=NOW(), id_caja=" & IDCaja & ", id_cajasucursal=1, id_usuario=1, id_usuariosucursal=1")
+        ID_TURNO = CInt(Campo("SELECT MAX(id_cajaturno) FROM cajaturno"))
+        ID_TURNOSUCURSAL = 1
+        Monto_Caja = 1000000D
+    End Sub
+
+    Private Shared Function Mostrador() As FormVentaNew
+        Return Global.WindowsApplication1.My.MyProject.Forms.FormVentaNew
     End Function
 
-    Private Shared Function Boton(contenedor As Control) As Button
-        Return contenedor.Controls.OfType(Of Button)().First()
-    End Function
+    ''' <summary>Taps the button whose text is texto in the article panel (a family, then an article).</summary>
+    Private Shared Sub Tocar(f As FormVentaNew, texto As String)
+        f.panelArticulos.Controls.OfType(Of Button)().First(Function(b) b.Text = texto).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Runs accion, which opens modal windows; each window of type T gets its step once, while
+    ''' Pruebas answers the message boxes.
+    ''' </summary>
+    Private Shared Sub Conducir(accion As Action, ParamArray pasos() As Tuple(Of Type, Action(Of Form)))
+        Dim hechos As New HashSet(Of Type)
+        Dim reloj As New Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       For Each p In pasos
+                                           If f.GetType() Is p.Item1 AndAlso f.Visible AndAlso hechos.Add(p.Item1) Then p.Item2.Invoke(f)
+                                       Next
+                                   Next
+                               End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Dispose()
+        End Try
+    End Sub
 
     <Fact>
-    Public Sub VentaMostradorDejaVentaDetalleYMovimiento()
-        ModuloVariablesGlobales.IP_System = "127.0.0.1"
-        ModuloVariablesGlobales.IDSucursal = CInt(Campo("SELECT id_sucursal FROM sucursal WHERE status=1 AND venta=1 ORDER BY id_sucursal LIMIT 1"))
-        ModuloVariablesGlobales.IDUsuario = 1
-        ModuloVariablesGlobales.IDUsuarioSuc = ModuloVariablesGlobales.IDSucursal
-        ModuloVariablesGlobales.Monto_Caja = 1000000000D
+    Public Sub VentaMostradorEnEfectivo()
+        CajaAbierta()
         Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
-
-        Dim f As New FormVentaNew()
+        Dim f As FormVentaNew = Mostrador()
         f.Show()
         Application.DoEvents()
-        Dim articulos As Control = f.Controls.Find("panelArticulos", True)(0)
-        Boton(articulos).PerformClick()      ' first family
-        Boton(articulos).PerformClick()      ' its first article
-        f.CalcularTotalVenta()
-        Dim grid As DataGridView = CType(f.Controls.Find("DataGridVenta", True)(0), DataGridView)
-        Assert.True(grid.RowCount > 0)
-        Dim total As String = f.Controls.Find("txtTotalVenta", True)(0).Text
+        Tocar(f, "POLLOS")
+        Tocar(f, "MEDIO POLLO")
+        Tocar(f, "MEDIO POLLO")
+        f.btnInicio.PerformClick()
+        Tocar(f, "BEBIDAS")
+        Tocar(f, "REFRESCO 600 ML")
+        Assert.Equal("185.00", f.txtTotalVenta.Text)
 
-        f.CobrarVenta(total, "", "")
+        f.btnPagar.PerformClick()
+        Conducir(Sub() f.btnCobrar.PerformClick(),
+                 Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) CType(s, FormSeleccionTipoPago).btnEfectivo.PerformClick())),
+                 Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p)
+                                                                              Dim pago As FormPagoVenta = CType(p, FormPagoVenta)
+                                                                              pago.txtEfectivo.Text = "500"
+                                                                              pago.btnEfectivo.PerformClick()
+                                                                              pago.btnCobrar.PerformClick()
+                                                                          End Sub)))
 
         Dim venta As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
+        Console.WriteLine("MSG: " & String.Join(" || ", Mensajes))
         Assert.True(venta > antes)
-        Assert.True(CLng(Campo("SELECT COUNT(*) FROM ventadetalle WHERE id_venta=" & venta)) > 0)
+        Assert.Equal("2.0000|202", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo ORDER BY id_articulo SEPARATOR ',') FROM ventadetalle WHERE id_venta=" & venta)))
         Assert.True(CLng(Campo("SELECT COUNT(*) FROM inventariomovimiento WHERE tabla='VENTA' AND id_tabla=" & venta)) > 0)
-        Assert.Equal(0, grid.RowCount)      ' Limpiar ran after the charge
-        f.Close()
+        Assert.Equal(0, f.DataGridVenta.RowCount)      ' Limpiar ran after the charge
     End Sub
 
 End Class

@@ -1,0 +1,136 @@
+''' <summary>
+''' The cash box jobs of the existing forms: opening the box and shift, the shift cut, the final day
+''' cut and ticket cancellation first, then the driver, event, withdrawal, sheet, shortage and audit
+''' screens, each through the form's own methods against the seeded database (db/setup.sh).
+''' Message boxes are answered by Pruebas; the authorisation window by Autorizar.
+''' </summary>
+Public Class CortesTests
+
+    ''' <summary>While accion runs, each authorisation window that opens is filled with the user and password and accepted.</summary>
+    Private Shared Sub Autorizar(usuario As String, clave As String, accion As Action)
+        Dim reloj As New Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f As FormAutorizaciones In Application.OpenForms.OfType(Of FormAutorizaciones)().ToList()
+                                       If f.Visible AndAlso f.txtUsuario.Text = "" Then
+                                           f.txtUsuario.Text = usuario
+                                           f.txtPassword.Text = clave
+                                           f.btnAceptar.PerformClick()
+                                       End If
+                                   Next
+                               End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Closes every open shift and register of branch 1, so that a job starts on a fresh day.</summary>
+    Private Shared Sub CerrarDia()
+        Campo("UPDATE cajaturno SET finturno=1 WHERE finturno=0 AND id_sucursal=1")
+        Campo("UPDATE caja SET status=0 WHERE id_sucursal=1 AND status=1")
+    End Sub
+
+    ''' <summary>Today's register and a shift of the admin, with a float of 500, as FormCajaInicio leaves them.</summary>
+    Private Shared Sub AbrirTurno()
+        Sesion()
+        CerrarDia()
+        Campo("UPDATE venta SET status=0 WHERE status=3 AND id_sucursal=1")
+        Campo("UPDATE tiempo SET status=0 WHERE id_sucursal=1")
+        Campo("INSERT INTO caja SET fechaalta=NOW(), id_usuario=1, id_usuariosucursal=1, id_autoriza=1, id_autorizasucursal=1, cajainicio=500, id_sucursal=1, status=1, corte=0")
+        IDCaja = CInt(Campo("SELECT MAX(id_caja) FROM caja"))
+        IDCajaSuc = 1
+        Campo("INSERT INTO cajaturno SET id_sucursal=1, status=1, finturno=0, fechaalta=NOW(), id_caja=" & IDCaja & ", id_cajasucursal=1, id_usuario=1, id_usuariosucursal=1, punteroinicial=500, punteroinicialntb=0")
+        ID_TURNO = CInt(Campo("SELECT MAX(id_cajaturno) FROM cajaturno"))
+        ID_TURNOSUCURSAL = 1
+    End Sub
+
+    ''' <summary>A sale of the open shift, paid with tipopago (1 cash, 2 card), as CobrarVenta records it.</summary>
+    Private Shared Function Vender(tipoventa As Integer, importe As Decimal, Optional tipopago As Integer = 1) As Integer
+        Campo("INSERT INTO venta SET id_sucursal=1, id_tipoventa=" & tipoventa & ", alias_cliente='PRUEBA', fechaalta=NOW(), status=1, todopagado=0, notebajes=0, id_usuario=1, id_usuariosucursal=1, id_caja=" & IDCaja & ", id_cajasucursal=1, id_cajaturno=" & ID_TURNO & ", id_cajaturnosucursal=1")
+        Dim id As Integer = CInt(Campo("SELECT MAX(id_venta) FROM venta"))
+        Campo("INSERT INTO ventadetallepago SET id_venta=" & id & ", id_ventasucursal=1, id_sucursal=1, id_tipopagoventa=" & tipopago & ", importereal=" & importe & ", status=1, fechaalta=NOW()")
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub InicioDeCajaAbreCajaTurnoYPideLlaveAlPinpad()
+        Sesion()
+        CerrarDia()
+        Campo("UPDATE configuracionesauditoria SET valor='1' WHERE configuracion='USA PINPAD'")
+        Try
+            Dim f As New FormCajaInicio()
+            f.Show()
+            Application.DoEvents()
+            Autorizar("CAJERO", "cajero", Sub() f.btnCajero.PerformClick())
+            Autorizar("ADMIN", "admin", Sub() f.btnCoordinador.PerformClick())
+            f.txtInicioCaja.Text = "1,500.00"
+            f.TSAceptar.PerformClick()
+            Assert.False(f.Visible)
+            Assert.Equal("1500.00|1500.00|0", CStr(Campo("SELECT concat_ws('|', c.cajainicio, t.punteroinicial, t.finturno) FROM caja c JOIN cajaturno t ON t.id_caja=c.id_caja WHERE t.id_cajaturno=" & ID_TURNO & " AND c.id_caja=" & IDCaja)))
+            Assert.Equal(1500D, CDec(Campo("SELECT cantidad FROM cajamovimiento WHERE id_tipomovimientocaja=6 AND id_cajaturno=" & ID_TURNO)))
+            Assert.True(CLng(Campo("SELECT COUNT(*) FROM logpinpad WHERE forma='FormCajaInicio' AND date(fechaalta)=curdate()")) > 0)
+        Finally
+            Campo("UPDATE configuracionesauditoria SET valor='0' WHERE configuracion='USA PINPAD'")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CorteDeTurnoGuardaUltimoRetiroYCierraLote()
+        AbrirTurno()
+        Vender(1, 300D)
+        Campo("UPDATE configuracionesauditoria SET valor='1' WHERE configuracion='USA PINPAD'")
+        Campo("UPDATE sucursal SET puntero=500 WHERE id_sucursal=1")
+        Try
+            Dim f As New FormCorteParcial()
+            f.Show()
+            Application.DoEvents()
+            f.txtOperacion.Text = "4711"
+            Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
+            Assert.True(f.pnlPuntero.Visible)
+            ' 500 of float stays in the box (sucursal.puntero); the rest is the last withdrawal.
+            f.dgvDenominaciones.Rows(1).Cells(2).Value = 1
+            f.dgvDenominaciones.Rows(2).Cells(2).Value = 1
+            f.dgvDenominaciones.Rows(3).Cells(2).Value = 1
+            f.txtTotalPuntero.Text = "800.00"
+            f.btnAceptarPuntero.PerformClick()
+            Assert.Equal(300D, CDec(f.lbCantidad.Text))
+            f.txtRespuesta.Text = "ESTOY DE ACUERDO"
+            f.btnRetiro.PerformClick()
+
+            Assert.Equal("1|300.00|300.00|0.00|4711", CStr(Campo("SELECT concat_ws('|', finturno, totalretiros, totalsistema, diferencia, operacion_terminal) FROM cajaturno WHERE id_cajaturno=" & ID_TURNO)))
+            Assert.Equal(300D, CDec(Campo("SELECT cantidad FROM cajamovimiento WHERE id_tipomovimientocaja=1 AND id_cajaturno=" & ID_TURNO)))
+            Assert.Equal(800D, CDec(Campo("SELECT total FROM puntero WHERE id_cajaturno=" & ID_TURNO)))
+            Assert.True(CLng(Campo("SELECT COUNT(*) FROM logpinpad WHERE forma='FormCorteParcial' AND date(fechaalta)=curdate()")) > 0)
+            f.Close()
+        Finally
+            Campo("UPDATE configuracionesauditoria SET valor='0' WHERE configuracion='USA PINPAD'")
+            Campo("UPDATE sucursal SET puntero=0 WHERE id_sucursal=1")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CorteDelDiaCierraLaCajaYCortaElInventario()
+        AbrirTurno()
+        Vender(1, 250D)
+        Campo("UPDATE cajaturno SET finturno=1, horafinturno=NOW(), totalsistema=250, totalretiros=250 WHERE id_cajaturno=" & ID_TURNO)
+        Campo("UPDATE corte SET status=0 WHERE id_sucursal=1")
+        Campo("UPDATE ventainterna SET surtido=1 WHERE id_sucursalventa=1")
+        Campo("INSERT INTO inventariofisico SET id_sucursal=1, id_articulo=1, fisico=0, fechaalta=NOW(), status=1, enviado=1")
+        Dim f As New FormCortedeCaja()
+        f.Show()
+        Application.DoEvents()
+        Assert.Equal(1, f.gridCorteCaja.RowCount)
+        f.txtIDTelefono.Text = "1"
+        f.lbIDtelefonoSuc.Text = "1"
+        f.TSGuardar.PerformClick()
+
+        Assert.Equal(1, CInt(Campo("SELECT corte FROM caja WHERE id_caja=" & IDCaja)))
+        Assert.Equal(250D, CDec(Campo("SELECT totalmostrador FROM corte WHERE status=1 AND id_caja=" & IDCaja)))
+        Assert.True(CLng(Campo("SELECT COUNT(*) FROM inventariomovimiento WHERE id_sucursal=1 AND status=1 AND detalles='CORTE DE INVENTARIO' AND date(fechaalta)=curdate()")) > 0)
+        Assert.False(f.TSGuardar.Enabled)
+        f.Close()
+    End Sub
+
+End Class

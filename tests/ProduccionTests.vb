@@ -1,0 +1,138 @@
+Imports System.Reflection
+
+''' <summary>
+''' Users, attendance, production, fryers, service orders, branch configuration and reports,
+''' each through its form's own methods against the test database (db/setup.sh) under Xvfb.
+''' </summary>
+Public Class ProduccionTests
+
+    Public Sub New()
+        Sesion()
+    End Sub
+
+    ''' <summary>Runs the form's own (private) handler or method.</summary>
+    Private Shared Function Llamar(f As Object, metodo As String, ParamArray args() As Object) As Object
+        Return f.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, args)
+    End Function
+
+    Private Shared Function Abrir(Of T As {Form, New})() As T
+        Dim f As New T
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Registros() As Long
+        Return CLng(Campo("SELECT COUNT(*) FROM log"))
+    End Function
+
+    <Fact>
+    Public Sub AltaDeUsuarioGuardaUsuarioYSuSucursal()
+        Dim nombre As String = "p29" & Now.ToString("HHmmssfff")
+        Using f As FormAltaUsuarios = Abrir(Of FormAltaUsuarios)()
+            f.txtNombre.Text = "LUIS"
+            f.txtApellido.Text = "SOTO"
+            f.txtUsuario.Text = nombre
+            f.txtPassword.Text = "uno"
+            f.txtConfirmar.Text = "uno"
+            f.TSInsertar.PerformClick()
+        End Using
+        Dim id As Object = Campo("SELECT id_usuario FROM usuario WHERE usuario = '" & nombre & "' AND password = MD5('uno') AND id_perfil = 2")
+        Assert.NotNull(id)
+        Assert.Equal(1L, CLng(Campo("SELECT COUNT(*) FROM usuariosucursal WHERE id_sucursal = 1 AND status = 1 AND id_usuario = " & id)))
+    End Sub
+
+    <Fact>
+    Public Sub ProduccionSumaElProductoYDescuentaSusCompuestos()
+        Dim pollo As Decimal = CDec(Campo("SELECT existencia FROM inventario WHERE id_articulo = 1 AND id_sucursal = 1"))
+        Dim compuesto As Decimal = CDec(Campo("SELECT existencia FROM inventario WHERE id_articulo = 6 AND id_sucursal = 1"))
+        Using f As FormProduccion = Abrir(Of FormProduccion)()
+            f.lblIDCompuesto.Text = "1"
+            f.txtCantidad.Text = "2"
+            Llamar(f, "ComprobarCompuestos")
+            Llamar(f, "Alta")
+        End Using
+        Assert.Equal(pollo + 2, CDec(Campo("SELECT existencia FROM inventario WHERE id_articulo = 1 AND id_sucursal = 1")))
+        Assert.Equal(compuesto - 2, CDec(Campo("SELECT existencia FROM inventario WHERE id_articulo = 6 AND id_sucursal = 1")))
+    End Sub
+
+    <Fact>
+    Public Sub NivelesDeProduccionRestaLaMerma()
+        Campo("REPLACE INTO nivelesproduccion SET id_nivelesproduccion = 9801, id_articulo = 1, id_sucursal = 1, cantidad = 10, status = 1")
+        Using f As FormNivelesProduccion = Abrir(Of FormNivelesProduccion)()
+            f.lblIdNivelesProduccion.Text = "9801"
+            f.txtCantidad.Text = "3"
+            f.txtProducto.Text = "POLLO"
+            f.rbMerma.Checked = True
+            f.btnAgregar.PerformClick()
+        End Using
+        Assert.Equal(7D, CDec(Campo("SELECT cantidad FROM nivelesproduccion WHERE id_nivelesproduccion = 9801")))
+    End Sub
+
+    <Fact>
+    Public Sub PronosticoDeHorneadoMuestraLoDeHoy()
+        Campo("INSERT INTO articulopronosticos SET id_articulopronosticos = (SELECT IFNULL(MAX(id_articulopronosticos), 0) + 1 FROM articulopronosticos ap), id_sucursal = 1, id_articulo = 1, disponible = 12, fechaalta = NOW(), status = 1")
+        Using f As New FormPrincipal
+            Llamar(f, "TSHorneados_Click", Nothing, EventArgs.Empty)
+            Assert.Contains(f.dgvProyeccionSucursales.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("SUCURSAL").Value) = "MATRIZ" AndAlso CDec(r.Cells("DISPONIBLE").Value) = 12D)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FreidoraSeDaDeAltaYSeConsultaConSusFechas()
+        Dim id As Integer
+        Using f As FormFreidoras = Abrir(Of FormFreidoras)()
+            f.cmbFreidora.SelectedIndex = 1
+            f.txtPedirLatas.Value = 3
+            f.txtDiasParaPedir.Value = 4
+            f.TSInsertar.PerformClick()
+            id = CInt(Campo("SELECT MAX(id_freidora) FROM freidoras WHERE id_sucursal = 1 AND tamano = 'MEDIANA' AND numero_latas_pedir = 3"))
+            Assert.Equal(Today.AddDays(4), CDate(Campo("SELECT fechaproximopedido FROM freidoras WHERE id_freidora = " & id)))
+        End Using
+        Campo("UPDATE freidoras SET fechaultimopedido = '2001-03-10', fechaproximopedido = '2001-03-14' WHERE id_freidora = " & id)
+        Using f As FormConsultarFreidora = Abrir(Of FormConsultarFreidora)()
+            f.lblFreidoraOculta.Text = CStr(id)
+            Llamar(f, "buscarFreidora")
+            Assert.Equal(New Date(2001, 3, 14), f.dtpProximoPedido.Value.Date)
+            Assert.Equal(4D, f.txtDiasParaPedir.Value)
+        End Using
+        Campo("UPDATE freidoras SET status = 0 WHERE id_freidora = " & id)
+    End Sub
+
+    <Fact>
+    Public Sub AcidezSeGuardaYSaleEnElReporte()
+        Dim id As Integer = CInt(Campo("SELECT MIN(id_freidora) FROM freidoras WHERE status = 1 AND id_sucursal = 1"))
+        Using f As FormAcidezFreidora = Abrir(Of FormAcidezFreidora)()
+            f.Controls.Find("txtFreidora_" & id, True).Single().Text = "2.5"
+            f.TSGuardar.PerformClick()
+        End Using
+        Assert.Equal(2.5D, CDec(Campo("SELECT acidez FROM historial_acidez WHERE id_freidora = " & id & " ORDER BY id_historial_acidez DESC LIMIT 1")))
+        Using f As FormReporteAcidez = Abrir(Of FormReporteAcidez)()
+            f.dtInicial.Value = Today
+            f.btnBuscar.PerformClick()
+            Assert.Equal("2.5000", CStr(f.gridInformacion.Rows(f.gridInformacion.RowCount - 1).Cells("FREIDORA #" & id).Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CadaReporteConsultaSinError()
+        Dim reportes As New Dictionary(Of Type, String) From {
+            {GetType(FormReporteVentaPaquetes), "TSBuscar_Click"}, {GetType(FormReporteMovimientoArticulosSucursal), "TSBuscar_Click"},
+            {GetType(FormReporteMovInventario), "btnBuscar_Click"}, {GetType(FormReporteCompensacionesSucursal), "TSBuscar_Click"},
+            {GetType(FormMovimientoArticulosSucursal), "btnBuscar_Click"}, {GetType(FormDeterminacionCostoporSucursal), "btnBuscar_Click"},
+            {GetType(FormReporteTraspasos), "btnBuscar_Click"}, {GetType(FormReporteComprasArticulos), "btnBuscar_Click"},
+            {GetType(FormProyeccionesVentaSucursal), "TSGenerar_Click"}, {GetType(FormProyeccionVentas), "btnBuscar_Click"},
+            {GetType(FormReportePaquetesOperativos), "TSImprimir_Click"}}
+        Dim desde As Long = CLng(Campo("SELECT IFNULL(MAX(id_log), 0) FROM log"))
+        For Each r In reportes
+            Using f As Form = CType(Activator.CreateInstance(r.Key), Form)
+                f.Show()
+                Application.DoEvents()
+                Llamar(f, r.Value, Nothing, EventArgs.Empty)
+                Application.DoEvents()
+                Assert.Equal(r.Key.Name & " 0", r.Key.Name & " " & CStr(Campo("SELECT COUNT(*) FROM log WHERE id_log > " & desde & " AND forma = '" & r.Key.Name & "'")))
+            End Using
+        Next
+    End Sub
+
+End Class

@@ -1,0 +1,53 @@
+Imports MySql.Data.MySqlClient
+
+''' <summary>
+''' What every test shares: one value from the test database (db/setup.sh), the session of the
+''' seeded administrator on branch 1, and the answer to the program's message boxes, which are
+''' modal windows: each one left open is answered with its default button, and its text is kept
+''' in Mensajes so that a test can read what the program said.
+''' </summary>
+Public Module Pruebas
+
+    Public ReadOnly Mensajes As New List(Of String)
+    Private vigilante As System.Threading.Timer
+
+    Public Function Campo(sql As String) As Object
+        Using cn As New MySqlConnection("User ID=lannenex;Password=YOUR_PASSWORD;Host=127.0.0.1;Database=lannenex;")
+            cn.Open()
+            Using cmd As New MySqlCommand(sql, cn)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Public Sub Sesion()
+        IP_System = "127.0.0.1"
+        IDSucursal = 1
+        IDUsuario = 1
+        IDUsuarioSuc = 1
+        IDUsuarioSupervisor = 1
+        IDUsuarioSupervisorSuc = 1
+        fecha = Today
+        fechaHora = Now
+        If vigilante Is Nothing Then vigilante = New System.Threading.Timer(AddressOf Contestar, Nothing, 300, 300)
+    End Sub
+
+    Private Sub Contestar(estado As Object)
+        Try
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                If f.GetType() Is GetType(Form) AndAlso f.AcceptButton IsNot Nothing Then
+                    f.BeginInvoke(Sub()
+                                      If f.IsDisposed OrElse Not f.Visible Then Exit Sub
+                                      SyncLock Mensajes
+                                          Mensajes.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                      End SyncLock
+                                      f.AcceptButton.PerformClick()
+                                  End Sub)
+                End If
+            Next
+        Catch ex As InvalidOperationException
+            ' The list of open forms changed while it was read: the next tick reads it again.
+        End Try
+    End Sub
+
+End Module
