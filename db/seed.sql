@@ -179,6 +179,8 @@ INSERT IGNORE INTO denominaciones (id_denominacion, denominacion, status) VALUES
   (1, 1000, 1), (2, 500, 1), (3, 200, 1), (4, 100, 1), (5, 50, 1), (6, 20, 1), (7, 10, 1), (8, 5, 1), (9, 2, 1), (10, 1, 1), (11, 0.5, 1);
 INSERT IGNORE INTO mensajeticket (id_mensajeticket, mensaje, status) VALUES (1, 'GRACIAS POR SU COMPRA', 1);
 INSERT IGNORE INTO mensajeticketsucursal (id_mensajeticket, id_sucursal, status) VALUES (1, 1, 1);
+-- The branch takes cards (FormSeleccionTipoPago enables Tarjeta only with this row).
+INSERT IGNORE INTO sucursaltarjeta (id_sucursaltarjeta, id_sucursal, status, tarjeta) VALUES (1, 1, 1, 1);
 INSERT IGNORE INTO gruposbottelegram (id_gruposbottelegram, nombre, token, status) VALUES (1, 'BOT SUCURSAL', 'TOKEN', 1);
 INSERT IGNORE INTO grupostelegram (id_grupotelegram, nombre, id_grupo, id_gruposbottelegram, status) VALUES
   (3, 'OPERATIVO', '-3', 1, 1), (4, 'MANTENIMIENTO', '-4', 1, 1), (5, 'DIRECCION', '-5', 1, 1), (6, 'GERENCIA', '-6', 1, 1),

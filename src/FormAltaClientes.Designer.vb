@@ -611,7 +611,7 @@ Partial Class FormAltaClientes
         Me.DataGridBusquedaProveedor.Location = New System.Drawing.Point(829, 173)
         Me.DataGridBusquedaProveedor.Name = "DataGridBusquedaProveedor"
         Me.DataGridBusquedaProveedor.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaProveedor.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaProveedor.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaProveedor.TabIndex = 177
         '
         'GridBuscaTelefono
@@ -621,7 +621,7 @@ Partial Class FormAltaClientes
         Me.GridBuscaTelefono.Location = New System.Drawing.Point(829, 217)
         Me.GridBuscaTelefono.Name = "GridBuscaTelefono"
         Me.GridBuscaTelefono.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.GridBuscaTelefono.Size = New System.Drawing.Size(30, 20)
+        Me.GridBuscaTelefono.Size = New System.Drawing.Size(41, 20)
         Me.GridBuscaTelefono.TabIndex = 178
         '
         'GroupDireccion

@@ -605,7 +605,7 @@ Partial Class FormCargarComprasManual
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(961, 191)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigo.TabIndex = 182
         '
         'txtPagoTotal

@@ -206,7 +206,7 @@ Partial Class FormCompraProveedor
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(352, 47)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.ReadOnly = True
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(39, 31)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 31)
         Me.DataGridBusquedaCodigo.TabIndex = 164
         '
         'Label8

@@ -224,7 +224,7 @@ Partial Class FormExtras
         Me.gridArticulos.Location = New System.Drawing.Point(406, 29)
         Me.gridArticulos.Name = "gridArticulos"
         Me.gridArticulos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.gridArticulos.Size = New System.Drawing.Size(30, 20)
+        Me.gridArticulos.Size = New System.Drawing.Size(41, 20)
         Me.gridArticulos.TabIndex = 183
         '
         'cmbPedido

@@ -294,7 +294,7 @@ Partial Class FormExtrasSupervisor
         Me.gridArticulos.Location = New System.Drawing.Point(358, 113)
         Me.gridArticulos.Name = "gridArticulos"
         Me.gridArticulos.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.gridArticulos.Size = New System.Drawing.Size(30, 20)
+        Me.gridArticulos.Size = New System.Drawing.Size(41, 20)
         Me.gridArticulos.TabIndex = 7
         '
         'cmbPedido

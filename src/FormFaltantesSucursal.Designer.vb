@@ -377,7 +377,7 @@ Partial Class FormFaltantesSucursal
         Me.DataGridBusquedaUsuario.Location = New System.Drawing.Point(838, 142)
         Me.DataGridBusquedaUsuario.Name = "DataGridBusquedaUsuario"
         Me.DataGridBusquedaUsuario.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaUsuario.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaUsuario.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaUsuario.TabIndex = 223
         '
         'FormFaltantesSucursal

@@ -491,7 +491,7 @@ Partial Class FormMermaSucursal
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(731, 140)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigo.TabIndex = 152
         '
         'DataGridBusquedaFolio
@@ -501,7 +501,7 @@ Partial Class FormMermaSucursal
         Me.DataGridBusquedaFolio.Location = New System.Drawing.Point(733, 171)
         Me.DataGridBusquedaFolio.Name = "DataGridBusquedaFolio"
         Me.DataGridBusquedaFolio.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaFolio.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaFolio.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaFolio.TabIndex = 153
         '
         'PictureBox2
@@ -630,7 +630,7 @@ Partial Class FormMermaSucursal
         Me.DataGridBusquedaCodigoDetalle.Location = New System.Drawing.Point(607, 5)
         Me.DataGridBusquedaCodigoDetalle.Name = "DataGridBusquedaCodigoDetalle"
         Me.DataGridBusquedaCodigoDetalle.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigoDetalle.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigoDetalle.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigoDetalle.TabIndex = 159
         '
         'GroupArticulosDetalle

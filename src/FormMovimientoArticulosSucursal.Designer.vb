@@ -163,7 +163,7 @@ Partial Class FormMovimientoArticulosSucursal
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(389, 66)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigo.TabIndex = 155
         '
         'btnBuscar

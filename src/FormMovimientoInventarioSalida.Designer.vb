@@ -564,7 +564,7 @@ Partial Class FormMovimientoInventarioSalida
         Me.DataGridBusquedaCodigoDetalle.Location = New System.Drawing.Point(751, 5)
         Me.DataGridBusquedaCodigoDetalle.Name = "DataGridBusquedaCodigoDetalle"
         Me.DataGridBusquedaCodigoDetalle.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigoDetalle.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigoDetalle.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigoDetalle.TabIndex = 159
         '
         'GroupArticulosDetalle

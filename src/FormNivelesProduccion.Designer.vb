@@ -105,7 +105,7 @@ Partial Class FormNivelesProduccion
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(505, 123)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigo.TabIndex = 213
         Me.DataGridBusquedaCodigo.Visible = False
         '

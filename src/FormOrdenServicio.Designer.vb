@@ -280,7 +280,7 @@ Partial Class FormOrdenServicio
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(1055, 127)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigo.TabIndex = 212
         '
         'lblIdSucursal

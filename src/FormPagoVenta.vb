@@ -479,7 +479,7 @@ Public Class FormPagoVenta
                     FormVentaTelefonoNew.guardarPendienteTelefono(txtTotalRecibido.Text, Trim(operacionNueva))
             End Select
             limpiarDatosPago()
-            FormSeleccionTipoPago.Close()
+            FormSeleccionTipoPago.DialogResult = DialogResult.Cancel
             tablaPendientes.Rows.Clear()
 
             Me.Close()
@@ -662,7 +662,7 @@ Public Class FormPagoVenta
             ' A modoAmbiente set before sbCobrar is still in place during the caller's charge
             ' call, because limpiarDatosPago clears it only afterwards.
             limpiarDatosPago()
-            FormSeleccionTipoPago.Close()
+            FormSeleccionTipoPago.DialogResult = DialogResult.Cancel
             tablaPendientes.Rows.Clear()
             Me.Close()
 

@@ -711,7 +711,7 @@ Partial Class FormPedidosEspeciales
         Me.gridTelefono.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.gridTelefono.Location = New System.Drawing.Point(1593, 109)
         Me.gridTelefono.Name = "gridTelefono"
-        Me.gridTelefono.Size = New System.Drawing.Size(28, 20)
+        Me.gridTelefono.Size = New System.Drawing.Size(41, 20)
         Me.gridTelefono.TabIndex = 433
         '
         'btnLimpiar
@@ -932,7 +932,7 @@ Partial Class FormPedidosEspeciales
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(1259, 752)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigo.TabIndex = 432
         '
         'Label10

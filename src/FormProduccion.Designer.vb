@@ -288,7 +288,7 @@ Partial Class FormProduccion
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(669, 139)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigo.TabIndex = 108
         '
         'PictureBox1

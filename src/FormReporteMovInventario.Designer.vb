@@ -119,7 +119,7 @@ Partial Class FormReporteMovInventario
         Me.DataGridDetalles.Location = New System.Drawing.Point(426, 86)
         Me.DataGridDetalles.Name = "DataGridDetalles"
         Me.DataGridDetalles.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridDetalles.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridDetalles.Size = New System.Drawing.Size(41, 20)
         Me.DataGridDetalles.TabIndex = 157
         '
         'txtDetalles

@@ -445,7 +445,7 @@ Partial Class FormTraspasoEntradaManual
         Me.DataGridBusquedaCodigo.Location = New System.Drawing.Point(921, 220)
         Me.DataGridBusquedaCodigo.Name = "DataGridBusquedaCodigo"
         Me.DataGridBusquedaCodigo.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridBusquedaCodigo.Size = New System.Drawing.Size(41, 20)
         Me.DataGridBusquedaCodigo.TabIndex = 153
         '
         'PictureBox1
@@ -468,7 +468,7 @@ Partial Class FormTraspasoEntradaManual
         Me.DataGridDetalles.Location = New System.Drawing.Point(921, 252)
         Me.DataGridDetalles.Name = "DataGridDetalles"
         Me.DataGridDetalles.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.DataGridDetalles.Size = New System.Drawing.Size(30, 20)
+        Me.DataGridDetalles.Size = New System.Drawing.Size(41, 20)
         Me.DataGridDetalles.TabIndex = 156
         '
         'FormTraspasoEntradaManual

@@ -1502,7 +1502,7 @@ Partial Class FormVentaTelefonoNew
         Me.gridCalles.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.gridCalles.Location = New System.Drawing.Point(399, 158)
         Me.gridCalles.Name = "gridCalles"
-        Me.gridCalles.Size = New System.Drawing.Size(28, 20)
+        Me.gridCalles.Size = New System.Drawing.Size(41, 20)
         Me.gridCalles.TabIndex = 132
         '
         'Label30
@@ -1635,7 +1635,7 @@ Partial Class FormVentaTelefonoNew
         Me.gridTelefono.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.gridTelefono.Location = New System.Drawing.Point(492, 158)
         Me.gridTelefono.Name = "gridTelefono"
-        Me.gridTelefono.Size = New System.Drawing.Size(28, 20)
+        Me.gridTelefono.Size = New System.Drawing.Size(41, 20)
         Me.gridTelefono.TabIndex = 119
         '
         'Label14
@@ -1653,7 +1653,7 @@ Partial Class FormVentaTelefonoNew
         Me.gridColonia.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.gridColonia.Location = New System.Drawing.Point(438, 158)
         Me.gridColonia.Name = "gridColonia"
-        Me.gridColonia.Size = New System.Drawing.Size(28, 20)
+        Me.gridColonia.Size = New System.Drawing.Size(41, 20)
         Me.gridColonia.TabIndex = 120
         '
         'btnLimpiarCliente

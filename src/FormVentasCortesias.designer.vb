@@ -236,7 +236,7 @@ Partial Class FormVentasCortesias
         Me.gridArticulo.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.gridArticulo.Location = New System.Drawing.Point(235, 14)
         Me.gridArticulo.Name = "gridArticulo"
-        Me.gridArticulo.Size = New System.Drawing.Size(28, 20)
+        Me.gridArticulo.Size = New System.Drawing.Size(41, 20)
         Me.gridArticulo.TabIndex = 120
         '
         'btnAgregar

@@ -45,6 +45,26 @@ Public Class AlmacenTests
         Return reloj
     End Function
 
+    ''' <summary>While it runs, FormAutorizacionesSimples is answered with that user when it opens.</summary>
+    Private Shared Function Autorizar(usuario As String) As Timer
+        Dim reloj As New Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   For Each a In Application.OpenForms.OfType(Of FormAutorizacionesSimples)().Where(Function(x) x.Visible).ToList()
+                                       a.txtUsuario.Text = usuario
+                                       a.btnAceptar.PerformClick()
+                                   Next
+                               End Sub
+        reloj.Start()
+        Return reloj
+    End Function
+
+    ''' <summary>Types in the search box and picks that article from its list with Enter, as the user does.</summary>
+    Private Shared Sub Buscar(texto As TextBox, lista As DataGridView, nombre As String, articulo As Integer)
+        texto.Text = nombre
+        lista.CurrentCell = lista.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = articulo).Cells(1)
+        GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lista, {New KeyEventArgs(Keys.Return)})
+    End Sub
+
     <Fact>
     Public Sub CompraAProveedorEntraAlInventarioComoGastoDeCaja()
         Campo("INSERT INTO cajaturno SET id_sucursal=1, status=1, finturno=0, fechaalta=NOW(), id_caja=1, id_cajasucursal=1, id_usuario=1, id_usuariosucursal=1, punteroinicial=0, punteroinicialntb=0")
@@ -108,7 +128,7 @@ Public Class AlmacenTests
         End Try
     End Sub
 
-    <Fact(Skip:="Under Mono, painting DataGridVentas throws in DataGridView.RefreshScrollBars and the unhandled exception closes every form (see the almacen report)")>
+    <Fact>
     Public Sub TraspasoDeSalidaAPlantaDescuentaInventarioEImprime()
         Dim antes As Decimal = Existencia(202)
         Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_ventainterna), 0) FROM ventainterna")
@@ -131,9 +151,63 @@ Public Class AlmacenTests
             Assert.Equal(antes - 2, Existencia(202))
             Assert.Equal("1|2.0000", CStr(Campo("SELECT CONCAT_WS('|', m.id_tipomovimientoinventario, d.cantidad) FROM inventariomovimiento m INNER JOIN inventariomovimientodetalle d ON (d.id_inventariomovimiento = m.id_inventariomovimiento) WHERE m.tabla = 'VENTAINTERNA' AND m.id_tabla = " & folio)))
             Assert.Contains("PARAM TRASPASO=TRASPASO SALIDA", Ticket())
-            Assert.Contains("ARTICULO=REFRESCO 600 ML|cantidad=2", Ticket())
+            Assert.Contains("CANTIDAD=2.000|ARTICULO=REFRESCO 600 ML", Ticket())
         Finally
             Campo("UPDATE inventario SET existencia = " & antes & " WHERE id_sucursal = 1 AND id_articulo = 202")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MermaAutorizadaDescuentaInventarioEImprime()
+        Dim antes As Decimal = Existencia(202)
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_inventariomovimiento), 0) FROM inventariomovimiento")
+        ' The article search (BusquedaGrid, Forma 13) fills the program's default instance.
+        Dim f As FormMermaSucursal = Global.WindowsApplication1.My.MyProject.Forms.FormMermaSucursal
+        Try
+            Using autoriza As Timer = Autorizar("admin")
+                f.Show()
+                Application.DoEvents()
+                Buscar(f.txtNombreArticulo, f.DataGridBusquedaCodigo, "REFRESCO", 202)
+                Assert.Equal("202", f.lblIDArticulo.Text)
+                f.txtCantidad.Text = "3"
+                f.btnAgregar.PerformClick()
+                f.TSGuardar.PerformClick()
+                Assert.Equal(1, f.DataGridMermaDia.RowCount)
+                f.ToolStripImprimir.PerformClick()
+            End Using
+            Dim folio As Object = Campo("SELECT id_inventariomovimiento FROM inventariomovimiento WHERE id_sucursal = 1 AND id_tipomovimientoinventario = 10 AND id_inventariomovimiento > " & ultimo)
+            Assert.NotNull(folio)
+            Assert.Equal(antes - 3, Existencia(202))
+            Assert.Equal("202|3.0000", CStr(Campo("SELECT CONCAT_WS('|', id_articulo, cantidad) FROM inventariomovimientodetalle WHERE id_inventariomovimiento = " & folio)))
+            Assert.Contains("REPORT MermaSucursal_Ticket", Ticket())
+            Assert.Contains("ARTICULO=REFRESCO 600 ML|CANTIDADMERMA=3", Ticket())
+        Finally
+            f.Close()
+            Campo("UPDATE inventariomovimiento SET status = 0 WHERE id_tipomovimientoinventario = 10")
+            Campo("UPDATE inventario SET existencia = " & antes & " WHERE id_sucursal = 1 AND id_articulo = 202")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InventarioFisicoGuardaLoContado()
+        Campo("DELETE FROM inventariofisico WHERE id_sucursal = 1 AND DATE(fechaalta) = CURDATE()")
+        ' The cost column holds "$0.00" and is read back with CDec, which takes "$" only where it is
+        ' the culture's currency symbol, as on the branches' Mexican Windows.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using f As New FormMovimientoInventarioSalida
+                f.Show()
+                Application.DoEvents()
+                Dim fila As DataGridViewRow = f.gridInventarioFisico.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("CLAVE").Value) = 6)
+                fila.Cells("FISICO").Value = "97.5"
+                f.TSGuardar.PerformClick()
+                Assert.True(f.TSEnviar.Enabled)
+            End Using
+            Assert.Equal("97.5000|97.5000|0", CStr(Campo("SELECT CONCAT_WS('|', captura, fisico, enviado) FROM inventariofisico WHERE id_sucursal = 1 AND id_articulo = 6 AND status = 1 AND DATE(fechaalta) = CURDATE()")))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Campo("DELETE FROM inventariofisico WHERE id_sucursal = 1 AND DATE(fechaalta) = CURDATE()")
         End Try
     End Sub
 

@@ -51,8 +51,17 @@ Public Class CortesTests
         Campo("INSERT INTO venta SET id_sucursal=1, id_tipoventa=" & tipoventa & ", alias_cliente='PRUEBA', fechaalta=NOW(), status=1, todopagado=0, notebajes=0, id_usuario=1, id_usuariosucursal=1, id_caja=" & IDCaja & ", id_cajasucursal=1, id_cajaturno=" & ID_TURNO & ", id_cajaturnosucursal=1")
         Dim id As Integer = CInt(Campo("SELECT MAX(id_venta) FROM venta"))
         Campo("INSERT INTO ventadetallepago SET id_venta=" & id & ", id_ventasucursal=1, id_sucursal=1, id_tipopagoventa=" & tipopago & ", importereal=" & importe & ", status=1, fechaalta=NOW()")
+        ' Two halves of chicken (article 2) leave stock through the sale's movement.
+        Campo("INSERT INTO ventadetalle SET id_venta=" & id & ", id_ventasucursal=1, id_sucursal=1, id_articulo=2, cantidad=2, costo=80, status=1, fechaalta=NOW()")
+        Campo("INSERT INTO inventariomovimiento SET id_sucursal=1, id_tipomovimientoinventario=15, tabla='VENTA', id_tabla=" & id & ", fechaalta=NOW(), id_usuario=1, id_usuariosucursal=1, status=1")
+        Campo("INSERT INTO inventariomovimientodetalle SET id_sucursal=1, id_inventariomovimiento=(SELECT MAX(id_inventariomovimiento) FROM inventariomovimiento), id_inventariomovimientosucursal=1, id_articulo=2, cantidad=2, fechaalta=NOW(), status=1")
         Return id
     End Function
+
+    ''' <summary>Runs one of the form's own private event handlers, as its control would.</summary>
+    Private Shared Sub Evento(f As Form, handler As String, e As EventArgs)
+        f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, e})
+    End Sub
 
     <Fact>
     Public Sub InicioDeCajaAbreCajaTurnoYPideLlaveAlPinpad()
@@ -124,12 +133,54 @@ Public Class CortesTests
         Assert.Equal(1, f.gridCorteCaja.RowCount)
         f.txtIDTelefono.Text = "1"
         f.lbIDtelefonoSuc.Text = "1"
-        f.TSGuardar.PerformClick()
+        Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
 
         Assert.Equal(1, CInt(Campo("SELECT corte FROM caja WHERE id_caja=" & IDCaja)))
         Assert.Equal(250D, CDec(Campo("SELECT totalmostrador FROM corte WHERE status=1 AND id_caja=" & IDCaja)))
         Assert.True(CLng(Campo("SELECT COUNT(*) FROM inventariomovimiento WHERE id_sucursal=1 AND status=1 AND detalles='CORTE DE INVENTARIO' AND date(fechaalta)=curdate()")) > 0)
         Assert.False(f.TSGuardar.Enabled)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CancelarTicketDevuelveLaVentaAlInventario()
+        AbrirTurno()
+        Dim folio As Integer = Vender(1, 160D)
+        Dim existencia As Decimal = CDec(Campo("SELECT existencia FROM inventario WHERE id_sucursal=1 AND id_articulo=2"))
+        Dim f As New FormCancelarTicket()
+        f.Show()
+        Application.DoEvents()
+        f.txtFolio.Text = CStr(folio)
+        Evento(f, "txtFolio_KeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal(CStr(IDCaja), f.lbIdCaja.Text)
+        f.txtMotivo.Text = "EL CLIENTE YA NO LO QUISO"
+        f.TSCancelar.PerformClick()
+
+        Assert.Equal("0|0|0", CStr(Campo("SELECT concat_ws('|', v.status, vd.status, vdp.status) FROM venta v JOIN ventadetalle vd ON vd.id_venta=v.id_venta JOIN ventadetallepago vdp ON vdp.id_venta=v.id_venta WHERE v.id_venta=" & folio)))
+        Assert.Equal(existencia + 2D, CDec(Campo("SELECT existencia FROM inventario WHERE id_sucursal=1 AND id_articulo=2")))
+        Assert.Equal("", f.txtFolio.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CoordinadorCancelaElFolioPendiente()
+        AbrirTurno()
+        Dim folio As Integer = Vender(1, 160D)
+        Campo("UPDATE venta SET status=3 WHERE id_venta=" & folio)
+        Dim f As New FormFormatoCancelarFolioVenta()
+        f.Show()
+        Application.DoEvents()
+        Assert.Contains(f.ListFolios.Items.Cast(Of Object)(), Function(i) CInt(CType(i, DataRowView)("id_venta")) = folio)
+        f.ListFolios.SelectedValue = folio
+        Evento(f, "ListFolios_Click", EventArgs.Empty)
+        Assert.Equal("MOSTRADOR", f.txtTipoVenta.Text)
+        f.txtMotivo.Text = "CORTO"
+        f.TSCancelar.PerformClick()
+        Assert.Equal(3, CInt(Campo("SELECT status FROM venta WHERE id_venta=" & folio)))
+        f.txtMotivo.Text = "SE COBRO DOS VECES AL CLIENTE"
+        Autorizar("ADMIN", "admin", Sub() f.TSCancelar.PerformClick())
+        Assert.Equal(0, CInt(Campo("SELECT status FROM venta WHERE id_venta=" & folio)))
+        Assert.Equal(0, f.ListFolios.Items.Count)
         f.Close()
     End Sub
 

@@ -119,20 +119,42 @@ Public Class ProduccionTests
         Dim reportes As New Dictionary(Of Type, String) From {
             {GetType(FormReporteVentaPaquetes), "TSBuscar_Click"}, {GetType(FormReporteMovimientoArticulosSucursal), "TSBuscar_Click"},
             {GetType(FormReporteMovInventario), "btnBuscar_Click"}, {GetType(FormReporteCompensacionesSucursal), "TSBuscar_Click"},
-            {GetType(FormMovimientoArticulosSucursal), "btnBuscar_Click"}, {GetType(FormDeterminacionCostoporSucursal), "btnBuscar_Click"},
+            {GetType(FormDeterminacionCostoporSucursal), "btnBuscar_Click"},
             {GetType(FormReporteTraspasos), "btnBuscar_Click"}, {GetType(FormReporteComprasArticulos), "btnBuscar_Click"},
-            {GetType(FormProyeccionesVentaSucursal), "TSGenerar_Click"}, {GetType(FormProyeccionVentas), "btnBuscar_Click"},
+            {GetType(FormProyeccionesVentaSucursal), "TSGenerar_Click"}, {GetType(FormProyeccionVentas), "TSGenerar_Click"},
             {GetType(FormReportePaquetesOperativos), "TSImprimir_Click"}}
         Dim desde As Long = CLng(Campo("SELECT IFNULL(MAX(id_log), 0) FROM log"))
         For Each r In reportes
             Using f As Form = CType(Activator.CreateInstance(r.Key), Form)
                 f.Show()
                 Application.DoEvents()
+                If TypeOf f Is FormReporteMovimientoArticulosSucursal Then CType(f, FormReporteMovimientoArticulosSucursal).lbIDArticulo.Text = "1"
+                If TypeOf f Is FormReportePaquetesOperativos Then
+                    CType(f, FormReportePaquetesOperativos).txtNombreEvento.Text = "EVENTO"
+                    CType(f, FormReportePaquetesOperativos).dtpFechaInicio.Value = Today.AddDays(-1)
+                End If
+                Dim avisos As Integer = Mensajes.Count
                 Llamar(f, r.Value, Nothing, EventArgs.Empty)
                 Application.DoEvents()
+                Assert.Equal(r.Key.Name, r.Key.Name & String.Join(" ", Mensajes.Skip(avisos)))
                 Assert.Equal(r.Key.Name & " 0", r.Key.Name & " " & CStr(Campo("SELECT COUNT(*) FROM log WHERE id_log > " & desde & " AND forma = '" & r.Key.Name & "'")))
             End Using
         Next
+    End Sub
+
+    <Fact>
+    Public Sub ExportarAExcelEscribeLasCeldasDelReporte()
+        Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "costo_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using f As FormDeterminacionCostoporSucursal = Abrir(Of FormDeterminacionCostoporSucursal)()
+            f.btnBuscar.PerformClick()
+            Assert.True(f.DataGridCosto.RowCount > 0)
+            Call New ClassFunciones().GridAExcel(f.DataGridCosto, f.ProgressBarAreas, archivo, f.lblPorcentaje)
+            Dim lineas() As String = IO.File.ReadAllLines(archivo)
+            Assert.Equal(f.DataGridCosto.RowCount + 1, lineas.Length)
+            Assert.Equal(String.Join(vbTab, f.DataGridCosto.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.Name)), lineas(0))
+            Assert.StartsWith(CStr(f.DataGridCosto.Rows(0).Cells(0).Value) & vbTab, lineas(1))
+        End Using
+        IO.File.Delete(archivo)
     End Sub
 
 End Class

@@ -2,10 +2,6 @@
 ' seeded database (db/setup.sh). Needs MariaDB and a display (Xvfb).
 Public Class RepartoTests
 
-    Private Shared Function Control(Of T As Control)(f As Form, nombre As String) As T
-        Return CType(f.Controls.Find(nombre, True)(0), T)
-    End Function
-
     Private Shared Function Cliente(telefono As String) As Integer
         Campo("INSERT INTO telefono SET telefono='" & telefono & "', id_sucursal=1, fechaalta=NOW()")
         Dim tel As Object = Campo("SELECT MAX(id_telefono) FROM telefono")
@@ -94,10 +90,12 @@ Public Class RepartoTests
     ' Answers FormAutorizacionesSimples, when it opens, with the seeded driver's user name.
     Private Shared Function Repartidor() As Timer
         Dim t As New Timer With {.Interval = 200}
+        Dim intentos As Integer = 0
         AddHandler t.Tick, Sub()
                                For Each a In Application.OpenForms.OfType(Of FormAutorizacionesSimples)().Where(Function(x) x.Visible).ToList()
+                                   intentos += 1
                                    a.txtUsuario.Text = "repartidor"
-                                   a.btnAceptar.PerformClick()
+                                   If intentos > 5 Then a.btnCancelar.PerformClick() Else a.btnAceptar.PerformClick()
                                Next
                            End Sub
         t.Start()

@@ -3,9 +3,10 @@
 ' (db/setup.sh) and a display (Xvfb).
 Public Class VentasTests
 
-    ''' <summary>Branch 1 with an open cash box and shift of today.</summary>
+    ''' <summary>Branch 1 with an open cash box and shift of today, and no physical inventory taken today.</summary>
     Private Shared Sub CajaAbierta()
         Sesion()
+        Campo("UPDATE inventariomovimiento SET status=0 WHERE id_tipomovimientoinventario=8 AND DATE(fechaalta)=CURDATE() AND id_sucursal=1")
         Campo("INSERT INTO caja SET id_sucursal=1, corte=0, status=1, fechaalta=NOW(), id_usuario=1, id_usuariosucursal=1")
         IDCaja = CInt(Campo("SELECT MAX(id_caja) FROM caja"))
         IDCajaSuc = 1
@@ -26,25 +27,21 @@ Public Class VentasTests
     End Sub
 
     ''' <summary>
-    ''' Runs accion, which opens modal windows; each window of type T gets its step once, while
-    ''' Pruebas answers the message boxes.
+    ''' Runs accion, which opens modal windows: each open window of a type in pasos gets its step
+    ''' once, queued on its own message loop, while Pruebas answers the message boxes.
     ''' </summary>
     Private Shared Sub Conducir(accion As Action, ParamArray pasos() As Tuple(Of Type, Action(Of Form)))
         Dim hechos As New HashSet(Of Type)
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       For Each p In pasos
-                                           If f.GetType() Is p.Item1 AndAlso f.Visible AndAlso hechos.Add(p.Item1) Then p.Item2.Invoke(f)
-                                       Next
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
+        Using reloj As New System.Threading.Timer(
+            Sub(estado)
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    For Each p In pasos
+                        If f.GetType() Is p.Item1 AndAlso f.Visible AndAlso hechos.Add(p.Item1) Then f.BeginInvoke(p.Item2, f)
+                    Next
+                Next
+            End Sub, Nothing, 500, 500)
             accion()
-        Finally
-            reloj.Dispose()
-        End Try
+        End Using
     End Sub
 
     <Fact>
