@@ -25,17 +25,27 @@ INSERT IGNORE INTO tipousuario (id_tipousuario, tipo, administrativo, cajero, co
   (2, 'OPERATIVO', 0, 1, 0, 0, 1, 1, 0, 1);
 INSERT IGNORE INTO perfil (id_perfil, perfil, detalles, status, id_tipousuario, fechaalta) VALUES
   (1, 'ADMINISTRADOR', '', 1, 1, NOW()),
-  (2, 'OPERATIVO', '', 1, 2, NOW());
+  (2, 'OPERATIVO', '', 1, 2, NOW()),
+  (25, 'VALORES', '', 1, 2, NOW());
 INSERT IGNORE INTO usuario (id_usuario, id_sucursal, usuario, password, nombre, apellido, caja, id_perfil,
   id_tipousuario, id_mensajeria, telefonousuario, status, fechaalta) VALUES
   (1, 1, 'admin', MD5('admin'), 'ADMINISTRADOR', 'SUCURSAL', 0, 1, 1, 0, '', 1, NOW()),
   (2, 1, 'cajero', MD5('cajero'), 'CAJERO', 'SUCURSAL', 1, 2, 2, 0, '', 1, NOW()),
-  (3, 1, 'repartidor', MD5('repartidor'), 'REPARTIDOR', 'SUCURSAL', 0, 2, 2, 0, '', 1, NOW());
+  (3, 1, 'repartidor', MD5('repartidor'), 'REPARTIDOR', 'SUCURSAL', 0, 2, 2, 0, '', 1, NOW()),
+  (4, 1, 'valores', MD5('valores'), 'VALORES', 'TRASLADO', 0, 25, 2, 0, '', 1, NOW());
 INSERT IGNORE INTO usuariosucursal (id_registro, id_usuario, id_usuariosucursalalta, id_sucursal, id_sucursalalta, status, fechaalta) VALUES
-  (1, 1, 1, 1, 1, 1, NOW()), (2, 2, 1, 1, 1, 1, NOW()), (3, 3, 1, 1, 1, 1, NOW());
-INSERT IGNORE INTO empleados (id_empleado, id_sucursal, nombre, apellido, id_usuario, id_usuariosucursal, id_sucursalactiva, diadescanso, status) VALUES
-  (2, 1, 'CAJERO', 'SUCURSAL', 2, 1, 1, 0, 1),
-  (3, 1, 'REPARTIDOR', 'SUCURSAL', 3, 1, 1, 0, 1);
+  (1, 1, 1, 1, 1, 1, NOW()), (2, 2, 1, 1, 1, 1, NOW()), (3, 3, 1, 1, 1, 1, NOW()), (4, 4, 1, 1, 1, 1, NOW());
+INSERT IGNORE INTO empleados (id_empleado, id_sucursal, nombre, apellido, id_usuario, id_usuariosucursal, id_sucursalactiva, diadescanso, id_horario, status) VALUES
+  (2, 1, 'CAJERO', 'SUCURSAL', 2, 1, 1, 0, 1, 1),
+  (3, 1, 'REPARTIDOR', 'SUCURSAL', 3, 1, 1, 0, 1, 1);
+-- The staff's working hours (FormChecadorSucursal): entry (tipo 1) and exit (tipo 2) for each
+-- day d1 (Sunday) to d7, with 10 minutes' tolerance; and the branch's hours and drivers.
+INSERT IGNORE INTO horarios (id_horario, id_sucursal, horasxcubrir, min_tolerancia) VALUES (1, 1, 8, 10);
+INSERT IGNORE INTO horario_detalle (id_horario_detalle, id_horario, id_horariosucursal, horario_tipo, d1, d2, d3, d4, d5, d6, d7, status) VALUES
+  (1, 1, 1, 1, '08:00:00', '08:00:00', '08:00:00', '08:00:00', '08:00:00', '08:00:00', '08:00:00', 1),
+  (2, 1, 1, 2, '16:00:00', '16:00:00', '16:00:00', '16:00:00', '16:00:00', '16:00:00', '16:00:00', 1);
+INSERT IGNORE INTO sucursaldetalle (id_sucursaldetalle, id_sucursal, hora_entrada, hora_salida, hora_serviciodomicilio, num_repartidores, status)
+  VALUES (1, 1, '2000-01-01 08:00:00', '2000-01-01 23:00:00', '2000-01-01 10:00:00', 2, 1);
 INSERT IGNORE INTO mensajerias (id_mensajeria, mensajeria, status) VALUES (1, 'TELEGRAM', 1);
 
 INSERT IGNORE INTO configuraciones (maximotarjeta, porcentajepuntos, horarecepcion)

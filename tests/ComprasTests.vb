@@ -162,8 +162,8 @@ Public Class ComprasTests
             Assert.Equal(antes + 7, CDec(Campo("SELECT cantidad FROM inventariomovimientodetalle WHERE id_articulo = 202 AND id_inventariomovimiento = " & movimiento)))
             Assert.Equal(antes + 7, Existencia(202))
         Finally
-            Campo("DELETE FROM inventariomovimientodetalle WHERE id_inventariomovimiento > " & ultimo)
-            Campo("DELETE FROM inventariomovimiento WHERE id_inventariomovimiento > " & ultimo)
+            Campo("DELETE d FROM inventariomovimientodetalle d INNER JOIN inventariomovimiento m ON (m.id_inventariomovimiento = d.id_inventariomovimiento) WHERE m.id_tipomovimientoinventario = 8 AND m.id_inventariomovimiento > " & ultimo)
+            Campo("DELETE FROM inventariomovimiento WHERE id_tipomovimientoinventario = 8 AND id_inventariomovimiento > " & ultimo)
             Campo("UPDATE inventario SET existencia = " & antes & " WHERE id_sucursal = 1 AND id_articulo = 202")
         End Try
     End Sub

@@ -143,6 +143,97 @@ Public Class CortesTests
     End Sub
 
     <Fact>
+    Public Sub HojaDeCorteVirtualSeAutorizaCuandoCuadraConLosRetiros()
+        AbrirTurno()
+        Campo("DELETE FROM hojacortevirtual WHERE id_sucursal=1 AND date(fechaalta)=curdate()")
+        Campo("UPDATE configuracionesauditoria SET valor='2000-01-01,0' WHERE configuracion='CONTADOR INTENTOS HOJA CORTE VIRTUAL'")
+        Campo("INSERT INTO cajamovimiento SET id_sucursal=1, id_tipomovimientocaja=1, id_tipoventa=1, cantidad=300, fechaalta=NOW(), status=1, id_caja=" & IDCaja & ", id_cajasucursal=1, id_cajaturno=" & ID_TURNO & ", id_cajaturnosucursal=1, id_usuario=1, id_usuariosucursal=1")
+        Dim f As New FormHojaCorte()
+        f.Show()
+        Application.DoEvents()
+        For Each t As TextBox In {f.txtGasto1, f.txtGasto2, f.txtGasto3, f.txtTotalGastos, f.txtRecoleccionFinal, f.txtEfectivoTelemarketing, f.txtRecoleccionFinalTelemarketing, f.txtTotalCorteTelemarketing}
+            t.Text = "0"
+        Next
+        f.txtRetiroEfectivoMostrador.Text = "300"
+        f.txtTotalRecoleccionMostrador.Text = "300"
+        f.TSGuardar.PerformClick()
+        Assert.True(f.PanelDetalles.Visible)
+        f.txtObservaciones.Text = "sin novedad"
+        Autorizar("ADMIN", "admin", Sub() f.btnAceptar.PerformClick())
+        Assert.Equal("300.00|SIN NOVEDAD", CStr(Campo("SELECT concat_ws('|', totalrecoleccionmostrador, observaciones) FROM hojacortevirtual WHERE id_sucursal=1 AND date(fechaalta)=curdate() AND id_caja=" & IDCaja)))
+        Assert.False(f.TSGuardar.Visible)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub UltimoRetiroQuedaEnElTurnoConLaFrase()
+        AbrirTurno()
+        Vender(1, 120D)
+        Dim f As New FormUltimoRetiro()
+        f.Show()
+        Application.DoEvents()
+        f.txtCantidad.Text = "120"
+        f.btnContinuar.PerformClick()
+        Assert.True(f.panelConfirmacion.Visible)
+        f.txtRespuesta.Text = "ESTOY DE ACUERDO"
+        Autorizar("ADMIN", "admin", Sub() f.btnRetiro.PerformClick())
+        Assert.Equal(120D, CDec(Campo("SELECT cantidad FROM cajamovimiento WHERE id_tipomovimientocaja=1 AND id_cajaturno=" & ID_TURNO)))
+        Assert.Equal(1, CInt(Campo("SELECT ultimoretiro FROM cajaturno WHERE id_cajaturno=" & ID_TURNO)))
+        Assert.False(f.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ArqueoMuestraLoQueQuedaEnCaja()
+        AbrirTurno()
+        Dim f As New FormCajaArqueo()
+        f.Show()
+        Application.DoEvents()
+        Dim total As Decimal = CDec(f.txtTotal.Text), retiros As Decimal = CDec(f.txtTotalRetiros.Text), enCaja As Decimal = CDec(f.txtTotalEnCaja.Text)
+        Vender(1, 400D)
+        Vender(1, 90D, 2)
+        Campo("INSERT INTO cajamovimiento SET id_sucursal=1, id_tipomovimientocaja=1, id_tipoventa=1, cantidad=150, fechaalta=NOW(), status=1, id_caja=" & IDCaja & ", id_cajasucursal=1, id_cajaturno=" & ID_TURNO & ", id_cajaturnosucursal=1, id_usuario=1, id_usuariosucursal=1")
+        f.TSGenerar.PerformClick()
+        ' Card payments are not cash in the box.
+        Assert.Equal(total + 400D, CDec(f.txtTotal.Text))
+        Assert.Equal(retiros + 150D, CDec(f.txtTotalRetiros.Text))
+        Assert.Equal(enCaja + 250D, CDec(f.txtTotalEnCaja.Text))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ValoresRecibeLosRetirosDelDia()
+        AbrirTurno()
+        Campo("INSERT INTO cajamovimiento SET id_sucursal=1, id_tipomovimientocaja=1, id_tipoventa=1, cantidad=150, fechaalta=NOW(), status=1, id_caja=" & IDCaja & ", id_cajasucursal=1, id_cajaturno=" & ID_TURNO & ", id_cajaturnosucursal=1, id_usuario=1, id_usuariosucursal=1")
+        Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_valoresretiros),0) FROM valoresretiros"))
+        Dim f As New FormTotalRetiros()
+        f.Show()
+        Application.DoEvents()
+        Dim retiros As Integer = CInt(f.txtRetiros.Text)
+        Assert.True(retiros > 0)
+        f.txtRetirar.Text = CStr(retiros)
+        ' The valores user authorises the pickup; any branch user then confirms it.
+        Autorizar("VALORES", "valores", Sub() f.TSGuardar.PerformClick())
+        Assert.Equal(CStr(retiros) & ".00|4", CStr(Campo("SELECT concat_ws('|', totalrecibido, (SELECT id_usuarioautoriza FROM autorizaciones WHERE forma='valoresretiros' ORDER BY 1 DESC LIMIT 1)) FROM valoresretiros WHERE id_valoresretiros > " & antes & " AND id_sucursal=1 AND date(fecharecoleccion)=curdate()")))
+        Assert.StartsWith("Última recolección", f.lbMensaje.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FaltanteDeCajaSePagaEnSucursal()
+        Sesion()
+        Campo("INSERT INTO faltante SET id_sucursal=1, cantidad=75, id_usuario=2, id_usuariosucursal=1, id_sucursalfaltante=1, observacionfaltante='FALTANTE DE CORTE CAJA', tipofaltante=1, fechafaltante=NOW(), cobrado=0, fechaalta=NOW(), status=1, sobrante=0")
+        Dim id As Integer = CInt(Campo("SELECT MAX(id_faltante) FROM faltante"))
+        Dim f As New FormFaltantesSucursal()
+        f.Show()
+        Application.DoEvents()
+        Dim fila As DataGridViewRow = f.gridFaltantes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = id)
+        f.gridFaltantes.CurrentCell = fila.Cells(3)
+        Autorizar("ADMIN", "admin", Sub() f.realizarPago())
+        Assert.Equal("1|1|75.0000", CStr(Campo("SELECT concat_ws('|', f.cobrado, f.id_usuariocobra, p.cantidad) FROM faltante f JOIN faltantedetallepago p ON p.id_faltante=f.id_faltante WHERE f.id_faltante=" & id)))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub CancelarTicketDevuelveLaVentaAlInventario()
         AbrirTurno()
         Dim folio As Integer = Vender(1, 160D)
@@ -166,7 +257,7 @@ Public Class CortesTests
     Public Sub CoordinadorCancelaElFolioPendiente()
         AbrirTurno()
         Dim folio As Integer = Vender(1, 160D)
-        Campo("UPDATE venta SET status=3 WHERE id_venta=" & folio)
+        Campo("UPDATE venta SET status=3, actualizacion=NOW() WHERE id_venta=" & folio)   ' as cancelacionFolioPendiente leaves it
         Dim f As New FormFormatoCancelarFolioVenta()
         f.Show()
         Application.DoEvents()
@@ -174,6 +265,7 @@ Public Class CortesTests
         f.ListFolios.SelectedValue = folio
         Evento(f, "ListFolios_Click", EventArgs.Empty)
         Assert.Equal("MOSTRADOR", f.txtTipoVenta.Text)
+        Assert.True(f.TSCancelar.Visible)
         f.txtMotivo.Text = "CORTO"
         f.TSCancelar.PerformClick()
         Assert.Equal(3, CInt(Campo("SELECT status FROM venta WHERE id_venta=" & folio)))

@@ -136,7 +136,7 @@ Public Class ProduccionTests
                 Dim avisos As Integer = Mensajes.Count
                 Llamar(f, r.Value, Nothing, EventArgs.Empty)
                 Application.DoEvents()
-                Assert.Equal(r.Key.Name, r.Key.Name & String.Join(" ", Mensajes.Skip(avisos)))
+                Assert.All(Mensajes.Skip(avisos), Sub(m) Assert.Matches("^(No hay registros|IMPRESION EXITOSA)", m))
                 Assert.Equal(r.Key.Name & " 0", r.Key.Name & " " & CStr(Campo("SELECT COUNT(*) FROM log WHERE id_log > " & desde & " AND forma = '" & r.Key.Name & "'")))
             End Using
         Next

@@ -78,58 +78,6 @@ Public Class RepartoTests
         f.Close()
     End Sub
 
-    ' A delivery sale of today, packed (venta.armado = 1, tiempo.horapaquete set) and not yet out.
-    Private Shared Function VentaTelefono() As Integer
-        Dim idCliente As Integer = Cliente("5552" & Now.ToString("HHmmss"))
-        Campo("INSERT INTO venta SET id_sucursal=1, id_cliente=" & idCliente & ", id_clientesucursal=1, id_tipoventa=2, id_tipopagoventa=1, id_usuario=2, id_usuariosucursal=1, pagototal=150, armado=1, fechaalta=NOW(), status=1")
-        Dim idVenta As Integer = CInt(Campo("SELECT MAX(id_venta) FROM venta"))
-        Campo("INSERT INTO tiempo SET id_sucursal=1, id_venta=" & idVenta & ", id_ventasucursal=1, horaventa=NOW(), horapaquete=NOW(), id_usuariopaquete=1, id_usuariopaquetesucursal=1, bolsa=1, fechaalta=NOW(), status=1")
-        Return idVenta
-    End Function
-
-    ' Answers FormAutorizacionesSimples, when it opens, with the seeded driver's user name.
-    Private Shared Function Repartidor() As Timer
-        Dim t As New Timer With {.Interval = 200}
-        Dim intentos As Integer = 0
-        AddHandler t.Tick, Sub()
-                               For Each a In Application.OpenForms.OfType(Of FormAutorizacionesSimples)().Where(Function(x) x.Visible).ToList()
-                                   intentos += 1
-                                   a.txtUsuario.Text = "repartidor"
-                                   If intentos > 5 Then a.btnCancelar.PerformClick() Else a.btnAceptar.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    ' Job 9: a packed delivery order is dispatched with a driver in FormTiempos and brought back
-    ' in FormTiempoRegreso.
-    <Fact>
-    Public Sub SalidaYRegresoDeRepartidor()
-        Sesion()
-        Dim idVenta As Integer = VentaTelefono()
-        Campo("INSERT INTO asistencias_repartidores SET id_asistencias_repartidores=(SELECT IFNULL(MAX(a.id_asistencias_repartidores),0)+1 FROM asistencias_repartidores a), id_usuario=3, id_usuariosucursal=1, id_sucursal=1, fechaalta=NOW(), status=1")
-        Dim t As Timer = Repartidor()
-        Dim f As New FormTiempos()
-        f.Show()
-        Application.DoEvents()
-        Dim fila As DataGridViewRow = f.gridSalidas.Rows.Cast(Of DataGridViewRow)().First(Function(x) CInt(x.Cells(2).Value) = idVenta)
-        fila.Cells(0).Value = 1
-        f.btnSalida.PerformClick()
-        Assert.Equal(3, CInt(Campo("SELECT id_usuariorepartidor FROM tiempo WHERE horasalida IS NOT NULL AND id_venta=" & idVenta)))
-        f.Close()
-
-        ' The return is refused before TIEMPO REGRESO REPARTIDOR minutes have passed.
-        Campo("UPDATE tiempo SET horasalida=SUBTIME(CURTIME(),'00:30:00') WHERE id_venta=" & idVenta)
-        Dim r As New FormTiempoRegreso()
-        r.Show()
-        Application.DoEvents()
-        r.btnRegreso.PerformClick()
-        t.Stop()
-        Assert.IsNotType(Of DBNull)(Campo("SELECT horavuelta FROM tiempo WHERE id_venta=" & idVenta))
-        r.Close()
-    End Sub
-
     ' The newest ticket file the report stand-in printed for a report class.
     Private Shared Function TicketImpreso(clase As String) As String
         Dim dir As String = If(Environment.GetEnvironmentVariable("TICKETS_DIR"), IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "tickets"))

@@ -44,10 +44,25 @@ Public Class VentasTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Charges the sale on screen as the cashier does: Cobrar, then the payment type button of
+    ''' FormSeleccionTipoPago, then pago on FormPagoVenta. Returns the new sale's folio.
+    ''' </summary>
+    Private Shared Function Cobrar(f As FormVentaNew, tipo As Func(Of FormSeleccionTipoPago, Button), pago As Action(Of FormPagoVenta)) As Long
+        Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
+        f.btnPagar.PerformClick()
+        Conducir(Sub() f.btnCobrar.PerformClick(),
+                 Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) tipo(CType(s, FormSeleccionTipoPago)).PerformClick())),
+                 Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p) pago(CType(p, FormPagoVenta)))))
+        Dim venta As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
+        Assert.True(venta > antes, String.Join(" | ", Mensajes))
+        Assert.Equal(0, f.DataGridVenta.RowCount)      ' Limpiar ran after the charge
+        Return venta
+    End Function
+
     <Fact>
     Public Sub VentaMostradorEnEfectivo()
         CajaAbierta()
-        Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
         Dim f As FormVentaNew = Mostrador()
         f.Show()
         Application.DoEvents()
@@ -59,22 +74,49 @@ Public Class VentasTests
         Tocar(f, "REFRESCO 600 ML")
         Assert.Equal("185.00", f.txtTotalVenta.Text)
 
-        f.btnPagar.PerformClick()
-        Conducir(Sub() f.btnCobrar.PerformClick(),
-                 Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) CType(s, FormSeleccionTipoPago).btnEfectivo.PerformClick())),
-                 Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p)
-                                                                              Dim pago As FormPagoVenta = CType(p, FormPagoVenta)
-                                                                              pago.txtEfectivo.Text = "500"
-                                                                              pago.btnEfectivo.PerformClick()
-                                                                              pago.btnCobrar.PerformClick()
-                                                                          End Sub)))
+        Dim venta As Long = Cobrar(f, Function(s) s.btnEfectivo, Sub(p)
+                                                                      p.txtEfectivo.Text = "500"
+                                                                      p.btnEfectivo.PerformClick()
+                                                                      p.btnCobrar.PerformClick()
+                                                                  End Sub)
 
-        Dim venta As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
-        Console.WriteLine("MSG: " & String.Join(" || ", Mensajes))
-        Assert.True(venta > antes)
-        Assert.Equal("2.0000|202", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo ORDER BY id_articulo SEPARATOR ',') FROM ventadetalle WHERE id_venta=" & venta)))
-        Assert.True(CLng(Campo("SELECT COUNT(*) FROM inventariomovimiento WHERE tabla='VENTA' AND id_tabla=" & venta)) > 0)
-        Assert.Equal(0, f.DataGridVenta.RowCount)      ' Limpiar ran after the charge
+        Assert.Equal("1|185.00|500.00", CStr(Campo("SELECT CONCAT_WS('|', status, pagototal, efectivo) FROM venta WHERE id_venta=" & venta)))
+        Assert.Equal("2.0000|2,1.0000|202", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo ORDER BY id_articulo) FROM ventadetalle WHERE id_venta=" & venta)))
+        ' The cash row keeps what was handed over and, as its real amount, the sale total.
+        Assert.Equal("1|500.00|185.00", CStr(Campo("SELECT GROUP_CONCAT(id_tipopagoventa, '|', importe, '|', importereal) FROM ventadetallepago WHERE id_venta=" & venta)))
+        Assert.Equal("2.0000|2,1.0000|202", CStr(Campo("SELECT GROUP_CONCAT(d.cantidad, '|', d.id_articulo ORDER BY d.id_articulo) FROM inventariomovimiento m JOIN inventariomovimientodetalle d ON d.id_inventariomovimiento=m.id_inventariomovimiento WHERE m.tabla='VENTA' AND m.id_tabla=" & venta)))
+    End Sub
+
+    <Fact>
+    Public Sub VentaMostradorConTarjetaPorPinPad()
+        CajaAbierta()
+        Dim tickets As String = IO.Path.Combine(IO.Path.GetTempPath(), "tickets-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("TICKETS_DIR", tickets)
+        Campo("UPDATE configuracionesauditoria SET valor='1' WHERE configuracion IN ('USA PINPAD', 'AMBIENTE PINPAD')")
+        Dim venta As Long
+        Try
+            Dim f As FormVentaNew = Mostrador()
+            f.Show()
+            Application.DoEvents()
+            Tocar(f, "POLLOS")
+            Tocar(f, "MEDIO POLLO")
+            ' Tarjeta puts the whole total on card; the operation number is typed from the terminal.
+            venta = Cobrar(f, Function(s) s.btnTarjeta, Sub(p)
+                                                            p.txtOperacion.Text = "123456"
+                                                            p.btnCobrar.PerformClick()
+                                                        End Sub)
+        Finally
+            Campo("UPDATE configuracionesauditoria SET valor='0' WHERE configuracion IN ('USA PINPAD', 'AMBIENTE PINPAD')")
+            Environment.SetEnvironmentVariable("TICKETS_DIR", Nothing)
+        End Try
+
+        Assert.Equal("2|80.00|80.00", CStr(Campo("SELECT GROUP_CONCAT(id_tipopagoventa, '|', importe, '|', importereal) FROM ventadetallepago WHERE id_venta=" & venta)))
+        Assert.Equal(1L, CLng(Campo("SELECT COUNT(*) FROM logpinpad WHERE id_venta=" & venta)))
+        Assert.Equal(1L, CLng(Campo("SELECT COUNT(*) FROM inventariomovimiento WHERE tabla='VENTA' AND id_tabla=" & venta)))
+        Dim ticket As String = IO.File.ReadAllText(IO.Directory.GetFiles(tickets).Single())
+        Assert.Contains("REPORT CrystalReportTicketVenta", ticket)
+        Assert.Contains("|totalpago=80.00|", ticket)
+        Assert.Contains("articulo=MEDIO POLLO", ticket)
     End Sub
 
 End Class
