@@ -22,5 +22,7 @@ cd src/bin/Debug/net48
 mkdir -p C:/ipserver
 echo "127.0.0.1" > C:/ipserver/Server_IP.txt
 export MONO_IOMAP=all
+# The program writes and reads dates as day/month/year: it runs in the branches' culture (Spanish, Mexico).
+export LANG=es_MX.UTF-8
 if [ -z "$DISPLAY" ]; then exec xvfb-run -a -s "-screen 0 1366x768x24" mono WindowsApplication1.exe; fi
 exec mono WindowsApplication1.exe

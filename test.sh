@@ -13,6 +13,8 @@ bash stubs/programas/instalar.sh "$out" "$(dirname "$runner")"
 (bash stubs/smtp/start.sh >/tmp/servicios-smtp.log 2>&1 &)
 for i in $(seq 60); do (echo >/dev/tcp/127.0.0.1/8081) 2>/dev/null && (echo >/dev/tcp/127.0.0.1/465) 2>/dev/null && break; sleep 1; done
 export MONO_IOMAP=all
+# The program writes and reads dates as day/month/year: it runs in the branches' culture (Spanish, Mexico).
+export LANG=es_MX.UTF-8
 cmd=(timeout 2400 mono "$runner" "$out/Tests.dll" -noshadow -parallel none)
 if [ -z "$DISPLAY" ]; then cmd=(xvfb-run -a -s "-screen 0 1366x768x24" "${cmd[@]}"); fi
 set +e

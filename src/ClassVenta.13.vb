@@ -44,7 +44,7 @@ Partial Public Class ClassVenta
 
             ' The courtesy is released by the VENTATMP row's own id_venta, not by the sale id
             ' passed in.
-            Dim cor As Integer = cnx.DevolverCAMPO("ClassVenta", "SELECT id_venta FROM VENTATMP WHERE ID_TABLA='" & ID_venta & "' AND ID_TABLASUCURSAL='" & suc & "' ")
+            Dim cor As Integer = Val(cnx.DevolverCAMPO("ClassVenta", "SELECT id_venta FROM VENTATMP WHERE ID_TABLA='" & ID_venta & "' AND ID_TABLASUCURSAL='" & suc & "' "))
             If cor <> 0 Or cor <> Nothing Then
                 ' en caso de que sea cortesia se ponde  0 para que pueda ser eliminar
                 cnx.manipuladorDatos("UPDATE Cortesia SET Status = 0 Where ID_VENTA = " & cor, False)

@@ -115,7 +115,8 @@ Partial Public Class FormPrincipal
         ' connection. Application.Exit then closes any forms opened with Show.
         tiempoSolicitaPollo.Stop()
         cnx.Desconecta()
-        Application.Exit()
+        ' Under Mono, Application.Exit raises this event again on its way out; only the first close exits.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub tFormCargarComprasManual_Click(sender As Object, e As EventArgs) Handles tFormCargarComprasManual.Click

@@ -1,8 +1,9 @@
 ''' <summary>
 ''' The cash box jobs of the existing forms: opening the box and shift, the shift cut, the final day
-''' cut and ticket cancellation first, then the driver, event, withdrawal, sheet, shortage and audit
-''' screens, each through the form's own methods against the seeded database (db/setup.sh).
-''' Message boxes are answered by Pruebas; the authorisation window by Autorizar.
+''' cut, ticket cancellation, the last withdrawal, the virtual cut sheet, shortages, the hand-over to
+''' valores and the audit, each through the form's own methods against the seeded database
+''' (db/setup.sh). Message boxes are answered by Pruebas; the authorisation window by Autorizar.
+''' The forms read dd/mm/yyyy dates, so the run needs the program's culture (LANG=es_MX.UTF-8).
 ''' </summary>
 Public Class CortesTests
 
