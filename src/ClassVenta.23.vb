@@ -311,9 +311,10 @@ Partial Public Class ClassVenta
 
                 For p As Integer = 0 To grid.Rows.Count - 1
                     ' Rows with an empty first cell, or with a value in especial, get no
-                    ' VENTADETALLE row and no inventory call.
+                    ' VENTADETALLE row and no inventory call. FormVentasCortesias' grid has no
+                    ' especial column.
                     If Not grid.Rows(p).Cells(0).Value.ToString = "" Then
-                        If grid.Rows(p).Cells("especial").Value.ToString = "" Then
+                        If Not grid.Columns.Contains("especial") OrElse grid.Rows(p).Cells("especial").Value.ToString = "" Then
 
                             Dim idtemporal As Integer = cnx.manipuladorDatos(" INSERT into VENTADETALLE SET " & _
                                                             " ID_VENTA = '" & iFolio & "', " & _

@@ -165,8 +165,8 @@ Public Class FormArmadoPedidoDetalles
                 ' starts.
                 For Each venta As DataRow In VentaTableSub.Rows
                     IDvandatdetalle = venta.Item(0)
-                    ' Only six values are given, so COMPUESTO is left empty on main item rows.
-                    VentaTable.Rows.Add(venta.Item(0), venta.Item(1), venta.Item(2), venta.Item(3), venta.Item(4), venta.Item(5))
+                    ' Main item rows carry COMPUESTO 0, which colorearGrid compares.
+                    VentaTable.Rows.Add(venta.Item(0), venta.Item(1), venta.Item(2), venta.Item(3), venta.Item(4), venta.Item(5), venta.Item(6))
                     '===================================================================================================
                     '================ SE OBTIENES LOS DETALLES DE LA VENTA DE LOS SUBPRODUCTOS =========================
                     '===================================================================================================

@@ -30,8 +30,8 @@ Public Class FormConsultaTiempos
             ' The form fills the primary screen's working area, leaving the taskbar visible.
             Size = New Size(Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height)
 
-            fechaTiempos.Text = fecha
-            fechaTiempos2.Text = fecha
+            fechaTiempos.Value = fecha
+            fechaTiempos2.Value = fecha
             rbMostrador.Checked = True
             rbTelefono.Checked = False
         Catch ex As Exception

@@ -216,8 +216,8 @@ Public Class FormTiempoRegreso
             With DataGridView1
 
                 .Columns("id_tiempo").Visible = False
-                .Columns("cajero").Visible = False
-                .Columns("colonia").Visible = False
+                .Columns("CAJERO").Visible = False
+                .Columns("COLONIA").Visible = False
                 .Columns("cp").Visible = False
                 .Columns("id_usuariorepartidor").Visible = False
                 .Columns("id_usuariorepartidorsucursal").Visible = False

@@ -1,8 +1,9 @@
 ''' <summary>
 ''' The cash box jobs of the existing forms: opening the box and shift, the shift cut, the final day
 ''' cut, ticket cancellation, the last withdrawal, the virtual cut sheet, shortages, the hand-over to
-''' valores and the audit, each through the form's own methods against the seeded database
-''' (db/setup.sh). Message boxes are answered by Pruebas; the authorisation window by Autorizar.
+''' valores, the audit, collecting a driver's cash, changing a driver sale's payment and paying per
+''' event, each through the form's own methods against the seeded database (db/setup.sh). Message
+''' boxes are answered by Pruebas; the authorisation and withdrawal dialogs by the tests themselves.
 ''' The forms read dd/mm/yyyy dates, so the run needs the program's culture (LANG=es_MX.UTF-8).
 ''' </summary>
 Public Class CortesTests
@@ -56,6 +57,14 @@ Public Class CortesTests
         Campo("INSERT INTO ventadetalle SET id_venta=" & id & ", id_ventasucursal=1, id_sucursal=1, id_articulo=2, cantidad=2, costo=80, status=1, fechaalta=NOW()")
         Campo("INSERT INTO inventariomovimiento SET id_sucursal=1, id_tipomovimientoinventario=15, tabla='VENTA', id_tabla=" & id & ", fechaalta=NOW(), id_usuario=1, id_usuariosucursal=1, status=1")
         Campo("INSERT INTO inventariomovimientodetalle SET id_sucursal=1, id_inventariomovimiento=(SELECT MAX(id_inventariomovimiento) FROM inventariomovimiento), id_inventariomovimientosucursal=1, id_articulo=2, cantidad=2, fechaalta=NOW(), status=1")
+        Return id
+    End Function
+
+    ''' <summary>A phone sale of the seeded driver (user 3), paid in cash, bagged, gone out and back, as FormTiempoRegreso leaves it.</summary>
+    Private Shared Function VenderDomicilio(importe As Decimal) As Integer
+        Dim id As Integer = Vender(2, importe)
+        Campo("UPDATE venta SET pagototal=" & importe & ", armado=1 WHERE id_venta=" & id)
+        Campo("INSERT INTO tiempo SET id_sucursal=1, id_venta=" & id & ", id_ventasucursal=1, bolsa=1, status=1, fechaalta=NOW(), horaventa=CURTIME(), horasalida=CURTIME(), horavuelta=CURTIME(), id_usuariorepartidor=3, id_usuariorepartidorsucursal=1")
         Return id
     End Function
 
@@ -275,6 +284,85 @@ Public Class CortesTests
         Assert.Equal(0, CInt(Campo("SELECT status FROM venta WHERE id_venta=" & folio)))
         Assert.Equal(0, f.ListFolios.Items.Count)
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RetiroDelRepartidorRecogeSuEfectivo()
+        AbrirTurno()
+        VenderDomicilio(200D)
+        ' The driver has clocked out in the attendance checker and handed in nothing yet today.
+        Campo("UPDATE asistencias_repartidores SET hora_salida=NOW() WHERE id_usuario=3 AND hora_salida IS NULL")
+        Campo("UPDATE cajamovimiento SET status=0 WHERE id_usuario=3 AND id_tipomovimientocaja=1")
+        Dim f As New FormConsultaSaldosRepartidor()
+        f.Show()
+        Application.DoEvents()
+        Dim fila As DataGridViewRow = f.gridRepartidores.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(1).Value) = 3)
+        Assert.Equal(200D, CDec(fila.Cells(7).Value))
+        fila.Cells(0).Value = True
+        ' The withdrawal window opens as a dialog: the cashier types what the driver hands over.
+        Dim reloj As New Timer With {.Interval = 200}
+        AddHandler reloj.Tick, Sub()
+                                   For Each r As FormCajaRetiro In Application.OpenForms.OfType(Of FormCajaRetiro)().ToList()
+                                       If r.Visible AndAlso r.txtCantidadRetiro.Text <> "200" Then
+                                           r.txtCantidadRetiro.Text = "200"
+                                           r.btnAceptar.PerformClick()
+                                       End If
+                                   Next
+                               End Sub
+        reloj.Start()
+        Try
+            Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
+        Finally
+            reloj.Dispose()
+        End Try
+        Assert.Equal("200.0000|2|1", CStr(Campo("SELECT concat_ws('|', cantidad, id_tipoventa, id_autoriza) FROM cajamovimiento WHERE id_tipomovimientocaja=1 AND id_usuario=3 AND id_cajaturno=" & ID_TURNO)))
+        Assert.Equal(0D, CDec(f.gridRepartidores.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(1).Value) = 3).Cells(7).Value))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FormaDePagoDelRepartidorSeReparteEntreEfectivoYTarjeta()
+        AbrirTurno()
+        Dim folio As Integer = VenderDomicilio(200D)
+        Dim f As New FormModificarFormaPago()
+        f.Show()
+        Application.DoEvents()
+        f.buscarRepartidor("repartidor")
+        Assert.Equal("3-1", f.txtID.Text)
+        Dim fila As DataGridViewRow = f.gridVentas.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("id_venta").Value) = folio)
+        fila.Cells("efectivo").Value = 150
+        fila.Cells("tarjeta").Value = 50
+        f.gridVentas.CurrentCell = fila.Cells("actualizar")
+        f.cellClick()
+        Assert.Equal("1|150.00,2|50.00", CStr(Campo("SELECT GROUP_CONCAT(id_tipopagoventa, '|', importereal ORDER BY id_tipopagoventa) FROM ventadetallepago WHERE status=1 AND id_venta=" & folio)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PagoPorEventoSaleDeCajaConSuTicket()
+        AbrirTurno()
+        Dim tickets As String = IO.Path.Combine(IO.Path.GetTempPath(), "tickets-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("TICKETS_DIR", tickets)
+        Try
+            Dim f As New FormPagoxEvento()
+            f.Show()
+            Application.DoEvents()
+            f.txtEvento.Text = "BODA JUAREZ"
+            f.txtRecibePago.Text = "PEDRO"
+            f.txtCantidad.Text = "350"
+            f.txtDescripcion.Text = "apoyo en evento"
+            f.TSGuardar.PerformClick()
+            Assert.Equal("", f.txtEvento.Text)
+            f.Close()
+        Finally
+            Environment.SetEnvironmentVariable("TICKETS_DIR", Nothing)
+        End Try
+        Dim id As Integer = CInt(Campo("SELECT MAX(id_movimientocaja) FROM cajamovimiento WHERE id_tipomovimientocaja=5 AND id_caja=" & IDCaja))
+        Assert.Equal("350.00|BODA JUAREZ,PEDRO,350,APOYO EN EVENTO", CStr(Campo("SELECT concat_ws('|', gasto, observacion) FROM gastosucursal WHERE id_gasto=0 AND id_movimientocaja=" & id)))
+        Dim ticket As String = String.Join(vbLf, IO.Directory.GetFiles(tickets).Select(Function(t) IO.File.ReadAllText(t)))
+        Assert.Contains("REPORT CrystalReportTicketPagoPorEvento", ticket)
+        Assert.Contains("PARAM 7=BODA JUAREZ", ticket)
+        Assert.Contains("PARAM 5=350", ticket)
     End Sub
 
 End Class

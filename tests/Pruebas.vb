@@ -35,13 +35,14 @@ Public Module Pruebas
     Private Sub Contestar(estado As Object)
         Try
             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                If f.GetType() Is GetType(Form) AndAlso f.AcceptButton IsNot Nothing Then
+                ' ShowMsg's window is a plain Form; MsgBox's is Mono's MessageBoxForm.
+                If (f.GetType() Is GetType(Form) AndAlso f.AcceptButton IsNot Nothing) OrElse f.GetType().Name = "MessageBoxForm" Then
                     f.BeginInvoke(Sub()
                                       If f.IsDisposed OrElse Not f.Visible Then Exit Sub
                                       SyncLock Mensajes
-                                          Mensajes.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+                                          Mensajes.Add(f.Text & " " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
                                       End SyncLock
-                                      f.AcceptButton.PerformClick()
+                                      If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
                                   End Sub)
                 End If
             Next

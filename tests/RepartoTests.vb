@@ -5,7 +5,7 @@ Public Class RepartoTests
     Private Shared Function Cliente(telefono As String) As Integer
         Campo("INSERT INTO telefono SET telefono='" & telefono & "', id_sucursal=1, fechaalta=NOW()")
         Dim tel As Object = Campo("SELECT MAX(id_telefono) FROM telefono")
-        Campo("INSERT INTO cliente SET nombre='CLIENTE', apellido='PRUEBA', calle='UNO', numero='1', id_telefono=" & tel & ", id_telefonosucursal=1, id_colonia=1, id_coloniasucursal=1, id_sucursal=1, fechaalta=NOW(), status=1")
+        Campo("INSERT INTO cliente SET nombre='CLIENTE', apellido='PRUEBA', calle='UNO', numero='1', interior='', extension='', detalles='', id_telefono=" & tel & ", id_telefonosucursal=1, id_colonia=1, id_coloniasucursal=1, id_sucursal=1, fechaalta=NOW(), status=1")
         Return CInt(Campo("SELECT MAX(id_cliente) FROM cliente"))
     End Function
 
@@ -76,6 +76,223 @@ Public Class RepartoTests
         Dim impreso As String = TicketImpreso("TicketPedidoEspecial")
         Assert.Contains("articulo=POLLO ENTERO|cantidad=2|costo=150", impreso)
         f.Close()
+    End Sub
+
+    ' A packed phone sale of today for the customer, with its tiempo row; returns id_tiempo.
+    Private Shared Function VentaTelefono(idCliente As Integer) As Integer
+        Campo("INSERT INTO venta SET id_sucursal=1, id_tipoventa=2, id_cliente=" & idCliente & ", id_clientesucursal=1, armado=1, fechaalta=NOW(), status=1, todopagado=0, pagototal=180, id_usuario=1, id_usuariosucursal=1")
+        Dim folio As Object = Campo("SELECT MAX(id_venta) FROM venta")
+        Campo("INSERT INTO tiempo SET id_sucursal=1, id_venta=" & folio & ", id_ventasucursal=1, horaventa=CURTIME(), horapaquete=CURTIME(), id_usuariopaquete=1, id_usuariopaquetesucursal=1, bolsa=1, status=1, fechaalta=NOW()")
+        Return CInt(Campo("SELECT MAX(id_tiempo) FROM tiempo"))
+    End Function
+
+    ' Answers, on the window thread and so also inside ShowDialog, each visible window of type T
+    ' with accion, as the user at the screen would.
+    Private Shared Function Contestar(Of T As Form)(accion As Action(Of T)) As Timer
+        Dim reloj As New Timer With {.Interval = 300}
+        AddHandler reloj.Tick, Sub()
+                                   reloj.Stop()
+                                   For Each f As T In Application.OpenForms.OfType(Of T)().Where(Function(x) x.Visible).ToList()
+                                       accion(f)
+                                   Next
+                                   reloj.Start()
+                               End Sub
+        reloj.Start()
+        Return reloj
+    End Function
+
+    ' Job 9: a packed phone order leaves with the driver chosen in FormTiempos, and comes back
+    ' through FormTiempoRegreso once the configured wait has passed.
+    <Fact>
+    Public Sub RepartoSalidaYRegreso()
+        Sesion()
+        Dim idTiempo As Integer = VentaTelefono(Cliente("5552" & Now.ToString("HHmmss")))
+        Campo("INSERT INTO asistencias_repartidores SET id_asistencias_repartidores=(SELECT IFNULL(MAX(a.id_asistencias_repartidores),0)+1 FROM asistencias_repartidores a), id_sucursal=1, id_usuario=3, id_usuariosucursal=1, fechaalta=NOW(), status=1")
+        Dim repartidor = Contestar(Of FormAutorizacionesSimples)(Sub(f)
+                                                                      f.txtUsuario.Text = "repartidor"
+                                                                      f.btnAceptar.PerformClick()
+                                                                  End Sub)
+        Dim coordinador = Contestar(Of FormAutorizaciones)(Sub(f)
+                                                                f.txtUsuario.Text = "admin"
+                                                                f.txtPassword.Text = "admin"
+                                                                f.btnAceptar.PerformClick()
+                                                            End Sub)
+        Dim retiro = Contestar(Of FormCajaRetiro)(Sub(f) f.btnCancelar.PerformClick())
+        Try
+            Dim f As New FormTiempos()
+            f.Show()
+            Application.DoEvents()
+            Dim fila = f.gridSalidas.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(1).Value) = idTiempo)
+            fila.Cells(0).Value = 1
+            f.btnSalida.PerformClick()
+            Assert.Equal(3, CInt(Campo("SELECT IFNULL(id_usuariorepartidor,0) FROM tiempo WHERE id_tiempo=" & idTiempo)))
+            Assert.IsNotType(Of DBNull)(Campo("SELECT horasalida FROM tiempo WHERE id_tiempo=" & idTiempo))
+            Assert.DoesNotContain(f.gridSalidas.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells(1).Value) = idTiempo)
+            f.Close()
+
+            Campo("UPDATE tiempo SET horasalida=SUBTIME(CURTIME(),'00:10:00') WHERE id_tiempo=" & idTiempo)
+            Dim g As New FormTiempoRegreso()
+            g.Show()
+            Application.DoEvents()
+            Assert.Contains(g.DataGridView1.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells(0).Value) = idTiempo)
+            g.btnRegreso.PerformClick()
+            Assert.IsNotType(Of DBNull)(Campo("SELECT horavuelta FROM tiempo WHERE id_tiempo=" & idTiempo))
+            g.Close()
+        Finally
+            repartidor.Dispose() : coordinador.Dispose() : retiro.Dispose()
+        End Try
+    End Sub
+
+    ' Job 10: a delivered phone order shows its stage times in FormConsultaTiempos (CALL
+    ' TiemposReparto), and FormReporteTiempo counts it in the first band of minutes.
+    <Fact>
+    Public Sub ConsultaYReporteDeTiemposDeReparto()
+        Sesion()
+        Dim idTiempo As Integer = VentaTelefono(Cliente("5553" & Now.ToString("HHmmss")))
+        Campo("UPDATE tiempo SET horaventa='10:00:00', horapaquete='10:05:00', horasalida='10:07:00', horavuelta='10:30:00', id_usuariorepartidor=3, id_usuariorepartidorsucursal=1 WHERE id_tiempo=" & idTiempo)
+        Dim folio As String = Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & idTiempo).ToString()
+
+        Dim f As New FormConsultaTiempos()
+        f.Show()
+        Application.DoEvents()
+        f.rbTelefono.Checked = True
+        f.btnBuscar.PerformClick()
+        Dim fila = f.gridTiempos.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("FOLIO").Value.ToString() = folio)
+        Assert.Equal("10:00:00", fila.Cells("H_VENTA").Value.ToString())
+        Assert.Equal("00:05:00", fila.Cells("dif1").Value.ToString())
+        Assert.Equal("00:02:00", fila.Cells("dif2").Value.ToString())
+        Assert.Equal("00:23:00", fila.Cells("dif3").Value.ToString())
+        Assert.True(CDec(f.txtTotal.Text) >= 180D)
+        f.Close()
+
+        Dim g As New FormReporteTiempo()
+        g.Show()
+        Application.DoEvents()
+        g.ComboTipoVenta.SelectedValue = 2
+        g.txtMinutos.Text = "60"
+        g.btnBuscar.PerformClick()
+        Dim hoy As String = "DATE(v.fechaalta)=CURDATE() AND v.id_tipoventa=2 AND v.status=1 AND t.id_sucursal=1"
+        Assert.Equal(Campo("SELECT COUNT(*) FROM tiempo t JOIN venta v ON v.id_venta=t.id_venta AND v.id_sucursal=t.id_sucursal WHERE " & hoy).ToString(), g.txtTotal.Text)
+        Assert.True(CInt(g.DataGridTiempo.Rows(0).Cells("TOTAL").Value) >= 1)
+        g.Close()
+    End Sub
+
+    ' Job 7: a phone order sent to this branch is counted by the monitor (ActualizarPendientes,
+    ' as user consultas), listed by FormDatosVentasPendientesSucursal and opened in
+    ' FormDetallesVentas with the customer and its lines.
+    <Fact>
+    Public Sub MonitorDeVentasPendientesLasCuentaYMuestra()
+        Sesion()
+        Dim idCliente As Integer = Cliente("5554" & Now.ToString("HHmmss"))
+        Campo("INSERT INTO ventatmp SET id_sucursal=1, id_sucursalenvia=1, id_usuario=1, id_usuariosucursal=1, id_cliente=" & idCliente & ", id_clientesucursal=1, id_tipoventa=2, id_tipopagoventa=1, status=1, recibido=0, pasoporel=0, cobrado=0, pagototal=150, observacion='SIN SALSA', fechaalta=NOW(), fechaentrega=CONCAT(CURDATE(),' 23:59:00')")
+        Dim folio As String = Campo("SELECT MAX(id_venta) FROM ventatmp").ToString()
+        Campo("INSERT INTO ventatmpdetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=1, cantidad=1, costo=150, status=1, fechaalta=NOW()")
+
+        Assert.True(New ClassConexion().ActualizarPendientes())
+        Assert.True(pendTelefono >= 1)
+        Assert.Contains("PARA TELEFONO", datos)
+
+        Dim observacion As String = "", lineas As Integer = -1
+        Dim detalles = Contestar(Of FormDetallesVentas)(Sub(d)
+                                                            observacion = d.txtObservacion.Text
+                                                            lineas = d.gridDetalles.Rows.Count
+                                                            d.Close()
+                                                        End Sub)
+        Try
+            Dim f As New FormDatosVentasPendientesSucursal()
+            f.Show()
+            Application.DoEvents()
+            Dim fila = f.gridPendientes.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("folio").Value.ToString() = folio)
+            f.gridPendientes.CurrentCell = fila.Cells("folio")
+            f.mostrarDetalles()
+            Assert.Contains("CLIENTE PRUEBA", observacion)
+            Assert.Contains("SIN SALSA", observacion)
+            Assert.Equal(1, lineas)
+            f.Close()
+        Finally
+            detalles.Dispose()
+        End Try
+    End Sub
+
+    ' Job 8: an unpacked phone order is listed in FormArmadoPedido, opened in its detail with its
+    ' lines, and packed with two bags by an authorised steamer.
+    <Fact>
+    Public Sub ArmadoDePedidoLoMarcaEnBolsa()
+        Sesion()
+        Dim idTiempo As Integer = VentaTelefono(Cliente("5555" & Now.ToString("HHmmss")))
+        Dim folio As Integer = CInt(Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & idTiempo))
+        Campo("UPDATE venta SET armado=0 WHERE id_venta=" & folio)
+        Campo("UPDATE tiempo SET horapaquete=NULL, id_usuariopaquete=NULL, id_usuariopaquetesucursal=NULL WHERE id_tiempo=" & idTiempo)
+        Campo("INSERT INTO ventadetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=1, cantidad=1, costo=180, status=1, fechaalta=NOW()")
+        Dim steamer = Contestar(Of FormAutorizaciones)(Sub(a)
+                                                           a.txtUsuario.Text = "cajero"
+                                                           a.txtPassword.Text = "cajero"
+                                                           a.btnAceptar.PerformClick()
+                                                       End Sub)
+        Try
+            Dim f As FormArmadoPedido = Global.WindowsApplication1.My.MyProject.Forms.FormArmadoPedido
+            f.Show()
+            Application.DoEvents()
+            Dim fila = f.listaPaquetes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = folio)
+            f.listaPaquetes.CurrentCell = fila.Cells(1)
+            f.mostrarDetalles()
+            Dim d As FormArmadoPedidoDetalles = f.panelBolsa.Controls.OfType(Of FormArmadoPedidoDetalles)().Single()
+            Assert.Equal(1, d.gridDetalles.Rows.Count)
+            Assert.Contains("CLIENTE PRUEBA", d.txtObservacion.Text)
+            d.btnAumenta.PerformClick()
+            d.btnArmado.PerformClick()
+            Assert.Equal(1, CInt(Campo("SELECT armado FROM venta WHERE id_venta=" & folio)))
+            Assert.Equal(2, CInt(Campo("SELECT bolsa FROM tiempo WHERE id_tiempo=" & idTiempo)))
+            Assert.Equal(2, CInt(Campo("SELECT id_usuariopaquete FROM tiempo WHERE id_tiempo=" & idTiempo)))
+            Assert.DoesNotContain(f.listaPaquetes.Rows.Cast(Of DataGridViewRow)(), Function(r) CInt(r.Cells(0).Value) = folio)
+            f.Close()
+        Finally
+            steamer.Dispose()
+        End Try
+    End Sub
+
+    ' Job 26: a courtesy authorised by a supervisor is saved as a sale of type 6 with its line and
+    ' its relation row; the supervisor's report lists the unredeemed vouchers it authorised.
+    <Fact>
+    Public Sub CortesiaDeSupervisorSeGuardaYSeReporta()
+        Sesion()
+        Dim supervisor = Contestar(Of FormAutorizaciones)(Sub(a)
+                                                              a.txtUsuario.Text = "admin"
+                                                              a.txtPassword.Text = "admin"
+                                                              a.btnAceptar.PerformClick()
+                                                          End Sub)
+        Try
+            Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
+            Dim f As New FormVentasCortesias()
+            f.Show()
+            Application.DoEvents()
+            f.BusquedaGrid = True
+            f.txtNombreArticulo.Text = "MEDIO POLLO"
+            f.lblIDArticulo.Text = "2"
+            f.txtCantidad.Text = "1"
+            f.txtPrecio.Text = "95"
+            f.btnAgregar.PerformClick()
+            Assert.Equal(1, f.gridVenta.Rows.Count)
+            f.txtMotivo.Text = "CLIENTE FRECUENTE"
+            f.TSGuardar.PerformClick()
+            Dim folio As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta WHERE id_tipoventa=6 AND observacion='CLIENTE FRECUENTE'"))
+            Assert.True(folio > antes)
+            Assert.Equal(95D, CDec(Campo("SELECT costo FROM ventadetalle WHERE id_articulo=2 AND id_venta=" & folio)))
+            Assert.Equal(1, CInt(Campo("SELECT COUNT(*) FROM relacionventacortesia WHERE id_usuario=1 AND id_venta=" & folio)))
+            f.Close()
+        Finally
+            supervisor.Dispose()
+        End Try
+
+        Dim codigo As String = "R" & Now.ToString("HHmmss")
+        Campo("INSERT INTO cortesia SET id_cortesia=(SELECT IFNULL(MAX(c.id_cortesia),0)+1 FROM cortesia c), id_sucursal=1, codigo='" & codigo & "', cantidad=1, id_articulo=1, empresa='EMPRESA PRUEBA', fechaalta=NOW(), id_usuarioautoriza=1, id_usuarioautorizasucursal=1, canjeado=0, status=1")
+        Dim r As New FormResporteCortesiasSucursal()
+        r.Show()
+        Application.DoEvents()
+        Dim fila = r.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(x) x.Cells("FOLIO").Value.ToString().EndsWith(codigo))
+        Assert.Equal("NO", fila.Cells("CANJEADO").Value)
+        Assert.Equal("EMPRESA PRUEBA", fila.Cells("EMPRESA").Value)
+        r.Close()
     End Sub
 
     ' The newest ticket file the report stand-in printed for a report class.

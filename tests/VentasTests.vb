@@ -16,8 +16,13 @@ Public Class VentasTests
         Monto_Caja = 1000000D
     End Sub
 
+    ''' <summary>The program's own counter sale window (F1), shown and empty.</summary>
     Private Shared Function Mostrador() As FormVentaNew
-        Return Global.WindowsApplication1.My.MyProject.Forms.FormVentaNew
+        Dim f As FormVentaNew = Global.WindowsApplication1.My.MyProject.Forms.FormVentaNew
+        f.Show()
+        f.Limpiar(False)
+        Application.DoEvents()
+        Return f
     End Function
 
     ''' <summary>Taps the button whose text is texto in the article panel (a family, then an article).</summary>
@@ -64,8 +69,6 @@ Public Class VentasTests
     Public Sub VentaMostradorEnEfectivo()
         CajaAbierta()
         Dim f As FormVentaNew = Mostrador()
-        f.Show()
-        Application.DoEvents()
         Tocar(f, "POLLOS")
         Tocar(f, "MEDIO POLLO")
         Tocar(f, "MEDIO POLLO")
@@ -96,8 +99,6 @@ Public Class VentasTests
         Dim venta As Long
         Try
             Dim f As FormVentaNew = Mostrador()
-            f.Show()
-            Application.DoEvents()
             Tocar(f, "POLLOS")
             Tocar(f, "MEDIO POLLO")
             ' Tarjeta puts the whole total on card; the operation number is typed from the terminal.
@@ -117,6 +118,44 @@ Public Class VentasTests
         Assert.Contains("REPORT CrystalReportTicketVenta", ticket)
         Assert.Contains("|totalpago=80.00|", ticket)
         Assert.Contains("articulo=MEDIO POLLO", ticket)
+    End Sub
+
+    <Fact>
+    Public Sub VentaPendienteSeGuardaYSeCobraDesdePendientes()
+        CajaAbierta()
+        Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp"))
+        Dim f As FormVentaNew = Mostrador()
+        Tocar(f, "POLLOS")
+        Tocar(f, "TORTILLAS")
+        f.btnPagar.PerformClick()
+        f.checkPasoporel.Checked = True          ' the customer picks it up: only a name is needed
+        f.txtCliente.Text = "JUAN PRUEBA"
+        Conducir(Sub() f.btnGuardar.PerformClick(),
+                 Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) CType(s, FormSeleccionTipoPago).btnEfectivo.PerformClick())),
+                 Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p)
+                                                                              Dim pago As FormPagoVenta = CType(p, FormPagoVenta)
+                                                                              pago.txtEfectivo.Text = "20"
+                                                                              pago.btnEfectivo.PerformClick()
+                                                                              pago.btnGuardar.PerformClick()
+                                                                          End Sub)))
+        Dim folio As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp WHERE id_sucursal=1"))
+        Assert.True(folio > antes, String.Join(" | ", Mensajes))
+        Assert.Equal("1|0|1.0000|4", CStr(Campo("SELECT CONCAT_WS('|', t.pasoporel, t.cobrado, d.cantidad, d.id_articulo) FROM ventatmp t JOIN ventatmpdetalle d ON d.id_venta=t.id_venta AND d.id_ventasucursal=t.id_sucursal WHERE t.id_sucursal=1 AND t.id_venta=" & folio)))
+        Assert.Equal(0, f.DataGridVenta.RowCount)
+
+        ' Recalled from the pending list, it is charged like any sale and leaves the list.
+        f.btnPendientes.PerformClick()
+        f.panelMuestraVentasPendientes.Controls.OfType(Of Button)().First(Function(b) b.Name = folio & "-1").PerformClick()
+        Application.DoEvents()
+        Assert.Equal(CStr(folio), f.lblD_Venta.Text)
+        Assert.Equal("20.00", f.txtTotalVenta.Text)
+        Dim venta As Long = Cobrar(f, Function(s) s.btnEfectivo, Sub(p)
+                                                                     p.txtEfectivo.Text = "20"
+                                                                     p.btnEfectivo.PerformClick()
+                                                                     p.btnCobrar.PerformClick()
+                                                                 End Sub)
+        Assert.Equal("1.0000|4", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo) FROM ventadetalle WHERE id_venta=" & venta)))
+        Assert.Equal(1, CInt(Campo("SELECT cobrado FROM ventatmp WHERE id_sucursal=1 AND id_venta=" & folio)))
     End Sub
 
 End Class
