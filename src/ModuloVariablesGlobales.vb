@@ -44,7 +44,7 @@ Module ModuloVariablesGlobales
     Public Sucesos As Boolean
     Public PagoTarjeta As Boolean
     Public mostrarAlerta As Boolean
-    Public mostrarAviso As Boolean
+    Public mostrarAviso As Boolean = True
     Public bandera_cnx As Boolean
     Public nuevoMasTarde As Boolean
 

@@ -27,7 +27,15 @@ Public Class VentasTests
 
     ''' <summary>Taps the button whose text is texto in the article panel (a family, then an article).</summary>
     Private Shared Sub Tocar(f As FormVentaNew, texto As String)
-        f.panelArticulos.Controls.OfType(Of Button)().First(Function(b) b.Text = texto).PerformClick()
+        Tocar(f.panelArticulos, texto)
+    End Sub
+
+    Private Shared Sub Tocar(f As FormVentaTelefonoNew, texto As String)
+        Tocar(f.PanelArticulos, texto)
+    End Sub
+
+    Private Shared Sub Tocar(panel As Panel, texto As String)
+        panel.Controls.OfType(Of Button)().First(Function(b) b.Text = texto).PerformClick()
         Application.DoEvents()
     End Sub
 
@@ -54,14 +62,22 @@ Public Class VentasTests
     ''' FormSeleccionTipoPago, then pago on FormPagoVenta. Returns the new sale's folio.
     ''' </summary>
     Private Shared Function Cobrar(f As FormVentaNew, tipo As Func(Of FormSeleccionTipoPago, Button), pago As Action(Of FormPagoVenta)) As Long
+        Return Cobrar(f.btnPagar, f.btnCobrar, f.DataGridVenta, tipo, pago)
+    End Function
+
+    Private Shared Function Cobrar(f As FormVentaTelefonoNew, tipo As Func(Of FormSeleccionTipoPago, Button), pago As Action(Of FormPagoVenta)) As Long
+        Return Cobrar(f.btnPagar, f.btnCobrar, f.DataGridVenta, tipo, pago)
+    End Function
+
+    Private Shared Function Cobrar(pagar As Button, boton As Button, lista As DataGridView, tipo As Func(Of FormSeleccionTipoPago, Button), pago As Action(Of FormPagoVenta)) As Long
         Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
-        f.btnPagar.PerformClick()
-        Conducir(Sub() f.btnCobrar.PerformClick(),
+        pagar.PerformClick()
+        Conducir(Sub() boton.PerformClick(),
                  Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) tipo(CType(s, FormSeleccionTipoPago)).PerformClick())),
                  Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p) pago(CType(p, FormPagoVenta)))))
         Dim venta As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
         Assert.True(venta > antes, String.Join(" | ", Mensajes))
-        Assert.Equal(0, f.DataGridVenta.RowCount)      ' Limpiar ran after the charge
+        Assert.Equal(0, lista.RowCount)      ' Limpiar ran after the charge
         Return venta
     End Function
 
@@ -156,6 +172,56 @@ Public Class VentasTests
                                                                  End Sub)
         Assert.Equal("1.0000|4", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo) FROM ventadetalle WHERE id_venta=" & venta)))
         Assert.Equal(1, CInt(Campo("SELECT cobrado FROM ventatmp WHERE id_sucursal=1 AND id_venta=" & folio)))
+    End Sub
+
+    <Fact>
+    Public Sub VentaTelefonoClienteBuscadoPorNumero()
+        CajaAbierta()
+        Dim numero As String = "55" & DateTime.Now.ToString("HHmmssfff")
+        Campo("INSERT INTO telefono SET id_sucursal=1, telefono='" & numero & "', status=1, fechaalta=NOW()")
+        Campo("INSERT INTO cliente SET id_sucursal=1, id_clienteremoto=0, nombre='ANA', apellido='TELEFONO', calle='JUAREZ', numero='12', id_colonia=1, id_coloniasucursal=1, status=1, fechaalta=NOW(), id_telefonosucursal=1, id_telefono=(SELECT MAX(id_telefono) FROM telefono)")
+        Dim idCliente As Long = CLng(Campo("SELECT MAX(id_cliente) FROM cliente"))
+        Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")   ' no other phone window open
+        Dim tickets As String = IO.Path.Combine(IO.Path.GetTempPath(), "tickets-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("TICKETS_DIR", tickets)
+        Dim venta As Long
+        Try
+            Dim f As FormVentaTelefonoNew = Global.WindowsApplication1.My.MyProject.Forms.FormVentaTelefonoNew
+            f.Show()
+            Application.DoEvents()
+            f.cmbPlataformas.SelectedValue = 1                 ' DOMICILIO
+            Console.WriteLine("DBG p0 " & f.cmbPlataformas.SelectedIndex & " " & f.cmbPlataformas.Items.Count)
+            Tocar(f, "POLLOS")
+            Tocar(f, "MEDIO POLLO")
+            Console.WriteLine("DBG p1 " & f.cmbPlataformas.SelectedIndex)
+            ' In the closing panel the operator types the number and leaves the box: the customer is looked up.
+            f.btnPagar.PerformClick()
+            f.Activate()
+            Application.DoEvents()
+            f.txtTelefono.Focus()
+            f.txtTelefono.Text = numero
+            Console.WriteLine("DBG rn=" & GetType(FormVentaTelefonoNew).GetField("registroNuevo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f) & " focused=" & f.txtTelefono.Focused & " active=" & (Form.ActiveForm Is f))
+            f.txtExtension.Focus()
+            Application.DoEvents()
+            Console.WriteLine("DBG ext=" & f.txtExtension.Focused & " id=" & f.lbIDCliente.Text & " tel=" & f.txtTelefono.Text & " nom=" & f.txtNombre.Text)
+            Console.WriteLine("DBG p2 " & f.cmbPlataformas.SelectedIndex)
+            Assert.Equal(CStr(idCliente), f.lbIDCliente.Text)
+            Assert.Equal("ANA", f.txtNombre.Text)
+            venta = Cobrar(f, Function(s) s.btnEfectivo, Sub(p)
+                                                             p.txtEfectivo.Text = "100"
+                                                             p.btnEfectivo.PerformClick()
+                                                             p.btnCobrar.PerformClick()
+                                                         End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("TICKETS_DIR", Nothing)
+        End Try
+
+        Assert.Equal("2|" & idCliente & "|80.00", CStr(Campo("SELECT CONCAT_WS('|', tipoventa, id_cliente, pagototal) FROM venta WHERE id_venta=" & venta)))
+        Assert.Equal("1.0000|2", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo) FROM ventadetalle WHERE id_venta=" & venta)))
+        Assert.Equal("1|100.00|80.00", CStr(Campo("SELECT GROUP_CONCAT(id_tipopagoventa, '|', importe, '|', importereal) FROM ventadetallepago WHERE id_venta=" & venta)))
+        Assert.Equal(1L, CLng(Campo("SELECT COUNT(*) FROM tiempo WHERE id_sucursal=1 AND id_venta=" & venta)))
+        Dim ticket As String = IO.File.ReadAllText(IO.Directory.GetFiles(tickets).Single())
+        Assert.Contains("articulo=MEDIO POLLO", ticket)
     End Sub
 
 End Class
