@@ -151,7 +151,8 @@ INSERT IGNORE INTO configuracionesauditoria (id_configuracionesauditoria, config
 (116, 'USUARIO PINPAD', ''),
 (117, 'VENTAS NO TE BAJES', '0'),
 (118, 'SUCURSALES APLICA PLATAFORMA PLATAFORMA EXTERNA', '1'),
-(119, 'PRODUCTOS PLATAFORMA PLATAFORMA EXTERNA', '1,2,202');
+(119, 'PRODUCTOS PLATAFORMA PLATAFORMA EXTERNA', '1,2,202'),
+(120, 'SUCURSALES APLICA PLATAFORMA DOMICILIO', '1');
 INSERT IGNORE INTO variablessistemaglobales (id_variablessistemaglobales, configuracion, valor, status) VALUES (1, 'ROLLOS PARA VENTA', 100, 1);
 
 -- Catalogues whose ids and flags the code names (db-inventory.md, appendix B).

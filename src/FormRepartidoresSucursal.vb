@@ -109,9 +109,9 @@ Public Class FormRepartidoresSucursal
             ' name.
             cmbSucursal.SelectedValue = gridSucursales.Item(0, gridSucursales.CurrentRow.Index).Value
             txtNumRepartidores.Text = gridSucursales.Item("num_repartidores", gridSucursales.CurrentRow.Index).Value
-            TimeApertura.Text = gridSucursales.Item("hora_entrada", gridSucursales.CurrentRow.Index).Value.ToString
-            TimeCierre.Text = gridSucursales.Item("hora_salida", gridSucursales.CurrentRow.Index).Value.ToString
-            TimeServicio.Text = gridSucursales.Item("hora_serviciodomicilio", gridSucursales.CurrentRow.Index).Value.ToString
+            TimeApertura.Value = gridSucursales.Item("hora_entrada", gridSucursales.CurrentRow.Index).Value
+            TimeCierre.Value = gridSucursales.Item("hora_salida", gridSucursales.CurrentRow.Index).Value
+            TimeServicio.Value = gridSucursales.Item("hora_serviciodomicilio", gridSucursales.CurrentRow.Index).Value
         End If
     End Sub
 

@@ -4,7 +4,7 @@ Class SubMain
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
         Dim SP As SplashScreen = New SplashScreen()
-        ' ShowDialog blocks until the splash ends; only then does login run.
+        ' ShowDialog blocks until the splash ends; the login runs from the splash.
         SP.ShowDialog()
         ' The login that the splash opened shows the main window; the program runs while it is open.
         If FormPrincipal.Visible Then Application.Run(FormPrincipal)

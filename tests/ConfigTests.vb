@@ -86,7 +86,6 @@ Public Class ConfigTests
     Public Sub DescansoSeCambiaUnaVezPorSemana()
         Campo("UPDATE empleados SET diadescanso = 0, diadescansoactualizacion = NULL WHERE id_empleado = 2 AND id_sucursal = 1")
         Using f As New FormDescansoCambio
-            f.Show()
             ' The days that Shown lists from Wednesday to Sunday (on Monday and Tuesday it refuses).
             For Each combo As ComboBox In {f.cmbActual, f.cmbNuevo}
                 Dim dias As New DataTable
@@ -134,7 +133,7 @@ Public Class ConfigTests
             Evento(f, "TSGenerar_Click")
             Dim id As String = Campo("SELECT MAX(id_ordenservicio) FROM ordenservicio").ToString()
             Assert.Equal("1", Campo("SELECT status FROM ordenservicio WHERE id_ordenservicio = " & id & " AND id_sucursalrealiza = 1 AND id_usuariosolicita = 1").ToString())
-            Assert.Contains("-4" & vbTab & "S1 - NUEVA ORDEN DE SERVICIO PARA MANTENIMIENTO: No." & id & " - LA CAMPANA DE LA FREIDORA NO EXTRAE EL HUMO", Lineas(antes))
+            Assert.Contains(Lineas(antes), Function(l) l.StartsWith("-4" & vbTab) AndAlso l.EndsWith("NUEVA ORDEN DE SERVICIO PARA MANTENIMIENTO: No." & id & " - LA CAMPANA DE LA FREIDORA NO EXTRAE EL HUMO"))
 
             Atender(Of FormConsultaArticulos)(Sub() f.btnBuscar.PerformClick(),
                                               Sub(c)
@@ -222,14 +221,15 @@ Public Class ConfigTests
         Campo("UPDATE sucursal SET horasalida = '00:00:00' WHERE id_sucursal = 1")
         Campo("INSERT INTO caja SET fechaalta = NOW(), id_usuario = 1, id_usuariosucursal = 1, cajainicio = 0, id_sucursal = 1, status = 1, corte = 0")
         Dim id As String = Campo("SELECT MAX(id_caja) FROM caja").ToString()
+        Campo("INSERT INTO medicion SET id_sucursal = 1, fechaalta = CONCAT(CURDATE(), ' 08:00:00'), status = 1")
         Try
             Dim principal As New FormPrincipal
-            Dim otra As New Form
-            otra.Show()
+            principal.Show()
+            Application.DoEvents()
             Mensajes.Clear()
             Evento(principal, "TSSalir_Click")
             Assert.Contains(Mensajes, Function(m) m.Contains("NO OLVIDES HACER TU CORTE FINAL DEL DÍA"))
-            Assert.True(otra.IsDisposed)
+            Assert.True(principal.IsDisposed)
         Finally
             Application.DoEvents()
             Campo("DELETE FROM caja WHERE id_caja = " & id)

@@ -190,21 +190,16 @@ Public Class VentasTests
             f.Show()
             Application.DoEvents()
             f.cmbPlataformas.SelectedValue = 1                 ' DOMICILIO
-            Console.WriteLine("DBG p0 " & f.cmbPlataformas.SelectedIndex & " " & f.cmbPlataformas.Items.Count)
             Tocar(f, "POLLOS")
             Tocar(f, "MEDIO POLLO")
-            Console.WriteLine("DBG p1 " & f.cmbPlataformas.SelectedIndex)
             ' In the closing panel the operator types the number and leaves the box: the customer is looked up.
             f.btnPagar.PerformClick()
             f.Activate()
             Application.DoEvents()
             f.txtTelefono.Focus()
             f.txtTelefono.Text = numero
-            Console.WriteLine("DBG rn=" & GetType(FormVentaTelefonoNew).GetField("registroNuevo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f) & " focused=" & f.txtTelefono.Focused & " active=" & (Form.ActiveForm Is f))
             f.txtExtension.Focus()
             Application.DoEvents()
-            Console.WriteLine("DBG ext=" & f.txtExtension.Focused & " id=" & f.lbIDCliente.Text & " tel=" & f.txtTelefono.Text & " nom=" & f.txtNombre.Text)
-            Console.WriteLine("DBG p2 " & f.cmbPlataformas.SelectedIndex)
             Assert.Equal(CStr(idCliente), f.lbIDCliente.Text)
             Assert.Equal("ANA", f.txtNombre.Text)
             venta = Cobrar(f, Function(s) s.btnEfectivo, Sub(p)
@@ -214,13 +209,18 @@ Public Class VentasTests
                                                          End Sub)
         Finally
             Environment.SetEnvironmentVariable("TICKETS_DIR", Nothing)
+            Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")
         End Try
 
-        Assert.Equal("2|" & idCliente & "|80.00", CStr(Campo("SELECT CONCAT_WS('|', tipoventa, id_cliente, pagototal) FROM venta WHERE id_venta=" & venta)))
+        Assert.Equal("2|" & idCliente & "|80.00", CStr(Campo("SELECT CONCAT_WS('|', id_tipoventa, id_cliente, pagototal) FROM venta WHERE id_venta=" & venta)))
         Assert.Equal("1.0000|2", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo) FROM ventadetalle WHERE id_venta=" & venta)))
         Assert.Equal("1|100.00|80.00", CStr(Campo("SELECT GROUP_CONCAT(id_tipopagoventa, '|', importe, '|', importereal) FROM ventadetallepago WHERE id_venta=" & venta)))
-        Assert.Equal(1L, CLng(Campo("SELECT COUNT(*) FROM tiempo WHERE id_sucursal=1 AND id_venta=" & venta)))
-        Dim ticket As String = IO.File.ReadAllText(IO.Directory.GetFiles(tickets).Single())
+        Assert.Equal("1", CStr(Campo("SELECT GROUP_CONCAT(status) FROM tiempo WHERE id_sucursal=1 AND id_venta=" & venta)))   ' what FormTiempos lists once bagged
+        ' The phone sale's ticket is printed twice.
+        Dim ticket As String = IO.File.ReadAllText(IO.Directory.GetFiles(tickets).First())
+        Assert.Equal(2, IO.Directory.GetFiles(tickets).Length)
+        Assert.Contains("REPORT CrystalReportTicketTelefono", ticket)
+        Assert.Contains("nombre=ANA TELEFONO|telefono=" & numero & "|", ticket)
         Assert.Contains("articulo=MEDIO POLLO", ticket)
     End Sub
 
