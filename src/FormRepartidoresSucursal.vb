@@ -73,9 +73,9 @@ Public Class FormRepartidoresSucursal
     ''' </summary>
     Sub Limpiar()
         txtNumRepartidores.Text = ""
-        TimeApertura.Text = "12:00:00"
-        TimeCierre.Text = "12:00:00"
-        TimeServicio.Text = "12:00:00"
+        TimeApertura.Value = Today.AddHours(12)
+        TimeCierre.Value = Today.AddHours(12)
+        TimeServicio.Value = Today.AddHours(12)
         llenarSucursales()
         HorariosDeSucursal()
         ' "Baja" stays disabled until a grid row is double-clicked.

@@ -152,6 +152,7 @@ Public Class ConfigTests
 
     <Fact>
     Public Sub RepartidoresYHorariosDeLaSucursalSeGuardan()
+        Campo("UPDATE sucursaldetalle SET num_repartidores = 2, hora_serviciodomicilio = '2000-01-01 10:00:00', status = 1 WHERE id_sucursal = 1")
         Using f As New FormRepartidoresSucursal
             f.Show()
             Application.DoEvents()

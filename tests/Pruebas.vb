@@ -9,7 +9,8 @@ Imports MySql.Data.MySqlClient
 Public Module Pruebas
 
     Public ReadOnly Mensajes As New List(Of String)
-    Private vigilante As System.Threading.Timer
+    ' One watchdog for each thread that runs tests: it ticks in that thread's message loops.
+    <ThreadStatic> Private vigilante As Timer
 
     Public Function Campo(sql As String) As Object
         Using cn As New MySqlConnection("User ID=lannenex;Password=YOUR_PASSWORD;Host=127.0.0.1;Database=lannenex;")
@@ -29,26 +30,25 @@ Public Module Pruebas
         IDUsuarioSupervisorSuc = 1
         fecha = Today
         fechaHora = Now
-        If vigilante Is Nothing Then vigilante = New System.Threading.Timer(AddressOf Contestar, Nothing, 300, 300)
+        tipoImpresora = "NORMAL"
+        If vigilante Is Nothing Then
+            vigilante = New Timer With {.Interval = 300}
+            AddHandler vigilante.Tick, AddressOf Contestar
+            vigilante.Start()
+        End If
     End Sub
 
-    Private Sub Contestar(estado As Object)
-        Try
-            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                ' ShowMsg's window is a plain Form; MsgBox's is Mono's MessageBoxForm.
-                If (f.GetType() Is GetType(Form) AndAlso f.AcceptButton IsNot Nothing) OrElse f.GetType().Name = "MessageBoxForm" Then
-                    f.BeginInvoke(Sub()
-                                      If f.IsDisposed OrElse Not f.Visible Then Exit Sub
-                                      SyncLock Mensajes
-                                          Mensajes.Add(f.Text & " " & String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
-                                      End SyncLock
-                                      If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
-                                  End Sub)
-                End If
-            Next
-        Catch ex As InvalidOperationException
-            ' The list of open forms changed while it was read: the next tick reads it again.
-        End Try
+    Private Sub Contestar(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            ' ShowMsg's window is a plain Form; MsgBox's is Mono's MessageBoxForm.
+            If f.Visible AndAlso ((f.GetType() Is GetType(Form) AndAlso f.AcceptButton IsNot Nothing) OrElse f.GetType().Name = "MessageBoxForm") Then
+                Dim texto As String = String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text))
+                SyncLock Mensajes
+                    Mensajes.Add(If(texto = "", f.Text, texto))
+                End SyncLock
+                If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+            End If
+        Next
     End Sub
 
 End Module
