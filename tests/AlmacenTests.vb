@@ -203,6 +203,11 @@ Public Class AlmacenTests
                 fila.Cells("FISICO").Value = "97.5"
                 f.TSGuardar.PerformClick()
                 Assert.True(f.TSEnviar.Enabled)
+                ' The save starts the main window's waiting splash on a worker; it ends on its own.
+                Dim principal As FormPrincipal = Global.WindowsApplication1.My.MyProject.Forms.FormPrincipal
+                While principal.bgwEspera.IsBusy
+                    Application.DoEvents()
+                End While
             End Using
             Assert.Equal("97.5000|97.5000|0", CStr(Campo("SELECT CONCAT_WS('|', captura, fisico, enviado) FROM inventariofisico WHERE id_sucursal = 1 AND id_articulo = 6 AND status = 1 AND DATE(fechaalta) = CURDATE()")))
         Finally
