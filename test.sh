@@ -16,14 +16,23 @@ for i in $(seq 60); do (echo >/dev/tcp/127.0.0.1/8081) 2>/dev/null && (echo >/de
 export MONO_IOMAP=all
 # The program writes and reads dates as day/month/year: it runs in the branches' culture (Spanish, Mexico).
 export LANG=es_MX.UTF-8
-cmd=(timeout 2400 mono "$runner" "$out/Tests.dll" -noshadow -parallel none)
-if [ -z "$DISPLAY" ]; then cmd=(xvfb-run -a -s "-screen 0 1366x768x24" "${cmd[@]}"); fi
-set +e
-"${cmd[@]}" | tee /tmp/xunit.out
-rc=${PIPESTATUS[0]}
-set -e
-line=$(grep -E '=== TEST EXECUTION SUMMARY ===' -A3 /tmp/xunit.out | grep -E 'Total: ' | tail -1)
-total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/'); failed=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); skipped=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
-[ -n "$total" ] || { echo "0 passed, 1 failed"; exit 1; }
-echo "$((total - failed - skipped)) passed, $failed failed, $skipped skipped"
+# Each test class runs in a mono process of its own; a class whose process dies before xunit's summary
+# (Mono's WinForms has crashed natively here now and then) is run once more.
+passed=0; failed=0; skipped=0; rc=0
+for class in $(sed -n 's/^Public Class \([A-Za-z]*Tests\)$/\1/p' tests/*.vb); do
+  for try in 1 2; do
+    cmd=(timeout 900 mono "$runner" "$out/Tests.dll" -noshadow -parallel none -class "WindowsApplication1.Tests.$class")
+    if [ -z "$DISPLAY" ]; then cmd=(xvfb-run -a -s "-screen 0 1366x768x24" "${cmd[@]}"); fi
+    "${cmd[@]}" > /tmp/xunit.out 2>&1 || true
+    line=$(grep -A3 '=== TEST EXECUTION SUMMARY ===' /tmp/xunit.out | grep -E 'Total: ' | tail -1)
+    [ -n "$line" ] && break
+  done
+  grep -E '\[FAIL\]|\[SKIP\]|^\s+(Assert|System\.|Expected|Actual)' /tmp/xunit.out || true
+  if [ -z "$line" ]; then echo "$class: no result"; tail -20 /tmp/xunit.out; failed=$((failed + 1)); rc=1; continue; fi
+  t=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/'); f=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/'); k=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
+  echo "$class: $((t - f - k)) passed, $f failed, $k skipped"
+  passed=$((passed + t - f - k)); failed=$((failed + f)); skipped=$((skipped + k))
+  [ "$f" = 0 ] || rc=1
+done
+echo "$passed passed, $failed failed, $skipped skipped"
 exit $rc
