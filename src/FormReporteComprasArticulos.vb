@@ -193,7 +193,8 @@ Public Class FormReporteComprasArticulos
             Me.DataGridProveedor.Rows.Add("", "TOTALES:", "", total, "")
         Else
             For Each row In DataGridArt.Rows
-                total += row.Cells("TOTAL").Value
+                ' IMPORTE is NULL for an article bought only from suppliers with insumo = 0.
+                If Not IsDBNull(row.Cells("TOTAL").Value) Then total += row.Cells("TOTAL").Value
             Next
             Me.DataGridArt.Rows.Add("", "TOTALES:", "", total, "")
         End If

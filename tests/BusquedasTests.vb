@@ -32,24 +32,17 @@ Public Class BusquedasTests
     ''' </summary>
     Private Shared Sub Atender(Of T As Form)(accion As Action, Optional dialogo As Action(Of T) = Nothing, Optional esperaMs As Integer = 0)
         Dim inicio As Date = Now
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If f.GetType() Is GetType(Form) AndAlso f.AcceptButton IsNot Nothing Then
-                                           f.AcceptButton.PerformClick()
-                                       ElseIf TypeOf f Is T AndAlso dialogo IsNot Nothing AndAlso (Now - inicio).TotalMilliseconds >= esperaMs Then
-                                           Dim d As Action(Of T) = dialogo
-                                           dialogo = Nothing
-                                           d(DirectCast(f, T))
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
+        Mientras(accion, Sub()
+                             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                 If f.GetType() Is GetType(Form) AndAlso f.AcceptButton IsNot Nothing Then
+                                     f.AcceptButton.PerformClick()
+                                 ElseIf TypeOf f Is T AndAlso dialogo IsNot Nothing AndAlso (Now - inicio).TotalMilliseconds >= esperaMs Then
+                                     Dim d As Action(Of T) = dialogo
+                                     dialogo = Nothing
+                                     d(DirectCast(f, T))
+                                 End If
+                             Next
+                         End Sub, 100)
     End Sub
 
     ''' <summary>The key as the user presses it in the dialog.</summary>

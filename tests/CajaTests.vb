@@ -1,19 +1,8 @@
-Imports MySql.Data.MySqlClient
-
 ' The start-of-day readings and the cash box jobs (withdrawal, float withdrawal, loan, expense,
 ' withdrawal query, authorisation, folio cancellation request) through the forms' own methods,
 ' against the seeded database (db/setup.sh). The forms are created but not shown, so no dialog
 ' waits for a click.
 Public Class CajaTests
-
-    Private Shared Function Campo(sql As String) As Object
-        Using cn As New MySqlConnection("User ID=lannenex;Password=YOUR_PASSWORD;Host=127.0.0.1;Database=lannenex;")
-            cn.Open()
-            Using cmd As New MySqlCommand(sql, cn)
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
 
     ' Branch 1 with the seeded admin (coordinator) as cashier, in a shift of its own.
     Private Shared Sub Sesion()

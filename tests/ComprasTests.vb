@@ -34,24 +34,17 @@ Public Class ComprasTests
     ''' </summary>
     Private Shared Sub Conducir(accion As Action, ParamArray pasos() As Func(Of Form, Action))
         Dim siguiente As Integer = 0
-        Dim reloj As New Timer With {.Interval = 100}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If siguiente < pasos.Length AndAlso f.Visible AndAlso f.GetType() IsNot GetType(Form) Then
-                                           Dim a As Action = pasos(siguiente)(f)
-                                           If a IsNot Nothing Then
-                                               siguiente += 1
-                                               f.BeginInvoke(a)
-                                           End If
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
+        Mientras(accion, Sub()
+                             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                 If siguiente < pasos.Length AndAlso f.Visible AndAlso f.GetType() IsNot GetType(Form) Then
+                                     Dim a As Action = pasos(siguiente)(f)
+                                     If a IsNot Nothing Then
+                                         siguiente += 1
+                                         f.BeginInvoke(a)
+                                     End If
+                                 End If
+                             Next
+                         End Sub, 100)
         Assert.Equal(pasos.Length, siguiente)
     End Sub
 

@@ -16,49 +16,17 @@ Public Class ConfigTests
         Global.WindowsApplication1.My.MySettings.Default("TelegramApi") = "http://127.0.0.1:8081/"
     End Sub
 
-    ''' <summary>Runs one of the form's own private event handlers, as its control would.</summary>
-    Private Shared Sub Evento(f As Object, handler As String, Optional e As EventArgs = Nothing)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
-    End Sub
-
     ''' <summary>While accion runs, each visible T that opens is handed once to atender.</summary>
     Private Shared Sub Atender(Of T As Form)(accion As Action, atender As Action(Of T))
         Dim vistos As New List(Of T)
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As T In Application.OpenForms.OfType(Of T)().ToList()
-                                       If f.Visible AndAlso Not vistos.Contains(f) Then
-                                           vistos.Add(f)
-                                           atender(f)
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>While accion runs, the authorisation window is answered with the seeded administrator.</summary>
-    Private Shared Sub Autorizar(accion As Action)
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As FormAutorizaciones In Application.OpenForms.OfType(Of FormAutorizaciones)().ToList()
-                                       If f.Visible AndAlso f.txtUsuario.Text = "" Then
-                                           f.txtUsuario.Text = "admin"
-                                           f.txtPassword.Text = "admin"
-                                           f.btnAceptar.PerformClick()
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
+        Mientras(accion, Sub()
+                             For Each f As T In Application.OpenForms.OfType(Of T)().ToList()
+                                 If f.Visible AndAlso Not vistos.Contains(f) Then
+                                     vistos.Add(f)
+                                     atender(f)
+                                 End If
+                             Next
+                         End Sub)
     End Sub
 
     Private Shared Function Lineas(desde As Integer) As String()
@@ -107,7 +75,7 @@ Public Class ConfigTests
                                             End Sub)
             Assert.Equal("2", f.lblidEmpleado.Text)
             f.cmbNuevo.SelectedValue = 3
-            Autorizar(Sub() Evento(f, "TSCambiar_Click"))
+            Autorizar("admin", "admin", Sub() Evento(f, "TSCambiar_Click"))
             Assert.Equal("3", Campo("SELECT diadescanso FROM empleados WHERE id_empleado = 2 AND id_sucursal = 1").ToString())
             Assert.Equal("3", Campo("SELECT diadescanso FROM historial_descansos WHERE id_empleado = 2 ORDER BY id_historial_descansos DESC LIMIT 1").ToString())
 
@@ -116,7 +84,7 @@ Public Class ConfigTests
             f.lblIdSucursal.Text = "1"
             f.cmbActual.SelectedValue = 3
             f.cmbNuevo.SelectedValue = 5
-            Autorizar(Sub() Evento(f, "TSCambiar_Click"))
+            Autorizar("admin", "admin", Sub() Evento(f, "TSCambiar_Click"))
             Assert.Equal("3", Campo("SELECT diadescanso FROM empleados WHERE id_empleado = 2 AND id_sucursal = 1").ToString())
             Assert.Contains(Mensajes, Function(m) m.Contains("YA SE HA CAMBIADO EL DIA DE DESCANSO"))
         End Using
@@ -145,7 +113,7 @@ Public Class ConfigTests
             Assert.True(f.TSModificar.Visible)
             f.txtDiagnostico.Text = "SE LIMPIO EL EXTRACTOR Y SE CAMBIO LA BANDA"
             f.rbTerminado.Checked = True
-            Autorizar(Sub() Evento(f, "TSModificar_Click"))
+            Autorizar("admin", "admin", Sub() Evento(f, "TSModificar_Click"))
             Assert.Equal("3", Campo("SELECT status FROM ordenservicio WHERE id_ordenservicio = " & id).ToString())
         End Using
     End Sub

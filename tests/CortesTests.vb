@@ -8,26 +8,6 @@
 ''' </summary>
 Public Class CortesTests
 
-    ''' <summary>While accion runs, each authorisation window that opens is filled with the user and password and accepted.</summary>
-    Private Shared Sub Autorizar(usuario As String, clave As String, accion As Action)
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   For Each f As FormAutorizaciones In Application.OpenForms.OfType(Of FormAutorizaciones)().ToList()
-                                       If f.Visible AndAlso f.txtUsuario.Text = "" Then
-                                           f.txtUsuario.Text = usuario
-                                           f.txtPassword.Text = clave
-                                           f.btnAceptar.PerformClick()
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            accion()
-        Finally
-            reloj.Dispose()
-        End Try
-    End Sub
-
     ''' <summary>Closes every open shift and register of branch 1, so that a job starts on a fresh day.</summary>
     Private Shared Sub CerrarDia()
         Campo("UPDATE cajaturno SET finturno=1 WHERE finturno=0 AND id_sucursal=1")
@@ -67,11 +47,6 @@ Public Class CortesTests
         Campo("INSERT INTO tiempo SET id_sucursal=1, id_venta=" & id & ", id_ventasucursal=1, bolsa=1, status=1, fechaalta=NOW(), horaventa=CURTIME(), horasalida=CURTIME(), horavuelta=CURTIME(), id_usuariorepartidor=3, id_usuariorepartidorsucursal=1")
         Return id
     End Function
-
-    ''' <summary>Runs one of the form's own private event handlers, as its control would.</summary>
-    Private Shared Sub Evento(f As Form, handler As String, e As EventArgs)
-        f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, e})
-    End Sub
 
     <Fact>
     Public Sub InicioDeCajaAbreCajaTurnoYPideLlaveAlPinpad()
@@ -300,21 +275,15 @@ Public Class CortesTests
         Assert.Equal(200D, CDec(fila.Cells(7).Value))
         fila.Cells(0).Value = True
         ' The withdrawal window opens as a dialog: the cashier types what the driver hands over.
-        Dim reloj As New Timer With {.Interval = 200}
-        AddHandler reloj.Tick, Sub()
-                                   For Each r As FormCajaRetiro In Application.OpenForms.OfType(Of FormCajaRetiro)().ToList()
-                                       If r.Visible AndAlso r.txtCantidadRetiro.Text <> "200" Then
-                                           r.txtCantidadRetiro.Text = "200"
-                                           r.btnAceptar.PerformClick()
-                                       End If
-                                   Next
-                               End Sub
-        reloj.Start()
-        Try
-            Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
-        Finally
-            reloj.Dispose()
-        End Try
+        Mientras(Sub() Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick()),
+                 Sub()
+                     For Each r As FormCajaRetiro In Application.OpenForms.OfType(Of FormCajaRetiro)().ToList()
+                         If r.Visible AndAlso r.txtCantidadRetiro.Text <> "200" Then
+                             r.txtCantidadRetiro.Text = "200"
+                             r.btnAceptar.PerformClick()
+                         End If
+                     Next
+                 End Sub)
         Assert.Equal("200.0000|2|1", CStr(Campo("SELECT concat_ws('|', cantidad, id_tipoventa, id_autoriza) FROM cajamovimiento WHERE id_tipomovimientocaja=1 AND id_usuario=3 AND id_cajaturno=" & ID_TURNO)))
         Assert.Equal(0D, CDec(f.gridRepartidores.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(1).Value) = 3).Cells(7).Value))
         f.Close()

@@ -17,20 +17,16 @@ Public Class InicioTests
     ''' <summary>Runs accion and closes the first T that opens meanwhile, after mirar has seen it.</summary>
     Private Shared Sub AlAbrir(Of T As Form)(accion As Action, mirar As Action(Of T))
         Dim visto As Boolean = False
-        Using reloj As New Timer With {.Interval = 500}
-            AddHandler reloj.Tick, Sub()
-                                       Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                       If f IsNot Nothing AndAlso Not visto Then
-                                           visto = True
-                                           f.BeginInvoke(Sub()
-                                                             mirar(f)
-                                                             f.Close()
-                                                         End Sub)
-                                       End If
-                                   End Sub
-            reloj.Start()
-            accion()
-        End Using
+        Mientras(accion, Sub()
+                             Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                             If f IsNot Nothing AndAlso Not visto Then
+                                 visto = True
+                                 f.BeginInvoke(Sub()
+                                                   mirar(f)
+                                                   f.Close()
+                                               End Sub)
+                             End If
+                         End Sub, 500)
         Assert.True(visto)
     End Sub
 

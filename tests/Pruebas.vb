@@ -21,6 +21,33 @@ Public Module Pruebas
         End Using
     End Function
 
+    ''' <summary>Runs accion, which may open modal windows, while tick runs every ms milliseconds in this thread's message loops.</summary>
+    Public Sub Mientras(accion As Action, tick As Action, Optional ms As Integer = 200)
+        Using reloj As New Timer With {.Interval = ms}
+            AddHandler reloj.Tick, Sub() tick()
+            reloj.Start()
+            accion()
+        End Using
+    End Sub
+
+    ''' <summary>While accion runs, each authorisation window that opens is filled with the user and password and accepted.</summary>
+    Public Sub Autorizar(usuario As String, clave As String, accion As Action)
+        Mientras(accion, Sub()
+                             For Each f As FormAutorizaciones In Application.OpenForms.OfType(Of FormAutorizaciones)().ToList()
+                                 If f.Visible AndAlso f.txtUsuario.Text = "" Then
+                                     f.txtUsuario.Text = usuario
+                                     f.txtPassword.Text = clave
+                                     f.btnAceptar.PerformClick()
+                                 End If
+                             Next
+                         End Sub)
+    End Sub
+
+    ''' <summary>Runs one of the form's own private event handlers, as its control would.</summary>
+    Public Sub Evento(f As Object, handler As String, Optional e As EventArgs = Nothing)
+        f.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(f, {f, If(e, EventArgs.Empty)})
+    End Sub
+
     Public Sub Sesion()
         IP_System = "127.0.0.1"
         IDSucursal = 1

@@ -49,11 +49,7 @@ Public Class ServiciosTests
 
     ''' <summary>Runs accion while a timer answers the windows it opens.</summary>
     Private Shared Sub Respondiendo(accion As Action)
-        Dim reloj As New Timer With {.Interval = 500}
-        AddHandler reloj.Tick, Sub() Responder()
-        reloj.Start()
-        accion()
-        reloj.Stop()
+        Mientras(accion, AddressOf Responder, 500)
     End Sub
 
     Private Shared Sub Menu(handler As String)

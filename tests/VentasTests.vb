@@ -45,17 +45,13 @@ Public Class VentasTests
     ''' </summary>
     Private Shared Sub Conducir(accion As Action, ParamArray pasos() As Tuple(Of Type, Action(Of Form)))
         Dim hechos As New HashSet(Of Type)
-        Using reloj As New Timer With {.Interval = 500}
-            AddHandler reloj.Tick, Sub()
-                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                           For Each p In pasos
-                                               If f.GetType() Is p.Item1 AndAlso f.Visible AndAlso hechos.Add(p.Item1) Then f.BeginInvoke(p.Item2, f)
-                                           Next
-                                       Next
-                                   End Sub
-            reloj.Start()
-            accion()
-        End Using
+        Mientras(accion, Sub()
+                             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                 For Each p In pasos
+                                     If f.GetType() Is p.Item1 AndAlso f.Visible AndAlso hechos.Add(p.Item1) Then f.BeginInvoke(p.Item2, f)
+                                 Next
+                             Next
+                         End Sub, 500)
     End Sub
 
     ''' <summary>
