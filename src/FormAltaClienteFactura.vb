@@ -26,7 +26,12 @@ Public Class FormAltaClienteFactura
 
     Private Function AltaFacturaCliente() As Boolean
         Try
-     
+            ' id_clientefactura has no auto-increment: the new row takes the largest id plus one.
+            EjecutarFactura("INSERT INTO clientefactura (id_clientefactura, id_cliente, rfc, razonsocial, calle, numeroext, numeroint, colonia, cp, ciudad, estado, status) " &
+                            "SELECT IFNULL(MAX(id_clientefactura), 0) + 1, ?txtID, ?txtRFC, ?txtRazon, ?txtCalle, ?txtNumExt, ?txtNumInt, ?txtColonia, ?txtCP, ?txtCiudad, ?txtEstado, 1 FROM clientefactura;")
+            cnx.Bitacora(txtID.Text, "CLIENTEFACTURA", "INSERT")
+            ' The data also go to the company found by RFC, or to a new one, so the RFC search finds them.
+            AccionEmpresa(Not IsNumeric(lbIDEmpresa.Text))
         Catch exc As MySqlException
             cnx.Log(exc.Message, Me.Name, "AltaFacturaCliente()")
             ShowMsg("NO SE GUARDO CORRECTAMENTE LOS " & vbNewLine & "DATOS DE FACTURACION DEL CLIENTE.", ShowMsgImage.Alert)
@@ -36,6 +41,9 @@ Public Class FormAltaClienteFactura
     End Function
     Private Function ModificarFacturaCliente() As Boolean
         Try
+            EjecutarFactura("UPDATE clientefactura SET rfc = ?txtRFC, razonsocial = ?txtRazon, calle = ?txtCalle, numeroext = ?txtNumExt, numeroint = ?txtNumInt, " &
+                            "colonia = ?txtColonia, cp = ?txtCP, ciudad = ?txtCiudad, estado = ?txtEstado, actualizacion = NOW() WHERE id_cliente = ?txtID;")
+            AccionEmpresa(Not IsNumeric(lbIDEmpresa.Text))
             cnx.Bitacora(txtID.Text, "CLIENTEFACTURA", "UPDATE")
         Catch exc As MySqlException
             cnx.Log(exc.Message, Me.Name, "ModificarFacturaCliente()")
@@ -44,6 +52,18 @@ Public Class FormAltaClienteFactura
         End Try
         Return True
     End Function
+    ''' <summary>
+    ''' Runs sql with the folio and the invoicing boxes, trimmed, as parameters named ?box.
+    ''' </summary>
+    Private Sub EjecutarFactura(ByVal sql As String)
+        Dim cmd As MySqlCommand = cnx.creadorSentencia(sql)
+        For Each t As TextBox In {txtID, txtRFC, txtRazon, txtCalle, txtNumExt, txtNumInt, txtColonia, txtCP, txtCiudad, txtEstado}
+            cmd.Parameters.AddWithValue("?" & t.Name, Trim(t.Text))
+        Next
+        cnx.Conecta()
+        cmd.ExecuteNonQuery()
+        cnx.Desconecta()
+    End Sub
     Private Function BajaFacturaCliente() As Boolean
         Try
             ' Soft delete: the row stays and STATUS becomes '0'. Every CLIENTEFACTURA row with
@@ -386,6 +406,7 @@ Public Class FormAltaClienteFactura
 
     Private Sub btnLimpiaEmpresa_Click(sender As Object, e As EventArgs) Handles btnLimpiaEmpresa.Click
         funciones.RecorrerControles(GroupBox1, False)
+        lbIDEmpresa.Text = ""
         txtRFC.Focus()
     End Sub
 
@@ -411,7 +432,7 @@ Public Class FormAltaClienteFactura
 
     Private Sub btnBuscarRFC_Click(sender As Object, e As EventArgs) Handles btnBuscarRFC.Click
         Try
-            ClassBusquedas.MuestraRegistros(cnx.DataTable(""), lbIDEmpresa, lbIDEmpresaSuc, 0, 10, Me, 5)
+            ClassBusquedas.MuestraRegistros(cnx.DataTable("select id_empresa, rfc, razon, calle, exterior, interior, colonia, cp, ciudad, estado, id_sucursal from empresa where status=1"), lbIDEmpresa, lbIDEmpresaSuc, 0, 10, Me, 5)
             ' MuestraRegistros is expected to fill both hidden labels. The company is loaded only
             ' when the id label holds non-blank text after trimming.
             If Trim(lbIDEmpresa.Text).Length > 0 Then
@@ -429,12 +450,11 @@ Public Class FormAltaClienteFactura
             dr = cnx.consulta("select rfc,razon,calle,exterior,interior from empresa where id_empresa='" + MySqlHelper.EscapeString(id) + "' and id_sucursal='" + MySqlHelper.EscapeString(idSuc) + "' and status=1 limit 1")
             If dr.HasRows Then
                 While dr.Read
-
-                    txtRFC.Text = ""
-                    txtRazon.Text = ""
-                    txtCalle.Text = ""
-                    txtNumExt.Text = ""
-                    txtNumInt.Text = ""
+                    txtRFC.Text = dr.GetValue(0).ToString
+                    txtRazon.Text = dr.GetValue(1).ToString
+                    txtCalle.Text = dr.GetValue(2).ToString
+                    txtNumExt.Text = dr.GetValue(3).ToString
+                    txtNumInt.Text = dr.GetValue(4).ToString
                     txtColonia.Text = ""
                     txtCP.Text = ""
                     txtCiudad.Text = ""

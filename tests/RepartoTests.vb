@@ -38,6 +38,49 @@ Public Class RepartoTests
         f.Close()
     End Sub
 
+    ' Invoicing data of a sale saved through FormAltaClienteFactura, found again by RFC in its
+    ' search dialog and modified: the clientefactura row and the company row follow.
+    <Fact>
+    Public Sub DatosDeFacturaSeGuardanSeBuscanPorRFCYSeModifican()
+        Sesion()
+        Dim idCliente As Integer = Cliente("5552" & Now.ToString("HHmmss"))
+        Campo("UPDATE cliente SET email='cliente@prueba.mx' WHERE id_cliente=" & idCliente)
+        Dim folio As Object = Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & VentaTelefono(idCliente))
+        Dim rfc As String = "PRU" & Now.ToString("yyMMddHHmmss")
+        Dim f As New FormAltaClienteFactura()
+        f.Show()
+        Application.DoEvents()
+        f.txtID.Text = folio.ToString()
+        Evento(f, "txtID_Leave")
+        Assert.Equal("CLIENTE PRUEBA", f.txtCliente.Text)
+        For Each t As TextBox In {f.txtRFC, f.txtRazon, f.txtCalle, f.txtNumExt, f.txtNumInt, f.txtColonia, f.txtCP, f.txtCiudad, f.txtEstado}
+            t.Text = If(t Is f.txtRFC, rfc, t.Name.Substring(3).ToUpper())
+        Next
+        f.TSInsertar.PerformClick()
+        Assert.Equal("RAZON", Campo("SELECT razonsocial FROM clientefactura WHERE status=1 AND id_cliente=" & folio & " AND rfc='" & rfc & "'"))
+
+        f.txtID.Text = folio.ToString()
+        Evento(f, "txtID_Leave")
+        f.btnLimpiaEmpresa.PerformClick()
+        Mientras(Sub() f.btnBuscarRFC.PerformClick(),
+                 Sub()
+                     For Each c As FormConsultaGral In Application.OpenForms.OfType(Of FormConsultaGral)().Where(Function(x) x.Visible).ToList()
+                         c.comboCriterio.SelectedIndex = 1
+                         c.txtBuscar.Text = rfc
+                         GetType(FormConsultaGeneral).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {New Message(), Keys.Enter})
+                     Next
+                 End Sub)
+        Assert.Equal({rfc, "RAZON", "CALLE", "NUMEXT", "NUMINT"}, {f.txtRFC.Text, f.txtRazon.Text, f.txtCalle.Text, f.txtNumExt.Text, f.txtNumInt.Text})
+        f.txtCalle.Text = "JUAREZ"
+        For Each t As TextBox In {f.txtColonia, f.txtCP, f.txtCiudad, f.txtEstado}
+            t.Text = t.Name.Substring(3).ToUpper()
+        Next
+        f.TSGuardar.PerformClick()
+        Assert.Equal("JUAREZ", Campo("SELECT calle FROM clientefactura WHERE id_cliente=" & folio))
+        Assert.Equal("JUAREZ", Campo("SELECT calle FROM empresa WHERE rfc='" & rfc & "'"))
+        f.Close()
+    End Sub
+
     ' Job 27: a special order saved with a cash advance leaves order, line and advance rows and
     ' prints its ticket.
     <Fact>
