@@ -1,7 +1,7 @@
 -- Rows a new install needs to log in on branch 1 and reach every menu (loaded by db/setup.sh;
 -- safe to load again: INSERT IGNORE on keyed rows). Log in as admin / admin (administrator),
--- cajero / cajero (cashier) or repartidor / repartidor (driver). No row holds a fixed date that
--- could expire.
+-- cajero / cajero (cashier), repartidor / repartidor (driver) or supervisor / supervisor. No row
+-- holds a fixed date that could expire.
 
 -- Branch 1 is this installation and the central server (its IP is the address typed on the login
 -- form: 127.0.0.1); 16 is the plant warehouse that supplies orders.
@@ -9,8 +9,10 @@ INSERT IGNORE INTO estado (id_estado, estado) VALUES (1, 'ESTADO');
 INSERT IGNORE INTO ciudad (id_ciudad, ciudad, id_estado, status) VALUES (1, 'CIUDAD', 1, 1);
 INSERT IGNORE INTO cp (id_cp, id_sucursal, cp, id_ciudad, id_sucursalalta, status, fechaalta) VALUES (1, 1, '00000', 1, 1, 1, NOW());
 INSERT IGNORE INTO color (id_color, nombre, fondo, fuente) VALUES (1, 'BLANCO', -1, -16777216);
+-- costoenvio: the price of the delivery line (article 1311) of a phone sale to the colony
+-- (FormVentaTelefonoNew reads it into lblPrecioColonia when the customer is found).
 INSERT IGNORE INTO colonia (id_colonia, id_sucursal, nombre, id_cp, id_cpsucursal, id_color, costoenvio, status, fechaalta)
-  VALUES (1, 1, 'CENTRO', 1, 1, 1, 0, 1, NOW());
+  VALUES (1, 1, 'CENTRO', 1, 1, 1, 30, 1, NOW());
 INSERT IGNORE INTO sucursal (id_sucursal, nombre, clave, ip, servidor, activa, venta, status, horasalida, usapantalla,
   invperpetuo, puntero, punterontb, calle, numero, numeroint, telefono, id_colonia, id_coloniasucursal) VALUES
   (1, 'MATRIZ', 'MTZ', '127.0.0.1', 1, 1, 1, 1, '23:00:00', 1, 0, 0, 0, 'AV. PRINCIPAL', '1', NULL, '0000000000', 1, 1),
@@ -18,7 +20,10 @@ INSERT IGNORE INTO sucursal (id_sucursal, nombre, clave, ip, servidor, activa, v
 INSERT IGNORE INTO lannenexadministrativo.sucursal SELECT * FROM sucursal;
 
 -- Users: type 1 is the only administrative type; type 2 is the operative type (cashier and
--- driver) that FormAltaUsuarios offers.
+-- driver) that FormAltaUsuarios offers. caja is the user's cash limit: FormLogin keeps it as
+-- Monto_Caja (a counter sale opens the withdrawal window once the shift's cash passes it,
+-- ClassVenta.AlertaRetiro), and FormTiempos / FormTiempoRegreso read the driver's at each
+-- dispatch and return (AlertaRetiroRepartidor) and offer it as the amount to withdraw.
 INSERT IGNORE INTO tipousuario (id_tipousuario, tipo, administrativo, cajero, coordinadorsucursal,
   coordinadorsucursalsuplente, repartidor, stimer, supervisor, status) VALUES
   (1, 'ADMINISTRADOR', 1, 1, 1, 0, 0, 0, 1, 1),
@@ -29,9 +34,9 @@ INSERT IGNORE INTO perfil (id_perfil, perfil, detalles, status, id_tipousuario, 
   (25, 'VALORES', '', 1, 2, NOW());
 INSERT IGNORE INTO usuario (id_usuario, id_sucursal, usuario, password, nombre, apellido, caja, id_perfil,
   id_tipousuario, id_mensajeria, telefonousuario, status, fechaalta) VALUES
-  (1, 1, 'admin', MD5('admin'), 'ADMINISTRADOR', 'SUCURSAL', 0, 1, 1, 0, '', 1, NOW()),
-  (2, 1, 'cajero', MD5('cajero'), 'CAJERO', 'SUCURSAL', 1, 2, 2, 0, '', 1, NOW()),
-  (3, 1, 'repartidor', MD5('repartidor'), 'REPARTIDOR', 'SUCURSAL', 0, 2, 2, 0, '', 1, NOW()),
+  (1, 1, 'admin', MD5('admin'), 'ADMINISTRADOR', 'SUCURSAL', 2000, 1, 1, 0, '', 1, NOW()),
+  (2, 1, 'cajero', MD5('cajero'), 'CAJERO', 'SUCURSAL', 2000, 2, 2, 0, '', 1, NOW()),
+  (3, 1, 'repartidor', MD5('repartidor'), 'REPARTIDOR', 'SUCURSAL', 2000, 2, 2, 0, '', 1, NOW()),
   (4, 1, 'valores', MD5('valores'), 'VALORES', 'TRASLADO', 0, 25, 2, 0, '', 1, NOW());
 INSERT IGNORE INTO usuariosucursal (id_registro, id_usuario, id_usuariosucursalalta, id_sucursal, id_sucursalalta, status, fechaalta) VALUES
   (1, 1, 1, 1, 1, 1, NOW()), (2, 2, 1, 1, 1, 1, NOW()), (3, 3, 1, 1, 1, 1, NOW()), (4, 4, 1, 1, 1, 1, NOW());
@@ -232,6 +237,27 @@ INSERT IGNORE INTO inventario (id_inventario, id_articulo, id_sucursal, existenc
   (3, 4, 1, 50, 5, 100, 20, 1, 0, 0, 1, NOW()), (4, 202, 1, 100, 10, 200, 50, 1, 0, 0, 1, NOW()),
   (5, 5, 1, 100, 0, 100, 0, 1, 0, 0, 1, NOW()), (6, 6, 1, 100, 10, 200, 50, 1, 0, 0, 1, NOW()),
   (7, 987, 1, 10, 1, 20, 5, 1, 0, 0, 1, NOW());
+
+-- The supervisor and the phone sale's delivery line.
+-- Profile 15 is the supervisor's: only it opens "Pedido Previo y Extras Supervisor"
+-- (FormPrincipal, FormExtrasSupervisor); log in as supervisor / supervisor.
+INSERT IGNORE INTO perfil (id_perfil, perfil, detalles, status, id_tipousuario, fechaalta) VALUES
+  (15, 'SUPERVISOR', '', 1, 1, NOW());
+INSERT IGNORE INTO usuario (id_usuario, id_sucursal, usuario, password, nombre, apellido, caja, id_perfil,
+  id_tipousuario, id_mensajeria, telefonousuario, status, fechaalta) VALUES
+  (5, 1, 'supervisor', MD5('supervisor'), 'SUPERVISOR', 'SUCURSAL', 2000, 15, 1, 0, '', 1, NOW());
+INSERT IGNORE INTO usuariosucursal (id_registro, id_usuario, id_usuariosucursalalta, id_sucursal, id_sucursalalta, status, fechaalta) VALUES
+  (5, 5, 1, 1, 1, 1, NOW());
+-- Article 1311 is the delivery service: a delivery order of FormVentaTelefonoNew is saved only
+-- with its line (fnValidarSAD), priced at the colony's costoenvio; FormVentaNew drops it from
+-- orders picked up or paid in full. Its family and branch row give it its button.
+INSERT IGNORE INTO familia (id_familia, familia, id_linea, orden, consumo, extra, bebida, status) VALUES
+  (4, 'SERVICIO A DOMICILIO', 1, 4, 0, 0, 0, 1);
+INSERT IGNORE INTO articulo (id_articulo, clave, nombre, precioventa, puntos, id_familia, id_linea, id_unidad,
+  id_tipoarticulo, id_tipoinventario, id_tipomedidaarticulo, identificador, venta, cobro, compuesto, produccion,
+  produccionsucursal, consumo, orden, status, fechaalta) VALUES
+  (1311, 'S1311', 'SERVICIO A DOMICILIO', 30.00, 0, 4, 1, 1, 1, 1, 1, '', 1, 1, 0, 0, 0, 0, 1, 1, NOW());
+INSERT IGNORE INTO articuloporsucursal (id_articulo, id_sucursal, status) VALUES (1311, 1, 1);
 
 -- A supplier for purchases, a fryer, one customer.
 INSERT IGNORE INTO proveedor (id_proveedor, nombre, folio, factura, homoclave, insumo, proveedorsucursal, status) VALUES

@@ -193,4 +193,20 @@ Public Class ComprasTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ElSupervisorAbrePedidoPrevioYExtras()
+        ' The seeded supervisor's profile, as FormLogin reads it with the user and password on branch 1.
+        Dim perfil As Integer = IDPerfil
+        IDPerfil = CInt(Campo("SELECT u.id_perfil FROM usuario u INNER JOIN usuariosucursal i ON (i.id_usuario = u.id_usuario) WHERE u.status = 1 AND i.status = 1 AND i.id_sucursal = 1 AND u.usuario = 'supervisor' AND u.password = MD5('supervisor')"))
+        Try
+            Menu("PedidoPrevioYExtrasSupervisorToolStripMenuItem_Click")
+            Application.DoEvents()
+            Dim f As FormExtrasSupervisor = Application.OpenForms.OfType(Of FormExtrasSupervisor)().Single()
+            Assert.True(f.Visible)
+            f.Close()
+        Finally
+            IDPerfil = perfil
+        End Try
+    End Sub
+
 End Class

@@ -112,6 +112,8 @@ Public Class CortesTests
         Campo("UPDATE corte SET status=0 WHERE id_sucursal=1")
         Campo("UPDATE ventainterna SET surtido=1 WHERE id_sucursalventa=1")
         Campo("INSERT INTO inventariofisico SET id_sucursal=1, id_articulo=1, fisico=0, fechaalta=NOW(), status=1, enviado=1")
+        ' The shift cut's float count, as FormCorteParcial inserts it (without id_corte).
+        Campo("INSERT INTO puntero SET id_cajaturno=" & ID_TURNO & ", id_sucursal=1, id_usuario=1, total=500, fechaalta=NOW()")
         Dim f As New FormCortedeCaja()
         f.Show()
         Application.DoEvents()
@@ -122,6 +124,7 @@ Public Class CortesTests
 
         Assert.Equal(1, CInt(Campo("SELECT corte FROM caja WHERE id_caja=" & IDCaja)))
         Assert.Equal(250D, CDec(Campo("SELECT totalmostrador FROM corte WHERE status=1 AND id_caja=" & IDCaja)))
+        Assert.Equal(Campo("SELECT id_corte FROM corte WHERE status=1 AND id_caja=" & IDCaja), Campo("SELECT id_corte FROM puntero WHERE id_cajaturno=" & ID_TURNO))
         Assert.True(CLng(Campo("SELECT COUNT(*) FROM inventariomovimiento WHERE id_sucursal=1 AND status=1 AND detalles='CORTE DE INVENTARIO' AND date(fechaalta)=curdate()")) > 0)
         Assert.False(f.TSGuardar.Enabled)
         f.Close()
@@ -274,16 +277,19 @@ Public Class CortesTests
         Dim fila As DataGridViewRow = f.gridRepartidores.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(1).Value) = 3)
         Assert.Equal(200D, CDec(fila.Cells(7).Value))
         fila.Cells(0).Value = True
-        ' The withdrawal window opens as a dialog: the cashier types what the driver hands over.
+        ' The withdrawal window opens as a dialog offering the driver's balance (it is under the
+        ' driver's limit, usuario.caja); the cashier accepts what the driver hands over.
+        Dim ofrecido As String = Nothing
         Mientras(Sub() Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick()),
                  Sub()
                      For Each r As FormCajaRetiro In Application.OpenForms.OfType(Of FormCajaRetiro)().ToList()
-                         If r.Visible AndAlso r.txtCantidadRetiro.Text <> "200" Then
-                             r.txtCantidadRetiro.Text = "200"
+                         If r.Visible AndAlso ofrecido Is Nothing Then
+                             ofrecido = r.txtCantidadRetiro.Text
                              r.btnAceptar.PerformClick()
                          End If
                      Next
                  End Sub)
+        Assert.Equal(200D, CDec(ofrecido))
         Assert.Equal("200.0000|2|1", CStr(Campo("SELECT concat_ws('|', cantidad, id_tipoventa, id_autoriza) FROM cajamovimiento WHERE id_tipomovimientocaja=1 AND id_usuario=3 AND id_cajaturno=" & ID_TURNO)))
         Assert.Equal(0D, CDec(f.gridRepartidores.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells(1).Value) = 3).Cells(7).Value))
         f.Close()

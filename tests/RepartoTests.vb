@@ -107,7 +107,12 @@ Public Class RepartoTests
     Public Sub RepartoSalidaYRegreso()
         Sesion()
         Dim idTiempo As Integer = VentaTelefono(Cliente("5552" & Now.ToString("HHmmss")))
-        Campo("INSERT INTO asistencias_repartidores SET id_asistencias_repartidores=(SELECT IFNULL(MAX(a.id_asistencias_repartidores),0)+1 FROM asistencias_repartidores a), id_sucursal=1, id_usuario=3, id_usuariosucursal=1, fechaalta=NOW(), status=1")
+        ' The driver checks in at the clock (its stand-in, stubs/checador) before the dispatch.
+        Dim checador As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "checador", "checador.sh"))
+        Using reloj As Process = Process.Start(New ProcessStartInfo("bash", """" & checador & """ entrada 3 1") With {.UseShellExecute = False})
+            reloj.WaitForExit()
+            Assert.Equal(0, reloj.ExitCode)
+        End Using
         Dim repartidor = Contestar(Of FormAutorizacionesSimples)(Sub(f)
                                                                       f.txtUsuario.Text = "repartidor"
                                                                       f.btnAceptar.PerformClick()

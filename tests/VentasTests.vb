@@ -13,7 +13,7 @@ Public Class VentasTests
         Campo("INSERT INTO cajaturno SET id_sucursal=1, status=1, finturno=0, fechaalta=NOW(), id_caja=" & IDCaja & ", id_cajasucursal=1, id_usuario=1, id_usuariosucursal=1")
         ID_TURNO = CInt(Campo("SELECT MAX(id_cajaturno) FROM cajaturno"))
         ID_TURNOSUCURSAL = 1
-        Monto_Caja = 1000000D
+        Monto_Caja = CDec(Campo("SELECT caja FROM usuario WHERE id_usuario=1"))   ' the cash limit FormLogin keeps
     End Sub
 
     ''' <summary>The program's own counter sale window (F1), shown and empty.</summary>
@@ -54,6 +54,9 @@ Public Class VentasTests
                          End Sub, 500)
     End Sub
 
+    ''' <summary>Whether the last charge opened the withdrawal window (FormCajaRetiro); it is cancelled.</summary>
+    Private Shared retiroAbierto As Boolean
+
     ''' <summary>
     ''' Charges the sale on screen as the cashier does: Cobrar, then the payment type button of
     ''' FormSeleccionTipoPago, then pago on FormPagoVenta. Returns the new sale's folio.
@@ -69,9 +72,14 @@ Public Class VentasTests
     Private Shared Function Cobrar(pagar As Button, boton As Button, lista As DataGridView, tipo As Func(Of FormSeleccionTipoPago, Button), pago As Action(Of FormPagoVenta)) As Long
         Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
         pagar.PerformClick()
+        retiroAbierto = False
         Conducir(Sub() boton.PerformClick(),
                  Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) tipo(CType(s, FormSeleccionTipoPago)).PerformClick())),
-                 Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p) pago(CType(p, FormPagoVenta)))))
+                 Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p) pago(CType(p, FormPagoVenta)))),
+                 Tuple.Create(GetType(FormCajaRetiro), New Action(Of Form)(Sub(r)
+                                                                               retiroAbierto = True
+                                                                               CType(r, FormCajaRetiro).btnCancelar.PerformClick()
+                                                                           End Sub)))
         Dim venta As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM venta"))
         Assert.True(venta > antes, String.Join(" | ", Mensajes))
         Assert.Equal(0, lista.RowCount)      ' Limpiar ran after the charge
@@ -97,6 +105,7 @@ Public Class VentasTests
                                                                   End Sub)
 
         Assert.Equal("1|185.00|500.00", CStr(Campo("SELECT CONCAT_WS('|', status, pagototal, efectivo) FROM venta WHERE id_venta=" & venta)))
+        Assert.False(retiroAbierto)      ' the shift's cash is under the seeded cashier's limit
         Assert.Equal("2.0000|2,1.0000|202", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo ORDER BY id_articulo) FROM ventadetalle WHERE id_venta=" & venta)))
         ' The cash row keeps what was handed over and, as its real amount, the sale total.
         Assert.Equal("1|500.00|185.00", CStr(Campo("SELECT GROUP_CONCAT(id_tipopagoventa, '|', importe, '|', importereal) FROM ventadetallepago WHERE id_venta=" & venta)))
@@ -219,6 +228,49 @@ Public Class VentasTests
         Assert.Contains("REPORT CrystalReportTicketTelefono", ticket)
         Assert.Contains("nombre=ANA TELEFONO|telefono=" & numero & "|", ticket)
         Assert.Contains("articulo=MEDIO POLLO", ticket)
+    End Sub
+
+    <Fact>
+    Public Sub VentaTelefonoADomicilioSeGuardaConSuServicio()
+        CajaAbierta()
+        Dim numero As String = "56" & DateTime.Now.ToString("HHmmssfff")
+        Campo("INSERT INTO telefono SET id_sucursal=1, telefono='" & numero & "', status=1, fechaalta=NOW()")
+        Campo("INSERT INTO cliente SET id_sucursal=1, id_clienteremoto=0, nombre='LUIS', apellido='DOMICILIO', calle='HIDALGO', numero='3', id_colonia=1, id_coloniasucursal=1, status=1, fechaalta=NOW(), id_telefonosucursal=1, id_telefono=(SELECT MAX(id_telefono) FROM telefono)")
+        Dim idCliente As Long = CLng(Campo("SELECT MAX(id_cliente) FROM cliente"))
+        Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp"))
+        Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")
+        Try
+            Dim f As FormVentaTelefonoNew = Global.WindowsApplication1.My.MyProject.Forms.FormVentaTelefonoNew
+            f.Show()
+            Application.DoEvents()
+            f.cmbPlataformas.SelectedValue = 1                 ' DOMICILIO
+            Tocar(f, "POLLOS")
+            Tocar(f, "MEDIO POLLO")
+            ' The operator types the number and presses Enter: the customer and the colony's price are looked up.
+            f.btnPagar.PerformClick()
+            f.txtTelefono.Text = numero
+            Evento(f, "txtTelefono_KeyPress", New KeyPressEventArgs(ChrW(Keys.Return)))
+            Application.DoEvents()
+            Assert.Equal(CStr(idCliente), f.lbIDCliente.Text)
+            ' The delivery line is priced at the customer's colony (colonia.costoenvio).
+            Tocar(f, "SERVICIO A DOMICILIO")
+            Tocar(f, "SERVICIO A DOMICILIO")
+            Assert.Equal("110.00", f.txtTotalVenta.Text)
+            Conducir(Sub() f.btnPendiente.PerformClick(),
+                     Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(t) CType(t, FormSeleccionTipoPago).btnEfectivo.PerformClick())),
+                     Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p)
+                                                                                  Dim pago As FormPagoVenta = CType(p, FormPagoVenta)
+                                                                                  pago.txtEfectivo.Text = "200"
+                                                                                  pago.btnEfectivo.PerformClick()
+                                                                                  pago.btnGuardar.PerformClick()
+                                                                              End Sub)))
+        Finally
+            Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")
+        End Try
+
+        Dim folio As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp WHERE id_sucursal=1 AND id_cliente=" & idCliente))
+        Assert.True(folio > antes, String.Join(" | ", Mensajes))
+        Assert.Equal("1.0000|2|80.00,1.0000|1311|30.00", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo, '|', costo ORDER BY id_articulo) FROM ventatmpdetalle WHERE id_ventasucursal=1 AND id_venta=" & folio)))
     End Sub
 
 End Class
