@@ -19,7 +19,16 @@ Public Class FormVideos
     Private Sub btnVer_Click(sender As Object, e As EventArgs) Handles btnVer.Click
         If DataGridVideos.CurrentRow Is Nothing Then Exit Sub
         Try
-            Process.Start(Application.StartupPath + CStr(DataGridVideos.CurrentRow.Cells("RUTA").Value))
+            Dim archivo As String = Application.StartupPath + CStr(DataGridVideos.CurrentRow.Cells("RUTA").Value)
+            If Type.GetType("Mono.Runtime") Is Nothing Then
+                Process.Start(archivo)
+            Else
+                ' Mono 6.8 finds xdg-open for a file that is not a program but returns before it starts it
+                ' (mono/mono#17204), so the file is handed to xdg-open here as Mono would: a failure is an error.
+                Dim abrir As Process = Process.Start("xdg-open", """" & archivo & """")
+                abrir.WaitForExit()
+                If abrir.ExitCode <> 0 Then Throw New ComponentModel.Win32Exception(abrir.ExitCode)
+            End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "btnVer_Click")
             ShowMessage.ShowMsg("NO SE PUDO ABRIR EL VIDEO.", ShowMsgImage.Alert)

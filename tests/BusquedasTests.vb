@@ -200,15 +200,27 @@ Public Class BusquedasTests
     End Sub
 
     <Fact>
-    Public Sub Videos_ListaSoloLosActivos()
+    Public Sub Videos_ListaSoloLosActivosYVerAbreElArchivo()
+        Dim ruta As String = "/video-" & Guid.NewGuid().ToString("N") & ".mp4"
+        Dim archivo As String = Application.StartupPath & ruta
         Ejecutar("DELETE FROM videotutoriales WHERE nombre LIKE 'VIDEO PRUEBA%'")
-        Ejecutar("INSERT INTO videotutoriales (nombre, ruta, status) VALUES ('VIDEO PRUEBA A', '/a.mp4', 1), ('VIDEO PRUEBA B', '/b.mp4', 0)")
-        Using f As New FormVideos
-            f.Show()
-            Dim nombres = f.DataGridVideos.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("NOMBRE").Value)).ToList()
-            Assert.Contains("VIDEO PRUEBA A", nombres)
-            Assert.DoesNotContain("VIDEO PRUEBA B", nombres)
-        End Using
+        Ejecutar("INSERT INTO videotutoriales (nombre, ruta, status) VALUES ('VIDEO PRUEBA A', '" & ruta & "', 1), ('VIDEO PRUEBA B', '/b.mp4', 0)")
+        File.WriteAllText(archivo, "")
+        Try
+            Using f As New FormVideos
+                f.Show()
+                Dim filas = f.DataGridVideos.Rows.Cast(Of DataGridViewRow)().ToList()
+                Dim nombres = filas.Select(Function(r) CStr(r.Cells("NOMBRE").Value)).ToList()
+                Assert.Contains("VIDEO PRUEBA A", nombres)
+                Assert.DoesNotContain("VIDEO PRUEBA B", nombres)
+                f.DataGridVideos.CurrentCell = filas(nombres.IndexOf("VIDEO PRUEBA A")).Cells("NOMBRE")
+                Atender(Of Form)(Sub() f.btnVer.PerformClick())
+            End Using
+        Finally
+            File.Delete(archivo)
+        End Try
+        ' The video player's stand-in (stubs/programas/xdg-open) records the file it was given.
+        Assert.Contains(File.ReadAllLines("/tmp/servicios/abiertos.txt"), Function(l) l.EndsWith(vbTab & archivo))
     End Sub
 
     <Fact>

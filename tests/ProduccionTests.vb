@@ -143,6 +143,35 @@ Public Class ProduccionTests
     End Sub
 
     <Fact>
+    Public Sub PaquetesOperativosImprimeElTicketDeComision()
+        ' One counter sale paid in cash, a year back: the cut is checked only for today, and no other test sells then.
+        Dim dia As String = Today.AddYears(-1).ToString("yyyy-MM-dd") & " 12:00:00"
+        Campo("DELETE v, vd, vdp FROM venta v LEFT JOIN ventadetalle vd ON vd.id_venta = v.id_venta LEFT JOIN ventadetallepago vdp ON vdp.id_venta = v.id_venta WHERE DATE(v.fechaalta) = DATE('" & dia & "')")
+        Dim folio As Long = CLng(Campo("INSERT INTO venta SET id_sucursal=1, id_tipoventa=1, alias_cliente='PRUEBA', fechaalta='" & dia & "', status=1, todopagado=0, id_usuario=1, id_usuariosucursal=1; SELECT LAST_INSERT_ID();"))
+        Campo("INSERT INTO ventadetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=2, cantidad=2, costo=49.5, status=1, fechaalta='" & dia & "'")
+        Campo("INSERT INTO ventadetallepago SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_tipopagoventa=1, importereal=99, status=1, fechaalta='" & dia & "'")
+        nSucursalCompleto = "MATRIZ"
+        Dim tickets As String = IO.Path.Combine(IO.Path.GetTempPath(), "tickets-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("TICKETS_DIR", tickets)
+        Try
+            Using f As FormReportePaquetesOperativos = Abrir(Of FormReportePaquetesOperativos)()
+                f.dtpFechaInicio.Value = Today.AddYears(-1)
+                f.dtpFechaFin.Value = Today.AddYears(-1)
+                f.TSImprimir.PerformClick()
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("TICKETS_DIR", Nothing)
+        End Try
+        ' It prints only on the machine's default printer (install.sh makes one).
+        Dim ticket As String = IO.File.ReadAllText(IO.Directory.GetFiles(tickets).Single())
+        Assert.Contains("REPORT CRTicketComisionSucursal", ticket)
+        Assert.Contains("TEXT txtEvento=MATRIZ", ticket)
+        Assert.Contains("TEXT txtTotalVenta=99.00", ticket)
+        Assert.Contains("TEXT txtTotalComisionSinRefresco=9.9", ticket)
+        Assert.Contains("ROW TIPOVENTA=MOSTRADOR|TIPOPAGO=EFECTIVO|CANTIDADPAQUETES=2.0000|TOTALVENTA=99.00", ticket)
+    End Sub
+
+    <Fact>
     Public Sub ExportarAExcelEscribeLasCeldasDelReporte()
         Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "costo_" & Guid.NewGuid().ToString("N") & ".xlsx")
         Using f As FormDeterminacionCostoporSucursal = Abrir(Of FormDeterminacionCostoporSucursal)()

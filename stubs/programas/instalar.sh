@@ -4,7 +4,8 @@
 # WindowsApplication1.exe, and of Tests.dll for the tests); Sync_Sucursal.exe into
 # "/Program Files/InstaladorSync_Sucursal", which is where Mono's Process.Start looks for
 # "C:\Program Files\InstaladorSync_Sucursal\Sync_Sucursal.exe" (it drops the drive letter).
-# calc.exe hands on to xcalc: a link on the PATH, as calc.exe is on Windows.
+# calc.exe hands on to xcalc: a link on the PATH, as calc.exe is on Windows. xdg-open, the desktop's
+# opener that FormVideos hands a video to, goes on the PATH too; nothing else in the project calls it.
 set -e
 dirs=(); for d in "$@"; do dirs+=("$(cd "$d" && pwd)"); done
 cd "$(dirname "$0")"
@@ -17,3 +18,4 @@ done
 mkdir -p "/Program Files/InstaladorSync_Sucursal"
 cp bin/Arranque.exe "/Program Files/InstaladorSync_Sucursal/Sync_Sucursal.exe"
 ln -sf /usr/bin/xcalc /usr/local/bin/calc.exe
+install -m 755 xdg-open /usr/local/bin/xdg-open
