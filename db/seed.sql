@@ -16,6 +16,12 @@ INSERT IGNORE INTO sucursal (id_sucursal, nombre, clave, ip, servidor, activa, v
   (1, 'MATRIZ', 'MTZ', '127.0.0.1', 1, 1, 1, 1, '23:00:00', 1, 0, 0, 0, 'AV. PRINCIPAL', '1', NULL, '0000000000', 1, 1),
   (16, 'ALMACEN PLANTA', 'ALM', '', 0, 0, 0, 1, '23:00:00', 1, 0, 0, 0, 'AV. PRINCIPAL', '2', NULL, '0000000000', 1, 1);
 INSERT IGNORE INTO lannenexadministrativo.sucursal SELECT * FROM sucursal;
+-- A second selling branch: the source of a manual transfer in (FormTraspasoEntradaManual lists
+-- the other branches with venta = 1).
+INSERT IGNORE INTO sucursal (id_sucursal, nombre, clave, ip, servidor, activa, venta, status, horasalida, usapantalla,
+  invperpetuo, puntero, punterontb, calle, numero, numeroint, telefono, id_colonia, id_coloniasucursal) VALUES
+  (2, 'SUCURSAL NORTE', 'NTE', '', 0, 0, 1, 1, '23:00:00', 1, 0, 0, 0, 'AV. NORTE', '3', NULL, '0000000000', 1, 1);
+INSERT IGNORE INTO lannenexadministrativo.sucursal SELECT * FROM sucursal WHERE id_sucursal = 2;
 
 -- Users: type 1 is the only administrative type; type 2 is the operative type (cashier and
 -- driver) that FormAltaUsuarios offers.
@@ -103,7 +109,7 @@ INSERT IGNORE INTO configuracionesauditoria (id_configuracionesauditoria, config
 (68, 'HORARIO REVISION COMPRAS PENDIENTES', '23:59:59'),
 (69, 'HORARIO REVISION PLANTILLA', '23:59:59'),
 (70, 'HORARIO REVISION SURTIR ACEITE', '23:59:59'),
-(71, 'HORARIOS VENTA', '10:00,12:00,14:00,16:00,18:00'),
+(71, 'HORARIOS VENTA', '10:00:00 AM,12:00:00 PM,02:00:00 PM,04:00:00 PM,06:00:00 PM'), -- FormPedidosEspeciales, as its TIME_FORMAT reads an order's hour back
 (72, 'INTERVALO TIEMPO SOLICITA POLLO', '00:00:00/23:59:59'),
 (73, 'INVENTARIO_CORTE', '1'),
 (74, 'INVENTARIOMENSUAL', '0'),
@@ -250,8 +256,24 @@ INSERT IGNORE INTO tipo_suceso (id_tiposuceso, clave, descripcion, id_criterioac
   (4, 'FormCortedeCaja', 'DIFERENCIA DE INVENTARIO EN CORTE DE CAJA', 1, 'SISTEMA PUNTO DE VENTA');
 INSERT IGNORE INTO sucesos_motivos (id_motivo, id_tiposuceso, motivo) VALUES (2, 2, 'CORTE DE CAJA PARCIAL'),
   (3, 3, 'DIFERENCIA DE DINERO'), (4, 4, 'DIFERENCIA DE INVENTARIO');
-INSERT IGNORE INTO freidoras (id_freidora, id_sucursal, numero, tamano, diasparapedido, numero_latas_pedir, status) VALUES
-  (1, 1, 1, 'GRANDE', 7, 1, 1);
+-- Types and reasons of the events that FormMotivoSucesos asks for by the caller's name
+-- (FormCancelarFolioVenta, FormTraspasoEntradaManual) and that ClassVenta reads by the fixed key
+-- 'ClassVentaVTAS/E' when articles are sold without stock.
+INSERT IGNORE INTO tipo_suceso (id_tiposuceso, clave, descripcion, id_criterioaceptacion, sistema) VALUES
+  (5, 'FormCancelarFolioVenta', 'CANCELACION DE FOLIO DE VENTA', 1, 'SISTEMA PUNTO DE VENTA'),
+  (6, 'FormTraspasoEntradaManual', 'TRASPASO DE ENTRADA MANUAL', 1, 'SISTEMA PUNTO DE VENTA'),
+  (7, 'ClassVentaVTAS/E', 'VENTA SIN EXISTENCIA', 1, 'SISTEMA PUNTO DE VENTA');
+INSERT IGNORE INTO sucesos_motivos (id_motivo, id_tiposuceso, motivo) VALUES (5, 5, 'ERROR AL CAPTURAR LA VENTA'),
+  (6, 6, 'RECEPCION DE MERCANCIA'), (7, 7, 'VENTA SIN EXISTENCIA');
+-- The fryer's order dates are read by FormConsultarFreidora (Configurar Freidora) and the oil alerts.
+INSERT IGNORE INTO freidoras (id_freidora, id_sucursal, numero, tamano, diasparapedido, numero_latas_pedir, status,
+  fechaultimopedido, fechaproximopedido) VALUES (1, 1, 1, 'GRANDE', 7, 1, 1, CURDATE(), CURDATE() + INTERVAL 7 DAY);
+-- Production level of the produced article of branch 1 (FormNivelesProduccion searches only these).
+INSERT IGNORE INTO nivelesproduccion (id_nivelesproduccion, id_articulo, id_sucursal, cantidad, status) VALUES (1, 1, 1, 0, 1);
+-- The branch's supply days for the automatic order (NumPedidos of FormMovimientoInventarioSalida
+-- and FormPedidoAutomatico, after the physical inventory): 1 = an order is supplied that day.
+INSERT IGNORE INTO surtido_pedidoautomatico (id_sucursal, domingo, lunes, martes, miercoles, jueves, viernes, sabado) VALUES
+  (1, 1, '1', '1', '1', '1', '1', '1');
 
 -- Every window of the main menu (menu items are named 't' + FORMNAME) under one non-administrative
 -- catalogue; profiles 1 (administrator) and 2 (operative) may open all of them.

@@ -208,6 +208,12 @@ Public Class AlmacenTests
                 While principal.bgwEspera.IsBusy
                     Application.DoEvents()
                 End While
+                ' Sending first works out the order dates from the branch's supply days: each day
+                ' supplies, so the one order is for tomorrow, and nothing is logged.
+                Dim desde As Object = Campo("SELECT IFNULL(MAX(id_log), 0) FROM log")
+                Dim fechas As String() = CType(GetType(FormMovimientoInventarioSalida).GetMethod("NumPedidos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing), String())
+                Assert.Equal(Today.AddDays(1), CDate(fechas(0)))
+                Assert.Equal(0L, CLng(Campo("SELECT COUNT(*) FROM log WHERE procedimiento = 'NumPedidos' AND id_log > " & desde)))
             End Using
             Assert.Equal("97.5000|97.5000|0", CStr(Campo("SELECT CONCAT_WS('|', captura, fisico, enviado) FROM inventariofisico WHERE id_sucursal = 1 AND id_articulo = 6 AND status = 1 AND DATE(fechaalta) = CURDATE()")))
         Finally

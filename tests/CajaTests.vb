@@ -1,7 +1,7 @@
 ' The start-of-day readings and the cash box jobs (withdrawal, float withdrawal, loan, expense,
 ' withdrawal query, authorisation, folio cancellation request) through the forms' own methods,
 ' against the seeded database (db/setup.sh). The forms are created but not shown, so no dialog
-' waits for a click.
+' waits for a click; the cancellation request answers the dialogs it opens.
 Public Class CajaTests
 
     ' Branch 1 with the seeded admin (coordinator) as cashier, in a shift of its own.
@@ -109,18 +109,29 @@ Public Class CajaTests
     <Fact>
     Public Sub CancelarFolioLoDejaPendienteDeCancelar()
         Sesion()
-        Campo("REPLACE INTO criterios_aceptacion (id_criterioaceptacion) VALUES (1)")
-        Campo("REPLACE INTO tipo_suceso (id_tiposuceso, clave, descripcion, id_criterioaceptacion, sistema) VALUES (900, 'FormCancelarFolioVenta', 'CANCELACION', 1, 'SISTEMA PUNTO DE VENTA')")
         Campo("INSERT INTO venta SET id_sucursal=1, id_tipoventa=2, alias_cliente='PRUEBA', fechaalta=NOW(), status=1, todopagado=0, id_usuario=1, id_usuariosucursal=1")
         Dim folio As Integer = CInt(Campo("SELECT MAX(id_venta) FROM venta"))
         Campo("INSERT INTO ventadetallepago SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_tipopagoventa=1, importereal=99, status=1, fechaalta=NOW()")
-        ModuloVariablesGlobales.SucesosID = 900
 
-        Dim f As New FormCancelarFolioVenta()
-        Assert.False(f.mostrarFolio("999999999"))
-        Assert.True(f.mostrarFolio(CStr(folio)))
-        Assert.True(f.cancelarFolio())
+        Using f As New FormCancelarFolioVenta()
+            f.Show()
+            Assert.False(f.mostrarFolio("999999999"))
+            Assert.True(f.mostrarFolio(CStr(folio)))
+            ' The question and the notice are answered with their first button (SÍ, ACEPTAR); the
+            ' reason window is accepted with the seeded type and reason it lists for this form.
+            Mientras(Sub() f.btnCancelarFolio.PerformClick(),
+                     Sub()
+                         For Each v As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
+                             If TypeOf v Is FormMotivoSucesos Then
+                                 CType(v, FormMotivoSucesos).btnAceptar.PerformClick()
+                             ElseIf v.GetType() Is GetType(Form) Then
+                                 CType(v.Controls.OfType(Of FlowLayoutPanel)().First().Controls(0), Button).PerformClick()
+                             End If
+                         Next
+                     End Sub)
+        End Using
         Assert.Equal(3, CInt(Campo("SELECT status FROM venta WHERE id_venta=" & folio & " AND id_sucursal=1")))
+        Assert.Equal("ERROR AL CAPTURAR LA VENTA", CStr(Campo("SELECT m.motivo FROM sucesos s INNER JOIN sucesos_motivos m ON (m.id_motivo = s.id_motivo) WHERE s.detalles = 'CANCELACION DE VENTA CON FOLIO: " & folio & "-DOMICILIO'")))
     End Sub
 
 End Class

@@ -1,9 +1,10 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Receiving a warehouse folio, confirming an incoming transfer, the initial inventory and adding an
-''' article to the inventory, each opened through its FormPrincipal menu handler against the test
-''' database of branch 1 (branch 16 sends). The rows each test writes are removed afterwards.
+''' Receiving a warehouse folio, confirming an incoming transfer, a manual transfer in from the second
+''' selling branch, the initial inventory and adding an article to the inventory, each opened through
+''' its FormPrincipal menu handler against the test database of branch 1 (branch 16 sends). The rows
+''' each test writes are removed afterwards.
 ''' </summary>
 Public Class ComprasTests
 
@@ -131,6 +132,45 @@ Public Class ComprasTests
             Assert.Equal(3D, CDec(Campo("SELECT cantidad FROM inventariomovimientodetalle WHERE tabla = 'COMPRAINTERNADETALLE' AND id_articulo = 4 AND id_inventariomovimiento = " & movimiento)))
         Finally
             Deshacer(folio, 4, antes)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TraspasoDeEntradaManualDeOtraSucursalEntraAlInventario()
+        Dim antes As Decimal = Existencia(4)
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_comprainterna), 0) FROM comprainterna")
+        Dim origen As Object = Nothing, compra As Object = Nothing, hecho As Boolean = False
+        Try
+            Conducir(Sub() Menu("tFormTraspasoEntradaManual_Click"),
+                     Function(f) If(TypeOf f Is FormTraspasoEntradaManual, Sub()
+                                                                               Dim t As FormTraspasoEntradaManual = f
+                                                                               origen = t.ComboSucursal.SelectedValue
+                                                                               ' The search list BusquedaGrid opened: the article is picked with Enter.
+                                                                               t.txtNombreArticulo.Text = "TORTILLAS"
+                                                                               Seleccionar(t.DataGridBusquedaCodigo, "NUM", 4)
+                                                                               GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(t.DataGridBusquedaCodigo, {New KeyEventArgs(Keys.Return)})
+                                                                               t.txtCantidad.Text = "3"
+                                                                               t.btnAgregar.PerformClick()
+                                                                               t.TSGuardar.PerformClick()
+                                                                               hecho = True
+                                                                           End Sub, Nothing),
+                     Function(f) If(TypeOf f Is FormMotivoSucesos, Sub() CType(f, FormMotivoSucesos).btnAceptar.PerformClick(), Nothing),
+                     Function(f) If(TypeOf f Is FormTraspasoEntradaManual AndAlso hecho, Sub() f.Close(), Nothing))
+
+            Assert.Equal(2, CInt(origen))
+            compra = Campo("SELECT id_comprainterna FROM comprainterna WHERE id_sucursal = 1 AND id_ventainternasucursal = 2 AND id_comprainterna > " & ultimo)
+            Assert.NotNull(compra)
+            Assert.Equal(3D, CDec(Campo("SELECT cantidadtotal FROM comprainternadetalle WHERE id_articulo = 4 AND id_comprainterna = " & compra)))
+            Assert.Equal(antes + 3, Existencia(4))
+            Assert.Equal("RECEPCION DE MERCANCIA", CStr(Campo("SELECT m.motivo FROM sucesos s INNER JOIN sucesos_motivos m ON (m.id_motivo = s.id_motivo) WHERE s.forma = 'FormTraspasoEntradaManual' ORDER BY s.id_suceso DESC LIMIT 1")))
+        Finally
+            If compra IsNot Nothing Then
+                Campo("DELETE d FROM inventariomovimientodetalle d INNER JOIN inventariomovimiento m ON (m.id_inventariomovimiento = d.id_inventariomovimiento) WHERE m.tabla = 'COMPRAINTERNA' AND m.id_tabla = " & compra)
+                Campo("DELETE FROM inventariomovimiento WHERE tabla = 'COMPRAINTERNA' AND id_tabla = " & compra)
+                Campo("DELETE FROM comprainternadetalle WHERE id_comprainterna = " & compra)
+                Campo("DELETE FROM comprainterna WHERE id_comprainterna = " & compra)
+            End If
+            Campo("UPDATE inventario SET existencia = " & antes & " WHERE id_sucursal = 1 AND id_articulo = 4")
         End Try
     End Sub
 

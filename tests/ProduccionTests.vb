@@ -58,15 +58,23 @@ Public Class ProduccionTests
 
     <Fact>
     Public Sub NivelesDeProduccionRestaLaMerma()
-        Campo("REPLACE INTO nivelesproduccion SET id_nivelesproduccion = 9801, id_articulo = 1, id_sucursal = 1, cantidad = 10, status = 1")
-        Using f As FormNivelesProduccion = Abrir(Of FormNivelesProduccion)()
-            f.lblIdNivelesProduccion.Text = "9801"
-            f.txtCantidad.Text = "3"
-            f.txtProducto.Text = "POLLO"
-            f.rbMerma.Checked = True
-            f.btnAgregar.PerformClick()
-        End Using
-        Assert.Equal(7D, CDec(Campo("SELECT cantidad FROM nivelesproduccion WHERE id_nivelesproduccion = 9801")))
+        ' Ctrl+A on the main window opens the levels; the search lists the products that have one.
+        Dim principal As FormPrincipal = Global.WindowsApplication1.My.MyProject.Forms.FormPrincipal
+        Llamar(principal, "FormPrincipal_KeyDown", principal, New KeyEventArgs(Keys.Control Or Keys.A))
+        Dim f As FormNivelesProduccion = Global.WindowsApplication1.My.MyProject.Forms.FormNivelesProduccion
+        Application.DoEvents()
+        f.txtProducto.Text = "POLLO"
+        Dim fila As DataGridViewRow = f.DataGridBusquedaCodigo.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("nombre").Value) = "POLLO ENTERO")
+        f.DataGridBusquedaCodigo.CurrentCell = fila.Cells("nombre")
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.DataGridBusquedaCodigo, {New DataGridViewCellEventArgs(fila.Cells("nombre").ColumnIndex, fila.Index)})
+        Dim id As String = f.lblIdNivelesProduccion.Text
+        Dim antes As Decimal = CDec(Campo("SELECT cantidad FROM nivelesproduccion WHERE id_articulo = 1 AND id_nivelesproduccion = " & id))
+        f.txtCantidad.Text = "3"
+        f.rbMerma.Checked = True
+        f.btnAgregar.PerformClick()
+        f.Close()
+        Assert.Equal(antes - 3D, CDec(Campo("SELECT cantidad FROM nivelesproduccion WHERE id_nivelesproduccion = " & id)))
+        Campo("UPDATE nivelesproduccion SET cantidad = " & antes & " WHERE id_nivelesproduccion = " & id)
     End Sub
 
     <Fact>
@@ -97,6 +105,32 @@ Public Class ProduccionTests
             Assert.Equal(4D, f.txtDiasParaPedir.Value)
         End Using
         Campo("UPDATE freidoras SET status = 0 WHERE id_freidora = " & id)
+    End Sub
+
+    <Fact>
+    Public Sub FreidoraSembradaSeConfiguraYSeGuarda()
+        Dim id As Integer = CInt(Campo("SELECT MIN(id_freidora) FROM freidoras WHERE status = 1 AND id_sucursal = 1"))
+        Dim fechas As String = CStr(Campo("SELECT CONCAT_WS('|', fechaultimopedido, fechaproximopedido) FROM freidoras WHERE id_freidora = " & id))
+        Try
+            Using f As FormConsultarFreidora = Abrir(Of FormConsultarFreidora)()
+                ' The fryer is picked from the search list, which copies it back as it closes.
+                Mientras(Sub() f.btnBuscar.PerformClick(),
+                         Sub()
+                             For Each c As FormConsultaArticulos In Application.OpenForms.OfType(Of FormConsultaArticulos)().Where(Function(x) x.Visible).ToList()
+                                 c.DataGridProveedores.ClearSelection()
+                                 c.DataGridProveedores.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = id).Selected = True
+                                 c.Close()
+                             Next
+                         End Sub)
+                Assert.Equal(7D, f.txtDiasParaPedir.Value)
+                Assert.True(f.TSGuardar.Visible)
+                f.txtPedirLatas.Value = 2
+                f.TSGuardar.PerformClick()
+            End Using
+            Assert.Equal("2|7|" & fechas, CStr(Campo("SELECT CONCAT_WS('|', numero_latas_pedir, diasparapedido, fechaultimopedido, fechaproximopedido) FROM freidoras WHERE id_freidora = " & id)))
+        Finally
+            Campo("UPDATE freidoras SET numero_latas_pedir = 1 WHERE id_freidora = " & id)
+        End Try
     End Sub
 
     <Fact>

@@ -39,7 +39,7 @@ Public Class RepartoTests
     End Sub
 
     ' Job 27: a special order saved with a cash advance leaves order, line and advance rows and
-    ' prints its ticket.
+    ' prints its ticket; loaded again with its delivery hour and paid off, it is marked paid.
     <Fact>
     Public Sub PedidoEspecialGuardaAnticipoEImprime()
         Sesion()
@@ -59,7 +59,7 @@ Public Class RepartoTests
         f.cmbSucursal.SelectedValue = 1
         f.chkEntrega.Checked = True
         f.dtFechaEntrega.Value = Today.AddDays(1)
-        f.cmbHorarios.SelectedValue = "1"
+        f.cmbHorarios.SelectedValue = "3"
         f.btnCobrar.PerformClick()
         f.btnPagoEfectivo.PerformClick()
         f.txtEfectivo.Text = "100"
@@ -75,6 +75,25 @@ Public Class RepartoTests
         Assert.Equal(100D, CDec(Campo("SELECT anticipo FROM anticipos WHERE id_pedidoespecial=" & id)))
         Dim impreso As String = TicketImpreso("TicketPedidoEspecial")
         Assert.Contains("articulo=POLLO ENTERO|cantidad=2|costo=150", impreso)
+        Assert.Equal("14:00:00", CStr(Campo("SELECT TIME_FORMAT(fechaentrega, '%T') FROM pedidoespecial WHERE id_pedidoespecial=" & id)))
+
+        ' Loaded again from the list of orders, the rest is paid and the order modified.
+        Dim lista As Timer = Contestar(Of FormConsultaPedidosEspeciales)(
+            Sub(c)
+                c.DataGridConsulta.CurrentCell = c.DataGridConsulta.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(r.Cells(0).Value) = id).Cells(0)
+                GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c.DataGridConsulta, {New DataGridViewCellEventArgs(0, c.DataGridConsulta.CurrentRow.Index)})
+            End Sub)
+        f.btnbuscarPedido.PerformClick()
+        lista.Dispose()
+        Assert.Equal("02:00:00 PM", f.cmbHorarios.Text)
+        f.btnCobrar.PerformClick()
+        f.btnPagoEfectivo.PerformClick()
+        f.txtEfectivo.Text = "200"
+        f.btnEfectivo.PerformClick()
+        f.btnGuardar.PerformClick()
+        f.TSModificar.PerformClick()
+        Assert.Equal("1|14:00:00", CStr(Campo("SELECT CONCAT_WS('|', pagado, TIME_FORMAT(fechaentrega, '%T')) FROM pedidoespecial WHERE id_pedidoespecial=" & id)))
+        Assert.Equal(300D, CDec(Campo("SELECT SUM(anticipo) FROM anticipos WHERE status=1 AND id_pedidoespecial=" & id)))
         f.Close()
     End Sub
 
