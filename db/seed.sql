@@ -233,6 +233,11 @@ INSERT IGNORE INTO inventario (id_inventario, id_articulo, id_sucursal, existenc
   (5, 5, 1, 100, 0, 100, 0, 1, 0, 0, 1, NOW()), (6, 6, 1, 100, 10, 200, 50, 1, 0, 0, 1, NOW()),
   (7, 987, 1, 10, 1, 20, 5, 1, 0, 0, 1, NOW());
 
+-- The articles of the final day cut's inventory e-mail (ClassInventario.ReporteArticulosInventario
+-- lists only those with reporte = 1): every inventory article of branch 1.
+INSERT IGNORE INTO articuloinventariosucursal (id_articulo, id_sucursalinventario, reporte, status) VALUES
+  (1, 1, 1, 1), (2, 1, 1, 1), (4, 1, 1, 1), (202, 1, 1, 1), (5, 1, 1, 1), (6, 1, 1, 1), (987, 1, 1, 1);
+
 -- A supplier for purchases, a fryer, one customer.
 INSERT IGNORE INTO proveedor (id_proveedor, nombre, folio, factura, homoclave, insumo, proveedorsucursal, status) VALUES
   (1, 'PROVEEDOR DE REFRESCOS', '', 0, '', 0, 1, 1);

@@ -155,7 +155,10 @@ Public Class BusquedaGrid
         With m_frm_Container
             ' Form height adds 25 for the button strip, e.g. the default 130 gives 155.
             .SetBounds(point.X, point.Y + m_TextBox.Height, m_Ancho_Lista, m_Alto_Lista + 25)
-            .BringToFront()
+            ' Mono's ShowDialog disables every open form, hidden ones too, and doesn't restack a
+            ' hidden window: a list shown again under a dialog opened since is enabled here and
+            ' raised after Show.
+            .Enabled = True
         End With
         With m_TextBox
             ' closeList does not restore these colours.
@@ -193,6 +196,7 @@ Public Class BusquedaGrid
         RaiseEvent onOpenList()
 
         m_frm_Container.Show()
+        m_frm_Container.BringToFront()
         ' The grid takes focus so Escape and Return reach its KeyDown handler.
         m_DataGridView.Focus()
 

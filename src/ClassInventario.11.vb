@@ -33,9 +33,10 @@ Partial Public Class ClassInventario
                 html += "</tr>"
                 For R As Integer = 0 To grid.RowCount - 1
                     ' A negative DIFERENCIA marks a shortage and overrides the stripe colour. The
-                    ' grid must have a column with this name, and a value that cannot be compared
-                    ' with zero throws and ends in the catch.
-                    If grid.Item("DIFERENCIA", R).Value < 0 Then
+                    ' row's cells find the column in any case (the report's query names it
+                    ' diferencia; Mono's grid.Item matches the case). A value that cannot be
+                    ' compared with zero throws and ends in the catch.
+                    If grid.Rows(R).Cells("DIFERENCIA").Value < 0 Then
                         html += "<tr style=""background-color:red; color:#FFF"">"
                     Else
                         ' Striping uses the row index, so shortage rows still count toward the

@@ -160,7 +160,7 @@ Partial Public Class ClassVenta
                     FormVentaTelefonoNew.btnCobrar.Focus()
                     FormVentaTelefonoNew.btnPendiente.Enabled = False
 
-                    FormVentaTelefonoNew.cmbSucursales.SelectedValue = Array(1)
+                    FormVentaTelefonoNew.cmbSucursales.SelectedValue = CInt(Array(1))
 
 
                     ' abortaChange is raised only for the platform combo update and lowered
@@ -179,7 +179,7 @@ Partial Public Class ClassVenta
                     ' For a sale with no web id, the branch is selected again after the platform
                     ' update.
                     If ID_VentaWeb = "0" Then
-                        FormVentaTelefonoNew.cmbSucursales.SelectedValue = Array(1)
+                        FormVentaTelefonoNew.cmbSucursales.SelectedValue = CInt(Array(1))
                     End If
 
                     perfil.PermisosVentana(FormVentaTelefonoNew)
@@ -203,6 +203,8 @@ Partial Public Class ClassVenta
                     ESVENTAAPP = cnx.DevolverCAMPO("ClassVenta", "Select ESVENTAAPP from ventatmp where id_venta = " & Trim(Array(0)) & " and id_sucursal = " & Trim(Array(1)) & ";")
 
                     BuscarVentaPendiente(Array(0), Array(1), datagridVenta, True, FolioRemoto)
+                    ' The first line is made current, as a click would; Mono's binding leaves none.
+                    If FormVentaNew.DataGridVenta.RowCount > 0 Then FormVentaNew.DataGridVenta.CurrentCell = FormVentaNew.DataGridVenta.Item(0, 0)
 
                     If (todopagado = 0) Then
                         FormVentaNew.checkTodoPagado.Enabled = False
@@ -251,7 +253,7 @@ Partial Public Class ClassVenta
                     FormVentaNew.lbl_IDClienteRemoto.Text = id_clienteremoto
                     FormVentaNew.lbIDVentaSuc.Text = Array(1)
 
-                    FormVentaNew.cmbSucursales.SelectedValue = Array(1)
+                    FormVentaNew.cmbSucursales.SelectedValue = CInt(Array(1))
 
                     FormVentaNew.txtTotalVenta.Text = CStr(totalVenta)
                     FormVentaNew.lbTipoVenta.Text = CStr(id_tipoVenta)

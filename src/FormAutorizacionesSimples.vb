@@ -28,7 +28,7 @@ Public Class FormAutorizacionesSimples
                 If validar() Then
                     P1.Visible = False
                     P2.Visible = True
-                    Me.Hide()
+                    Me.DialogResult = DialogResult.OK
                 Else
                     txtUsuario.Focus()
                     limpiarVariables()

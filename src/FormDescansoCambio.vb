@@ -82,7 +82,7 @@ Public Class FormDescansoCambio
         ClassBusquedas.Busqueda(cnx.DataTable(sql), fg, Col, Me, 5, True)
 
         If IsNumeric(lblDiaDescanso.Text) Then
-            cmbActual.SelectedValue = lblDiaDescanso.Text
+            cmbActual.SelectedValue = CInt(lblDiaDescanso.Text)
         Else
             cmbActual.SelectedValue = 0
         End If

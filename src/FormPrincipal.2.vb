@@ -1387,6 +1387,7 @@ Partial Public Class FormPrincipal
         Me.dgvProyeccionSucursales.RowHeadersVisible = False
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Segoe UI", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.dgvProyeccionSucursales.RowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvProyeccionSucursales.RowTemplate.Height = 30
         Me.dgvProyeccionSucursales.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvProyeccionSucursales.Size = New System.Drawing.Size(302, 467)
         Me.dgvProyeccionSucursales.TabIndex = 185

@@ -146,6 +146,9 @@ Public Class FormReporteMovimientoArticulosSucursal
         Busqueda = False
     End Sub
     Private Sub FormReporteMovimientoArticulosSucursal_Load(sender As Object, e As EventArgs) Handles Me.Load
+        ' Mono raises Load again when the default instance is shown again; the search helper is
+        ' attached to the box once.
+        If mClassArticulo IsNot Nothing Then Exit Sub
         mClassArticulo = New BusquedaGrid
         With mClassArticulo
             .Iniciar(txtArticulo, DataGridView1)

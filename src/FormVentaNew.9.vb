@@ -455,7 +455,7 @@ Partial Public Class FormVentaNew
                         If ventas.BuscarTarjeta(Trim(txtNumTarjeta.Text)) Then
                             txtClientePuntos.Text = .sNOMBRE
                             txtSaldoActual.Text = .dSALDO
-                            fechaAltaPuntos.Text = .fechaAltaTarjeta
+                            fechaAltaPuntos.Value = .fechaAltaTarjeta
                             txtSucursalPuntos.Text = .sSUCURSALTARJETA
                         End If
                     End With
@@ -480,7 +480,7 @@ Partial Public Class FormVentaNew
 
                     ' When no card is found, the date picker is reset to now so it does not show a
                     ' previous card's date.
-                    fechaAltaPuntos.Text = Now
+                    fechaAltaPuntos.Value = Now
 
                 End If
 
@@ -488,7 +488,7 @@ Partial Public Class FormVentaNew
 
                 ShowMessage.ShowMsg("EL CAMPO DEL NÚMERO DE TARJETA ES OBLIGATORIO.", ShowMsgImage.Alert)
                 funciones.RecorrerControles(panelConsultaPuntos, False)
-                fechaAltaPuntos.Text = Now
+                fechaAltaPuntos.Value = Now
 
             End If
 

@@ -172,6 +172,7 @@ Public Class AlmacenTests
                 f.txtCantidad.Text = "3"
                 f.btnAgregar.PerformClick()
                 f.TSGuardar.PerformClick()
+                Assert.True(f.Enabled)      ' the authorisation window gave the program back
                 Assert.Equal(1, f.DataGridMermaDia.RowCount)
                 f.ToolStripImprimir.PerformClick()
             End Using

@@ -74,6 +74,7 @@ Public Class ConfigTests
                                                 c.GetType().GetMethod("Elegir", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, Nothing)
                                             End Sub)
             Assert.Equal("2", f.lblidEmpleado.Text)
+            Assert.Equal("LUNES", f.cmbActual.Text)      ' the current rest day
             f.cmbNuevo.SelectedValue = 3
             Autorizar("admin", "admin", Sub() Evento(f, "TSCambiar_Click"))
             Assert.Equal("3", Campo("SELECT diadescanso FROM empleados WHERE id_empleado = 2 AND id_sucursal = 1").ToString())

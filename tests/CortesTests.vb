@@ -118,11 +118,14 @@ Public Class CortesTests
         Assert.Equal(1, f.gridCorteCaja.RowCount)
         f.txtIDTelefono.Text = "1"
         f.lbIDtelefonoSuc.Text = "1"
+        Dim correos() As String = IO.Directory.GetFiles("/tmp/servicios/correo/new")
         Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
 
         Assert.Equal(1, CInt(Campo("SELECT corte FROM caja WHERE id_caja=" & IDCaja)))
         Assert.Equal(250D, CDec(Campo("SELECT totalmostrador FROM corte WHERE status=1 AND id_caja=" & IDCaja)))
         Assert.True(CLng(Campo("SELECT COUNT(*) FROM inventariomovimiento WHERE id_sucursal=1 AND status=1 AND detalles='CORTE DE INVENTARIO' AND date(fechaalta)=curdate()")) > 0)
+        ' The cut's inventory e-mail, dated with the cut's hour (AM/PM), reaches the mail server's maildir.
+        Assert.Contains(IO.Directory.GetFiles("/tmp/servicios/correo/new").Except(correos), Function(m) Text.RegularExpressions.Regex.IsMatch(IO.File.ReadAllText(m), "Subject: Reporte de Inventario de Sucursal .+ [AP]M"))
         Assert.False(f.TSGuardar.Enabled)
         f.Close()
     End Sub

@@ -75,7 +75,43 @@ Public Class ProduccionTests
         Using f As New FormPrincipal
             Llamar(f, "TSHorneados_Click", Nothing, EventArgs.Empty)
             Assert.Contains(f.dgvProyeccionSucursales.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("SUCURSAL").Value) = "MATRIZ" AndAlso CDec(r.Cells("DISPONIBLE").Value) = 12D)
+            ' The first branch's name is drawn: its cell holds pixels of the black text.
+            Dim g As DataGridView = f.dgvProyeccionSucursales
+            g.ClearSelection()
+            Dim celda As Drawing.Rectangle = g.GetCellDisplayRectangle(g.Columns("SUCURSAL").Index, 0, True)
+            Using imagen As New Drawing.Bitmap(g.Width, g.Height)
+                g.DrawToBitmap(imagen, New Drawing.Rectangle(0, 0, g.Width, g.Height))
+                Assert.True(Enumerable.Range(celda.Left, celda.Width).Any(Function(x) Enumerable.Range(celda.Top, celda.Height).Any(Function(y) imagen.GetPixel(x, y).GetBrightness() < 0.2)))
+            End Using
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReporteDeArticulosBuscaAlAbrirseOtraVez()
+        ' The menu shows the program's one instance as a dialog each time. Each time an article is
+        ' picked from its list with Enter, and the next one typed over it opens the list again, in
+        ' front (the screen shows its selected first line) and enabled.
+        Dim f As FormReporteMovimientoArticulosSucursal = Global.WindowsApplication1.My.MyProject.Forms.FormReporteMovimientoArticulosSucursal
+        Dim listas As New List(Of String)
+        For vez As Integer = 1 To 2
+            Mientras(Sub() f.ShowDialog(), Sub()
+                                              If Not f.Visible Then Exit Sub
+                                              f.txtArticulo.Text = "POLLO"
+                                              Llamar(f.DataGridView1, "OnKeyDown", New KeyEventArgs(Keys.Return))
+                                              f.txtArticulo.Text = "REF"
+                                              Dim lista As Form = f.DataGridView1.FindForm()
+                                              lista.Refresh()
+                                              Application.DoEvents()
+                                              Dim celda As Drawing.Rectangle = f.DataGridView1.RectangleToScreen(f.DataGridView1.GetCellDisplayRectangle(1, 0, False))
+                                              Using pantalla As New Drawing.Bitmap(1, 1)
+                                                  Drawing.Graphics.FromImage(pantalla).CopyFromScreen(celda.Left + 2, celda.Top + 2, 0, 0, New Drawing.Size(1, 1))
+                                                  listas.Add(f.lbIDArticulo.Text & "|" & (lista.Enabled AndAlso pantalla.GetPixel(0, 0).ToArgb() = f.DataGridView1.DefaultCellStyle.SelectionBackColor.ToArgb()))
+                                              End Using
+                                              lista.Visible = False
+                                              f.TSSalir.PerformClick()
+                                          End Sub)
+        Next
+        Assert.Equal({"2|True", "2|True"}, listas)
     End Sub
 
     <Fact>

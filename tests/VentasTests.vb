@@ -142,6 +142,7 @@ Public Class VentasTests
         Tocar(f, "TORTILLAS")
         f.btnPagar.PerformClick()
         f.checkPasoporel.Checked = True          ' the customer picks it up: only a name is needed
+        f.checkTodoPagado.Checked = True         ' and pays it in full when ordering
         f.txtCliente.Text = "JUAN PRUEBA"
         Conducir(Sub() f.btnGuardar.PerformClick(),
                  Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) CType(s, FormSeleccionTipoPago).btnEfectivo.PerformClick())),
@@ -153,7 +154,7 @@ Public Class VentasTests
                                                                           End Sub)))
         Dim folio As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp WHERE id_sucursal=1"))
         Assert.True(folio > antes, String.Join(" | ", Mensajes))
-        Assert.Equal("1|0|1.0000|4", CStr(Campo("SELECT CONCAT_WS('|', t.pasoporel, t.cobrado, d.cantidad, d.id_articulo) FROM ventatmp t JOIN ventatmpdetalle d ON d.id_venta=t.id_venta AND d.id_ventasucursal=t.id_sucursal WHERE t.id_sucursal=1 AND t.id_venta=" & folio)))
+        Assert.Equal("1|1|0|1.0000|4", CStr(Campo("SELECT CONCAT_WS('|', t.pasoporel, t.todopagado, t.cobrado, d.cantidad, d.id_articulo) FROM ventatmp t JOIN ventatmpdetalle d ON d.id_venta=t.id_venta AND d.id_ventasucursal=t.id_sucursal WHERE t.id_sucursal=1 AND t.id_venta=" & folio)))
         Assert.Equal(0, f.DataGridVenta.RowCount)
 
         ' Recalled from the pending list, it is charged like any sale and leaves the list.
@@ -162,13 +163,32 @@ Public Class VentasTests
         Application.DoEvents()
         Assert.Equal(CStr(folio), f.lblD_Venta.Text)
         Assert.Equal("20.00", f.txtTotalVenta.Text)
+        ' A recalled order is not changed: Agrega refuses on its first line.
+        Dim avisos As Integer = Mensajes.Count
+        f.btnAgrega.PerformClick()
+        Assert.Contains(Mensajes.Skip(avisos), Function(m) m.Contains("NO TIENE PERMISO DE MODIFICAR LA VENTA"))
         Dim venta As Long = Cobrar(f, Function(s) s.btnEfectivo, Sub(p)
                                                                      p.txtEfectivo.Text = "20"
                                                                      p.btnEfectivo.PerformClick()
                                                                      p.btnCobrar.PerformClick()
                                                                  End Sub)
         Assert.Equal("1.0000|4", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo) FROM ventadetalle WHERE id_venta=" & venta)))
+        Assert.Equal(1, CInt(Campo("SELECT todopagado FROM venta WHERE id_venta=" & venta)))
         Assert.Equal(1, CInt(Campo("SELECT cobrado FROM ventatmp WHERE id_sucursal=1 AND id_venta=" & folio)))
+    End Sub
+
+    <Fact>
+    Public Sub TarjetaDePuntosSeConsultaConSuSucursal()
+        Sesion()
+        Dim numero As String = "77" & DateTime.Now.ToString("HHmmssfff")
+        Campo("INSERT INTO cliente SET id_sucursal=1, id_clienteremoto=0, nombre='LUZ', apellido='PUNTOS', status=1, fechaalta=NOW()")
+        Campo("INSERT INTO tarjetapuntos SET id_sucursal=1, numero='" & numero & "', saldo=35, status=1, fechaalta='2024-03-10 09:30:00', id_clientesucursal=1, id_cliente=(SELECT MAX(id_cliente) FROM cliente)")
+        Dim f As FormVentaNew = Mostrador()
+        f.btnPuntos.PerformClick()
+        f.txtNumTarjeta.Text = numero
+        f.btnConsultaPuntos.PerformClick()
+        Assert.Equal(New Date(2024, 3, 10), f.fechaAltaPuntos.Value.Date)
+        Assert.Equal("MATRIZ", f.txtSucursalPuntos.Text)
     End Sub
 
     <Fact>
