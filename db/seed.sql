@@ -264,6 +264,10 @@ INSERT IGNORE INTO articulo (id_articulo, clave, nombre, precioventa, puntos, id
   produccionsucursal, consumo, orden, status, fechaalta) VALUES
   (1311, 'S1311', 'SERVICIO A DOMICILIO', 30.00, 0, 4, 1, 1, 1, 1, 1, '', 1, 1, 0, 0, 0, 0, 1, 1, NOW());
 INSERT IGNORE INTO articuloporsucursal (id_articulo, id_sucursal, status) VALUES (1311, 1, 1);
+-- The articles of the final day cut's inventory e-mail (ClassInventario.ReporteArticulosInventario
+-- lists only those with reporte = 1): every inventory article of branch 1.
+INSERT IGNORE INTO articuloinventariosucursal (id_articulo, id_sucursalinventario, reporte, status) VALUES
+  (1, 1, 1, 1), (2, 1, 1, 1), (4, 1, 1, 1), (202, 1, 1, 1), (5, 1, 1, 1), (6, 1, 1, 1), (987, 1, 1, 1);
 
 -- A supplier for purchases, a fryer, one customer.
 INSERT IGNORE INTO proveedor (id_proveedor, nombre, folio, factura, homoclave, insumo, proveedorsucursal, status) VALUES
