@@ -23,4 +23,5 @@ fi
 # A branch's PC has a default printer, and FormReportePaquetesOperativos prints only when there is one: here
 # it is a CUPS queue that discards what it gets. There is no systemd: cupsd is started here when it isn't running.
 pgrep -x cupsd >/dev/null || cupsd
+for i in $(seq 30); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 1; done
 lpstat -d 2>/dev/null | grep -q ': Tickets$' || { lpadmin -p Tickets -E -v file:/dev/null && lpadmin -d Tickets; }
