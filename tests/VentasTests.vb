@@ -57,6 +57,18 @@ Public Class VentasTests
     ''' <summary>Whether the last charge opened the withdrawal window (FormCajaRetiro); it is cancelled.</summary>
     Private Shared retiroAbierto As Boolean
 
+    ''' <summary>Saves the order on screen for later with boton, paying efectivo in cash on FormPagoVenta.</summary>
+    Private Shared Sub Guardar(boton As Button, efectivo As String)
+        Conducir(Sub() boton.PerformClick(),
+                 Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) CType(s, FormSeleccionTipoPago).btnEfectivo.PerformClick())),
+                 Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p)
+                                                                              Dim pago As FormPagoVenta = CType(p, FormPagoVenta)
+                                                                              pago.txtEfectivo.Text = efectivo
+                                                                              pago.btnEfectivo.PerformClick()
+                                                                              pago.btnGuardar.PerformClick()
+                                                                          End Sub)))
+    End Sub
+
     ''' <summary>
     ''' Charges the sale on screen as the cashier does: Cobrar, then the payment type button of
     ''' FormSeleccionTipoPago, then pago on FormPagoVenta. Returns the new sale's folio.
@@ -153,14 +165,7 @@ Public Class VentasTests
         f.checkPasoporel.Checked = True          ' the customer picks it up: only a name is needed
         f.checkTodoPagado.Checked = True         ' and pays it in full when ordering
         f.txtCliente.Text = "JUAN PRUEBA"
-        Conducir(Sub() f.btnGuardar.PerformClick(),
-                 Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(s) CType(s, FormSeleccionTipoPago).btnEfectivo.PerformClick())),
-                 Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p)
-                                                                              Dim pago As FormPagoVenta = CType(p, FormPagoVenta)
-                                                                              pago.txtEfectivo.Text = "20"
-                                                                              pago.btnEfectivo.PerformClick()
-                                                                              pago.btnGuardar.PerformClick()
-                                                                          End Sub)))
+        Guardar(f.btnGuardar, "20")
         Dim folio As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp WHERE id_sucursal=1"))
         Assert.True(folio > antes, String.Join(" | ", Mensajes))
         Assert.Equal("1|1|0|1.0000|4", CStr(Campo("SELECT CONCAT_WS('|', t.pasoporel, t.todopagado, t.cobrado, d.cantidad, d.id_articulo) FROM ventatmp t JOIN ventatmpdetalle d ON d.id_venta=t.id_venta AND d.id_ventasucursal=t.id_sucursal WHERE t.id_sucursal=1 AND t.id_venta=" & folio)))
@@ -276,14 +281,7 @@ Public Class VentasTests
             Tocar(f, "SERVICIO A DOMICILIO")
             Tocar(f, "SERVICIO A DOMICILIO")
             Assert.Equal("110.00", f.txtTotalVenta.Text)
-            Conducir(Sub() f.btnPendiente.PerformClick(),
-                     Tuple.Create(GetType(FormSeleccionTipoPago), New Action(Of Form)(Sub(t) CType(t, FormSeleccionTipoPago).btnEfectivo.PerformClick())),
-                     Tuple.Create(GetType(FormPagoVenta), New Action(Of Form)(Sub(p)
-                                                                                  Dim pago As FormPagoVenta = CType(p, FormPagoVenta)
-                                                                                  pago.txtEfectivo.Text = "200"
-                                                                                  pago.btnEfectivo.PerformClick()
-                                                                                  pago.btnGuardar.PerformClick()
-                                                                              End Sub)))
+            Guardar(f.btnPendiente, "200")
         Finally
             Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")
         End Try
