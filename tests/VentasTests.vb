@@ -205,24 +205,36 @@ Public Class VentasTests
         Assert.Equal("MATRIZ", f.txtSucursalPuntos.Text)
     End Sub
 
+    ''' <summary>A customer of colony 1 with a new phone number (returned in numero); returns the customer's id.</summary>
+    Private Shared Function ClienteConTelefono(nombre As String, apellido As String, ByRef numero As String) As Long
+        numero = "55" & DateTime.Now.ToString("HHmmssfff")
+        Campo("INSERT INTO telefono SET id_sucursal=1, telefono='" & numero & "', status=1, fechaalta=NOW()")
+        Campo("INSERT INTO cliente SET id_sucursal=1, id_clienteremoto=0, nombre='" & nombre & "', apellido='" & apellido & "', calle='JUAREZ', numero='12', id_colonia=1, id_coloniasucursal=1, status=1, fechaalta=NOW(), id_telefonosucursal=1, id_telefono=(SELECT MAX(id_telefono) FROM telefono)")
+        Return CLng(Campo("SELECT MAX(id_cliente) FROM cliente"))
+    End Function
+
+    ''' <summary>The phone sale window (F2) with a delivery order of half a chicken on screen.</summary>
+    Private Shared Function PedidoADomicilio() As FormVentaTelefonoNew
+        Dim f As FormVentaTelefonoNew = Global.WindowsApplication1.My.MyProject.Forms.FormVentaTelefonoNew
+        f.Show()
+        Application.DoEvents()
+        f.cmbPlataformas.SelectedValue = 1                 ' DOMICILIO
+        Tocar(f, "POLLOS")
+        Tocar(f, "MEDIO POLLO")
+        Return f
+    End Function
+
     <Fact>
     Public Sub VentaTelefonoClienteBuscadoPorNumero()
         CajaAbierta()
-        Dim numero As String = "55" & DateTime.Now.ToString("HHmmssfff")
-        Campo("INSERT INTO telefono SET id_sucursal=1, telefono='" & numero & "', status=1, fechaalta=NOW()")
-        Campo("INSERT INTO cliente SET id_sucursal=1, id_clienteremoto=0, nombre='ANA', apellido='TELEFONO', calle='JUAREZ', numero='12', id_colonia=1, id_coloniasucursal=1, status=1, fechaalta=NOW(), id_telefonosucursal=1, id_telefono=(SELECT MAX(id_telefono) FROM telefono)")
-        Dim idCliente As Long = CLng(Campo("SELECT MAX(id_cliente) FROM cliente"))
+        Dim numero As String = Nothing
+        Dim idCliente As Long = ClienteConTelefono("ANA", "TELEFONO", numero)
         Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")   ' no other phone window open
         Dim tickets As String = IO.Path.Combine(IO.Path.GetTempPath(), "tickets-" & Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("TICKETS_DIR", tickets)
         Dim venta As Long
         Try
-            Dim f As FormVentaTelefonoNew = Global.WindowsApplication1.My.MyProject.Forms.FormVentaTelefonoNew
-            f.Show()
-            Application.DoEvents()
-            f.cmbPlataformas.SelectedValue = 1                 ' DOMICILIO
-            Tocar(f, "POLLOS")
-            Tocar(f, "MEDIO POLLO")
+            Dim f As FormVentaTelefonoNew = PedidoADomicilio()
             ' In the closing panel the operator types the number and leaves the box: the customer is looked up.
             f.btnPagar.PerformClick()
             f.Activate()
@@ -258,19 +270,12 @@ Public Class VentasTests
     <Fact>
     Public Sub VentaTelefonoADomicilioSeGuardaConSuServicio()
         CajaAbierta()
-        Dim numero As String = "56" & DateTime.Now.ToString("HHmmssfff")
-        Campo("INSERT INTO telefono SET id_sucursal=1, telefono='" & numero & "', status=1, fechaalta=NOW()")
-        Campo("INSERT INTO cliente SET id_sucursal=1, id_clienteremoto=0, nombre='LUIS', apellido='DOMICILIO', calle='HIDALGO', numero='3', id_colonia=1, id_coloniasucursal=1, status=1, fechaalta=NOW(), id_telefonosucursal=1, id_telefono=(SELECT MAX(id_telefono) FROM telefono)")
-        Dim idCliente As Long = CLng(Campo("SELECT MAX(id_cliente) FROM cliente"))
+        Dim numero As String = Nothing
+        Dim idCliente As Long = ClienteConTelefono("LUIS", "DOMICILIO", numero)
         Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp"))
         Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")
         Try
-            Dim f As FormVentaTelefonoNew = Global.WindowsApplication1.My.MyProject.Forms.FormVentaTelefonoNew
-            f.Show()
-            Application.DoEvents()
-            f.cmbPlataformas.SelectedValue = 1                 ' DOMICILIO
-            Tocar(f, "POLLOS")
-            Tocar(f, "MEDIO POLLO")
+            Dim f As FormVentaTelefonoNew = PedidoADomicilio()
             ' The operator types the number and presses Enter: the customer and the colony's price are looked up.
             f.btnPagar.PerformClick()
             f.txtTelefono.Text = numero
