@@ -235,7 +235,7 @@ Public Class BusquedaGrid
             .AlternatingRowsDefaultCellStyle.BackColor = Color.LightGoldenrodYellow
         End With
         ' Runs right after binding because Encabezados looks up each DataTable column by the grid
-        ' header text. A header that no longer equals a column name throws.
+        ' column's bound property name, or by its header text when it has none.
         Encabezados(m_DataGridView, DataTable)
     End Sub
     Public Sub Botones()
@@ -443,7 +443,8 @@ Public Class BusquedaGrid
         Dim tipo As String
         For i As Integer = 0 To dgv.ColumnCount - 1
             ' Columns of any other type keep the grid's default width and alignment.
-            tipo = dt.Columns(dgv.Columns(i).HeaderText).DataType.ToString
+            Dim nombre As String = If(dgv.Columns(i).DataPropertyName <> String.Empty, dgv.Columns(i).DataPropertyName, dgv.Columns(i).HeaderText)
+            tipo = dt.Columns(nombre).DataType.ToString
             If tipo.Equals("System.Decimal") Then
                 dgv.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 dgv.Columns(i).Width = 100
@@ -455,7 +456,7 @@ Public Class BusquedaGrid
             End If
             ' Caption defaults to ColumnName, so columns without a caption keep their name as
             ' header.
-            dgv.Columns(i).HeaderText = dt.Columns(dgv.Columns(i).HeaderText).Caption
+            dgv.Columns(i).HeaderText = dt.Columns(nombre).Caption
         Next
     End Sub
 
@@ -547,6 +548,9 @@ Public Class BusquedaGrid
         e.Graphics.DrawRectangle(Pens.Silver, New Rectangle(0, 1, m_frm_Container.Width - 2, m_frm_Container.Height - 2))
     End Sub
     Public Sub Dispose()
+        If tooltip IsNot Nothing Then tooltip.Dispose()
+        If m_ButtonClose IsNot Nothing Then m_ButtonClose.Dispose()
+        If m_frm_Container IsNot Nothing Then m_frm_Container.Dispose()
         Me.Finalize()
     End Sub
 
