@@ -30,7 +30,9 @@ Public Class CaptureForm
     End Sub
 
     Protected Overridable Sub Process(ByVal Sample As DPFP.Sample)      ''Procesa el resultado luego de la captura
-        DrawPicture(ConvertSampleToBitmap(Sample))
+        Using bmp As Bitmap = ConvertSampleToBitmap(Sample)
+            DrawPicture(bmp)
+        End Using
     End Sub
 
     Protected Function ConvertSampleToBitmap(ByVal Sample As DPFP.Sample) As Bitmap     ''Convierte la muestra en imagen
@@ -102,13 +104,13 @@ Public Class CaptureForm
         ' drawn first, whatever the result.
         Select Case validoHuella
             Case 1
-                Panel1.BackColor = Color.Green
+                Invoke(New FunctionCall(AddressOf _SetPanelColor), New Object() {Color.Green})
             Case 2
-                Panel1.BackColor = Color.Red
+                Invoke(New FunctionCall(AddressOf _SetPanelColor), New Object() {Color.Red})
             Case 0
-                Panel1.BackColor = Color.LightBlue
+                Invoke(New FunctionCall(AddressOf _SetPanelColor), New Object() {Color.LightBlue})
             Case Else
-                Panel1.BackColor = Color.LightBlue
+                Invoke(New FunctionCall(AddressOf _SetPanelColor), New Object() {Color.LightBlue})
         End Select
     End Sub
 
@@ -171,7 +173,13 @@ Public Class CaptureForm
     Private Sub _DrawPicture(ByVal bmp)
         ' Scales the sample to the picture box size, 229x271 as designed, without keeping the
         ' aspect ratio.
+        Dim oldImage As Image = Picture.Image
         Picture.Image = New Bitmap(bmp, Picture.Size)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+    End Sub
+
+    Private Sub _SetPanelColor(ByVal c)
+        Panel1.BackColor = c
     End Sub
 #End Region
 
