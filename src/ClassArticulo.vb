@@ -70,7 +70,7 @@ Public Class ClassArticulo
         End If
         Try
             resultado = cnx.manipuladorDatos("INSERT INTO ARTICULO set CLAVE ='" & Escapar(sClave) & "', NOMBRE ='" & Escapar(sNombre) & "', COMPUESTO ='" & iCompuesto & "', IDENTIFICADOR = '" & Escapar(sIdentificador) & "', PRODUCCION =" & iProduccion & _
-                                         ", VENTA =" & iVenta & ", PUNTOS ='" & iPuntos & "', CONSUMO ='" & dConsumo & "', " & Tipo & "ACTUALIZACION =NOW(), STATUS ='1', " & _
+                                         ", VENTA =" & iVenta & ", PUNTOS ='" & iPuntos & "', CONSUMO ='" & dConsumo.ToString(Globalization.CultureInfo.InvariantCulture) & "', " & Tipo & "ACTUALIZACION =NOW(), STATUS ='1', " & _
                                          " ID_UNIDAD = " & ID_UNIDAD & ", " & _
                                          " FECHAALTA =NOW() ; ", True) 'Abrimos el sql
         Catch ex As MySqlException
@@ -118,7 +118,7 @@ Public Class ClassArticulo
                                   " PRODUCCION =" & iProduccion & "," &
                                   " VENTA =" & iVenta & "," &
                                   " PUNTOS ='" & iPuntos & "', " &
-                                  " CONSUMO ='" & dConsumo & "', " &
+                                  " CONSUMO ='" & dConsumo.ToString(Globalization.CultureInfo.InvariantCulture) & "', " &
                                   Tipo &
                                   " ACTUALIZACION =NOW(), " &
                                   " STATUS ='1', " &
@@ -274,6 +274,7 @@ Public Class ClassArticulo
             cnx.Desconecta()
             Return True
         Catch ex As MySqlException
+            cnx.Log(ex.Message, "ClassArticulo", "DevolverDatosArticulo()")
             Return False
         End Try
     End Function
