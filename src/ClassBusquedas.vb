@@ -36,17 +36,18 @@ Public Class ClassBusquedas
             Dim bs1 As New BindingSource
             bs1.DataSource = dt
 
-            ' The combo's selected index is used directly as the table's column index, so its
-            ' items must follow the table's column order with none skipped before the chosen one.
-            Dim sColumna As String = dt.Columns(cb.SelectedIndex).ColumnName
+            ' The combo's selected index counts only the non-binary columns, in the table's
+            ' column order, as CargarCriteriosDeBusqueda lists them.
+            Dim colCriterio As System.Data.DataColumn = ColumnaCriterio(dt, cb.SelectedIndex)
+            Dim sColumna As String = colCriterio.ColumnName
 
-            Dim sTipo As String = dt.Columns(cb.SelectedIndex).DataType.ToString
+            Dim sTipo As String = colCriterio.DataType.ToString
 
             Select Case sTipo
                 Case "System.String"
                     ' Single quotes are doubled so the text stays one filter literal: O'Brien
                     ' becomes like '%O''Brien%'.
-                    sColumna = sColumna & " like '%" & sBuscar.Trim.Replace("'", "''") & "%'"
+                    sColumna = sColumna & " like '%" & EscaparPatron(sBuscar.Trim) & "%'"
                 Case "System.Boolean"
                     sColumna = sColumna & " = '"
                     ' Item 0 of the boolean combo means True and any other item means False.
@@ -54,7 +55,7 @@ Public Class ClassBusquedas
                     sColumna = sColumna & "'"
                 Case "System.Integer", "System.Int32", "System.Decimal"
                     If IsNumeric(sBuscar) Then
-                        sColumna = sColumna & " like '%" & sBuscar.Trim & "%'"
+                        sColumna = "Convert(" & sColumna & ", 'System.String') like '%" & EscaparPatron(sBuscar.Trim) & "%'"
                     Else
                         ' A non-numeric entry leaves the filter empty, which removes filtering and
                         ' shows every row.
@@ -72,19 +73,22 @@ Public Class ClassBusquedas
 
                     End If
 
+                Case Else
+                    sColumna = "Convert(" & sColumna & ", 'System.String') like '%" & EscaparPatron(sBuscar.Trim) & "%'"
+
             End Select
 
-            ' The grid is bound to the new BindingSource before the filter is set, so each search
-            ' rebinds the grid.
-            bs.DataSource = bs1
+            ' The filter is set before the grid is bound to the new BindingSource, so each search
+            ' rebinds the grid only when the filter is valid.
             bs1.Filter = sColumna
+            bs.DataSource = bs1
 
         Catch ex As Exception
-            'ignora el error de conversion
+            'devuelve el error de conversion
+            Return ex.Message
         End Try
 
-        ' Also returned when filtering throws, because the exception is swallowed; only a missing
-        ' criterion gives a non-empty message.
+        ' Only a missing criterion or a failed filter gives a non-empty message.
         Return ""
     End Function
 
@@ -108,6 +112,8 @@ Public Class ClassBusquedas
                 sColumna = sColumna & " like '%" & sBuscar.Trim.Replace("'", "''") & "%' "
             End If
 
+            bs1.Filter = sColumna
+
             ' When a list box is passed it is bound instead, and the grid is left untouched.
             If Ls Is Nothing Then
                 bs.DataSource = bs1
@@ -115,10 +121,9 @@ Public Class ClassBusquedas
                 Ls.DataSource = bs1
             End If
 
-            bs1.Filter = sColumna
-
         Catch ex As Exception
-            'ignora el error de conversion
+            'devuelve el error de conversion
+            Return ex.Message
         End Try
 
         Return ""
@@ -323,6 +328,32 @@ Public Class ClassBusquedas
         ' Clears errors on every control of this provider, not just this text box.
         ep.Clear()
         Return drTemp
+    End Function
+
+    Private Shared Function ColumnaCriterio(dt As System.Data.DataTable, iIndice As Integer) As System.Data.DataColumn
+        Dim iCuenta As Integer = -1
+        For Each col As System.Data.DataColumn In dt.Columns
+            If Not col.DataType.Equals(GetType(Byte())) Then
+                iCuenta += 1
+                If iCuenta = iIndice Then Return col
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Function EscaparPatron(sTexto As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In sTexto
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
     End Function
 
 End Class
