@@ -252,12 +252,14 @@ Public Class ClassCliente
 
             'Obtenemos el id del telefono, si ya esta dado de alta el telefono lo relacionamos sino lo generamos
             id_sucursalcli = AltaTelefono(Trim(telefono), idSucursal, formulario)
+            If id_sucursalcli.Count < 2 Then Return id_tarjetapuntos
             id_telefono = id_sucursalcli(0)
             id_sucursaltelefono = id_sucursalcli(1)
 
             If conDomicilio Then
                 'Obtenemos el id del cp, si ya esta dada de alta  la relacionamos sino la generamos
                 RespuestaArrayCP = AltaCP(Trim(codigopostal), idSucursal, localidad, formulario)
+                If RespuestaArrayCP.Count < 2 Then Return id_tarjetapuntos
                 ' Element 1 is the branch that registered the CP, not the one that serves it.
                 ' AltaColonia stores it as ID_CPSUCURSAL, which BuscarCP joins against
                 ' CP.ID_SUCURSALALTA.
@@ -307,7 +309,7 @@ Public Class ClassCliente
 
             If Trim(tarjetaPuntos) <> "" Then
                 'Damos alta a la tarjeta de puntos
-                id_tarjetapuntos = AltaMonedero(Trim(tarjetaPuntos), id_cliente, idSucursal, formulario)
+                id_tarjetapuntos = AltaMonedero(Trim(tarjetaPuntos), id_cliente, id_clientesucursal, formulario)
             Else
                 id_tarjetapuntos = ""
             End If
@@ -434,7 +436,7 @@ Public Class ClassCliente
     ''' With both ids set or both empty, every field is cleared.
     ''' </summary>
     Sub BusquedaCliente(Optional ByVal FolioRemoto As String = "", Optional ByVal ID_VentaWeb As String = "0")
-        Dim consulta As MySqlDataReader
+        Dim consulta As MySqlDataReader = Nothing
         Dim calleRemota As String
 
         Try
@@ -546,7 +548,11 @@ Public Class ClassCliente
                     If Not consulta.GetValue(0) Is System.DBNull.Value Then id_clienteremoto = consulta.GetValue(0)
                     If Not consulta.GetValue(1) Is System.DBNull.Value Then nombre = consulta.GetValue(1)
                     If Not consulta.GetValue(2) Is System.DBNull.Value Then apellido = consulta.GetValue(2)
-                    If Not calleRemota = "" Then calle = calleRemota
+                    If Not calleRemota = "" Then
+                        calle = calleRemota
+                    ElseIf Not consulta.GetValue(3) Is System.DBNull.Value Then
+                        calle = consulta.GetValue(3)
+                    End If
                     If Not consulta.GetValue(4) Is System.DBNull.Value Then numero = consulta.GetValue(4)
                     If Not consulta.GetValue(5) Is System.DBNull.Value Then telefono = consulta.GetValue(5)
                     If Not consulta.GetValue(6) Is System.DBNull.Value Then detalles = consulta.GetValue(6)
@@ -579,7 +585,10 @@ Public Class ClassCliente
                 limpiaVariablesCliente()
             End If
         Catch ex As Exception
-            cnx.Log(ex.Message, "ClassCliente", "BuscarCP()")
+            cnx.Log(ex.Message, "ClassCliente", "BusquedaCliente()")
+            If consulta IsNot Nothing AndAlso Not consulta.IsClosed Then consulta.Close()
+            cnx.Desconecta()
+            limpiaVariablesCliente()
         End Try
     End Sub
 
