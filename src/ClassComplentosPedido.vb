@@ -177,6 +177,7 @@ Public Class ClassComplentosPedido
 
             Return dr
         Catch ex As Exception
+            cnx.Log(ex.Message, "ClassComplentosPedido", "getInformacionPedido")
             Return Nothing
         End Try
 
@@ -206,8 +207,8 @@ Public Class ClassComplentosPedido
             ' appears twice: as a quoted value in the IN list and as a backtick column name in the
             ' pivot. An article appears only if it had a type 12 or 15 movement on a listed date
             ' and belongs to this supplier's areas; GROUP BY collapses its repeated movement rows.
-            ' promedio is always cantidadtotal / 4, whatever number of dates was summed: 10, 12, 8
-            ' and 10 give 40 / 4 = 10, and two days totalling 20 give 5. Porcentaje is fixed at
+            ' promedio is cantidadtotal divided by the number of dates summed: 10, 12, 8
+            ' and 10 give 40 / 4 = 10, and two days totalling 20 give 10. Porcentaje is fixed at
             ' '20', and aumento and aumento1 are empty values that fill matching grid columns.
             consulta =
                 "DROP TABLE IF EXISTS `TablaMovimientoInventario`;
@@ -275,7 +276,7 @@ SELECT
     im.id_sucursal,
     a.nombre,
     c.*,
-    ROUND(((c.cantidadtotal) / 4), 4) AS promedio,
+    ROUND(((c.cantidadtotal) / " & strdias.Split(","c).Length & "), 4) AS promedio,
             '20' AS Porcentaje,
     IFNULL(a.rango, 1) AS rango,
     IFNULL(a.existencia_sistema,0) AS existencia,
@@ -598,7 +599,7 @@ where i.id_articulo in(" + ArticulosSaboresMexico + " ) " + ArticulosExcluidos +
                         ' An empty string equals Nothing in a VB string comparison, so an empty
                         ' list also means no article is already ordered.
                         If ArticulosPedido <> Nothing Then
-                            If ArticulosPedido.Contains(dr(0)) Then
+                            If System.Text.RegularExpressions.Regex.IsMatch(ArticulosPedido, "(^|\D)" & dr(0).ToString() & "(\D|$)") Then
                                 pedido = True
                             Else
                                 pedido = False
@@ -720,7 +721,7 @@ and i.id_articulo not in(" & ArticulosSaboresMexico & ArticulosExcluidos & ");")
             If dt.Rows.Count > 0 Then
                 For Each dr As DataRow In dt.Rows
                     If ArticulosdelPedido <> Nothing Then
-                        If ArticulosdelPedido.Contains(dr(0)) Then
+                        If System.Text.RegularExpressions.Regex.IsMatch(ArticulosdelPedido, "(^|\D)" & dr(0).ToString() & "(\D|$)") Then
                             pedido = True
                         Else
                             pedido = False
