@@ -1105,7 +1105,8 @@ Public Class ClassCompra
             cnx.manipuladorDatos("Update codigobarra set status = 3, id_sucursalactualiza = " & IDSucursal & " where id_lote = " & IDLote & " and id_codigobarra = " & IDCodigo, False)
             If TipoEtiqueta = 2 Then
                 cnx.Desconecta()
-                cnx.consulta("update codigobarra_detalle set status = 3, id_sucursalactualiza = " & IDSucursal & " where id_codigobarra = " & IDCodigo)
+                cnx.consulta("update codigobarra_detalle set status = 3, id_sucursalactualiza = " & IDSucursal & " where id_codigobarra = " & IDCodigo).Close()
+                cnx.Desconecta()
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassCompra", "ActualizarCodigoBarra")
