@@ -67,7 +67,7 @@ Public Class ClassCompuesto
             cnx.manipuladorDatos("INSERT INTO compuestodetalle SET " & _
                                 " ID_ARTICULOCOMPUESTO = '" & Me.iID_ARTICULO & "', " & _
                                 " ID_ARTICULO = '" & Me.iID_ARTICULOCOMPUESTO & "', " & _
-                                "CANTIDAD = '" & Me.dCantidadValue & "', " & _
+                                "CANTIDAD = '" & Me.dCantidadValue.ToString(System.Globalization.CultureInfo.InvariantCulture) & "', " & _
                                 "ACTUALIZACION = NOW(), STATUS = 1, FECHAALTA = NOW()  ;", False)
         Catch ex As MySql.Data.MySqlClient.MySqlException
             cnx.Log(ex.Message, "ClassArticulo", "AltaCompuesto")
@@ -93,7 +93,7 @@ Public Class ClassCompuesto
         Try
             ' Only the quantity changes. STATUS stays as it is.
             cnx.manipuladorDatos("UPDATE compuestodetalle SET " & _
-                                " CANTIDAD = '" & Me.dCantidadValue & "', ACTUALIZACION = NOW()  WHERE ID_COMPUESTODETALLE='" & iID_COMPUESTODETALLE & "' ;", False)
+                                " CANTIDAD = '" & Me.dCantidadValue.ToString(System.Globalization.CultureInfo.InvariantCulture) & "', ACTUALIZACION = NOW()  WHERE ID_COMPUESTODETALLE='" & iID_COMPUESTODETALLE & "' ;", False)
         Catch ex As MySql.Data.MySqlClient.MySqlException
             cnx.Log(ex.Message, "ClassArticulo", "Modifica()")
             Return False
@@ -106,11 +106,12 @@ Public Class ClassCompuesto
     ''' para cargar data table dependiendo de un id_papa
     ''' </summary>
     Public Function CargarDetallesCompuesto(DataGrid As DataGridView) As Boolean
+        Dim Reader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             Dim tuple As Boolean = False
             ' CrearDataTableArticulo must run first, or the nine-value Rows.Add fails. The LEFT
             ' JOIN keeps components that have no unit, with UNIDAD null.
-            Dim Reader As MySql.Data.MySqlClient.MySqlDataReader = cnx.consulta("SELECT c.ID_COMPUESTODETALLE,C.ID_ARTICULOCOMPUESTO,C.ID_ARTICULO, " & _
+            Reader = cnx.consulta("SELECT c.ID_COMPUESTODETALLE,C.ID_ARTICULOCOMPUESTO,C.ID_ARTICULO, " & _
                                                                                 "NOMBRE, CANTIDAD, u.UNIDAD  FROM COMPUESTODETALLE C  INNER JOIN ARTICULO A " & _
                                                                                 "ON (A.ID_ARTICULO = C.ID_ARTICULO)  " & _
                                                                                 " left join unidad u on (a.id_unidad = u.ID_UNIDAD)  WHERE C.ID_ARTICULOCOMPUESTO=" & Me.iID_ARTICULO & " AND A.STATUS=1 AND C.STATUS=1;")
@@ -133,6 +134,10 @@ Public Class ClassCompuesto
             Return tuple
         Catch ex As MySql.Data.MySqlClient.MySqlException
             cnx.Log(ex.Message, "ClassArticulo", "CargarDetallesCompuesto")
+            If Reader IsNot Nothing Then
+                Reader.Close()
+                cnx.Desconecta()
+            End If
 
             Return False
 
@@ -161,10 +166,11 @@ Public Class ClassCompuesto
     End Function
 
     Public Sub ArticuloCompuestoDetalle()
+        Dim Reader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             ' The INNER JOIN needs an active articulosunidadesventa row. The secondary entry unit
             ' is used when it is set, otherwise the principal one.
-            Dim Reader As MySql.Data.MySqlClient.MySqlDataReader = cnx.consulta("select C.ID_COMPUESTODETALLE,C.ID_ARTICULO,C.CANTIDAD, A.NOMBRE, " & _
+            Reader = cnx.consulta("select C.ID_COMPUESTODETALLE,C.ID_ARTICULO,C.CANTIDAD, A.NOMBRE, " & _
                                                                                 "if (id_unidadentradasecundario is not null, un.unidad, u.unidad) as UNIDADINVENTARIO " & _
                                                                                 " from COMPUESTODETALLE C  " & _
                                                                                 "INNER JOIN ARTICULO A ON (A.ID_ARTICULO = C.ID_ARTICULO )  " & _
@@ -187,6 +193,11 @@ Public Class ClassCompuesto
         Catch ex As MySql.Data.MySqlClient.MySqlException
             cnx.Log(ex.Message, "ClassArticulo", "Busqueda")
 
+        Finally
+            If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then
+                Reader.Close()
+                cnx.Desconecta()
+            End If
         End Try
     End Sub
     Public Function MostrarUnidad() As String
