@@ -631,7 +631,7 @@ Public Class ClassConexion
                                 ' Branch order matters. Rows with pasoporel 0 and notebajes 1
                                 ' count toward mostrador before the two telephone branches can
                                 ' take them. Received rows count only when diferencia is at or
-                                ' below CInt(minutosAviso), compared with no unit conversion.
+                                ' below CInt(minutosAviso) converted to seconds.
                                 ' Values other than 0 and 1 are not counted.
                                 For Each venta As DataRow In tablaPendientes.Rows
 
@@ -639,7 +639,7 @@ Public Class ClassConexion
                                         pendMostrador += 1
                                         mostrarAlerta = True
                                     ElseIf venta("pasoporel") = 1 And venta("recibido") = 1 Then
-                                        If venta("diferencia") <= CInt(minutosAviso) Then
+                                        If venta("diferencia") <= CInt(minutosAviso) * 60 Then
                                             pendMostrador += 1
                                             mostrarAlerta = True
                                         End If
@@ -647,7 +647,7 @@ Public Class ClassConexion
                                         pendMostrador += 1
                                         mostrarAlerta = True
                                     ElseIf venta("pasoporel") = 0 And venta("recibido") = 1 And venta("notebajes") = 1 Then '0,1,1
-                                        If venta("diferencia") <= CInt(minutosAviso) Then
+                                        If venta("diferencia") <= CInt(minutosAviso) * 60 Then
                                             pendMostrador += 1
                                             mostrarAlerta = True
                                         End If
@@ -655,7 +655,7 @@ Public Class ClassConexion
                                         pendTelefono += 1
                                         mostrarAlerta = True
                                     ElseIf venta("pasoporel") = 0 And venta("recibido") = 1 Then ' 0, 1
-                                        If venta("diferencia") <= CInt(minutosAviso) Then
+                                        If venta("diferencia") <= CInt(minutosAviso) * 60 Then
                                             pendTelefono += 1
                                             mostrarAlerta = True
                                         End If
@@ -704,9 +704,9 @@ Public Class ClassConexion
             If Trim(version).Length > 0 Then
                 VersionSiguiente = version
             End If
-            ' Versions are compared as strings, not numerically. When the query finds nothing, the
+            ' Versions are compared numerically by component when both parse, otherwise as strings. When the query finds nothing, the
             ' VersionSiguiente from an earlier call is kept.
-            If Trim(VersionSiguiente).Length > 0 And VersionSiguiente > Version_System Then
+            If Trim(VersionSiguiente).Length > 0 And EsVersionMayor(VersionSiguiente, Version_System) Then
                 Return True
             Else
                 Return False
@@ -714,6 +714,15 @@ Public Class ClassConexion
         Catch ex As Exception
             Return False
         End Try
+    End Function
+
+    Private Function EsVersionMayor(ByVal siguiente As String, ByVal actual As String) As Boolean
+        Dim vSig As System.Version = Nothing
+        Dim vAct As System.Version = Nothing
+        If System.Version.TryParse(Trim(siguiente), vSig) AndAlso System.Version.TryParse(Trim(actual), vAct) Then
+            Return vSig > vAct
+        End If
+        Return siguiente > actual
     End Function
 
     Public Function auditoriaSystem(ventana As String, sistema As String, movimiento As String) As Boolean
