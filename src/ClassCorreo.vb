@@ -42,6 +42,9 @@ Public Class ClassCorreo
             Catch ex As Exception
                 Return False
 
+            Finally
+                message.Dispose()
+                smtp.Dispose()
             End Try
         End With
         Return True
