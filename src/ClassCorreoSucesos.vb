@@ -136,7 +136,7 @@ SELECT @PivotCorreos;")
 
         With message
             For i As Integer = 0 To direcciones.Length - 1
-                .To.Add(direcciones(i))
+                If direcciones(i).Trim() <> "" Then .To.Add(direcciones(i))
 
             Next
 
@@ -150,13 +150,15 @@ SELECT @PivotCorreos;")
 
             Try
                 System.Net.ServicePointManager.ServerCertificateValidationCallback = Function(s As Object, certificate As System.Security.Cryptography.X509Certificates.X509Certificate, chain As System.Security.Cryptography.X509Certificates.X509Chain, sslPolicyErrors As System.Net.Security.SslPolicyErrors) sslPolicyErrors = System.Net.Security.SslPolicyErrors.None
-                smtp.Send(message)
+                If .To.Count > 0 Then smtp.Send(message)
 
             Catch ex As System.Net.Mail.SmtpException
                 MessageBox.Show(ex.ToString(), "Error!", MessageBoxButtons.OK)
 
             End Try
         End With
+        message.Dispose()
+        smtp.Dispose()
     End Sub
 
     Private Sub Envia_NotificacionInventario(ByVal Titulo As String, ByVal CorreoMensaje As String)
@@ -181,7 +183,7 @@ SELECT @PivotCorreos;")
 
         With message
             For i As Integer = 0 To direcciones.Length - 1
-                .To.Add(direcciones(i))
+                If direcciones(i).Trim() <> "" Then .To.Add(direcciones(i))
 
             Next
 
@@ -195,13 +197,15 @@ SELECT @PivotCorreos;")
 
             Try
                 System.Net.ServicePointManager.ServerCertificateValidationCallback = Function(s As Object, certificate As System.Security.Cryptography.X509Certificates.X509Certificate, chain As System.Security.Cryptography.X509Certificates.X509Chain, sslPolicyErrors As System.Net.Security.SslPolicyErrors) sslPolicyErrors = System.Net.Security.SslPolicyErrors.None
-                smtp.Send(message)
+                If .To.Count > 0 Then smtp.Send(message)
 
             Catch ex As System.Net.Mail.SmtpException
                 MessageBox.Show(ex.ToString(), "Error!", MessageBoxButtons.OK)
 
             End Try
         End With
+        message.Dispose()
+        smtp.Dispose()
     End Sub
 
     Private Function templateCorreoInventario(ByVal titulo As String, ByVal contenido As String) As String
