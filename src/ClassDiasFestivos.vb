@@ -17,7 +17,12 @@ Public Class ClassDiasFestivos
             selectCommand.Parameters.AddWithValue("@idFestivo", idFestivo)
 
             cnx.Conecta()
-            resultado = selectCommand.ExecuteReader
+            Try
+                resultado = selectCommand.ExecuteReader
+            Catch
+                cnx.Desconecta()
+                Throw
+            End Try
             If resultado.HasRows Then
                 Return resultado
             End If
@@ -25,7 +30,7 @@ Public Class ClassDiasFestivos
             cnx.Desconecta()
         End If
 
-        Return resultado
+        Return Nothing
     End Function
 
 End Class
