@@ -221,6 +221,7 @@ Public Class ClassFunciones
             Progrees.Visible = False
             LabelPorcentaje.Visible = False
         Catch ex As Exception
+            If X IsNot Nothing Then X.Quit()
 
             ' The message carries the method name so the error can be traced to this export.
             ShowMessage.ShowMsg("ERROR AL EXPORTAR A EXCEL...GRIDAEXCEL()", ShowMsgImage.Critical)
@@ -470,7 +471,7 @@ Public Class ClassFunciones
                 For Each c As DataGridViewCell In dr.Cells
 
                     'Si la celda convertida en cadena es igual al dato buscado, seleccionamos la celda
-                    If c.Value.ToString() = TextoABuscar And dr.Visible = True Then
+                    If Convert.ToString(c.Value) = TextoABuscar And dr.Visible = True Then
 
                         'Comprobamos que el tipo de selección de las filas del DataGridView es toda la fila(para que se seleccione la fila completa)
                         dr.Selected = True
@@ -488,7 +489,7 @@ Public Class ClassFunciones
                 ' with False. Unlike the all-cells search, the match is selected but not made
                 ' current.
                 If dr.IsNewRow Then Return False
-                If CType(dr.Cells(Columna).Value.ToString(), String) = TextoABuscar And dr.Visible = True Then
+                If Convert.ToString(dr.Cells(Columna).Value) = TextoABuscar And dr.Visible = True Then
                     dr.Selected = True
                     Return True
                 End If
@@ -619,6 +620,7 @@ Public Class ClassFunciones
         For Each dr As DataGridViewRow In grid.Rows
 
             ' All four keys must match: text, id, promo flag as 0/1, and id_promocion as text.
+            If dr.IsNewRow Then Exit For
             If dr.Cells(Columna).Value.ToString() = TextoABuscar And dr.Cells(Columna2).Value.ToString() = id.ToString() And dr.Cells("promo").Value = Convert.ToInt32(promo) And dr.Cells("id_promocion").Value.ToString() = id_promocion Then
                 ' A hidden match is shown again so it can be selected and made current.
                 If Not dr.Visible Then dr.Visible = True
@@ -648,7 +650,8 @@ Public Class ClassFunciones
         'Buscamos Todos los producto que contengan el texto
         For Each dr As DataGridViewRow In grid.Rows
             'cargar la celda por la que se desea buscar
-            valorcelda = (dr.Cells(Columna).Value.ToString())
+            If dr.IsNewRow Then Continue For
+            valorcelda = Convert.ToString(dr.Cells(Columna).Value)
             'validar el nombre del producto 
             If Trim(TextoABuscar) = "" Then
                 'Si la celda convertida en cadena es igual al dato buscado, seleccionamos la celda
@@ -687,6 +690,7 @@ Public Class ClassFunciones
         grid.ClearSelection()
         'Buscamos en todas las filas como primera iteración, y en cada una de las celdas de las filas como segunda iteración
         For Each dr As DataGridViewRow In grid.Rows
+            If dr.IsNewRow Then Exit For
             If dr.Cells(Columna).Value.ToString() = TextoABuscar And dr.Cells(Columna2).Value.ToString() = id And dr.Cells("promo").Value = Convert.ToInt32(promo) And dr.Cells("id_promocion").Value.ToString = id_promocion And dr.Cells("cantidad_extra").Value.ToString <> "" Then
                 'Si la celda convertida en cadena es igual al dato buscado, seleccionamos la celda
                 If dr.Cells("cantidad_extra").Value > 0 Then
@@ -1045,6 +1049,7 @@ Public Class ClassFunciones
 
 
         Catch ex As Exception
+            If X IsNot Nothing Then X.Quit()
 
             Return False
         End Try
@@ -1114,14 +1119,16 @@ Public Class ClassFunciones
 
         Try
             Dim stamaño As Size = Screen.PrimaryScreen.Bounds.Size
-            Dim imgImagendelPantalla As New Bitmap(stamaño.Width, stamaño.Height)
-            Dim gPantalla As Graphics = Graphics.FromImage(imgImagendelPantalla)
+            Using imgImagendelPantalla As New Bitmap(stamaño.Width, stamaño.Height)
+            Using gPantalla As Graphics = Graphics.FromImage(imgImagendelPantalla)
 
 
             ' Captures the primary screen only, starting from its top-left corner at its full
             ' size.
             gPantalla.CopyFromScreen(0, 0, 0, 0, stamaño)
             imgImagendelPantalla.Save(ruta)
+            End Using
+            End Using
 
         Catch ex As Exception
             Return False
