@@ -38,9 +38,11 @@ Public Class ClassHuella
                     CMD.Parameters.Add(New MySqlParameter("?DEDO", If(dedo, "")))
                     ' These bytes are what VerificarHuella later reads back with DeSerialize.
                     CMD.Parameters.Add(New MySqlParameter("?FP", Template.Bytes))
-                    CMD.ExecuteNonQuery()
-
-                    cnx.Desconecta()
+                    Try
+                        CMD.ExecuteNonQuery()
+                    Finally
+                        cnx.Desconecta()
+                    End Try
                     registro = True
                 Else
                     cnx.Conecta()
@@ -51,9 +53,11 @@ Public Class ClassHuella
                     CMD.Parameters.Add(New MySqlParameter("?USRSUC", If(idUserSuc, "")))
                     CMD.Parameters.Add(New MySqlParameter("?DEDO", If(dedo, "")))
                     CMD.Parameters.Add(New MySqlParameter("?FP", Template.Bytes))
-                    CMD.ExecuteNonQuery()
-
-                    cnx.Desconecta()
+                    Try
+                        CMD.ExecuteNonQuery()
+                    Finally
+                        cnx.Desconecta()
+                    End Try
                     registro = False
                 End If
                 ' registro only chooses which success message is shown.
@@ -67,6 +71,7 @@ Public Class ClassHuella
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassHuella", "GuardarHuella()")
+            ShowMsg("OCURRIÓ UN ERROR, VUELVA INTENTARLO POR FAVOR", ShowMsgImage.Alert)
         End Try
     End Sub
 
@@ -124,7 +129,7 @@ Public Class ClassHuella
                 T = Nothing
             End If
         Catch ex As Exception
-            leer.Close()
+            If leer IsNot Nothing Then leer.Close()
             cnx.Log(ex.Message, "ClassHuella", "VerificarHuella()")
         End Try
     End Sub
