@@ -86,7 +86,7 @@ Partial Public Class ClassInventario
                 inicial = " @inicial := ifnull((select if(sum(fisico) is null,0,truncate(sum(fisico),4)) from inventariofisico where id_articulo=a.id_articulo and  date(fechaalta)= date(date_add('" + fechaInventario + "', interval -1 day)) and status=1 and id_sucursal='" & idc & "' ),0) as Inicial, "
             Else
                 If cnx.devolverRegistro("classinventario", "select * from inventariomovimiento where date(fechaalta) = date('" + fechaInventario + "') and  id_sucursal='" & idc & "' and status=1  and id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where  inventarioinicial=1 and status=1 limit 0,1);") Then
-                    inicial = " @inicial := ifnull((select if(imd.cantidad is null,0,truncate(imd.cantidad,4)) from inventariomovimiento im  inner join inventariomovimientodetalle imd on (im.id_inventariomovimiento = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal)  where date(im.fechaalta) = date('" + fechaInventario + "') and im.id_sucursal='" & idc & "' and im.status=1 and imd.status=1  and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where inventarioinicial=1 and status=1 limit 0,1)  and id_articulo=a.id_articulo),0) as Inicial, "
+                    inicial = " @inicial := ifnull((select if(sum(imd.cantidad) is null,0,truncate(sum(imd.cantidad),4)) from inventariomovimiento im  inner join inventariomovimientodetalle imd on (im.id_inventariomovimiento = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal)  where date(im.fechaalta) = date('" + fechaInventario + "') and im.id_sucursal='" & idc & "' and im.status=1 and imd.status=1  and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where inventarioinicial=1 and status=1 limit 0,1)  and id_articulo=a.id_articulo),0) as Inicial, "
 
                 Else
                     ultimaFecha = cnx.DevolverCAMPO("ClassInventario", "select max(date(fechaalta)) from inventariofisico where id_sucursal='" & idc & "' and status=1 and date(fechaalta) < date('" & fechaInventario & "');")
@@ -101,7 +101,7 @@ Partial Public Class ClassInventario
 
             If Trim(inicial) <> "" Then
 
-                totales = cnx.DataTable("select a.id_articulo, a.nombre as Nombre, " & inicial & " @entradas := 0.0 as Entradas, " & " @salidas := 0.0 as Salidas, " & " @final := 0.0 as Final, " & " @fisico := (select ifnull(sum(fisico),0)  from inventariofisico fi where fi.id_sucursal='" & idc & "'  and fi.status=1 and fi.id_articulo = a.id_articulo  and fi.fechaalta between date('" & fechaInventario & "')  and date_add(date('" & fechaInventario & "'), interval 1 day)) as fisico, " & " @diferencia :=  0.0 as diferencia " & " from inventario i " & " inner join articulo a on (a.id_articulo = i.id_articulo)  " & " inner join articuloinventariosucursal ai on (ai.id_articulo=a.id_articulo and ai.id_sucursalinventario=i.id_sucursal) " & " where i.id_sucursal = '" & idc & "' and i.status = 1 and a.status = 1 " & " and ai.status=1 and ai.reporte=1 " & " group by i.id_articulo order by a.clave asc;")
+                totales = cnx.DataTable("select a.id_articulo, a.nombre as Nombre, " & inicial & " @entradas := 0.0 as Entradas, " & " @salidas := 0.0 as Salidas, " & " @final := 0.0 as Final, " & " @fisico := (select ifnull(sum(fisico),0)  from inventariofisico fi where fi.id_sucursal='" & idc & "'  and fi.status=1 and fi.id_articulo = a.id_articulo  and fi.fechaalta >= date('" & fechaInventario & "')  and fi.fechaalta < date_add(date('" & fechaInventario & "'), interval 1 day)) as fisico, " & " @diferencia :=  0.0 as diferencia " & " from inventario i " & " inner join articulo a on (a.id_articulo = i.id_articulo)  " & " inner join articuloinventariosucursal ai on (ai.id_articulo=a.id_articulo and ai.id_sucursalinventario=i.id_sucursal) " & " where i.id_sucursal = '" & idc & "' and i.status = 1 and a.status = 1 " & " and ai.status=1 and ai.reporte=1 " & " group by i.id_articulo order by a.clave asc;")
 
                 'todas las compras realizadas
                 compras = cnx.DataTable("select imd.id_articulo,ifnull(sum(imd.cantidad),0) as cantidad from inventariomovimiento im inner join inventariomovimientodetalle imd on (im.id_inventariomovimiento = imd.ID_INVENTARIOMOVIMIENTO and im.id_sucursal = imd.ID_INVENTARIOMOVIMIENTOSUCURSAL) where im.id_sucursal = '" & idc & "' and (im.id_tipomovimientoinventario = 16  or im.id_tipomovimientoinventario = 18) and date(im.fechaalta)=date('" & fechaInventario & "') and imd.status=1 and im.status=1 group by imd.id_articulo;")
@@ -201,7 +201,7 @@ Partial Public Class ClassInventario
                 With grid
                     If .RowCount > 0 Then
                         .Columns(0).Visible = False
-                        .Columns(2).MinimumWidth = 250
+                        .Columns(1).MinimumWidth = 250
                     End If
                 End With
             Else
@@ -209,8 +209,10 @@ Partial Public Class ClassInventario
             End If
         Catch ex As MySqlException
             cnx.Log(ex.Message, "ClassInventario", "ReporteArticulosInventario()")
+            ShowMsg("EL REPORTE DE INVENTARIO ESTÁ INCOMPLETO: " + ex.Message, ShowMsgImage.Alert)
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassInventario", "ReporteArticulosInventario()")
+            ShowMsg("EL REPORTE DE INVENTARIO ESTÁ INCOMPLETO: " + ex.Message, ShowMsgImage.Alert)
         End Try
     End Sub
 End Class
