@@ -247,7 +247,7 @@ Partial Public Class ClassInventario
             ' on the server.
             cnx.manipuladorDatos("UPDATE inventario SET " & _
                     "Existencia = Existencia - " & Cantidad & ", actualizacion = '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' " & _
-                    "WHERE id_articulo = '" & MySqlHelper.EscapeString(If(IdArticulo, "")) & "'", False)
+                    "WHERE id_articulo = '" & MySqlHelper.EscapeString(If(IdArticulo, "")) & "' AND id_sucursal = " & IDSucursal, False)
 
         Catch mysqlex As MySqlException
             cnx.Log(mysqlex.Message, "ClassInventario", "DisminuyeInventario")
