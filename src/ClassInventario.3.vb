@@ -94,6 +94,7 @@ Partial Public Class ClassInventario
             cnx.Desconecta()
             cnx.Log(ex.Message, "ClassInventario", "SurtirTraspasoEntrada")
             ShowMessage.ShowMsg(ex.Message & " :SurtirTraspasoEntrada", ShowMsgImage.Critical)
+            Return False
         End Try
         Return True
     End Function
@@ -124,7 +125,7 @@ Partial Public Class ClassInventario
     End Sub
     Public Sub CargarProduccion(ByVal DataGrid As DataGridView, Optional ByVal CANTIDADNECESARIA As Integer = 1)
         Try
-            DataGrid.DataSource = cnx.DataTable("SELECT C.ID_ARTICULO,A.NOMBRE, CANTIDAD * " & CANTIDADNECESARIA & " AS CANTIDAD, " & "EXISTENCIA, IF(CANTIDAD * " & CANTIDADNECESARIA & " > EXISTENCIA,0,1)  AS MAYOR" & " FROM compuestodetalle c " & " inner join  articulo a on (a.ID_ARTICULO = c.ID_ARTICULO)  " & " inner join inventario i on (i.ID_ARTICULO = C.ID_ARTICULO) " & " where C.ID_ARTICULOCOMPUESTO =" & iID_ARTICULO & ";")
+            DataGrid.DataSource = cnx.DataTable("SELECT C.ID_ARTICULO,A.NOMBRE, CANTIDAD * " & CANTIDADNECESARIA & " AS CANTIDAD, " & "EXISTENCIA, IF(CANTIDAD * " & CANTIDADNECESARIA & " > EXISTENCIA,0,1)  AS MAYOR" & " FROM compuestodetalle c " & " inner join  articulo a on (a.ID_ARTICULO = c.ID_ARTICULO)  " & " inner join inventario i on (i.ID_ARTICULO = C.ID_ARTICULO and i.ID_SUCURSAL = " & IDSucursal & ") " & " where C.ID_ARTICULOCOMPUESTO =" & iID_ARTICULO & ";")
         Catch ex As MySqlException
             cnx.Desconecta()
             cnx.Log(ex.Message, "ClassInventario", "CargarProduccion")
@@ -133,7 +134,7 @@ Partial Public Class ClassInventario
     Function DevolverExistencia(ByVal Formulario As String) As Double
         Dim EXISTENCIA As Double
         Try
-            EXISTENCIA = cnx.DevolverCAMPO(Formulario, "select EXISTENCIA from inventario where ID_ARTICULO='" & iID_ARTICULO & "';")
+            EXISTENCIA = cnx.DevolverCAMPO(Formulario, "select EXISTENCIA from inventario where ID_ARTICULO='" & iID_ARTICULO & "' and ID_SUCURSAL='" & IDSucursal & "';")
             Return EXISTENCIA
         Catch ex As MySqlException
             cnx.Desconecta()
@@ -187,7 +188,7 @@ Partial Public Class ClassInventario
             " cantidad * ifnull((select preciounitario from compraprecioarticulo cpa where cpa.id_articulo = c.id_articulo and  status <> 0 order by fechaalta desc limit 1), 0.00) as costo " &
             " FROM compuestodetalle c   " &
             " inner join  articulo a on (a.ID_ARTICULO = c.ID_ARTICULO) " &
-            " left join inventario i on (i.ID_ARTICULO = C.ID_ARTICULO)   " &
+            " left join inventario i on (i.ID_ARTICULO = C.ID_ARTICULO and i.ID_SUCURSAL = " & IDSucursal & ")   " &
             " LEFT join unidad u on (u.ID_UNIDAD = A.ID_UNIDAD) " &
             " where C.ID_ARTICULOCOMPUESTO =" & iID_ARTICULO & "  /*and i.STATUS=1 */  and if(i.ID_SUCURSAL is null," & IDSucursal & ",i.ID_SUCURSAL) = " & IDSucursal & "  AND c.STATUS=1;")
         Catch ex As MySqlException
