@@ -11,7 +11,7 @@ Partial Public Class ClassInventario
 
 
 
-            dr = cnx.consulta("SELECT  IF(CANTIDAD * " & dCANTIDADNECESARIA & " > EXISTENCIA,0,1)  AS MAYOR FROM compuestodetalle c  inner join  articulo a on (a.ID_ARTICULO = c.ID_ARTICULO)   inner join inventario i on (i.ID_ARTICULO = C.ID_ARTICULO)  where C.ID_ARTICULOCOMPUESTO =" & iID_ARTICULO & ";")
+            dr = cnx.consulta("SELECT  IF(CANTIDAD * " & dCANTIDADNECESARIA & " > EXISTENCIA,0,1)  AS MAYOR FROM compuestodetalle c  inner join  articulo a on (a.ID_ARTICULO = c.ID_ARTICULO)   inner join inventario i on (i.ID_ARTICULO = C.ID_ARTICULO)  where C.ID_ARTICULOCOMPUESTO =" & iID_ARTICULO & " AND i.ID_SUCURSAL = " & IDSucursal & ";")
 
             While dr.Read()
                 For i = 0 To dr.FieldCount - 1
@@ -25,6 +25,8 @@ Partial Public Class ClassInventario
 
         Catch ex As MySql.Data.MySqlClient.MySqlException
             cnx.Log(ex.Message, "ClassInventario", "ExistenciaArticulosCompuesto")
+            If dr IsNot Nothing Then dr.Close()
+            cnx.Desconecta()
             Return False
         End Try
         dr.Close()
