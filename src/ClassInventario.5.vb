@@ -181,7 +181,8 @@ Partial Public Class ClassInventario
                      " AND IM.ID_TIPOMOVIMIENTOINVENTARIO = " & _
                      "(SELECT ID_TIPOMOVIMIENTOINVENTARIO FROM TIPOMOVIMIENTOINVENTARIO WHERE STATUS=1 AND PRODUCCION=1) " & _
                      " AND IMD.PRODUCCION = 0 AND IMD.ID_ARTICULO = A.ID_ARTICULO " & _
-                     " AND (DATE(IM.FECHAALTA) >= '" & fechaInventarioInicial & "' AND DATE(IM.FECHAALTA) < '" & fechaInventario & "') - " & _
+                     " AND (DATE(IM.FECHAALTA) >= '" & fechaInventarioInicial & "' AND DATE(IM.FECHAALTA) < '" & fechaInventario & "') " & _
+                     " GROUP BY IMD.ID_ARTICULO)) - " & _
                      "IF((SELECT SUM(IMD.CANTIDAD) FROM INVENTARIOMOVIMIENTO IM  " & _
                      " INNER JOIN INVENTARIOMOVIMIENTODETALLE IMD ON  " & _
                      "(IMD.ID_INVENTARIOMOVIMIENTO = IM.ID_INVENTARIOMOVIMIENTO AND IMD.ID_INVENTARIOMOVIMIENTOSUCURSAL = IM.ID_SUCURSAL)  " & _
@@ -202,7 +203,7 @@ Partial Public Class ClassInventario
                      " TIPOMOVIMIENTOINVENTARIO WHERE STATUS=1 AND MERMA=1) " & _
                      " AND IMD.PRODUCCION = 1 AND IMD.ID_ARTICULO = A.ID_ARTICULO  " & _
                      " AND (DATE(IM.FECHAALTA) >= '" & fechaInventarioInicial & "' AND DATE(IM.FECHAALTA) < '" & fechaInventario & "') " & _
-                     " GROUP BY IMD.ID_ARTICULO)) GROUP BY IMD.ID_ARTICULO)) AS INVENTARIOINICIAL, " & _
+                     " GROUP BY IMD.ID_ARTICULO)) AS INVENTARIOINICIAL, " & _
                      " @AUMENTA := IF( " & _
                      "(SELECT SUM(CANTIDAD) FROM INVENTARIOCOMPENSACION WHERE ID_SUCURSAL='" & idSucursalActual & "' " & _
                      "AND DATE(FECHACOMPENSA)  " & _
@@ -233,7 +234,7 @@ Partial Public Class ClassInventario
                      " AND (IM.ID_TIPOMOVIMIENTOINVENTARIO = " & _
                      "(SELECT ID_TIPOMOVIMIENTOINVENTARIO FROM TIPOMOVIMIENTOINVENTARIO WHERE STATUS = 1 AND COMPRA = 1) " & _
                      " OR IM.ID_TIPOMOVIMIENTOINVENTARIO = (SELECT ID_TIPOMOVIMIENTOINVENTARIO FROM TIPOMOVIMIENTOINVENTARIO WHERE STATUS = 1 AND COMPRAINTERNA = 1)) " & _
-                     " AND IM.FECHAALTA BETWEEN DATE('" & fechaInventario & "') and DATE_ADD(DATE('" & fechaInventario & "'), INTERVAL 1 DAY) " & _
+                     " AND IM.FECHAALTA >= DATE('" & fechaInventario & "') and IM.FECHAALTA < DATE_ADD(DATE('" & fechaInventario & "'), INTERVAL 1 DAY) " & _
                      " GROUP BY IMD.ID_ARTICULO) AS COMPRAS, " & _
                      " @TRASPASOENTRADA := (SELECT IF(SUM(IMD.CANTIDAD) IS NULL,0,TRUNCATE(SUM(IMD.CANTIDAD),4)) " & _
                      " FROM INVENTARIOMOVIMIENTO IM  " & _
@@ -332,7 +333,7 @@ Partial Public Class ClassInventario
         " - IF(@PRODUCCIONDISMINUYE IS NULL,0,TRUNCATE(@PRODUCCIONDISMINUYE,4))) AS FINAL, " & _
         " @FISICO := (SELECT IF(SUM(FISICO) IS NULL,0,TRUNCATE(SUM(FISICO),4)) " & _
         " FROM INVENTARIOFISICO FI WHERE FI.ID_SUCURSAL='" & idSucursalActual & "'  AND FI.STATUS=1 AND FI.ID_ARTICULO = A.ID_ARTICULO " & _
-                     " AND FI.FECHAALTA BETWEEN DATE('" & fechaInventario & "') and DATE_ADD(DATE('" & fechaInventario & "'), INTERVAL 1 DAY)) AS FISICO, " & _
+                     " AND FI.FECHAALTA >= DATE('" & fechaInventario & "') and FI.FECHAALTA < DATE_ADD(DATE('" & fechaInventario & "'), INTERVAL 1 DAY)) AS FISICO, " & _
         " @DIFERENCIA :=  IF(TRUNCATE((IF(@FISICO IS NULL,0,@FISICO)),4) - TRUNCATE((IF(@INVENTARIOFINAL IS NULL,0,@INVENTARIOFINAL)),4) IS NULL,0, " & _
         "TRUNCATE((IF(@FISICO IS NULL,0,@FISICO)),4) - TRUNCATE((IF(@INVENTARIOFINAL IS NULL,0,@INVENTARIOFINAL)),4)) AS DIFERENCIA, " & _
         "IF(@DIFERENCIA < 0,NULL,@DIFERENCIA) AS SOBRANTE, " & _
