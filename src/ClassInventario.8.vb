@@ -121,7 +121,7 @@ Partial Public Class ClassInventario
                 ' several types are flagged, limit 0,1 takes just the first one returned.
                 If (cnx.devolverRegistro("classinventario", "select * from inventariomovimiento where date(fechaalta) = date('" + fechaInventario + "') and  id_sucursal='" + CStr(sucAnterior) + "' and status=1 " &
                                          " and id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where  inventarioinicial=1 and status=1 limit 0,1);")) Then
-                    query = " @inicial := ifnull((select if(imd.cantidad is null,0,truncate(imd.cantidad,4)) from inventariomovimiento im " &
+                    query = " @inicial := ifnull((select if(sum(imd.cantidad) is null,0,truncate(sum(imd.cantidad),4)) from inventariomovimiento im " &
                             " inner join inventariomovimientodetalle imd on (im.id_inventariomovimiento = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal) " &
                             " where date(im.fechaalta) = date('" + fechaInventario + "') and im.id_sucursal='" + CStr(sucAnterior) + "' and im.status=1 and imd.status=1 " &
                             " and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where " &
@@ -147,8 +147,8 @@ Partial Public Class ClassInventario
             If Trim(query) <> "" Then
                 ' Every movement column starts as a 0.0 placeholder that the loops below fill.
                 ' Articles with no movement of a kind keep 0, which the totals need. Fisico sums
-                ' the counts stamped from midnight of the report day through midnight of the next
-                ' day, both ends included. The selected column order puts id_articulo at index 0,
+                ' the counts stamped from midnight of the report day up to, but not including,
+                ' midnight of the next day. The selected column order puts id_articulo at index 0,
                 ' Codigo at 1 and Nombre at 2, and the formatting at the end depends on that
                 ' order.
                 tablaInventario = cnx.DataTable("select a.id_articulo, a.clave as Codigo, a.nombre as Nombre, " &
@@ -167,8 +167,8 @@ Partial Public Class ClassInventario
                                                       " @producciondisminuye := 0.0 as ProduccionDisminuye, " &
                        " @final := 0.0 as Final, " &
                        " @fisico := (select ifnull(sum(fisico),0)  from inventariofisico fi where fi.id_sucursal='" + CStr(sucAnterior) + "' " &
-                                                                                       " and fi.status=1 and fi.id_articulo = a.id_articulo  and fi.fechaalta between date('" + fechaInventario + "') " &
-                       " and date_add(date('" + fechaInventario + "'), interval 1 day)) as fisico, " &
+                                                                                       " and fi.status=1 and fi.id_articulo = a.id_articulo  and fi.fechaalta >= date('" + fechaInventario + "') " &
+                       " and fi.fechaalta < date_add(date('" + fechaInventario + "'), interval 1 day)) as fisico, " &
                         " @diferencia :=  0.0 as diferencia " &
                        " from inventario i  inner join articulo a on (a.id_articulo = i.id_articulo)  " &
                        " left join familia f on (f.id_familia = a.id_familia) " &
@@ -348,8 +348,10 @@ Partial Public Class ClassInventario
             End If
         Catch ex As MySqlException
             cnx.Log(ex.Message, "ClassInventario", "ReporteInventarioAnterior()")
+            ShowMessage.ShowMsg("NO SE PUDO GENERAR EL REPORTE DE INVENTARIO COMPLETO", ShowMsgImage.Alert)
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassInventario", "ReporteInventarioAnterior()")
+            ShowMessage.ShowMsg("NO SE PUDO GENERAR EL REPORTE DE INVENTARIO COMPLETO", ShowMsgImage.Alert)
         End Try
     End Sub
 
