@@ -48,7 +48,7 @@ Partial Public Class ClassInventario
             inventario.Rows.Clear()
             ' Chooses how opening stock is derived. "1" selects perpetual mode, based on
             ' initial-inventory movements. Any other value, including empty, uses physical counts.
-            inventarioperpetuo = cnx.DevolverCAMPO("ClassInventario", "SELECT invperpetuo FROM sucursal WHERE id_sucursal = " & ModuloVariablesGlobales.IDSucursal)
+            inventarioperpetuo = cnx.DevolverCAMPO("ClassInventario", "SELECT invperpetuo FROM sucursal WHERE id_sucursal = " & idSucursal)
             ' These columns only matter when this table is bound as it is. The main query below
             ' replaces the table with one whose columns come from its select list.
             If Not (inventario.Columns.Contains("ID_ARTICULO")) Then
@@ -158,7 +158,7 @@ Partial Public Class ClassInventario
                     If cnx.devolverRegistro("classinventario", "select * from inventariomovimiento where date(fechaalta) = date('" & fechaInventario & "') and  id_sucursal='" & idSucursal & "' and status=1  and " &
                       "id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario " &
                       "where  inventarioinicial=1 and status=1 limit 0,1);") Then
-                        inicial = " @inicial := ifnull((select if(imd.cantidad is null,0,truncate(imd.cantidad,4)) from inventariomovimiento im  inner join inventariomovimientodetalle imd on (im.id_inventariomovimiento = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal)  where date(im.fechaalta) = date('" & fechaInventario & "') and im.id_sucursal='" & idSucursal & "' and im.status=1 and imd.status=1  and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where inventarioinicial=1 and status=1 limit 0,1)  and id_articulo=a.id_articulo),0) as Inicial, "
+                        inicial = " @inicial := ifnull((select if(sum(imd.cantidad) is null,0,truncate(sum(imd.cantidad),4)) from inventariomovimiento im  inner join inventariomovimientodetalle imd on (im.id_inventariomovimiento = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal)  where date(im.fechaalta) = date('" & fechaInventario & "') and im.id_sucursal='" & idSucursal & "' and im.status=1 and imd.status=1  and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where inventarioinicial=1 and status=1 limit 0,1)  and id_articulo=a.id_articulo),0) as Inicial, "
                         joinStr = ""
                     Else
 
@@ -202,8 +202,8 @@ Partial Public Class ClassInventario
                 "where fi.id_sucursal='" & idSucursal & "' " &
                 " and fi.status=1 and " &
                 "fi.id_articulo = a.id_articulo  " &
-                "and fi.fechaalta between date('" & fechaInventario & "')  " &
-                "and date_add(date('" & fechaInventario & "'), interval 1 day)) as fisico,  " &
+                "and fi.fechaalta >= date('" & fechaInventario & "')  " &
+                "and fi.fechaalta < date_add(date('" & fechaInventario & "'), interval 1 day)) as fisico,  " &
                 "@diferencia :=  0.0 as diferencia,  " &
                 "l.linea  " &
                 "from inventario i  " &
@@ -424,19 +424,21 @@ Partial Public Class ClassInventario
             End If
 
         Catch ex As MySqlException
-            ' Errors are only logged. Execution continues below with whatever was built before the
+            ' Errors are logged and passed on to the caller, so nothing below runs after a
             ' failure.
             cnx.Log(ex.Message + " " + ex.ToString, "ClassInventario", "ReporteInventarioFisico()")
+            Throw
         Catch exp As Exception
             cnx.Log(exp.Message + " " + exp.ToString, "ClassInventario", "ReporteInventarioFisico()")
+            Throw
         End Try
 
-        ' Runs even after an error, so the form's tables are always replaced, possibly with empty
-        ' or partial ones.
+        ' Runs only when the report was built, so the form's tables are replaced with complete
+        ' ones.
         FormMovimientoInventarioSalida.DTListaArticulos = listaArticulos
         FormMovimientoInventarioSalida.DTIventarioFinal = inventarioFinal
 
-        ' Empty when no article is short or when the report failed before the shortage pass.
+        ' Empty when no article is short.
         ReporteInventarioFisico = lineas
     End Function
 End Class
