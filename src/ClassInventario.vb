@@ -113,7 +113,7 @@ Partial Public Class ClassInventario
     ''' </summary>
     Sub CrearProveedorPrecioTable()
         Try
-            If IDProveedorTable.Columns.Contains("ID_COMPRAPRECIOARTICULO") = False Then
+            If IDProveedorTable.Columns.Contains("ID_PROVEEDOR") = False Then
                 With IDProveedorTable
                     .Columns.Add("ID_PROVEEDOR", System.Type.GetType("System.Int32"))
                 End With
@@ -131,7 +131,7 @@ Partial Public Class ClassInventario
     ''' </summary>
     Sub CrearArticuloVentaPrecioTable()
         Try
-            If ProveedorPrecioTable.Columns.Contains("ID_COMPRAPRECIOARTICULO") = False Then
+            If ProveedorPrecioTable.Columns.Contains("NOMBRE") = False Then
                 With ProveedorPrecioTable
                     .Columns.Add("NOMBRE", System.Type.GetType("System.String"))
                     .Columns.Add("PRECIO", System.Type.GetType("System.Decimal"))
