@@ -169,11 +169,9 @@ Public Class ClassPedido
 
                     End While
 
-                    ResultadosPedido.Close()
-
-
-                    cnx.Desconecta()
                 End If
+                ResultadosPedido.Close()
+                cnx.Desconecta()
 
 
                 ' Emptying dtEspecial after its leftovers were applied sends the next call down
@@ -218,12 +216,9 @@ Public Class ClassPedido
 
                     End While
 
-                    ResultadosPedido.Close()
-
-                    cnx.Desconecta()
-
-
                 End If
+                ResultadosPedido.Close()
+                cnx.Desconecta()
                 getPedidoNormal(Aumento, Especial, SucursalProveedor, FechaRegistroPedido)
                 RecursosPedido.savePedidoAutomatico(ArticuloPedido, True, SucursalProveedor, 0, FechaRegistroPedido, NumeroPedidos)
                 ArticulosdelPedido = ""
@@ -232,6 +227,7 @@ Public Class ClassPedido
             ' Any failure is logged and swallowed, and the caller gets no signal. A failure before
             ' savePedidoAutomatico means nothing is saved.
             cnx.Log(ex.Message, "ClassPedido", "setPedidoDetalles")
+            ArticulosdelPedido = ""
 
         End Try
 
@@ -673,6 +669,7 @@ Public Class ClassPedido
             ' ErrorMensaje holds the last stage reached, so the log shows whether the failure came
             ' before or after the raise passes.
             cnx.Log(ex.Message & vbNewLine & ErrorMensaje, "ClassPedido", "getPedidoNormal")
+            Throw
 
         End Try
 
@@ -804,9 +801,9 @@ Public Class ClassPedido
 
                         End If
                     End While
-                    ResultadosInformacionPedido.Close()
-                    cnx.Desconecta()
                 End If
+                ResultadosInformacionPedido.Close()
+                cnx.Desconecta()
             Else
                 For I = 0 To ArticuloPedidoEspecial.RowCount() - 1
 
@@ -919,6 +916,7 @@ Public Class ClassPedido
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassPedido", "getPedidoEspecial")
+            Throw
 
         End Try
 
@@ -931,7 +929,7 @@ Public Class ClassPedido
     ''' </summary>
     Public Sub getInformacionPedidoTmp(ByVal FechaPedido As String, ByVal SucursalProveedor As Integer)
         Dim Aumento As String
-        Dim ResultadosPedido As MySqlDataReader
+        Dim ResultadosPedido As MySqlDataReader = Nothing
         Dim promedio As New DataTable
         Dim I As Integer = 1
         Dim FechaPedidoTmp As String
@@ -980,9 +978,9 @@ Public Class ClassPedido
 
 
                 End While
-                ResultadosPedido.Close()
-                cnx.Desconecta()
             End If
+            ResultadosPedido.Close()
+            cnx.Desconecta()
 
             If DTPedidoTmp.Rows.Count > 0 Then
                 For Each Rows In DTPedidoTmp.Rows
@@ -1006,6 +1004,10 @@ Public Class ClassPedido
 
 
         Catch ex As Exception
+            If ResultadosPedido IsNot Nothing AndAlso Not ResultadosPedido.IsClosed Then
+                ResultadosPedido.Close()
+                cnx.Desconecta()
+            End If
             cnx.Log(ex.Message, "ClassPedido", "getInformacionPedidoTmp")
 
         End Try
