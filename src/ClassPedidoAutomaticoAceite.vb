@@ -45,6 +45,7 @@ Public Class ClassPedidoAutomaticoAceite
                                               & " INNER JOIN sucursal s ON s.id_sucursal = f.id_sucursal" _
                                               & " WHERE (f.tamano LIKE '%GRANDE%' OR f.tamano LIKE '%PEQUEÑA%') AND f.id_sucursal = '" & IDSucursal & "' AND f.status = 1 AND f.id_freidora = '" & dataRow(0) & "'; ")
 
+                            Try
                             While reader.Read
 
 
@@ -61,7 +62,9 @@ Public Class ClassPedidoAutomaticoAceite
 
                             End While
 
-                            reader.Close()
+                            Finally
+                                reader.Close()
+                            End Try
                         End If
 
                     Next
@@ -176,6 +179,7 @@ Public Class ClassPedidoAutomaticoAceite
                                 & " LEFT JOIN unidad ur ON (ur.ID_UNIDAD = AR.id_unidad)  " _
                                 & " WHERE A.ID_ARTICULO = '" & 987 & "' ORDER BY a.ID_LINEA ; ")
 
+                    Try
                     reader.Read()
                     .iID_PEDIDOSUCURSAL = Idpedido
                     .iID_ARTICULO = 987
@@ -187,7 +191,9 @@ Public Class ClassPedidoAutomaticoAceite
                     .dCANTIDADTOTAL = Cantidad * reader.GetValue(1)
                     .dRango = reader.GetValue(1)
                     .AltaPedidoDetalle(1) ' SE PONE A 1 PARA NO REALIZAR EL PROCESO DE ACTUALIZACION DE COSTOS PROMEDIO
-                    reader.Close()
+                    Finally
+                        reader.Close()
+                    End Try
 
                 End If
             End With
