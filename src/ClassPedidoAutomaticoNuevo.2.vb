@@ -65,14 +65,19 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                 ' depends on these exact names.
                 co = "can" & cont
             Next
-            ' The SELECT reads aliases can through can4, so DIAS_PEDIDO must yield at least four
-            ' dates for MySQL to accept this query. Any failure lands in the Catch below. Joins
-            ' past can4 are built but not read. promedio always divides by 4, whatever the date
-            ' count; for example, a total of 37 gives round(9.25) = 9. The columns feed Rows.Add
+            While cont <= 4
+                QUERY = QUERY & " LEFT JOIN (SELECT NULL AS id_articulo, NULL AS cantidad) as " & co & " ON " & co & ".id_articulo = imd.id_articulo"
+                cont += 1
+                co = "can" & cont
+            End While
+            ' The SELECT reads aliases can through can4; any of them not built from a date is joined
+            ' as an empty table so MySQL accepts this query. Any failure lands in the Catch below. Joins
+            ' past can4 are built but not read. promedio divides by the number of dates; for
+            ' example, a total of 37 over 4 dates gives round(9.25) = 9. The columns feed Rows.Add
             ' by position 0 to 14, so their order must not change.
-            query_historial_sql = "SELECT im.id_sucursal, imd.id_articulo, a.nombre, ifnull(can.cantidad, 0) as 'cantidad1', ifnull(can2.cantidad, 0) as 'cantidad2', ifnull(can3.cantidad, 0) as 'cantidad3', ifnull(can4.cantidad, 0) as 'cantidad4', sum(imd.cantidad) AS 'cantidadtotal', round((sum(imd.cantidad) / 4), 0) as promedio, '20' as Porcentaje, ifnull(ar.rango, 1) as rango, ifnull(i.existencia,0) AS existencia,0 as aumento, concat(ifnull(u.unidad,'PIEZA'),' ',ifnull(ar.rango, '')) as unidad,0 as aumento1 FROM inventariomovimiento im INNER JOIN inventariomovimientodetalle imd ON im.id_inventariomovimiento = imd.id_inventariomovimiento INNER JOIN articulo a ON imd.id_articulo = a.id_articulo  INNER JOIN linea l ON a.id_linea = l.id_linea  INNER JOIN area are ON l.id_area = are.id_area LEFT JOIN articulorango ar ON a.id_articulo = ar.id_articulo LEFT JOIN unidad u ON ar.id_unidad = u.id_unidad " & QUERY & " LEFT JOIN  inventario i ON i.id_articulo = imd.id_articulo WHERE DATE(im.fechaalta) in (" + consulta + ")  AND are.id_sucursalproveedor = " & SucursalProveedor & " AND a.status = 1  AND im.status = 1  AND im.id_tipomovimientoinventario in (12,15) GROUP BY id_articulo ORDER BY imd.ID_ARTICULO;"
+            query_historial_sql = "SELECT im.id_sucursal, imd.id_articulo, a.nombre, ifnull(can.cantidad, 0) as 'cantidad1', ifnull(can2.cantidad, 0) as 'cantidad2', ifnull(can3.cantidad, 0) as 'cantidad3', ifnull(can4.cantidad, 0) as 'cantidad4', sum(imd.cantidad) AS 'cantidadtotal', round((sum(imd.cantidad) / " & dtt.Rows.Count & "), 0) as promedio, '20' as Porcentaje, ifnull(ar.rango, 1) as rango, ifnull(i.existencia,0) AS existencia,0 as aumento, concat(ifnull(u.unidad,'PIEZA'),' ',ifnull(ar.rango, '')) as unidad,0 as aumento1 FROM inventariomovimiento im INNER JOIN inventariomovimientodetalle imd ON im.id_inventariomovimiento = imd.id_inventariomovimiento INNER JOIN articulo a ON imd.id_articulo = a.id_articulo  INNER JOIN linea l ON a.id_linea = l.id_linea  INNER JOIN area are ON l.id_area = are.id_area LEFT JOIN articulorango ar ON a.id_articulo = ar.id_articulo LEFT JOIN unidad u ON ar.id_unidad = u.id_unidad " & QUERY & " LEFT JOIN  inventario i ON i.id_articulo = imd.id_articulo WHERE DATE(im.fechaalta) in (" + consulta + ")  AND are.id_sucursalproveedor = " & SucursalProveedor & " AND a.status = 1  AND im.status = 1  AND im.id_tipomovimientoinventario in (12,15) GROUP BY id_articulo ORDER BY imd.ID_ARTICULO;"
             Dim rs3 As MySqlDataReader = cnx.consulta(query_historial_sql)
-
+            Try
             If rs3.HasRows Then
                 While rs3.Read
                     ' If the item appears in dtEspecial, column 4 of that row replaces the stock
@@ -96,15 +101,17 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                     End If
 
                 End While
-                rs3.Close()
-                ' The connection is released here only when the history query returned rows.
-                cnx.Desconecta()
             End If
+            Finally
+                rs3.Close()
+                ' The connection is released here whether or not the history query returned rows.
+                cnx.Desconecta()
+            End Try
 
             ' idFestivo is empty when no active aumentopedido row exists for tomorrow and this
             ' branch. In that case, every row gets the default 40% increase.
             If idFestivo <> "" Then
-                Dim rs2 As MySqlDataReader = cnx.consulta("SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = " & idFestivo & " ORDER BY id_articulo")
+                Dim rs2 As MySqlDataReader = cnx.consulta("SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = " & idFestivo & " AND status = 1 ORDER BY id_articulo")
                 If rs2.HasRows Then
                     While rs2.Read
 
