@@ -36,8 +36,8 @@ Partial Public Class ClassPedidoAutomaticoNuevo
 		Try
 			If Enviado Then enviadoaux = 1
 
-			' The pending-order check does not filter on ESPECIAL, so a regular order still
-			' pending today for this supplier also blocks a special one, and the other way round.
+			' The pending-order check does not filter on ESPECIAL, so a special order still
+			' pending today for this supplier also blocks a regular one.
 			' "Today" comes from the database clock, while the header timestamp below comes from
 			' this machine's clock.
 			If cnx.devolverRegistro("", "SELECT ID_PEDIDOSUCURSAL,ENVIADO,STATUS,SURTIDO,FECHAALTA FROM pedidosucursal WHERE DATE(FECHAALTA) = DATE(NOW()) AND ID_SUCURSALPEDIDO= " & SucursalProveedor & " and status=1 and enviado = 0 and surtido=0 and extra=0;") = False Then
@@ -126,7 +126,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
 		Try
 			If Enviado Then enviadoaux = 1
 
-			If cnx.devolverRegistro("", "SELECT ID_PEDIDOSUCURSAL,ENVIADO,STATUS,SURTIDO,FECHAALTA FROM pedidosucursal WHERE DATE(FECHAALTA) = DATE(NOW()) AND ID_SUCURSALPEDIDO= " & SucursalProveedor & " and status=1 and enviado = 0 and surtido=0 and extra=0;") = False Then
+			If cnx.devolverRegistro("", "SELECT ID_PEDIDOSUCURSAL,ENVIADO,STATUS,SURTIDO,FECHAALTA FROM pedidosucursal WHERE DATE(FECHAALTA) = DATE(NOW()) AND ID_SUCURSALPEDIDO= " & SucursalProveedor & " and status=1 and enviado = 0 and surtido=0 and extra=0 and especial=1;") = False Then
 				With inventario
 					.FechaRegistroPedido = funciones.ConvertirFechaHoraaMysql(Now)
 					.iID_SUCURSALPEDIDO = SucursalProveedor
@@ -141,8 +141,10 @@ Partial Public Class ClassPedidoAutomaticoNuevo
 							If row.Cells("ID_ARTICULO").Value = 0 Or row.Cells("ID_ARTICULO").Value = Nothing Then Continue For
 							'se guarda el detalle del pedido
 							.iID_ARTICULO = CType(row.Cells("id_articulo").Value, Integer)
-							' Unlike GuardarPedido, empty "aumento" and "aumento1" cells are not
+							' As in GuardarPedido, empty "aumento" and "aumento1" cells are
 							' set to 0 in the grid first.
+							If row.Cells("aumento").Value = Nothing Then row.Cells("aumento").Value = 0
+							If row.Cells("aumento1").Value = Nothing Then row.Cells("aumento1").Value = 0
 							.dCANTIDAD = CType(row.Cells("aumento").Value, Decimal)
 							.sUnidad = row.Cells("unidad").Value
 							.dCANTIDADSUGERIDA = CType(row.Cells("aumento").Value, Decimal)
@@ -157,6 +159,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
 			Else
 				'PEDIDO YA ENVIADO NO ES NECESARIO AGREGARLO
 			End If
+			DatagridPedidosEspecial.Rows.Clear()
 		Catch ex As MySqlException
 			' This logs under the name GuardarPedido, so these entries cannot be told apart from
 			' that method's by name.
@@ -164,9 +167,6 @@ Partial Public Class ClassPedidoAutomaticoNuevo
 		Catch ex As Exception
 			cnx.Log(ex.Message, "", "GuardarPedido(" & Enviado & ")")
 		End Try
-		' This runs after the Try block, so the special grid is emptied even when saving failed
-		' and the error was only logged.
-		DatagridPedidosEspecial.Rows.Clear()
 	End Sub
 
 	Private GridCargado As Boolean
