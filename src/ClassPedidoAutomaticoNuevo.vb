@@ -22,7 +22,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
         Dim dtfechasp As New DataTable
         Dim cons As String
         Dim FechasP As String = ""
-        Dim Rs As MySql.Data.MySqlClient.MySqlDataReader
+        Dim Rs As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Dim comis As String
         ' comis must be a comma-separated list of article ids. It is parsed only when
         ' SucursalProveedor is 17.
@@ -146,9 +146,9 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                              Rs.GetValue(13), Rs.GetValue(14), Rs.GetValue(15), Rs.GetValue(16))
                         End If
                     End While
-                    Rs.Close()
-                    cnx.Desconecta()
                 End If
+                Rs.Close()
+                cnx.Desconecta()
                 ' The recorded stock figures are used once. They are cleared here and refilled
                 ' below only when especial is set and no holiday applies.
                 dtEspecial.Rows.Clear()
@@ -158,7 +158,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                 If i <> "" Then
                     ' The holiday id was read as text. Long.Parse turns it into a number before it
                     ' enters the SQL and throws on anything else, which the outer Catch logs.
-                    ds = cnx.consulta("SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = " & Long.Parse(i) & " ORDER BY id_articulo")
+                    ds = cnx.consulta("SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = " & Long.Parse(i) & " AND status = 1 ORDER BY id_articulo")
                     If ds.HasRows Then
                         While ds.Read
                             If ds.GetValue(2) = TipoAumento.Porcentaje Then
@@ -558,9 +558,9 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                          Rs.GetValue(6), Rs.GetValue(7), Rs.GetValue(8), Rs.GetValue(9), Rs.GetValue(10), Rs.GetValue(11), Rs.GetValue(12),
                                          Rs.GetValue(13), Rs.GetValue(14), Rs.GetValue(15), Rs.GetValue(16))
                     End While
-                    Rs.Close()
-                    cnx.Desconecta()
                 End If
+                Rs.Close()
+                cnx.Desconecta()
 
                 ' dt_pedidotmp overrides existencia for the articles it lists, with column 0
                 ' holding id_articulo and column 2 the stock. It is cleared afterwards, so the
@@ -1005,6 +1005,11 @@ Partial Public Class ClassPedidoAutomaticoNuevo
             ' Any failure outside the inner Try ends the method here, leaving the rows added so
             ' far in the grids. Only the message is logged.
             cnx.Log(ex.Message, "CargaPedido", "PedidoAutomaticoNormal")
+        Finally
+            If Rs IsNot Nothing AndAlso Not Rs.IsClosed Then
+                Rs.Close()
+                cnx.Desconecta()
+            End If
         End Try
     End Sub
 
