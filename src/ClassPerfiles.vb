@@ -61,7 +61,7 @@ Public Class ClassPerfiles
                 Else
                     ' Unchecking a window-level row unchecks all detail rows of that window.
                     Datagrid.CurrentRow.DefaultCellStyle.BackColor = Color.White
-                    If Datagrid(2, Datagrid.CurrentRow.Index).Value Is "" Then
+                    If Convert.ToString(Datagrid(2, Datagrid.CurrentRow.Index).Value) = "" Then
                         Dim iIDCap As Integer = Datagrid(1, Datagrid.CurrentRow.Index).Value
                         For i As Integer = Datagrid.Rows.Count - 1 To 0 Step -1
                             If Datagrid.Rows(i).Cells(1).Value.ToString = iIDCap And Datagrid.Rows(i).Cells(2).Value.ToString <> "" Then
@@ -279,14 +279,16 @@ Public Class ClassPerfiles
         VentanaDetalle.Close()
         cnx.Desconecta()
 
-        ' ID_PERFILDETALLE IS NULL keeps only details with no perfildetalle row at all, for any
-        ' profile, because the left join is not limited to this profile. Each of these is passed
+        ' ID_PERFILDETALLE IS NULL keeps only details with no perfildetalle row for this user's
+        ' profile, because the left join is limited to that profile. Each of these is passed
         ' with status 0, so its button is disabled and its panel hidden.
-        VentanaDetalle = cnx.consulta("select V.NOMBREOBJETO from ventanadetalles v   left join perfildetalle pd on (v.ID_VENTANADETALLES = pd.ID_VENTANADETALLE)  where v.id_ventana=" & IDVentana & " AND ID_PERFILDETALLE IS NULL")
+        VentanaDetalle = cnx.consulta("select V.NOMBREOBJETO from ventanadetalles v   left join perfildetalle pd on (v.ID_VENTANADETALLES = pd.ID_VENTANADETALLE and pd.ID_PERFIL in (select U.ID_PERFIL from usuario U where U.ID_USUARIO=" & IDUsuario & " and U.id_sucursal=" & IDUsuarioSuc & "))  where v.id_ventana=" & IDVentana & " AND ID_PERFILDETALLE IS NULL")
 
         If VentanaDetalle.HasRows Then
             While VentanaDetalle.Read
-                RecorrerForm(Contenedor, VentanaDetalle.GetValue(0), 0)
+                If Not VentanaDetalle.GetValue(0) Is DBNull.Value Then
+                    RecorrerForm(Contenedor, VentanaDetalle.GetValue(0), 0)
+                End If
             End While
         End If
         VentanaDetalle.Close()
