@@ -94,10 +94,10 @@ Public Class ClassPinPadBanorte
             afiliacionPinPad = cnx.DevolverCAMPO("ClassPinPadBanorte", "SELECT VALOR FROM CONFIGURACIONESAUDITORIA WHERE CONFIGURACION = 'AFILIACION PINPAD';")
             ' Uses the database server's clock, not the local one. Only PREAUTORIZACION (when not
             ' empty) and CIERRE_LOTE send it.
-            grupo = cnx.DevolverCAMPO("ClassPinPadBanorte", "SELECT CONCAT(LPAD(YEAR(NOW()),2,'0'),LPAD(MONTH(NOW()),2,'0'),DAY(NOW()));")
+            grupo = cnx.DevolverCAMPO("ClassPinPadBanorte", "SELECT CONCAT(RIGHT(YEAR(NOW()),2),LPAD(MONTH(NOW()),2,'0'),LPAD(DAY(NOW()),2,'0'));")
             ' Branch id, server date and time down to microseconds, then "-" and the affiliation.
             ' It is rebuilt for every transaction.
-            numerocontrol = cnx.DevolverCAMPO("ClassPinPadBanorte", "SELECT CONCAT(LPAD((SELECT ID_SUCURSAL FROM SUCURSAL WHERE STATUS = 1 AND ACTIVA = 1 LIMIT 1),2,'0'),LPAD(YEAR(NOW()),2,'0'),LPAD(MONTH(NOW()),2,'0'),DAY(NOW()),LPAD(HOUR(NOW()),2,'0'),LPAD(MINUTE(NOW()),2,'0'),LPAD(SECOND(NOW()),2,'0'),MICROSECOND(NOW()));")
+            numerocontrol = cnx.DevolverCAMPO("ClassPinPadBanorte", "SELECT CONCAT(LPAD((SELECT ID_SUCURSAL FROM SUCURSAL WHERE STATUS = 1 AND ACTIVA = 1 LIMIT 1),2,'0'),RIGHT(YEAR(NOW()),2),LPAD(MONTH(NOW()),2,'0'),LPAD(DAY(NOW()),2,'0'),LPAD(HOUR(NOW()),2,'0'),LPAD(MINUTE(NOW()),2,'0'),LPAD(SECOND(NOW()),2,'0'),LPAD(MICROSECOND(NOW()),6,'0'));")
             numerocontrol = numerocontrol & "-" & afiliacionPinPad
 
             ' Connection and identity settings go first, then the fields for the chosen operation.
@@ -276,10 +276,12 @@ Public Class ClassPinPadBanorte
                     Dim avisoPinPad As New FormAvisoPinPad
                     avisoPinPad.lblRespuesta.Text = texto.ToString.ToString
                     avisoPinPad.ShowDialog()
+                    avisoPinPad.Dispose()
                 Else
                     Dim avisoPinPad As New FormAvisoPinPad
                     avisoPinPad.lblRespuesta.Text = "CODIGO DESCONOCIDO: " & msj_error.ToString.ToString & vbNewLine & texto.ToString.ToString
                     avisoPinPad.ShowDialog()
+                    avisoPinPad.Dispose()
                 End If
             End If
 
