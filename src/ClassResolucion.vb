@@ -22,11 +22,11 @@ Public Class ClassResolucion
     End Sub
 
     ''' <summary>
-    ''' In Dpi mode the scale is the current DPI over these 50x50 design dimensions. At 96 DPI, for
-    ''' example, that is 1.92.
+    ''' In Dpi mode the scale is the current DPI over the ancho x alto design dimensions. At 96 DPI
+    ''' with 50x50, for example, that is 1.92.
     ''' </summary>
     Private Shared Sub cambiarResolucion(ByVal formulario As Form, ByVal ancho As Single, ByVal alto As Single)
-        formulario.AutoScaleDimensions = New Drawing.SizeF(50, 50)
+        formulario.AutoScaleDimensions = New Drawing.SizeF(ancho, alto)
         formulario.AutoScaleMode = Windows.Forms.AutoScaleMode.Dpi
         formulario.PerformAutoScale()
     End Sub
