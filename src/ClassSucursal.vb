@@ -65,7 +65,7 @@ Public Class ClassSucursal
                 " ID_SUCURSAL =" & CStr(iID_SUCURSAL) & " , " & _
                 "ID_SUCURSALFACTURA = " & CStr(iID_SUCURSALFACTURA) & "," & _
                 "   STATUS =1, FECHAALTA = NOW() ;", True)
-            cnx.Bitacora(iID_SUCURSALFACTURADETALLE, "USUARIOSUCURSAL", "INSERT")
+            cnx.Bitacora(iID_SUCURSALFACTURADETALLE, "SUCURSALFACTURADETALLE", "INSERT")
         Catch ex As MySqlException
             cnx.Log(ex.Message, "ClassSucursal", "AltaDetallesFacturaSucursal")
         End Try
@@ -86,6 +86,7 @@ Public Class ClassSucursal
             cnx.Bitacora(iID_SUCURSALFACTURA, "SUCURSALFACTURA", "UPDATE")
         Catch ex As MySqlException
             cnx.Log(ex.Message, "ClassSucursal", "ModificarFacturaSucursal")
+            Return False
         End Try
         Return True
     End Function
@@ -115,6 +116,7 @@ Public Class ClassSucursal
             Else
 
                 AltaDetallesFacturaSucursal()
+                If ExisteSucursalDetalleFactura() = False Then Return False
 
             End If
 
