@@ -85,10 +85,11 @@ Partial Public Class ClassVenta
                 End If
             End If
         Catch ex As Exception
-            ' Every exception is logged and swallowed, so the caller cannot tell whether the close
+            ' Every exception is logged and then rethrown, so the caller can tell whether the close
             ' succeeded. A failure after the update leaves the register with CORTE = 1 and no
             ' ticket printed.
             cnx.Log(ex.Message, "ClassVenta", "ImprimirTicketCorte")
+            Throw
         End Try
     End Sub
 
