@@ -148,7 +148,7 @@ Partial Public Class ClassVenta
                         tipoPagoVenta = "0"
                     End If
                 Next
-                If tipoPagoVenta = 2 Then
+                If tipoPagoVenta = "2" Then
                     tblPagoVenta = banorte.fnTransaccion(modoAmbiente, ClassPinPadBanorte.OpcionesBanorte.VENTA.ToString, CDec(totalVenta), "", 0D, "", 0, "", "")
                     If tblPagoVenta.Rows.Count = 0 Then
                         Return False
@@ -182,7 +182,7 @@ Partial Public Class ClassVenta
                                            "" & tieneArmado & " PEDIDO_MAS_TARDE=" & iPedido_Mas_Tarde & ";", True)
 
             If usuPinpad = "1" And id_plataforma <= 2 Then
-                If tipoPagoVenta = 2 Then
+                If tipoPagoVenta = "2" Then
                     cnx.LogPinPad(tblPagoVenta, idventa, "ClassVenta", "CobrarVenta")
                 End If
             End If
@@ -353,7 +353,7 @@ Partial Public Class ClassVenta
                             End If
                         Next
                         If puntosGExtra <> "" Then puntosGExtra = puntosGExtra & ")"
-                        Inventario.InventarioPromocion(grid.Rows(fila).Cells("id_articulo").Value.ToString, grid.Rows(fila).Cells("cantidad_extra").Value, "VENTADETALLE", idPSub, False, ArmaTiempo, puntosGExtra)
+                        Inventario.InventarioPromocion(grid.Rows(fila).Cells("id_articulo").Value.ToString, grid.Rows(fila).Cells("cantidad_extra").Value, "VENTADETALLE", idp, False, ArmaTiempo, puntosGExtra)
 
                     End If
 
