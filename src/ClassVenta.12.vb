@@ -44,7 +44,7 @@ Partial Public Class ClassVenta
 
                         ' Subgrid rows are booked as VENTASUBDETALLE with the quantity from column
                         ' 2.
-                        Inventario.Inventario(grid.Rows(fila).Cells(0).Value.ToString, grid.Rows(fila).Cells(2).Value, "VENTASUBDETALLE", 0, False, False)
+                        Inventario.Inventario(grid.Rows(fila).Cells(1).Value.ToString, grid.Rows(fila).Cells(2).Value, "VENTASUBDETALLE", 0, False, False)
                     End If
                 End If
             Next
@@ -133,7 +133,7 @@ WHERE a.id_articulo = " & id_articulo & ";"
 
 
                             ' Verificamos si el producto evaluado fue anteriormente reportado con sus variantes, podra volver a ser reportado
-                            If ArticulosVentaSinExistencia.Contains(id_articulo.ToString) = False Then
+                            If ("," & ArticulosVentaSinExistencia & ",").Contains("," & id_articulo.ToString & ",") = False Then
                                 ' Hacemos la consulta de existencia y verificamos si es menor a la cantidad requerida
                                 existenciaProducto = CDec(cnx.DevolverCAMPO("ClassVenta", consultaDTP))
 
@@ -243,7 +243,7 @@ WHERE a.id_articulo = " & id_articulo & ";"
                                             If (compuesto = 1 And produccion = 1) Or (compuesto = 0 And produccion = 0) Then
 
                                                 ' Verificamos si el producto evaluado fue anteriormente reportado con sus variantes, podra volver a ser reportado
-                                                If ArticulosVentaSinExistencia.Contains(id_articulo.ToString) = False Then
+                                                If ("," & ArticulosVentaSinExistencia & ",").Contains("," & id_articulo.ToString & ",") = False Then
                                                     ' Hacemos la consulta de existencia y verificamos si es menor a la cantidad requerida
                                                     existenciaProducto = CDec(cnx.DevolverCAMPO("ClassVenta", consultaDTP))
 
@@ -294,7 +294,7 @@ WHERE a.id_articulo = " & id_articulo & ";"
         Dim actualizaArticulosVSEAlertados As String = ""
 
         Try
-            dtProductosVentaSinExistencia.Clear()
+            If dtProductosVentaSinExistencia IsNot Nothing Then dtProductosVentaSinExistencia.Clear()
             dtProductosVentaSinExistencia = Nothing
 
             ' A string that was never assigned compares equal to "" in Visual Basic, so no alert
