@@ -103,7 +103,7 @@ Partial Public Class ClassVenta
             IDcriterioAceptacion = cnx.DevolverCAMPO("ClassVenta", "Select id_criterioaceptacion From tipo_suceso Where id_tiposuceso = " & SucesosID)
             ' The event text joins folio and sale type, e.g. folio 120 at the counter gives
             ' "CANCELACION DE VENTA CON FOLIO: 120-MOSTRADOR".
-            cnx.GuardarSuceso(IDSucursal, "PUNTO DE VENTA", "cancelacionFolioPendiente", "Cancelacion Folio Pendiente", IDcriterioAceptacion, IDSucesosMotivo, "CANCELACION DE VENTA CON FOLIO: " & folio & "-" & tipoventa, IDUsuario, IDUsuarioSucursal, 0)
+            cnx.GuardarSuceso(IDSucursal, "PUNTO DE VENTA", "cancelacionFolioPendiente", "Cancelacion Folio Pendiente", IDcriterioAceptacion, If(IDMotivo <> 0, IDMotivo, IDSucesosMotivo), "CANCELACION DE VENTA CON FOLIO: " & folio & "-" & tipoventa, IDUsuario, IDUsuarioSucursal, 0)
 
             '' cancelar los pagos hechos con tarjeta de puntos.
             cancelacionTarjetaPuntos(folio, IDSucursal, Nothing, "")
@@ -155,9 +155,11 @@ Partial Public Class ClassVenta
             ' -- el select es para descontar los puntos ganados  en una compra para tarjetaPuntos.
             cnx.manipuladorDatos(" update tarjetapuntos set  saldo = saldo +" &
                                  " ifnull((select sum(puntoscanjeados) from tarjetapuntosmovimiento where id_venta='" & ID_venta & "' " &
-                                 " AND id_ventasucursal='" & suc & "' and id_sucursal ='" & suc & "' and status=1),0) " &
+                                 " AND id_ventasucursal='" & suc & "' and id_sucursal ='" & suc & "' and status=1 " &
+                                 " AND tarjetapuntosmovimiento.ID_TARJETAPUNTOS = tarjetapuntos.id_tarjetapuntos AND tarjetapuntosmovimiento.ID_TARJETAPUNTOSSUCURSAL = tarjetapuntos.id_sucursal),0) " &
                                  " - ifnull((select sum(puntosgenerados) from tarjetapuntosmovimiento where id_venta='" & ID_venta & "' " &
-                                 " and id_ventasucursal='" & suc & "' and id_sucursal ='" & suc & "' and status=1),0), " &
+                                 " and id_ventasucursal='" & suc & "' and id_sucursal ='" & suc & "' and status=1 " &
+                                 " AND tarjetapuntosmovimiento.ID_TARJETAPUNTOS = tarjetapuntos.id_tarjetapuntos AND tarjetapuntosmovimiento.ID_TARJETAPUNTOSSUCURSAL = tarjetapuntos.id_sucursal),0), " &
                                  " id_sucursalactualiza='" & IDSucursal & "', movimientos=movimientos-1 " &
                                  " where id_tarjetapuntos in (select ID_TARJETAPUNTOS from tarjetapuntosmovimiento where id_venta='" & ID_venta & "' " &
                                  " AND id_ventasucursal='" & suc & "' and id_sucursal ='" & suc & "' and status=1) " &
