@@ -109,8 +109,8 @@ Partial Public Class ClassVenta
                     cnx.Desconecta()
                 Next
                 ' The loyalty joins can return several rows for one sale, one per card movement.
-                ' The where clause keeps only movements of this sale, or rows with no movement at
-                ' all.
+                ' The movement join keeps only movements of this sale, so a sale with none still
+                ' returns one row.
                 rMostrar = cnx.consulta("SELECT v.id_venta, v.fechaalta, v.id_tipoventa, v.pagototal, v.efectivo, " & _
 " IFNULL(a.DESCRIPCION_TICKET, a.NOMBRE), concat(c.nombre, ' ', c.apellido) as nombreCliente, tp.numero, tpm.cantidad, " & _
 " tpm.PUNTOSGENERADOS, tpm.PUNTOSCANJEADOS, tv.tipo, s.nombre, v.ALIAS_CLIENTE, tpm.costo, tpm.id_articulo, v.todopagado, " & _
@@ -118,11 +118,11 @@ Partial Public Class ClassVenta
 " c.id_sucursal " & soloFecha & " FROM " & ventaTab & " v " & _
 " left join cliente c on (c.ID_CLIENTE = v.ID_CLIENTE and c.id_sucursal = v.id_clientesucursal) " & _
 " left join tarjetapuntos tp on (tp.id_tarjetapuntos = v.id_tarjetapuntos and tp.id_sucursal = v.id_tarjetapuntossucursal) " & _
-" left join tarjetapuntosmovimiento tpm on (tpm.ID_TARJETAPUNTOS = tp.ID_TARJETAPUNTOS and tpm.id_tarjetapuntossucursal = tp.id_sucursal) " & _
+" left join tarjetapuntosmovimiento tpm on (tpm.ID_TARJETAPUNTOS = tp.ID_TARJETAPUNTOS and tpm.id_tarjetapuntossucursal = tp.id_sucursal and tpm.id_venta = v.id_venta) " & _
 " left join articulo a on (a.id_articulo = tpm.ID_ARTICULO) " & _
 " inner join tipoventa tv on (tv.id_tipoventa=v.id_tipoventa) " & _
 " inner join sucursal s on (v.id_sucursal = s.ID_SUCURSAL) " & _
-" where v.id_venta='" & folioSeguro & "' and if(tpm.id_venta is null,v.id_venta,tpm.id_venta) = v.id_venta and v.status=1 " & _
+" where v.id_venta='" & folioSeguro & "' and v.status=1 " & _
 " and v.id_sucursal = '" & sucursalSegura & "'" & _
 " AND date(v.fechaalta) = curdate();")
 
