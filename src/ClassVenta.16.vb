@@ -230,8 +230,10 @@ Partial Public Class ClassVenta
             End If
             Return caja
         Catch myerror As MySqlException
+            cnx.Log(myerror.Message, form, "inicioCaja")
             Return False
         Catch exp As Exception
+            cnx.Log(exp.Message, form, "inicioCaja")
             Return False
         End Try
     End Function
