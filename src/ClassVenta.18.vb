@@ -159,8 +159,10 @@ Partial Public Class ClassVenta
 
         Catch myex As MySqlException
             cnx.Log(myex.Message, Form, "VentasPendientes()")
+            id_venta = ""
         Catch ex As Exception
             cnx.Log(ex.Message, Form, "VentasPendientes()")
+            id_venta = ""
         End Try
         Return id_venta
     End Function
