@@ -16,6 +16,9 @@ Partial Public Class ClassVenta
         Dim hora_inicio As String = ""
         i = 0
         Try
+            For indice As Integer = panel.Controls.Count - 1 To 0 Step -1
+                panel.Controls(indice).Dispose()
+            Next
             panel.Controls.Clear()
 
             'LIMPIAMOS EL ARREGLO DE LOS BOTONES
@@ -238,8 +241,7 @@ Partial Public Class ClassVenta
                     BOTON.Name = BotonArticulo(0, marcador)
                     BOTON.Text = BotonArticulo(1, marcador)
                     BOTON.TextAlign = ContentAlignment.TopCenter
-                    BOTON.Font = New Font(New FontFamily("Arial"), 9)
-                    BOTON.Font = New Font(BOTON.Font, FontStyle.Bold)
+                    BOTON.Font = New Font("Arial", 9, FontStyle.Bold)
                     BOTON.BackColor = Color.White
                     BOTON.Parent = panel
                     BOTON.Height = 90
