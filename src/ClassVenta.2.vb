@@ -202,8 +202,10 @@ Partial Public Class ClassVenta
             Return bEncontro
 
         Catch ex As MySql.Data.MySqlClient.MySqlException
+            cnx.Log(ex.Message, "ClassVenta", "BuscarTarjeta")
             Return False
         Catch ex As Exception
+            cnx.Log(ex.Message, "ClassVenta", "BuscarTarjeta")
             Return False
         End Try
 
@@ -264,7 +266,7 @@ Partial Public Class ClassVenta
 
                     If (grid.Rows(registro.Index).Visible) Then
                         grid.CurrentCell = grid.Item(0, registro.Index)
-                    Else
+                    ElseIf grid.Rows(0).Visible Then
                         grid.CurrentCell = grid.Item(0, 0)
                     End If
 
@@ -282,7 +284,7 @@ Partial Public Class ClassVenta
 
                     If (grid.Rows(registro.Index).Visible) Then
                         grid.CurrentCell = grid.Item(0, registro.Index)
-                    Else
+                    ElseIf grid.Rows(0).Visible Then
                         grid.CurrentCell = grid.Item(0, 0)
                     End If
                 End If
