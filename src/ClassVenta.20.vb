@@ -25,6 +25,7 @@ Partial Public Class ClassVenta
 
         Dim vieneRetiro As Boolean = False
         Dim tipomedio As Short = 0
+        Dim timersDetenidos As Boolean = False
         Try
 
             cadena = CType(sender, Button).Name
@@ -60,9 +61,10 @@ Partial Public Class ClassVenta
                     FormVentaTelefonoNew.groupDatosClientes.Enabled = False
                     FormVentaTelefonoNew.groupDatosClientes.BackColor = Color.White
                     ' Both pending timers stay stopped while the form is refilled. They are
-                    ' started again only at the end of the success path.
+                    ' started again at the end of the success path or in the error handler.
                     FormVentaTelefonoNew.timerPendientes.Stop()
                     FormVentaTelefonoNew.TimerCreaPendientes.Stop()
+                    timersDetenidos = True
 
                     ' Only a non-zero id_remoto counts. No row becomes "0", which buscarCliente
                     ' and BuscarVentaPendiente receive as the folio.
@@ -116,7 +118,7 @@ Partial Public Class ClassVenta
 
                     fechaVE = CDate(funciones.ConvertirFechaHoraaMysql(fechaVenta))
 
-                    If Not ID_VentaWeb = "" Then
+                    If Not ID_VentaWeb = "0" Then
                         FormVentaTelefonoNew.txtComentarios.Text = Trim(observacionVenta).ToUpper()
                     End If
 
@@ -189,6 +191,7 @@ Partial Public Class ClassVenta
                     FormVentaNew.Limpiar(vieneRetiro)
 
                     FormVentaNew.timerPendientes.Stop()
+                    timersDetenidos = True
 
                     FolioRemoto = cnx.DevolverCAMPO("ClassVenta", "Select id_remoto from ventatmp where id_venta = " & Trim(Array(0)) & " and id_sucursal = " & Trim(Array(1)) & " and id_remoto <> 0")
                     If FolioRemoto = "" Then
@@ -361,9 +364,17 @@ Partial Public Class ClassVenta
 
         Catch ex As Exception
             ' Errors are only logged, with nothing shown to the user. The timers stopped above are
-            ' not restarted on this path.
+            ' restarted on this path.
             cnx.Desconecta()
             cnx.Log(ex.Message, "ClassVenta", "BotonVentaPendienteClick()")
+            If timersDetenidos Then
+                If formulario = "FormVentaTelefono" Or formulario = "FormVentaTelefonoNew" Then
+                    FormVentaTelefonoNew.timerPendientes.Start()
+                    FormVentaTelefonoNew.TimerCreaPendientes.Start()
+                ElseIf formulario = "FormVenta" Or formulario = "FormVentaNew" Then
+                    FormVentaNew.timerPendientes.Start()
+                End If
+            End If
         End Try
 
     End Sub
