@@ -171,7 +171,7 @@ Partial Public Class ClassVenta
                  "  AND t.id_sucursal = '" & IDSucursal & "'" & _
                  "  AND t.status = 1" & _
                  "  AND p.status = 1" & _
-                 " GROUP BY t.id_usuariorepartidor;"
+                 " GROUP BY t.id_usuariorepartidor, t.id_usuariorepartidorsucursal, a.id_tipopagoventa;"
             reader = cnx.consulta(sql3)
             If reader.HasRows Then
                 Do While reader.Read
