@@ -97,9 +97,9 @@ Partial Public Class ClassVenta
                 Next
 
                 ' This header query can return several rows per sale, one per points-card
-                ' movement, because of the left joins. The WHERE keeps movements of this sale, or
-                ' the single row with no movement. Points are summed across rows, and every other
-                ' field ends with the last row's value.
+                ' movement, because of the left joins. The movement join keeps only movements of
+                ' this sale, so a sale with none still returns one row. Points are summed across
+                ' rows, and every other field ends with the last row's value.
                 dr = cnx.consulta("SELECT v.id_venta, v.fechaalta, v.id_tipoventa, v.pagototal, v.efectivo, " & _
                                   " IFNULL(a.DESCRIPCION_TICKET, a.NOMBRE), concat(c.nombre, ' ', c.apellido) as nombreCliente, tp.numero, tpm.cantidad, " & _
                                   " tpm.PUNTOSGENERADOS, tpm.PUNTOSCANJEADOS, tv.tipo, s.nombre, v.ALIAS_CLIENTE, tpm.costo, tpm.id_articulo, v.todopagado, " & _
@@ -108,11 +108,11 @@ Partial Public Class ClassVenta
                                   " FROM " & tabla & " v " & _
                                   " left join cliente c on (c.ID_CLIENTE = v.ID_CLIENTE and c.id_sucursal = v.id_clientesucursal) " & _
                                   " left join tarjetapuntos tp on (tp.id_tarjetapuntos = v.id_tarjetapuntos and tp.id_sucursal = v.id_tarjetapuntossucursal) " & _
-                                  " left join tarjetapuntosmovimiento tpm on (tpm.ID_TARJETAPUNTOS = tp.ID_TARJETAPUNTOS and tpm.id_tarjetapuntossucursal = tp.id_sucursal) " & _
+                                  " left join tarjetapuntosmovimiento tpm on (tpm.ID_TARJETAPUNTOS = tp.ID_TARJETAPUNTOS and tpm.id_tarjetapuntossucursal = tp.id_sucursal and tpm.id_venta = v.id_venta) " & _
                                   " left join articulo a on (a.id_articulo = tpm.ID_ARTICULO) " & _
                                   " inner join tipoventa tv on (tv.id_tipoventa=v.id_tipoventa) " & _
                                   " inner join sucursal s on (v.id_sucursal = s.ID_SUCURSAL) " & _
-                                  " where v.id_venta='" & folioSql & "' and if(tpm.id_venta is null,v.id_venta,tpm.id_venta) = v.id_venta and v.status=1 " & _
+                                  " where v.id_venta='" & folioSql & "' and v.status=1 " & _
                                   " and v.id_sucursal = '" & sucursalSql & "';")
                 If dr.HasRows Then
                     Do While dr.Read
