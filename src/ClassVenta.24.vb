@@ -22,10 +22,12 @@ Partial Public Class ClassVenta
         Dim dvEfectivoCorte As New ParameterDiscreteValue
         Dim dvEsperadoEfectivo As New ParameterDiscreteValue
         Dim funcionariosCorte As String = ""
+        Dim documento As CrystalReportCorte = Nothing
+        Dim imprimirCorteTicketera As CrystalReportCorteTermica = Nothing
 
         Try
-            Dim documento As New CrystalReportCorte
-            Dim imprimirCorteTicketera As New CrystalReportCorteTermica
+            documento = New CrystalReportCorte
+            imprimirCorteTicketera = New CrystalReportCorteTermica
             Dim dsDatos As New DataSet1
 
             ' Fill targets the typed DataSet1 tables named corte and cortedetalle. A different
@@ -97,6 +99,9 @@ Partial Public Class ClassVenta
 
         Catch ex As Exception
             cnx.Log(ex.Message, "classVenta", "ImpresionTicketCorte()")
+        Finally
+            If documento IsNot Nothing Then documento.Close()
+            If imprimirCorteTicketera IsNot Nothing Then imprimirCorteTicketera.Close()
         End Try
     End Sub
     Public Sub RelacionVentaCortesia(ByVal idVenta As String, ByVal idVentasuc As String, ByVal idCortesia As String,
