@@ -144,9 +144,9 @@ Partial Public Class ClassVenta
                 If resultado.HasRows Then
                     While resultado.Read
                         query = ""
-                        ' An empty sub-detail id means a fixed combo description. Any other id
+                        ' An empty or '0' sub-detail id means a fixed combo description. Any other id
                         ' selects that one sub-detail row.
-                        If resultado.GetValue(4) Is Nothing Or resultado.GetValue(4) = "" Then
+                        If resultado.GetValue(4) Is Nothing Or resultado.GetValue(4) = "" Or resultado.GetValue(4).ToString = "0" Then
                             ' The quantity column is always 0. The amount goes into the text
                             ' instead: description quantity 2 on a line of 3 prints "6 -
                             ' description".
@@ -223,7 +223,7 @@ Partial Public Class ClassVenta
                             "FROM (" & vbCrLf &
                             "SELECT  DISTINCT p.ID_PROMOCION ,SUM(vd.cantidad) cantidadarticulo" & vbCrLf &
                             "FROM venta v" & vbCrLf &
-                            "INNER JOIN ventadetalle vd ON vd.id_venta = v.id_venta" & vbCrLf &
+                            "INNER JOIN ventadetalle vd ON vd.id_venta = v.id_venta AND vd.ID_VENTASUCURSAL = v.id_sucursal AND vd.status = 1" & vbCrLf &
                             "INNER JOIN promocion p on p.ID_PROMOCION = vd.id_promocion" & vbCrLf &
                             "WHERE v.id_venta = '" & ventaId & "' AND v.status = 1 AND v.id_sucursal = '" & ModuloVariablesGlobales.IDSucursal & "' AND p.especial = 1" & vbCrLf &
                             ") T" & vbCrLf &
@@ -234,7 +234,7 @@ Partial Public Class ClassVenta
                             " if(v.id_cliente is null,IF(v.id_clienteremoto is null,0,v.id_clienteremoto),v.id_cliente) as id_cliente, if(v.id_sucursal is null,0,v.id_sucursal) as id_sucursal, " &
                             " v.pagototal as totalpago, " &
                             " if(tv.id_tipoventa=6,0,v.efectivo) as efectivo, if(v.ID_TARJETAPUNTOS is null,0,v.ID_TARJETAPUNTOS) as id_tarjetapuntos, (v.efectivo-v.pagototal) as cambio, " &
-                            " (select format(sum(cantidad*costo),2) from ventadetalle where id_venta='" & ventaId & "'  AND id_sucursal='" & ModuloVariablesGlobales.IDSucursal & "' and status=1) as subtotal, " &
+                            " (select round(sum(cantidad*costo),2) from ventadetalle where id_venta='" & ventaId & "'  AND id_sucursal='" & ModuloVariablesGlobales.IDSucursal & "' and status=1) as subtotal, " &
                             " if(tv.id_tipoventa = 6,tv.tipo, concat(tv.tipo,' ',group_concat(DISTINCT tp.tipo))) as tipoventa,PARALLEVAR,'' as plataforma, vdp.comisiontarjeta " &
                             " from venta v " &
                             " INNER JOIN tipoventa tv ON (tv.id_tipoventa=v.id_tipoventa) " &
