@@ -26,7 +26,7 @@ Partial Public Class ClassVenta
 FROM (
 SELECT  DISTINCT p.ID_PROMOCION ,SUM(vd.cantidad) cantidadarticulo
 FROM venta v
-INNER JOIN ventadetalle vd ON vd.id_venta = v.id_venta
+INNER JOIN ventadetalle vd ON vd.id_venta = v.id_venta AND vd.ID_VENTASUCURSAL = v.id_sucursal AND vd.status = 1
 INNER JOIN promocion p on p.ID_PROMOCION = vd.id_promocion
 WHERE v.id_venta = '" & ID_venta & "' AND v.status = 1 AND v.id_sucursal = '" & IDSucursal & "' AND p.especial = 1
 ) T
@@ -35,7 +35,7 @@ INNER JOIN promocion p ON p.id_promocion = t.id_promocion);
                                " if(v.id_cliente is null,IF(v.id_clienteremoto is null,0,v.id_clienteremoto),v.id_cliente) as id_cliente, if(v.id_sucursal is null,0,v.id_sucursal) as id_sucursal, " & _
                                " v.pagototal as totalpago, " & _
                                " if(tv.id_tipoventa=6,0,v.efectivo) as efectivo, if(v.ID_TARJETAPUNTOS is null,0,v.ID_TARJETAPUNTOS) as id_tarjetapuntos, (v.efectivo-v.pagototal) as cambio, " & _
-                               " (select format(sum(cantidad*costo),2) from ventadetalle where id_venta='" & ID_venta & "'  AND id_sucursal='" & IDSucursal & "' and status=1) as subtotal, " & _
+                               " (select round(sum(cantidad*costo),2) from ventadetalle where id_venta='" & ID_venta & "'  AND id_sucursal='" & IDSucursal & "' and status=1) as subtotal, " & _
                                " if(tv.id_tipoventa = 6,tv.tipo, concat(tv.tipo,' ',group_concat(DISTINCT tp.tipo))) as tipoventa,PARALLEVAR,'' as plataforma, vdp.comisiontarjeta " & _
                                " from venta v " & _
                                " INNER JOIN tipoventa tv ON (tv.id_tipoventa=v.id_tipoventa) " & _
@@ -59,7 +59,7 @@ INNER JOIN promocion p ON p.id_promocion = t.id_promocion);
             cnx.DataAdapter("SELECT m_paywresult,m_paywcode,m_text,m_getAffiliation,m_getControlNumber,m_GetCardType,m_GetCardBrand,m_GetIssuingBank
 ,m_GetAuthResult,m_GetAuthCode,m_GetAuthReqDate,m_GetCustRespDate,m_GetAuthRespDate,m_GetBin,m_GetPan,m_GetCardExpireDate
 ,m_GetEntryMode,m_GetCommConf,m_GetPaywReference
-FROM LOGPINPAD WHERE ID_VENTA = " & ID_venta & " AND v.status=1 and v.id_sucursal='" & IDSucursal & "';").Fill(ticket, "dtRespuestaPinpad")
+FROM LOGPINPAD WHERE ID_VENTA = " & ID_venta & " AND EXISTS (SELECT 1 FROM venta v WHERE v.id_venta = " & ID_venta & " AND v.status=1 and v.id_sucursal='" & IDSucursal & "');").Fill(ticket, "dtRespuestaPinpad")
         Catch ex As Exception
             ' Errors are only logged. The caller still gets ticket, holding the tables filled
             ' before the failure.
@@ -87,6 +87,8 @@ FROM LOGPINPAD WHERE ID_VENTA = " & ID_venta & " AND v.status=1 and v.id_sucursa
             renderer.WriteToStream(code.Matrix, ImageFormat.Png, ms)
             Dim b = New Bitmap(ms)
             Dim bmp As New Bitmap(b, New Size(New Point(200, 200)))
+            b.Dispose()
+            ms.Dispose()
             SalidaIMG = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVenta", "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'RUTA IMAGEN QR EN TICKET';")
             ' Bitmap.Save overwrites any existing file at SalidaIMG.
             bmp.Save(SalidaIMG, ImageFormat.Png)
