@@ -37,7 +37,7 @@ Partial Public Class ClassVenta
             promoRepuesta = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVentaTelefono", "select cl.nombre from venta v inner join cliente c on c.id_cliente=v.id_cliente and c.id_sucursal=v.id_clientesucursal  inner join colonia co on co.id_colonia=c.id_colonia and co.id_sucursal=c.id_coloniasucursal left join color cl on cl.id_color =co.id_color where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' limit 1;")
             ' The DOMICILIO platform prints as is. Any other platform name N prints as "PLATAFORMA
             ' N".
-            plataforma = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVentaTelefono", "SELECT IF(P.NOMBRE = 'DOMICILIO',P.NOMBRE, CONCAT('PLATAFORMA',' ',P.NOMBRE)) PLATAFORMA FROM VENTA V INNER JOIN PLATAFORMA P ON P.ID_PLATAFORMA = V.ID_PLATAFORMA WHERE V.ID_VENTA = " & ID_venta & ";")
+            plataforma = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVentaTelefono", "SELECT IF(P.NOMBRE = 'DOMICILIO',P.NOMBRE, CONCAT('PLATAFORMA',' ',P.NOMBRE)) PLATAFORMA FROM VENTA V INNER JOIN PLATAFORMA P ON P.ID_PLATAFORMA = V.ID_PLATAFORMA WHERE V.ID_VENTA = " & ID_venta & " AND V.ID_SUCURSAL = '" & IDSucursal & "';")
             QR = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVenta", "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'RUTA IMAGEN QR EN TICKET';")
             Select Case tipoImpresora.ToUpper
                 Case "TERMICA"
