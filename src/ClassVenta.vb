@@ -231,6 +231,7 @@ Partial Public Class ClassVenta
             ' Consulta is placed as-is between DETALLE and ID_USUARIOVENTA. It must be empty or a
             ' list of "COLUMN = value," pairs ending in a comma. The result is kept as the new
             ' sale id, which later detail and cancel calls read from iID_VENTAINTERNA.
+            Me.iID_VENTAINTERNA = 0
             Me.iID_VENTAINTERNA = cnx.manipuladorDatos("insert into VENTAINTERNA set  FECHAALTA = NOW(), ID_SUCURSAL = " & iDSucursal & ",  ID_SUCURSALVENTA = " & Me.iID_SUCURSALVENTA & ",  PAGOTOTAL = " & Me.dPAGOTOTAL & ",  STATUS = 0,  DETALLE='" & MySqlHelper.EscapeString(If(Me.sDETALLE, "")) & "'," & Consulta & " ID_USUARIOVENTA = " & iDUsuario & ", ID_USUARIOVENTASUCURSAL = " & iDUsuarioSuc & ",    TRASPASO = 1  ; ", True)
             With Me.Inventario
                 ' The movement type is looked up on every sale, as the row with TRASPASO=1 and
@@ -243,14 +244,14 @@ Partial Public Class ClassVenta
         Catch ex As MySqlException
             cnx.Log(ex.Message, "ClassVenta", "InsertarVenta")
         End Try
-        ' After a MySqlException this returns whatever iID_VENTAINTERNA held before the call,
-        ' which can be a previous sale's id. Other exception types are not caught.
+        ' After a MySqlException in the sale insert this returns 0. Other exception types are
+        ' not caught.
         Return iID_VENTAINTERNA
     End Function
 
     ''' <summary>
-    ''' Returns True even when a MySqlException was caught and logged, so the result does not show
-    ''' whether the rows were written.
+    ''' Returns False when a MySqlException was caught and logged, so the result shows whether
+    ''' the rows were written.
     ''' </summary>
     Function InsertarVentaInternaDetalle() As Boolean
         Try
@@ -307,6 +308,7 @@ Partial Public Class ClassVenta
             End With
         Catch ex As MySqlException
             cnx.Log(ex.Message, "ClassVenta", "InsertarVentaInternaDetalle")
+            Return False
         End Try
         Return True
     End Function
