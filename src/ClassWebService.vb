@@ -17,8 +17,8 @@ Public Class ClassWebService
 
         ' Every field, numeric ids included, goes out as a JSON string, and lat/lng are always
         ' "0.0". Example: id_Venta 12 and id_Sucursal 3 give "orden":"12" and "sucursal":"3".
-        Datos = "{""orden"":""" & id_Venta & """, ""telefono"":""" & Telefono & """," & _
-                """lat"":""0.0"",  ""lng"":""0.0"",  ""direccion"":""" & Direccion & """,  ""sucursal"":""" & id_Sucursal & """,  ""hora_venta"": """ & HoraVenta & """}"
+        Datos = "{""orden"":""" & id_Venta & """, ""telefono"":""" & EscaparJson(Telefono) & """," & _
+                """lat"":""0.0"",  ""lng"":""0.0"",  ""direccion"":""" & EscaparJson(Direccion) & """,  ""sucursal"":""" & id_Sucursal & """,  ""hora_venta"": """ & HoraVenta & """}"
         ' Construir la URL incluyendo el token y los datos
         Dim URL As String = "http://tracking.example/actualizar_pedidos/" & KeyService & "/" & Datos
 
@@ -98,4 +98,9 @@ Public Class ClassWebService
             cnx.Log(ex.Message, "ClassWebService", "PostData")
         End Try
     End Sub
+
+    Private Function EscaparJson(Valor As String) As String
+        If Valor Is Nothing Then Return Valor
+        Return Valor.Replace("\", "\\").Replace("""", "\""")
+    End Function
 End Class
