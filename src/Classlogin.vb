@@ -40,6 +40,8 @@ Public Class Classlogin
         Catch ex As Exception
             ' Any exception while opening, reading or splitting leaves Bandera_Server false.
             Bandera_Server = False
+        Finally
+            If lector_txt IsNot Nothing Then lector_txt.Dispose()
         End Try
 
 
