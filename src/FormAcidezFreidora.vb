@@ -76,6 +76,7 @@ Public Class FormAcidezFreidora
 
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "guardarAcidez")
+            mensaje(idFreidora, True)
         End Try
     End Sub
 
@@ -155,7 +156,7 @@ Public Class FormAcidezFreidora
             End If
 
             If (ctl.Controls.Count > 0) Then
-                limpiar(ctl)
+                limpiarNumericUpDown(ctl)
             End If
         Next
     End Sub
