@@ -91,11 +91,11 @@ Public Class FormAltaClientes
                     ' otherwise the form stays open for the next client.
                     If Trim(txtTarjetaPuntos.Text) <> "" And (formularioRetorna = "FormVenta" Or formularioRetorna = "FormVentaNew") And TarjetaPuntos <> "" Then
                         resultado = Alta(False)
-                        Me.Close()
+                        If resultado Then Me.Close()
                     Else
                         If formularioRetorna = "FormVenta" Or formularioRetorna = "FormVentaNew" Then
                             resultado = Alta(True)
-                            Me.Close()
+                            If resultado Then Me.Close()
                         Else
                             resultado = Alta(True)
                         End If
@@ -141,13 +141,13 @@ Public Class FormAltaClientes
             End If
         End If
         If ShowMessage.ShowMsg("¿ESTA SEGURO DE ACTUALIZAR LA INFORMACIÓN DEL CLIENTE?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
-            If Trim(txtTarjetaPuntos.Text) <> "" And formularioRetorna = "FormVentaNew" And TarjetaPuntos <> "" Then
+            If Trim(txtTarjetaPuntos.Text) <> "" And (formularioRetorna = "FormVenta" Or formularioRetorna = "FormVentaNew") And TarjetaPuntos <> "" Then
                 resultado = Modificar(False)
-                Me.Close()
+                If resultado Then Me.Close()
             Else
                 If formularioRetorna = "FormVentaNew" Or formularioRetorna = "FormVenta" Then
                     resultado = Modificar(True)
-                    Me.Close()
+                    If resultado Then Me.Close()
                 Else
                     resultado = Modificar(True)
                 End If
