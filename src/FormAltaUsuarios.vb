@@ -209,6 +209,11 @@ Public Class FormAltaUsuarios
 
         Catch ex As MySqlException
             cnx.Log(ex.Message, Me.Name, "AltaUsuario()")
+            Try
+                cnx.manipuladorDatos(" DELETE FROM USUARIO WHERE ID_USUARIO = " & id & " AND ID_SUCURSAL = " & IDSucursal & " ;", 0)
+            Catch ex2 As MySqlException
+                cnx.Log(ex2.Message, Me.Name, "AltaUsuario()")
+            End Try
             Return False
         End Try
         insertar = False
