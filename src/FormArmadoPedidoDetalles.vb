@@ -200,7 +200,7 @@ Public Class FormArmadoPedidoDetalles
     End Sub
 
     Private Sub btnAumenta_Click(sender As Object, e As EventArgs) Handles btnAumenta.Click
-        If txtBolsa.Text >= 1 Then
+        If Val(txtBolsa.Text) >= 1 Then
             txtBolsa.Text = Convert.ToInt32(txtBolsa.Text) + 1
         End If
     End Sub
@@ -208,7 +208,7 @@ Public Class FormArmadoPedidoDetalles
     Private Sub btnDisminuye_Click(sender As Object, e As EventArgs) Handles btnDisminuye.Click
         ' The decrement works only above 1, so the buttons never take the count below 1. For
         ' example, 2 becomes 1, and 1 stays 1.
-        If txtBolsa.Text > 1 Then
+        If Val(txtBolsa.Text) > 1 Then
             txtBolsa.Text = Convert.ToInt32(txtBolsa.Text) - 1
         End If
     End Sub
