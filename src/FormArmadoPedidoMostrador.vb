@@ -224,6 +224,7 @@ Public Class FormArmadoPedidoMostrador
             For Each row As DataGridViewRow In gridPedidoMostrador.Rows
                 celChk = TryCast(row.Cells("ARMADO"), DataGridViewCheckBoxCell)
                 If Convert.ToBoolean(celChk.Value) Then
+                    bolsas = 1
                     Try
                         If Trim(row.Cells("bolsas").Value.ToString).Length > 0 Then bolsas = row.Cells("bolsas").Value
                     Catch ex As Exception
@@ -260,11 +261,11 @@ Public Class FormArmadoPedidoMostrador
     End Sub
 
     Private Sub gridPedidoMostrador_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridPedidoMostrador.CellClick
-        If gridPedidoMostrador.RowCount > 0 Then
-            If Convert.ToInt32(gridPedidoMostrador.Rows.Item(gridPedidoMostrador.CurrentRow.Index).Cells(0).Value) = 0 Then
-                gridPedidoMostrador.Rows.Item(gridPedidoMostrador.CurrentRow.Index).Cells(0).Value = 1
+        If gridPedidoMostrador.RowCount > 0 AndAlso e.RowIndex >= 0 Then
+            If Convert.ToInt32(gridPedidoMostrador.Rows.Item(e.RowIndex).Cells(0).Value) = 0 Then
+                gridPedidoMostrador.Rows.Item(e.RowIndex).Cells(0).Value = 1
             Else
-                gridPedidoMostrador.Rows.Item(gridPedidoMostrador.CurrentRow.Index).Cells(0).Value = 0
+                gridPedidoMostrador.Rows.Item(e.RowIndex).Cells(0).Value = 0
             End If
         End If
     End Sub
