@@ -75,7 +75,7 @@ Public Class FormAutorizacionesSimples
     End Sub
 
     Public Function validar() As Boolean
-        Dim rs As MySqlDataReader
+        Dim rs As MySqlDataReader = Nothing
         Dim bandera As Boolean = False
 
         Try
@@ -221,7 +221,7 @@ Public Class FormAutorizacionesSimples
                             rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal FROM usuario u" &
                                " INNER JOIN tipousuario tu on (u.id_tipousuario = tu.id_tipousuario) " &
                                " inner join usuariosucursal us on (u.id_usuario = us.id_usuario) " &
-                               " WHERE us.id_sucursal='" & IDSucursal & "' and us.status=1 " &
+                               " WHERE us.id_sucursal='" & IDSucursal & "' and u.status=1 and us.status=1 " &
                                " AND u.usuario ='" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' " &
                                " and tu.id_tipousuario = (select id_tipousuario from tipousuario where coordinadorsucursalsuplente=1 and id_tipousuario=tu.id_tipousuario and status=1 limit 0,1) limit 0,1;")
                         End If
@@ -299,7 +299,7 @@ Public Class FormAutorizacionesSimples
                             rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal FROM usuario u" &
                                " INNER JOIN tipousuario tu on (u.id_tipousuario = tu.id_tipousuario) " &
                                " inner join usuariosucursal us on (u.id_usuario = us.id_usuario) " &
-                               " WHERE us.id_sucursal='" & IDSucursal & "' and us.status=1 " &
+                               " WHERE us.id_sucursal='" & IDSucursal & "' and u.status=1 and us.status=1 " &
                                " AND u.usuario ='" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' " &
                                " and tu.id_tipousuario = (select id_tipousuario from tipousuario where (cajero = 1 OR (coordinadorsucursal = 1 OR COORDINADORSUCURSALSUPLENTE = 1)) and id_tipousuario=tu.id_tipousuario and status=1 limit 0,1) limit 0,1;")
                         End If
@@ -342,7 +342,7 @@ Public Class FormAutorizacionesSimples
                             rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal FROM usuario u " &
                                 " INNER JOIN tipousuario tu on (u.id_tipousuario = tu.id_tipousuario) " &
                                 " inner join usuariosucursal us on (u.id_usuario = us.id_usuario) " &
-                                " WHERE us.id_sucursal='" & IDSucursal & "' and us.status=1 " &
+                                " WHERE us.id_sucursal='" & IDSucursal & "' and u.status=1 and us.status=1 " &
                                 " AND u.usuario ='" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' " &
                                 " and tu.id_tipousuario = (select id_tipousuario from tipousuario " &
                                 " where repartidor=1 and id_tipousuario=tu.id_tipousuario and status=1 limit 0,1) limit 0,1; ")
@@ -359,7 +359,7 @@ Public Class FormAutorizacionesSimples
                             rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal FROM usuario u " &
                                 " INNER JOIN tipousuario tu on (u.id_tipousuario = tu.id_tipousuario) " &
                                 " inner join usuariosucursal us on (u.id_usuario = us.id_usuario) " &
-                                " WHERE us.status=1 " &
+                                " WHERE u.status=1 and us.status=1 " &
                                 " AND u.usuario ='" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "'" &
                                 " and us.id_sucursal = '" & IDSucursal & "' " &
                                 " and tu.id_tipousuario = (select id_tipousuario from tipousuario " &
@@ -405,14 +405,13 @@ Public Class FormAutorizacionesSimples
                         rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal,concat(nombre,' ',apellido,' ',u.id_usuario,' ',u.id_sucursal) as nombre FROM usuario u" &
                                     " INNER JOIN tipousuario tu on (u.id_tipousuario = tu.id_tipousuario) " &
                                     " inner join usuariosucursal us on (u.id_usuario = us.id_usuario) " &
-                                    " WHERE us.id_sucursal='" & IDSucursal & "' and us.status=1 " &
+                                    " WHERE us.id_sucursal='" & IDSucursal & "' and u.status=1 and us.status=1 " &
                                     " AND u.usuario ='" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' " &
                                     " limit 0,1; ")
                     End If
 
                     If rs.HasRows Then
                         rs.Read()
-                        FormVentaNew.txtNombreConsumo.Text = rs.GetValue(2)
 
                         If bandera Then
                             If Not huella.validarHuella(rs.GetValue(0), rs.GetValue(1)) Then
@@ -423,6 +422,7 @@ Public Class FormAutorizacionesSimples
                             End If
                         End If
 
+                        FormVentaNew.txtNombreConsumo.Text = rs.GetValue(2)
                         IDUsuariopaquete = rs.GetValue(0)
                         IDUsuariopaqueteSuc = rs.GetValue(1)
                         permiso = True
@@ -529,7 +529,7 @@ AND (tu.id_tipousuario = (SELECT id_tipousuario
                         rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal
 FROM usuario u
 WHERE u.usuario = '" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' 
-AND u.ID_PERFIL IN (5,6,20,25,30) LIMIT 0,1; ")
+AND u.status = 1 AND u.ID_PERFIL IN (5,6,20,25,30) LIMIT 0,1; ")
 
                         If rs.HasRows Then
                             rs.Read()
@@ -550,7 +550,7 @@ AND u.ID_PERFIL IN (5,6,20,25,30) LIMIT 0,1; ")
                         rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal
 FROM usuario u
 WHERE u.usuario = '" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' 
-AND u.ID_PERFIL IN (5,6,20,25,30) LIMIT 0,1; ")
+AND u.status = 1 AND u.ID_PERFIL IN (5,6,20,25,30) LIMIT 0,1; ")
 
                         If rs.HasRows Then
                             rs.Read()
@@ -566,7 +566,7 @@ AND u.ID_PERFIL IN (5,6,20,25,30) LIMIT 0,1; ")
                         rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal
 FROM usuario u
 WHERE u.usuario = '" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' 
-AND u.ID_PERFIL IN (2,4) LIMIT 0,1; ")
+AND u.status = 1 AND u.ID_PERFIL IN (2,4) LIMIT 0,1; ")
 
                         If rs.HasRows Then
                             rs.Read()
@@ -587,7 +587,7 @@ AND u.ID_PERFIL IN (2,4) LIMIT 0,1; ")
                         rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal
 FROM usuario u
 WHERE u.usuario = '" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' 
-AND u.ID_PERFIL IN (2,4) LIMIT 0,1; ")
+AND u.status = 1 AND u.ID_PERFIL IN (2,4) LIMIT 0,1; ")
 
                         If rs.HasRows Then
                             rs.Read()
@@ -721,14 +721,13 @@ AND u.ID_PERFIL IN (2,4) LIMIT 0,1; ")
                         rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal,concat(nombre,' ',apellido,' ',u.id_usuario,' ',u.id_sucursal) as nombre FROM usuario u" &
                                     " INNER JOIN tipousuario tu on (u.id_tipousuario = tu.id_tipousuario) " &
                                     " inner join usuariosucursal us on (u.id_usuario = us.id_usuario) " &
-                                    " WHERE us.id_sucursal='" & IDSucursal & "' and us.status=1 " &
+                                    " WHERE us.id_sucursal='" & IDSucursal & "' and u.status=1 and us.status=1 " &
                                     " AND u.usuario ='" & MySqlHelper.EscapeString(Trim(txtUsuario.Text)) & "' AND U.ID_PERFIL = 25 " &
                                     " limit 0,1; ")
                     End If
 
                     If rs.HasRows Then
                         rs.Read()
-                        FormVentaNew.txtNombreConsumo.Text = rs.GetValue(2)
 
                         If bandera Then
                             If Not huella.validarHuella(rs.GetValue(0), rs.GetValue(1)) Then
@@ -739,6 +738,7 @@ AND u.ID_PERFIL IN (2,4) LIMIT 0,1; ")
                             End If
                         End If
 
+                        FormVentaNew.txtNombreConsumo.Text = rs.GetValue(2)
                         IDUsuariopaquete = rs.GetValue(0)
                         IDUsuariopaqueteSuc = rs.GetValue(1)
                         permiso = True
@@ -755,6 +755,8 @@ AND u.ID_PERFIL IN (2,4) LIMIT 0,1; ")
 
         Catch ex As Exception
             cnx.Log(ex.Message & " " & ex.ToString, Me.Name, "validar()")
+            If rs IsNot Nothing AndAlso Not rs.IsClosed Then rs.Close()
+            cnx.Desconecta()
         End Try
 
         Return permiso
