@@ -25,7 +25,6 @@ Public Class FormCajaArqueo
             limpiar()
             val = cnx.devolverRegistro(Me.Name, "select * from usuario where id_usuario='" & CStr(IDUsuario) & "' " & _
                                        " and id_sucursal='" & CStr(IDUsuarioSuc) & "' and  id_tipousuario=(select id_tipousuario from tipousuario where administrativo=1 and status=1 limit 0,1);")
-            val = True
             If val = True Then
                 Dim da2 As MySqlDataReader = cnx.consulta(" select     @Mostrador := ifnull((select " & _
                                                           " sum(if(vdp.status=1 ,vdp.importereal, 0)) as TOTAL from venta v  inner join ventadetallepago vdp on " & _
