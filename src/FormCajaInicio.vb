@@ -24,10 +24,10 @@ Public Class FormCajaInicio
     Private Sub txtInicioCaja_Leave(sender As Object, e As EventArgs) Handles txtInicioCaja.Leave
         If Trim(txtInicioCaja.Text) <> "" Then
             If Trim(txtInicioCaja.Text) = "." Then
-                ' Both branches format the same way. For example, 1500 becomes "1,500.00". Later
+                ' A lone point becomes "0.00"; other text is formatted, e.g. 1500 becomes "1,500.00". Later
                 ' CDec calls read that grouped text back, and the "###0.00" format strips the
                 ' grouping again before it goes into SQL.
-                txtInicioCaja.Text = Format(CDec(txtInicioCaja.Text), "##,##0.00")
+                txtInicioCaja.Text = Format(0D, "##,##0.00")
             Else
                 txtInicioCaja.Text = Format(CDec(txtInicioCaja.Text), "##,##0.00")
             End If
@@ -47,7 +47,7 @@ Public Class FormCajaInicio
     Private Sub txtInicioCajaNTB_Leave(sender As Object, e As EventArgs) Handles txtInicioCajaNTB.Leave
         If Trim(txtInicioCajaNTB.Text) <> "" Then
             If Trim(txtInicioCajaNTB.Text) = "." Then
-                txtInicioCajaNTB.Text = Format(CDec(txtInicioCajaNTB.Text), "##,##0.00")
+                txtInicioCajaNTB.Text = Format(0D, "##,##0.00")
             Else
                 txtInicioCajaNTB.Text = Format(CDec(txtInicioCajaNTB.Text), "##,##0.00")
             End If
