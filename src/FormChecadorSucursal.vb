@@ -116,18 +116,18 @@ Public Class FormChecadorSucursal
     Rem el campo TIPO indica si es ENTRADA o SALIDA, la entrada se muestra de color verde, la salida de color amarillo
     Sub llenarGridRegistro()
         Try
-            dtgRegistro.DataSource = cnx.DataTable("(SELECT CONCAT(e.apellido,' ',e.nombre) AS empleado, 'ENTRADA' AS tipo, TIME(hora_entrada) AS hora, IF(retardo =1,'SI','') AS retardo " & _
+            dtgRegistro.DataSource = cnx.DataTable("SELECT empleado, tipo, hora, retardo FROM ((SELECT CONCAT(e.apellido,' ',e.nombre) AS empleado, 'ENTRADA' AS tipo, TIME(hora_entrada) AS hora, IF(retardo =1,'SI','') AS retardo, 1 AS grupo, id_asistencia AS orden " & _
                                                    " FROM asistencias a " & _
                                                    " INNER JOIN empleados e ON e.id_empleado = a.id_empleado AND e.id_sucursal = a.id_empleadosucursal  " & _
                                                    " WHERE a.status = 1 AND e.status = 1 AND DATE(a.fechaalta) = DATE(NOW())" & _
                                                    " ORDER BY id_asistencia DESC)" & _
                                                    " UNION " & _
-                                                   "(SELECT null AS empleado, null AS tipo, null AS hora, null AS retardo)" & _
+                                                   "(SELECT null AS empleado, null AS tipo, null AS hora, null AS retardo, 2 AS grupo, 0 AS orden)" & _
                                                    " UNION " & _
-                                                   "(SELECT CONCAT(e.apellido,' ',e.nombre) AS empleado, 'SALIDA' AS tipo, TIME(hora_salida) AS hora , null AS retardo FROM asistencias a" & _
+                                                   "(SELECT CONCAT(e.apellido,' ',e.nombre) AS empleado, 'SALIDA' AS tipo, TIME(hora_salida) AS hora , null AS retardo, 3 AS grupo, UNIX_TIMESTAMP(hora_salida) AS orden FROM asistencias a" & _
                                                    " INNER JOIN empleados e ON (e.id_empleado = a.id_empleado AND e.id_sucursal = a.id_empleadosucursal) " & _
                                                    " WHERE a.status = 1 AND e.status = 1 AND DATE(a.fechaalta) = DATE(NOW()) AND hora_salida IS NOT NULL " & _
-                                                   " ORDER BY hora_salida DESC)")
+                                                   " ORDER BY hora_salida DESC)) t ORDER BY grupo, orden DESC")
 
             For Each row In dtgRegistro.Rows
                 If row.cells("tipo").value IsNot DBNull.Value Then
@@ -274,8 +274,8 @@ Public Class FormChecadorSucursal
                     If cnx.devolverRegistro(Me.Name, "SELECT * FROM asistencias WHERE id_empleado = '" & row(0) & "' AND id_empleadosucursal = '" & row(1) & "' " & _
                             " AND DATE(fechaalta) = DATE(NOW()) AND status = 1 AND hora_salida IS NULL LIMIT 1;") = False Then
 
-                        ChecarEntrada(row, sdentrada, sdsalida, descanso, minutosRetardo)
                         descanso = ChecarDescanso(row, descanso, diaHoy, diaInhabil)
+                        ChecarEntrada(row, sdentrada, sdsalida, descanso, minutosRetardo)
 
                         Ajustes(row, "¡BIENVENIDO!")
                     Else
