@@ -117,6 +117,7 @@ Public Class FormCompraProveedor
         Dim columna As Integer = DataGridCompraProveedor.CurrentCell.ColumnIndex
         If columna = 2 Or columna = 3 Then
             Dim tb As TextBox = CType(e.Control, TextBox)
+            RemoveHandler tb.KeyPress, AddressOf validar_Keypress
             AddHandler tb.KeyPress, AddressOf validar_Keypress
         End If
     End Sub
@@ -167,7 +168,7 @@ Public Class FormCompraProveedor
         Dim IdRetiro As Int32 = 0
         Try
             IdRetiro = cnx.manipuladorDatos(" INSERT INTO cajamovimiento SET ID_TIPOMOVIMIENTOCAJA=5, " &
-                                      "CANTIDAD='" & MySqlHelper.EscapeString(can) & "', " &
+                                      "CANTIDAD='" & MySqlHelper.EscapeString(CDec(can).ToString(System.Globalization.CultureInfo.InvariantCulture)) & "', " &
                                       " FECHAALTA=now(), " &
                                       "ID_USUARIO='" & IDUsuario & "', " &
                                       "STATUS=1, " &
@@ -187,6 +188,13 @@ Public Class FormCompraProveedor
         End Try
         Return IdRetiro
     End Function
+    Private Sub AnularRetiroGasto(ByVal IdRetiro As String)
+        If Val(IdRetiro) > 0 Then
+            cnx.manipuladorDatos("update cajamovimiento c set  c.actualizacion=now(),status=0 " &
+                    " where c.id_sucursal='" & IDSucursal & "' and c.id_movimientocaja='" & MySqlHelper.EscapeString(Trim(IdRetiro)) & "' " &
+                    " and c.status=1;", False)
+        End If
+    End Sub
     Private Function Guardar() As Boolean
         Dim Cadena As String = ""
         Dim continua As Boolean = False
@@ -287,6 +295,10 @@ Public Class FormCompraProveedor
                             ' The cash movement is written before the purchase so that its id is
                             ' available for FACTURA.
                             FacturaID = guardaRetiroGasto(Trim(txtTotalCompra.Text))
+                            If Val(FacturaID) <= 0 Then
+                                ShowMsg("NO SE PUDO REGISTRAR EL RETIRO DE CAJA DEL GASTO.", ShowMsgImage.Critical)
+                                Return False
+                            End If
                         End If
 
                         With Compra
@@ -314,6 +326,7 @@ Public Class FormCompraProveedor
                             If Trim(IDMovimiento).Length = 0 Then
                                 .iID_TIPOMOVIMIENTOINVENTARIO = 0
                                 ShowMsg("Error al guardar el folio, " & vbNewLine & "comuniquese con el Dpto de Sistemas por favor." & vbNewLine & "Nota: No se encontró el tipo de movimiento COMPRA INTERNA. ", ShowMsgImage.Critical)
+                                AnularRetiroGasto(FacturaID)
                                 Return False
                             Else
                                 .iID_TIPOMOVIMIENTOINVENTARIO = IDMovimiento
@@ -321,7 +334,12 @@ Public Class FormCompraProveedor
 
                             ' AltaCompra returns the new purchase id. If it is 0 or less, no
                             ' detail, stock or ticket is written, but the form is still cleared.
-                            .iID_COMPRA = .AltaCompra()
+                            Try
+                                .iID_COMPRA = .AltaCompra()
+                            Catch
+                                AnularRetiroGasto(FacturaID)
+                                Throw
+                            End Try
                             If .iID_COMPRA > 0 Then
                                 For Each Row As DataGridViewRow In DataGridCompraProveedor.Rows
                                     If Row.Cells("CANTIDAD").Value > 0 Then
@@ -359,6 +377,8 @@ Public Class FormCompraProveedor
                                 Next
                                 ' Imprimir sends two copies of the ticket. A reprint sends one.
                                 Imprimir(.iID_COMPRA)
+                            Else
+                                AnularRetiroGasto(FacturaID)
                             End If
                         End With
                         Limpiar()
@@ -886,14 +906,14 @@ Public Class FormCompraProveedor
     ''' Adds the quantity to the article's stock, stamped with the workstation's clock.
     ''' </summary>
     Public Sub AumentaInventario(ByVal IdArticulo As Integer, ByVal Cantidad As Double)
-        cnx.manipuladorDatos("UPDATE inventario SET Existencia = Existencia + " & Cantidad & ",actualizacion = '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE id_articulo = " & IdArticulo, False)
+        cnx.manipuladorDatos("UPDATE inventario SET Existencia = Existencia + " & Cantidad & ",actualizacion = '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE id_articulo = " & IdArticulo & " AND id_sucursal = " & IDSucursal, False)
     End Sub
 
     ''' <summary>
     ''' Subtracts the quantity from the article's stock, stamped with the workstation's clock.
     ''' </summary>
     Public Sub DisminuyeInventario(ByVal IdArticulo As Integer, ByVal Cantidad As Double)
-        cnx.manipuladorDatos("UPDATE inventario SET Existencia = Existencia - " & Cantidad & ",actualizacion =  '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE id_articulo = " & IdArticulo, False)
+        cnx.manipuladorDatos("UPDATE inventario SET Existencia = Existencia - " & Cantidad & ",actualizacion =  '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE id_articulo = " & IdArticulo & " AND id_sucursal = " & IDSucursal, False)
     End Sub
 
 End Class
