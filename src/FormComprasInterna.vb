@@ -233,10 +233,9 @@ Public Class FormComprasInterna
                 End If
             End If
 
-            ''cambiamos la variable de pedidoespecial de nuevo a false para evitar errores en el sistema
-            pedidoespecial = False
-
             If res Then
+                ''cambiamos la variable de pedidoespecial de nuevo a false para evitar errores en el sistema
+                pedidoespecial = False
                 Me.Close()
             End If
         Catch ex As MySql.Data.MySqlClient.MySqlException
@@ -442,7 +441,7 @@ Public Class FormComprasInterna
     Public Sub AumentaInventario(idArticulo As Integer, Cantidad As Double)
         ' The update time is the client clock formatted yyyy-MM-dd HH:mm:ss, not the server's
         ' NOW().
-        cnx.manipuladorDatos("UPDATE inventario SET Existencia = Existencia + " & Cantidad & ",actualizacion = '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE id_articulo = " & idArticulo, False)
+        cnx.manipuladorDatos("UPDATE inventario SET Existencia = Existencia + " & Cantidad & ",actualizacion = '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE id_articulo = " & idArticulo & " AND id_sucursal = " & IDSucursal, False)
     End Sub
 
     Public Sub DisminuyeInventario(idArticulo As Integer, Cantidad As Double)
@@ -489,7 +488,7 @@ Public Class FormComprasInterna
                         ' equal to "False" here.
                         Dim resultado As String = MarcarRegistro(IDLote, IDCodigoBarra, "ID_LOTE", "ID_CODIGOBARRA")
 
-                        If resultado = "False" Then
+                        If resultado = "False" Or resultado = "" Then
                             ShowMessage.ShowMsg("El código ingresado no se encuentra en el Folio.", ShowMsgImage.Alert)
                             txtCodigoBarra.Clear()
                             txtCodigoBarra.Focus()
@@ -651,7 +650,9 @@ Public Class FormComprasInterna
             Exit Sub
         Else
             ' Components are listed only for rows that carry both a lot id and a barcode id.
-            If DataGridCompra.Rows(e.RowIndex).Cells("ID_LOTE").Value <> Nothing And _
+            If Not IsDBNull(DataGridCompra.Rows(e.RowIndex).Cells("ID_LOTE").Value) AndAlso _
+                Not IsDBNull(DataGridCompra.Rows(e.RowIndex).Cells("ID_CODIGOBARRA").Value) AndAlso _
+                DataGridCompra.Rows(e.RowIndex).Cells("ID_LOTE").Value <> Nothing AndAlso _
                 DataGridCompra.Rows(e.RowIndex).Cells("ID_CODIGOBARRA").Value <> Nothing Then
                 query = "SELECT c.id_articulo as IDARTICULO, cd.codigobarracompone as CODIGO, a.nombre as ARTICULO, " & _
                 "c.id_lote, cd.id_codigobarracompone as CODIGOBARRA " & _
@@ -683,6 +684,7 @@ Public Class FormComprasInterna
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         PanelDetalles.Hide()
+        CantidadMarcada = 0
     End Sub
 
     ''' <summary>
@@ -724,7 +726,7 @@ Public Class FormComprasInterna
                 If funciones.BuscarTextoGrid(Codigo, "CODIGOBARRA", DataDetalles) Then
                     resultado = MarcarRegistro2(IDLote, Codigo, "LOTE", "CODIGOBARRA")
 
-                    If resultado = "False" Then
+                    If resultado = "False" Or resultado = "" Then
                         ShowMessage.ShowMsg("El código ingresado no se encuentra en el Folio.", ShowMsgImage.Alert)
                         txtCodigo.Clear()
                         txtCodigo.Focus()
