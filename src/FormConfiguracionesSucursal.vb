@@ -22,12 +22,13 @@ Public Class FormConfiguracionesSucursal
             Else
                 cnx.manipuladorDatos("update configuracionesauditoria set valor=0 where configuracion='LECTOR_HUELLA';", False)
             End If
-            ' Reached only when both updates ran without an exception. A failure is only logged,
-            ' and the user sees no message.
+            ' Reached only when both updates ran without an exception. A failure is logged,
+            ' and the user is told that the information may be only partly saved.
             ShowMessage.ShowMsg("SE ACTUALIZÓ CORRECTAMENTE LA INFORMACIÓN", ShowMsgImage.Info)
         Catch ex As Exception
 
             cnx.Log(ex.Message, Me.Name, "TSGuardar_Click")
+            ShowMessage.ShowMsg("NO SE PUDO GUARDAR TODA LA INFORMACIÓN. ES POSIBLE QUE SE HAYA GUARDADO SOLO UNA PARTE.", ShowMsgImage.Critical)
         End Try
 
     End Sub
@@ -42,6 +43,7 @@ Public Class FormConfiguracionesSucursal
 
     Private Sub FormConfiguracionesSucursal_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Try
+            TSGuardar.Enabled = True
             ' If a key has no row or a null value, neither of its buttons is checked.
             Dim readerConf As MySqlDataReader = cnx.consulta("select configuracion,valor from configuracionesauditoria where configuracion='ENVIAR_CORREO_INVENTARIO' or configuracion='LECTOR_HUELLA' ")
             If readerConf.HasRows Then
@@ -77,6 +79,8 @@ Public Class FormConfiguracionesSucursal
 
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "FormConfiguracionesSucursal_Shown")
+            TSGuardar.Enabled = False
+            ShowMessage.ShowMsg("NO SE PUDO LEER LA CONFIGURACIÓN. CIERRE Y VUELVA A ABRIR LA VENTANA.", ShowMsgImage.Critical)
         End Try
     End Sub
 
