@@ -13,8 +13,8 @@ Public Class FormConsultaArticulos
         DataGridProveedores.ShowCellErrors = False
         Dim iCol As Integer = 0
         If DataGridProveedores.Columns.Count > 0 And DataGridProveedores.Rows.Count > 0 Then
-            For iCol = 0 To CInt(iCol < DataGridProveedores.Columns.Count)
-                If DataGridProveedores.Item(iCol, 0).Value.GetType.UnderlyingSystemType.FullName.Equals("System.Byte()") Then
+            For iCol = DataGridProveedores.Columns.Count - 1 To 0 Step -1
+                If DataGridProveedores.Item(iCol, 0).Value.GetType.UnderlyingSystemType.FullName.Equals("System.Byte[]") Then
                     DataGridProveedores.Columns.Remove(DataGridProveedores.Columns(iCol))
                 End If
             Next
@@ -34,6 +34,7 @@ Public Class FormConsultaArticulos
         Me.tb = temp
         Me.lb = ltemp
         Me.posicion = pt
+        Me.StartPosition = FormStartPosition.Manual
         Me.Location = pt
         ' === [ No muestra la forma en la barra de tareas ] ===
         Me.ShowInTaskbar = False
@@ -59,8 +60,8 @@ Public Class FormConsultaArticulos
         If Me.DataGridProveedores.DataSource IsNot Nothing Then
             Dim dgss As DataGridViewSelectedRowCollection = DataGridProveedores.SelectedRows
             If dgss.Count > 0 Then
-                tb.Text = CStr(dgss(0).Cells(iEncuentra).Value)
-                lb.Text = CStr(dgss(0).Cells(iTexto).Value)
+                tb.Text = Convert.ToString(dgss(0).Cells(iEncuentra).Value)
+                lb.Text = Convert.ToString(dgss(0).Cells(iTexto).Value)
             End If
         End If
     End Sub
