@@ -27,6 +27,7 @@ Public Class FormConsultaCiudad
         lb = ltemp
         ' pt es para posicionar el formulario
         posicion = pt
+        Me.StartPosition = FormStartPosition.Manual
         Me.Location = pt
         Me.ShowInTaskbar = False
         Me.TopMost = True
@@ -51,8 +52,8 @@ Public Class FormConsultaCiudad
         ' Column types are read from the first row, so a grid with no rows keeps every column.
         If Me.DataGridCiudad.Columns.Count > 0 And Me.DataGridCiudad.Rows.Count > 0 Then
 
-            For icolumna = 0 To icolumna < Me.DataGridCiudad.Columns.Count
-                If Me.DataGridCiudad.Item(icolumna, 0).Value.GetType.UnderlyingSystemType.FullName.Equals("System.Byte()") Then
+            For icolumna = Me.DataGridCiudad.Columns.Count - 1 To 0 Step -1
+                If Me.DataGridCiudad.Item(icolumna, 0).Value.GetType.UnderlyingSystemType.FullName.Equals("System.Byte[]") Then
                     Me.DataGridCiudad.Columns.Remove(Me.DataGridCiudad.Columns(icolumna))
                 End If
             Next
@@ -94,8 +95,8 @@ Public Class FormConsultaCiudad
 
             If sel.Count > 0 Then
 
-                Me.tb.Text = sel(0).Cells(iEncuentra).Value
-                Me.lb.Text = sel(0).Cells(iTexto).Value
+                Me.tb.Text = Convert.ToString(sel(0).Cells(iEncuentra).Value)
+                Me.lb.Text = Convert.ToString(sel(0).Cells(iTexto).Value)
 
             End If
 
