@@ -15,8 +15,8 @@ Public Class FormConsultaCliente
         Dim i As Integer = 0
         If DataGridProveedores.Columns.Count > 0 And DataGridProveedores.Rows.Count > 0 Then
 
-            For i = 0 To i < DataGridProveedores.Columns.Count
-                If DataGridProveedores.Item(i, 0).Value.GetType().UnderlyingSystemType.FullName.Equals("System.Byte()") Then
+            For i = DataGridProveedores.Columns.Count - 1 To 0 Step -1
+                If DataGridProveedores.Item(i, 0).Value.GetType().UnderlyingSystemType.FullName.Equals("System.Byte[]") Then
                     DataGridProveedores.Columns.Remove(DataGridProveedores.Columns(i))
                 End If
             Next
@@ -38,6 +38,7 @@ Public Class FormConsultaCliente
         lb = ltemp
         posicion = pt
         'Me hace que aparezca donde presiono
+        Me.StartPosition = FormStartPosition.Manual
         Me.Location = pt
         'Desaparece de la barra de tareas
         Me.ShowInTaskbar = False
@@ -64,8 +65,8 @@ Public Class FormConsultaCliente
                 ' Escape, Enter and double-click all close through here, so whichever row is
                 ' selected is written back on every close; only an empty selection leaves the
                 ' caller's fields unchanged.
-                Me.tb.Text = dgvprov.Item(0).Cells(iEncuentra).Value
-                Me.lb.Text = dgvprov.Item(0).Cells(iTexto).Value
+                Me.tb.Text = Convert.ToString(dgvprov.Item(0).Cells(iEncuentra).Value)
+                Me.lb.Text = Convert.ToString(dgvprov.Item(0).Cells(iTexto).Value)
             End If
         End If
 
