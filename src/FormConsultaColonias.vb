@@ -12,8 +12,8 @@ Public Class FormConsultaColonias
         Dim iEliminar As Integer = 0
         If DataGridProveedores.Columns.Count > 0 And DataGridProveedores.Rows.Count > 0 Then
             'fuerza que elimine todos los campos tipo byte()
-            For iEliminar = 0 To iEliminar < DataGridProveedores.Columns.Count
-                If DataGridProveedores.Item(iEliminar, 0).Value.GetType.UnderlyingSystemType.FullName.Equals("System.Byte()") Then
+            For iEliminar = DataGridProveedores.Columns.Count - 1 To 0 Step -1
+                If DataGridProveedores.Item(iEliminar, 0).Value.GetType.UnderlyingSystemType.FullName.Equals("System.Byte[]") Then
                     DataGridProveedores.Columns.Remove(DataGridProveedores.Columns.Item(iEliminar))
                 End If
             Next
@@ -32,6 +32,7 @@ Public Class FormConsultaColonias
         tb = temp
         lb = ltemp
         posicion = pt
+        Me.StartPosition = FormStartPosition.Manual
         Me.Location = pt
         Me.ShowInTaskbar = False
         Me.TopMost = True
@@ -53,8 +54,8 @@ Public Class FormConsultaColonias
         If DataGridProveedores.DataSource IsNot Nothing Then
             Dim selectedRowCount As DataGridViewSelectedRowCollection = DataGridProveedores.SelectedRows
             If selectedRowCount.Count > 0 Then
-                tb.Text = selectedRowCount(0).Cells(iEncuentra).Value
-                lb.Text = selectedRowCount(0).Cells(iTexto).Value
+                tb.Text = Convert.ToString(selectedRowCount(0).Cells(iEncuentra).Value)
+                lb.Text = Convert.ToString(selectedRowCount(0).Cells(iTexto).Value)
             End If
         End If
     End Sub
