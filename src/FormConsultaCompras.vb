@@ -16,8 +16,8 @@ Public Class FormConsultaCompras
         Dim i As Integer = 0
         ' Buscamos todas las columnas del tipo imagen.
         If (DataGridCompras.Columns.Count > 0 And DataGridCompras.Rows.Count > 0) Then
-            For i = 0 To i < DataGridCompras.Columns.Count
-                If (DataGridCompras.Item(i, 0).Value.GetType().UnderlyingSystemType.FullName.Equals("System.Byte()")) Then
+            For i = DataGridCompras.Columns.Count - 1 To 0 Step -1
+                If (DataGridCompras.Item(i, 0).Value.GetType().UnderlyingSystemType.FullName.Equals("System.Byte[]")) Then
                     DataGridCompras.Columns.Remove(DataGridCompras.Columns(i))
                 End If
             Next
@@ -37,6 +37,7 @@ Public Class FormConsultaCompras
         tb = temp
         lb = ltemp
         posicion = pt
+        Me.StartPosition = FormStartPosition.Manual
         Me.Location = pt
         Me.ShowInTaskbar = False
         ' Keeps the lookup above the calling window while it is open.
