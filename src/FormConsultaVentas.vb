@@ -17,8 +17,8 @@ Public Class FormConsultaVentas
         Dim a As Integer = 0
 
         If (DataGridVentas.Columns.Count > 0 And DataGridVentas.Rows.Count > 0) Then
-            For a = 0 To a < DataGridVentas.Columns.Count
-                If (DataGridVentas(a, 0).Value.GetType().UnderlyingSystemType.FullName.Equals("System.Byte()")) Then
+            For a = DataGridVentas.Columns.Count - 1 To 0 Step -1
+                If (DataGridVentas(a, 0).Value.GetType().UnderlyingSystemType.FullName.Equals("System.Byte[]")) Then
                     DataGridVentas.Columns.Remove(DataGridVentas.Columns(a))
                 End If
             Next
@@ -33,6 +33,7 @@ Public Class FormConsultaVentas
         tb = temp
         lb = ltemp
         posicion = pt
+        StartPosition = FormStartPosition.Manual
         Location = pt
         ShowInTaskbar = False
         TopMost = True
@@ -67,8 +68,8 @@ Public Class FormConsultaVentas
             Dim seleccionado As DataGridViewSelectedRowCollection = DataGridVentas.SelectedRows
             If (seleccionado.Count > 0) Then
                 ' iEncuentra and iTexto are column indexes given to Configura.
-                tb.Text = seleccionado(0).Cells(iEncuentra).Value
-                lb.Text = seleccionado(0).Cells(iTexto).Value
+                tb.Text = Convert.ToString(seleccionado(0).Cells(iEncuentra).Value)
+                lb.Text = Convert.ToString(seleccionado(0).Cells(iTexto).Value)
             End If
         End If
     End Sub
