@@ -77,7 +77,7 @@ Public Class FormConsultarFreidora
     End Sub
 
     Private Sub buscarFreidora()
-        Dim myReader As MySql.Data.MySqlClient.MySqlDataReader
+        Dim myReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             ' CInt throws on empty or non-numeric text, which is caught and only logged.
             myReader = cnx.consulta("SELECT id_freidora, tamano, numero_latas_pedir, DATE(fechaultimopedido), DATE(fechaProximoPedido), diasparapedido FROM FREIDORAS where status=1 and id_freidora=" & CInt(lblFreidoraOculta.Text) & ";")
@@ -106,6 +106,8 @@ Public Class FormConsultarFreidora
                 bBuscarProximoPedido = True
                 bBuscarProximoPedido2 = True
                 txtDiasParaPedir.Value = CInt(myReader.GetValue(5))
+                bBuscarProximoPedido = False
+                bBuscarProximoPedido2 = False
                 TSGuardar.Visible = True
             Else
                 ShowMessage.ShowMsg("NO EXISTE EL REGISTRO", ShowMsgImage.Alert)
@@ -114,6 +116,10 @@ Public Class FormConsultarFreidora
             cnx.Desconecta()
         Catch ex As Exception
             cnx.Log(ex.Message, Name, "buscarFreidora()")
+            If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then
+                myReader.Close()
+                cnx.Desconecta()
+            End If
         End Try
     End Sub
 
