@@ -110,10 +110,10 @@ Public Class FormCorteParcial
                 End If
 
                 If Not usaNnoTeBajes Then
-                    cnx.manipuladorDatos("update cajaturno set totalretiros='" & retiro + gastos & "', totalsistema='" & TotalSistema & "', diferencia='" & dif & "', finturno=1, horafinturno=now(), actualizacion=now(), id_sucursalactualiza='" & IDSucursal & "', OPERACION_TERMINAL =  '" & MySqlHelper.EscapeString(txtOperacion.Text) & "' where id_cajaturno='" & ID_TURNO & "' and id_sucursal='" & ID_TURNOSUCURSAL & "' and status=1;", False)
+                    cnx.manipuladorDatos("update cajaturno set totalretiros='" & retiro & "', totalsistema='" & TotalSistema & "', diferencia='" & dif & "', finturno=1, horafinturno=now(), actualizacion=now(), id_sucursalactualiza='" & IDSucursal & "', OPERACION_TERMINAL =  '" & MySqlHelper.EscapeString(txtOperacion.Text) & "' where id_cajaturno='" & ID_TURNO & "' and id_sucursal='" & ID_TURNOSUCURSAL & "' and status=1;", False)
                 Else
 
-                    cnx.manipuladorDatos("update cajaturno set totalretiros='" & retiro + gastos & "', totalretirosNTB='" & retiroNoTeBajes + gastosNoTeBajes & "', totalsistema='" & TotalSistema & "', totalsistemaNTB='" & TotalSistemaNoTeBajes & "', diferencia='" & dif & "', diferenciaNTB='" & difNoTeBajes & "', finturno=1, horafinturno=now(), actualizacion=now(), id_sucursalactualiza='" & IDSucursal & "', OPERACION_TERMINAL =  '" & MySqlHelper.EscapeString(txtOperacion.Text) & "' where id_cajaturno='" & ID_TURNO & "' and id_sucursal='" & ID_TURNOSUCURSAL & "' and status=1;", False)
+                    cnx.manipuladorDatos("update cajaturno set totalretiros='" & retiro & "', totalretirosNTB='" & retiroNoTeBajes & "', totalsistema='" & TotalSistema & "', totalsistemaNTB='" & TotalSistemaNoTeBajes & "', diferencia='" & dif & "', diferenciaNTB='" & difNoTeBajes & "', finturno=1, horafinturno=now(), actualizacion=now(), id_sucursalactualiza='" & IDSucursal & "', OPERACION_TERMINAL =  '" & MySqlHelper.EscapeString(txtOperacion.Text) & "' where id_cajaturno='" & ID_TURNO & "' and id_sucursal='" & ID_TURNOSUCURSAL & "' and status=1;", False)
                 End If
                 cnx.manipuladorDatos("insert into auditoria set id_sucursal='" & IDSucursal & "', ventana='CORTEPARCIAL', id_usuario='" & IDUsuario & "', id_usuariosucursal='" & IDUsuarioSuc & "', sistema='PUNTO DE VENTA', movimiento='CORTE PARCIAL A " & MySqlHelper.EscapeString(Trim(txtUmostrador.Text)) & "' ,fechaalta=now(),status=1;", False)
                 Call guardarPuntero(ID_TURNO, usaNnoTeBajes)
@@ -131,8 +131,8 @@ Public Class FormCorteParcial
 
                 If dif < 0 Then
                     ShowMsg("SE REGISTRÓ UN FALTANTE A: " & vbNewLine & Trim(txtUmostrador.Text) & vbNewLine & "POR LA CANTIDAD DE $ " & dif * -1, ShowMsgImage.Info)
-                    If usaNoTeBajes Then ShowMsg("SE REGISTRÓ UN FALTANTE DE NO TE BAJES A: " & vbNewLine & Trim(txtUmostrador.Text) & vbNewLine & "POR LA CANTIDAD DE $ " & difNoTeBajes * -1, ShowMsgImage.Info)
                 End If
+                If usaNnoTeBajes AndAlso difNoTeBajes < 0 Then ShowMsg("SE REGISTRÓ UN FALTANTE DE NO TE BAJES A: " & vbNewLine & Trim(txtUmostrador.Text) & vbNewLine & "POR LA CANTIDAD DE $ " & difNoTeBajes * -1, ShowMsgImage.Info)
                 ShowMsg("SE HA REALIZADO CON ÉXITO EL CORTE DE CAJA," & vbNewLine & "A CONTINUACIÓN SE REALIZARÁ EL CORTE DE LA TERMINAL " & vbNewLine & "QUE PASES UN EXCELENTE DÍA.", ShowMsgImage.Info)
 
                 activadoPinPad = cnx.DevolverCAMPO("ClassVenta", "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'USA PINPAD';")
@@ -467,7 +467,7 @@ Public Class FormCorteParcial
                     Exit Sub
                 End If
 
-                If esValido And txtDatos.SelectionLength = txtDatos.TextLength Then
+                If esValido And txtDatos.SelectionLength = txtDatos.TextLength And Not Char.IsControl(e.KeyChar) Then
                     txtDatos.Text = String.Empty
                 End If
             End If
@@ -573,7 +573,7 @@ Public Class FormCorteParcial
                     totalPunteroNTB = CDec(txtTotalPuntero.Text)
                 End If
 
-                If totalPuntero <= 0 Then
+                If (lblDenominaciones.Text = "Capture su final físico:" And totalPuntero <= 0) Or (lblDenominaciones.Text <> "Capture su final físico:" And totalPunteroNTB <= 0) Then
                     ShowMsg("ES NECESARIO QUE CAPTURE SU FINAL FÍSICO", ShowMsgImage.Alert)
                     If lblDenominaciones.Text = "Capture su final físico:" Then
                         Call mostrarPanelDenominaciones()
@@ -593,7 +593,7 @@ Public Class FormCorteParcial
             Else
                 puntero = cnx.DevolverCAMPO(Me.Name, "SELECT punteroNTB FROM sucursal WHERE id_sucursal = " & IDSucursal & " LIMIT 1")
             End If
-            diferencia = totalPuntero - puntero
+            If lblDenominaciones.Text = "Capture su final físico:" Then diferencia = totalPuntero - puntero Else diferencia = totalPunteroNTB - puntero
 
             For Each row As Object In dgvDenominaciones.Rows
                 If row.Cells(2).Value > 0 Then
@@ -601,7 +601,7 @@ Public Class FormCorteParcial
                 End If
             Next
 
-            mensaje = "Verifique las cantidades por favor." & vbNewLine & vbNewLine & denominaciones & vbNewLine & "Con un total de: $" & totalPuntero
+            mensaje = "Verifique las cantidades por favor." & vbNewLine & vbNewLine & denominaciones & vbNewLine & "Con un total de: $" & IIf(lblDenominaciones.Text = "Capture su final físico:", totalPuntero, totalPunteroNTB)
             If ShowMsg(mensaje, "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.No Then
                 If lblDenominaciones.Text = "Capture su final físico:" Then
                     Call mostrarPanelDenominaciones()
@@ -746,6 +746,7 @@ Public Class FormCorteParcial
             venta.ImprimirTicketRetiro(resp, "")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "guardarRetiro")
+            If resp = 0 Then Throw
         End Try
     End Sub
 
