@@ -107,7 +107,7 @@ Public Class FormDatosVentasPendientesSucursal
             Else
                 ' Used for 'GRIS' and any unknown label. Only the background is set, so the text
                 ' keeps the grid's default color.
-                row.DefaultCellStyle.BackColor = Color.White
+                row.DefaultCellStyle.BackColor = Color.LightGray
             End If
         Next row
     End Sub
