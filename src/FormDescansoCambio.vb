@@ -18,11 +18,11 @@ Public Class FormDescansoCambio
         Dim fechaini, fechafin As String
         If DateTime.Now.DayOfWeek = DayOfWeek.Monday Then
             fechaini = cnx.DevolverCAMPO(Me.Name, "SELECT fecha_inicio FROM nominas WHERE '" & funciones.ConvertirFechaaMysql(DateTime.Now.AddDays(-1)) & "' BETWEEN fecha_inicio AND fecha_fin;")
-            fechafin = cnx.DevolverCAMPO(Me.Name, "SELECT fecha_inicio FROM nominas WHERE '" & funciones.ConvertirFechaaMysql(DateTime.Now.AddDays(-1)) & "' BETWEEN fecha_inicio AND fecha_fin;")
+            fechafin = cnx.DevolverCAMPO(Me.Name, "SELECT fecha_fin FROM nominas WHERE '" & funciones.ConvertirFechaaMysql(DateTime.Now.AddDays(-1)) & "' BETWEEN fecha_inicio AND fecha_fin;")
         Else
             If DateTime.Now.DayOfWeek = DayOfWeek.Tuesday Then
                 fechaini = cnx.DevolverCAMPO(Me.Name, "SELECT fecha_inicio FROM nominas WHERE '" & funciones.ConvertirFechaaMysql(DateTime.Now.AddDays(-2)) & "' BETWEEN fecha_inicio AND fecha_fin;")
-                fechafin = cnx.DevolverCAMPO(Me.Name, "SELECT fecha_inicio FROM nominas WHERE '" & funciones.ConvertirFechaaMysql(DateTime.Now.AddDays(-2)) & "' BETWEEN fecha_inicio AND fecha_fin;")
+                fechafin = cnx.DevolverCAMPO(Me.Name, "SELECT fecha_fin FROM nominas WHERE '" & funciones.ConvertirFechaaMysql(DateTime.Now.AddDays(-2)) & "' BETWEEN fecha_inicio AND fecha_fin;")
             Else
                 fechaini = cnx.DevolverCAMPO(Me.Name, "SELECT fecha_inicio FROM nominas WHERE '" & funciones.ConvertirFechaaMysql(DateTime.Now) & "' BETWEEN fecha_inicio AND fecha_fin;")
                 fechafin = cnx.DevolverCAMPO(Me.Name, "SELECT fecha_fin FROM nominas WHERE '" & funciones.ConvertirFechaaMysql(DateTime.Now) & "' BETWEEN fecha_inicio AND fecha_fin;")
