@@ -161,7 +161,7 @@ Public Class FormDetallesVentas
                         ' order is phone, then name, then address and references.
                         txtObservacion.Text = "DATOS DEL CLIENTE: " & Chr(13) & Chr(10) & leeCliente.GetValue(2) & Chr(13) & Chr(10) & leeCliente.GetValue(1) & Chr(13) & Chr(10) & leeCliente.GetValue(3)
 
-                        If Trim(leeCliente.GetValue(0)).Length > 0 Then
+                        If Trim(leeCliente.GetValue(0).ToString).Length > 0 Then
                             txtObservacion.Text = (txtObservacion.Text & Chr(13) & Chr(10) & "OBSERVACIÓN DE LA VENTA:") & leeCliente.GetValue(0)
                         End If
 
