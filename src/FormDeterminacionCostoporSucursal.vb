@@ -47,11 +47,12 @@ Public Class FormDeterminacionCostoporSucursal
                     ' through ifnull.
                     inventarioinicialquery = "select sum(ifnull(i.fisico,0) * ifnull(c.preciounitario,0)) as total from inventariofisico i inner join articulo a on " & _
                                     "a.id_articulo=i.id_articulo " & _
-                                    "left join (SELECT id_articulo, preciounitario, fechaalta FROM " & _
-                                    "( SELECT ID_ARTICULO,PRECIOUNITARIO,FECHAALTA " & _
-                                    "FROM compraprecioarticulo where status=1 " & _
-                                    "and date(fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
-                                    "order by fechaalta desc) as ids group by id_articulo) " & _
+                                    "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
+                                    "where p.status=1 and p.id_articulo=ids.id_articulo " & _
+                                    "and date(p.fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
+                                    "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
+                                    "and date(ids.fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
+                                    "group by ids.id_articulo) " & _
                                     "as c on c.id_articulo=a.id_articulo " & _
                                     "where i.id_sucursal='" & fila.Item(0) & "' " & _
                                     "and date(i.fechaalta)=date(date_add('" & fechainicio & "', " & _
@@ -67,11 +68,12 @@ Public Class FormDeterminacionCostoporSucursal
                     If Trim(ultimoinventario).Length > 0 Then
                         inventarioinicialquery = "select  sum(ifnull(i.fisico,0) * ifnull(c.preciounitario,0)) as total from inventariofisico i inner join articulo a on " & _
                         "a.id_articulo=i.id_articulo " & _
-                        "left join (SELECT id_articulo, preciounitario, fechaalta FROM " & _
-                        "( SELECT ID_ARTICULO,PRECIOUNITARIO,FECHAALTA " & _
-                        "FROM compraprecioarticulo where status=1 " & _
-                        "and date(fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
-                        "order by fechaalta desc) as ids group by id_articulo) " & _
+                        "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
+                        "where p.status=1 and p.id_articulo=ids.id_articulo " & _
+                        "and date(p.fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
+                        "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
+                        "and date(ids.fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
+                        "group by ids.id_articulo) " & _
                         "as c on c.id_articulo=a.id_articulo " & _
                         "where i.id_sucursal='" & fila.Item(0) & "' " & _
                         "and date(i.fechaalta)='" & funciones.ConvertirFechaaMysql(ultimoinventario) & "' " & _
@@ -104,24 +106,23 @@ Public Class FormDeterminacionCostoporSucursal
                 ' branch (id_sucursalventa, traspaso = 0), valued at the latest price up to the
                 ' end date. The second is purchases in the range from suppliers flagged
                 ' proveedorsucursal = 1 and insumo = 1, valued at their own unit price.
-                return_string = cnx.DevolverCAMPO(Me.Name, "select sum(vd.cantidadtotal* ifnull(c.preciounitario,0)) + " & _
-                                    "(select sum(cd.cantidadtotal*cd.preciounitario) as cantidad from compra c  " & _
+                return_string = cnx.DevolverCAMPO(Me.Name, "select ifnull(sum(vd.cantidadtotal* ifnull(c.preciounitario,0)),0) + " & _
+                                    "ifnull((select sum(cd.cantidadtotal*cd.preciounitario) as cantidad from compra c  " & _
                                     "inner join compradetalle cd on cd.id_compra=c.id_compra and " & _
                                     "cd.id_comprasucursal=c.id_sucursal inner join proveedor p on p.id_proveedor=c.id_proveedor " & _
                                     "where c.status = 1 And cd.status = 1 and p.status=1 and " & _
                                     "p.proveedorsucursal=1 and p.insumo=1 and" & _
-                                   " date(c.fechaalta) between '" & fechainicio & "' and '" & fechafin & "' and c.id_sucursal='" & fila.Item(0) & "') " & _
+                                   " date(c.fechaalta) between '" & fechainicio & "' and '" & fechafin & "' and c.id_sucursal='" & fila.Item(0) & "'),0) " & _
                                     "from ventainterna v  " & _
                                     "inner join ventainternadetalle vd on vd.id_ventainterna = v.id_ventainterna " & _
                                     "and vd.id_ventainternasucursal=v.id_sucursal " & _
                                     "inner join articulo a on a.id_articulo=vd.id_articulo " & _
-                                    "left join (SELECT id_articulo, preciounitario, fechaalta " & _
-                                    "FROM ( " & _
-                                    "SELECT id_articulo, preciounitario, fechaalta " & _
-                                    "FROM compraprecioarticulo where status=1 " & _
-                                    "and date(fechaalta) <= '" & fechafin & "' " & _
-                                    "order by fechaalta desc) as ids " & _
-                                    "group by id_articulo) as c on c.id_articulo=a.id_articulo " & _
+                                    "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
+                                    "where p.status=1 and p.id_articulo=ids.id_articulo " & _
+                                    "and date(p.fechaalta) <= '" & fechafin & "' " & _
+                                    "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
+                                    "and date(ids.fechaalta) <= '" & fechafin & "' " & _
+                                    "group by ids.id_articulo) as c on c.id_articulo=a.id_articulo " & _
                                     "where date(v.fechaalta) between '" & fechainicio & "' and '" & fechafin & "'  " & _
                                     "and v.id_sucursalventa='" & fila.Item(0) & "' and a.ID_TIPOARTICULO=1 and v.status=1 and vd.status=1 AND v.traspaso = 0;")
                 If Trim(return_string).Length > 0 Then traspasoventas = CDec(return_string)
@@ -133,13 +134,12 @@ Public Class FormDeterminacionCostoporSucursal
                                                           "(imd.ID_INVENTARIOMOVIMIENTO = im.ID_INVENTARIOMOVIMIENTO and " & _
                                                           "imd.ID_INVENTARIOMOVIMIENTOsucursal=im.id_sucursal) inner join " & _
                                                           "articulo a on (a.id_articulo=imd.id_articulo) " & _
-                                                          "left join (SELECT id_articulo, preciounitario, fechaalta " & _
-                                                          "FROM ( " & _
-                                                          "SELECT id_articulo, preciounitario, fechaalta " & _
-                                                          "FROM compraprecioarticulo where status=1 " & _
-                                                          "and date(fechaalta) <= '" & fechafin & "' " & _
-                                                          "order by fechaalta desc) as ids " & _
-                                                          "group by id_articulo) as c on c.id_articulo=a.id_articulo " & _
+                                                          "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
+                                                          "where p.status=1 and p.id_articulo=ids.id_articulo " & _
+                                                          "and date(p.fechaalta) <= '" & fechafin & "' " & _
+                                                          "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
+                                                          "and date(ids.fechaalta) <= '" & fechafin & "' " & _
+                                                          "group by ids.id_articulo) as c on c.id_articulo=a.id_articulo " & _
                                                           "where im.id_sucursal='" & fila.Item(0) & "' and " & _
                                                           "date(im.fechaalta) between '" & fechainicio & "' and '" & fechafin & "' " & _
                                                           "and im.status=1 and imd.status=1  and " & _
@@ -153,13 +153,12 @@ Public Class FormDeterminacionCostoporSucursal
                                                            "(imd.ID_INVENTARIOMOVIMIENTO = im.ID_INVENTARIOMOVIMIENTO and " & _
                                                            "imd.ID_INVENTARIOMOVIMIENTOsucursal=im.id_sucursal) inner join " & _
                                                            "articulo a on (a.id_articulo=imd.id_articulo) " & _
-                                                           "left join (SELECT id_articulo, preciounitario, fechaalta " & _
-                                                           "FROM ( " & _
-                                                           "SELECT id_articulo, preciounitario, fechaalta " & _
-                                                           "FROM compraprecioarticulo where status=1 " & _
-                                                           "and date(fechaalta) <= '" & fechafin & "' " & _
-                                                           "order by fechaalta desc) as ids " & _
-                                                           "group by id_articulo) as c on c.id_articulo=a.id_articulo " & _
+                                                           "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
+                                                           "where p.status=1 and p.id_articulo=ids.id_articulo " & _
+                                                           "and date(p.fechaalta) <= '" & fechafin & "' " & _
+                                                           "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
+                                                           "and date(ids.fechaalta) <= '" & fechafin & "' " & _
+                                                           "group by ids.id_articulo) as c on c.id_articulo=a.id_articulo " & _
                                                            "where im.id_sucursal='" & fila.Item(0) & "' and " & _
                                                            "date(im.fechaalta) between '" & fechainicio & "' and '" & fechafin & "' " & _
                                                            "and im.status=1 and imd.status=1  and " & _
@@ -173,13 +172,12 @@ Public Class FormDeterminacionCostoporSucursal
                 return_string = cnx.DevolverCAMPO(Me.Name, "select sum(i.fisico * ifnull(c.preciounitario,0)) as costo from inventariofisico i " & _
                                                            "inner join articulo a on " & _
                                                            "a.id_articulo=i.id_articulo " & _
-                                                           "left join (SELECT id_articulo, preciounitario, fechaalta " & _
-                                                           "FROM ( " & _
-                                                           "SELECT id_articulo, preciounitario, fechaalta " & _
-                                                           "FROM compraprecioarticulo where status=1 " & _
-                                                           "and date(fechaalta) <= '" & fechafin & "' " & _
-                                                           "order by fechaalta desc) as ids " & _
-                                                           "group by id_articulo) as c on c.id_articulo=a.id_articulo " & _
+                                                           "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
+                                                           "where p.status=1 and p.id_articulo=ids.id_articulo " & _
+                                                           "and date(p.fechaalta) <= '" & fechafin & "' " & _
+                                                           "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
+                                                           "and date(ids.fechaalta) <= '" & fechafin & "' " & _
+                                                           "group by ids.id_articulo) as c on c.id_articulo=a.id_articulo " & _
                                                            "where i.id_sucursal='" & fila.Item(0) & "' " & _
                                                            "and date(i.fechaalta)='" & fechafin & "' and i.status=1 and a.id_tipoarticulo=1;")
                 If Trim(return_string).Length > 0 Then baseinventariofinal = CDec(return_string)
