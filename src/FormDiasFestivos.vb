@@ -70,6 +70,8 @@ Public Class FormDiasFestivos
             Funciones.AlternarColoresGrid(dgvArticulos)
             cnx.Desconecta()
         Catch ex As MySqlException
+            Funciones.limpiarGrid(dgvArticulos)
+            cnx.Desconecta()
             cnx.Log(ex.Message, Me.Name, "MostrarArticulosPedido")
         End Try
     End Sub
@@ -144,7 +146,7 @@ Public Class FormDiasFestivos
             ' Column indexes follow the designer order: 0 id_articulo, 1 articulo, 2
             ' aumento_porcentaje, 3 aumento_cantidad. Reordering columns changes which cells this
             ' filter covers.
-            If columna = 1 Or columna = 3 Or columna = 0 Then
+            If columna = 1 Or columna = 2 Or columna = 3 Or columna = 0 Then
                 If txt Is Nothing Then
                     e.Handled = True
                     Exit Sub
@@ -185,7 +187,7 @@ Public Class FormDiasFestivos
                 If Not allow Then e.Handled = True
 
                 ' If everything is selected, the typed character replaces it
-                If allow And txt.SelectionLength = txt.TextLength Then
+                If allow And txt.SelectionLength = txt.TextLength And Not Char.IsControl(e.KeyChar) Then
                     txt.Text = String.Empty
                 End If
 
@@ -327,13 +329,20 @@ Public Class FormDiasFestivos
         If MessageBox.Show("Una vez realizado el movimiento no se podrán realizar modificaciones y este afectara los Pedidos Automáticos.¿Desea Continuar?", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 
             Try
-                cnx.consulta("INSERT INTO aumentopedido (id_sucursal,id_usuario,fecha_festivo,id_area,fechaalta,status) " & _
-                             "VALUES (" & IDSucursal & "," & _
-                             IDUsuario & ",'" & _
-                             Funciones.ConvertirFechaaMysql(dtpFecha.Value.Date) & "'," & _
-                             cmb_Area.SelectedValue & "," & _
-                             "now(),1);")
-                cnx.Desconecta()
+                cnx.Conecta()
+                Try
+                    Using ComandoEncabezado As New MySqlCommand("INSERT INTO aumentopedido (id_sucursal,id_usuario,fecha_festivo,id_area,fechaalta,status) " & _
+                                 "VALUES (" & IDSucursal & "," & _
+                                 IDUsuario & ",'" & _
+                                 Funciones.ConvertirFechaaMysql(dtpFecha.Value.Date) & "'," & _
+                                 If(gpb_Articulo.Visible, ComboTipoArticulo.SelectedValue, cmb_Area.SelectedValue) & "," & _
+                                 "now(),1);", cnx.conexion)
+                        ComandoEncabezado.ExecuteNonQuery()
+                        LastID = CInt(ComandoEncabezado.LastInsertedId)
+                    End Using
+                Finally
+                    cnx.Desconecta()
+                End Try
 
                 ' Whichever increase column is visible decides which values are stored. Combo and
                 ' Combo2 set that visibility, so the visibility is the mode.
@@ -360,8 +369,7 @@ Public Class FormDiasFestivos
                 End If
 
                 ShowMessage.ShowMsg("Información Guardada Correctamente", ShowMsgImage.Info)
-                ' LastID is not read again after a save, so another save from the same open form
-                ' writes details under the same id_festivo.
+                ' LastID holds the id of the header inserted by this save.
                 Limpiar()
 
             Catch ex As Exception
@@ -374,14 +382,17 @@ Public Class FormDiasFestivos
         cnx.Conecta()
         Dim Comando As New MySqlCommand("INSERT INTO aumentopedido_detalle (id_festivo,id_articulo,tipoaumento,aumento) " & _
                                         "VALUES (@id_festivo,@id_articulo,@tipoaumento,@aumento);", cnx.conexion)
-        ' id_festivo is the LastID read once in FormDiasFestivos_Shown, not an id returned by the
-        ' header insert, so header and details are tied only through that value.
-        Comando.Parameters.AddWithValue("@id_festivo", LastID)
-        Comando.Parameters.AddWithValue("@id_articulo", idArticulo)
-        Comando.Parameters.AddWithValue("@tipoaumento", tipoAumento)
-        Comando.Parameters.AddWithValue("@aumento", aumento)
-        Comando.ExecuteNonQuery()
-        cnx.Desconecta()
+        Try
+            ' id_festivo is the LastID returned by the header insert of the current save.
+            Comando.Parameters.AddWithValue("@id_festivo", LastID)
+            Comando.Parameters.AddWithValue("@id_articulo", idArticulo)
+            Comando.Parameters.AddWithValue("@tipoaumento", tipoAumento)
+            Comando.Parameters.AddWithValue("@aumento", aumento)
+            Comando.ExecuteNonQuery()
+        Finally
+            Comando.Dispose()
+            cnx.Desconecta()
+        End Try
     End Sub
     Sub Limpiar()
         Funciones.limpiarGrid(dgvArticulos)
