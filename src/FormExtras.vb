@@ -421,11 +421,11 @@ Public Class FormExtras
 
             If gridPedido.Rows.Count > 0 Then
                 If Me.cmbTipo.Text = "PREVIO" Then
-                    ' Allows at most one active PREVIO order (extra=2) per supplier branch per
-                    ' day, with "today" taken from the server clock. The query filters on
-                    ' supplier, type, status and date only. EXTRA orders and an empty type go
-                    ' straight to guardarPedido, which rejects the empty type.
-                    If cnx.devolverRegistro(Me.Name, "select id_pedidosucursal from pedidosucursal where extra=2 and id_sucursalpedido='" & Me.cmbPedido.SelectedValue & "' and status=1 and date(fechaalta)=date(now());") = True Then
+                    ' Allows at most one active PREVIO order (extra=2) from this branch per
+                    ' supplier branch per day, with "today" taken from the server clock. The
+                    ' query filters on branch, supplier, type, status and date only. EXTRA orders
+                    ' and an empty type go straight to guardarPedido, which rejects the empty type.
+                    If cnx.devolverRegistro(Me.Name, "select id_pedidosucursal from pedidosucursal where extra=2 and id_sucursal='" & IDSucursal & "' and id_sucursalpedido='" & Me.cmbPedido.SelectedValue & "' and status=1 and date(fechaalta)=date(now());") = True Then
                         ShowMessage.ShowMsg("YA SE HA ENVIADO EL PEDIDO PREVIO DE " & Me.cmbPedido.Text & " DEL DÍA DE HOY", ShowMsgImage.Alert)
                     Else
                         guardarPedido()
@@ -652,7 +652,7 @@ Public Class FormExtras
                 ' When the whole text is selected, typing replaces it instead of appending. This
                 ' runs before the point checks below, so a point typed over a full selection
                 ' starts from "0.".
-                If digit And edit.SelectionLength = edit.TextLength Then
+                If digit And edit.SelectionLength = edit.TextLength And Not Char.IsControl(e.KeyChar) Then
                     ' Es muy importante agregar la posibilidad de sobreescritura
                     edit.Text = String.Empty
                 End If
@@ -695,7 +695,7 @@ Public Class FormExtras
 
         Try
 
-            If gridPedido.Item(2, e.RowIndex).Value Is DBNull.Value Or Trim(gridPedido.Item(2, e.RowIndex).Value.ToString) = "" Then
+            If gridPedido.Item(2, e.RowIndex).Value Is Nothing OrElse gridPedido.Item(2, e.RowIndex).Value Is DBNull.Value OrElse Trim(gridPedido.Item(2, e.RowIndex).Value.ToString) = "" Then
                 dCantidad = 0
                 gridPedido.Item(2, e.RowIndex).Value = dCantidad
             Else
@@ -708,7 +708,7 @@ Public Class FormExtras
                 End Try
 
             End If
-            If gridPedido.Item(3, e.RowIndex).Value Is DBNull.Value Or Trim(gridPedido.Item(3, e.RowIndex).Value.ToString) = "" Then
+            If gridPedido.Item(3, e.RowIndex).Value Is Nothing OrElse gridPedido.Item(3, e.RowIndex).Value Is DBNull.Value OrElse Trim(gridPedido.Item(3, e.RowIndex).Value.ToString) = "" Then
                 dRango = 0
                 gridPedido.Item(3, e.RowIndex).Value = dRango
             Else
@@ -726,7 +726,7 @@ Public Class FormExtras
             gridPedido.Item(8, e.RowIndex).Value = 1
 
         Catch ex As Exception
-
+            cnx.Log(ex.Message, Me.Name, "gridPedido_CellEndEdit")
         End Try
 
     End Sub
@@ -735,10 +735,10 @@ Public Class FormExtras
         Try
             ' Viewing an order already sent disables sending so it is not submitted again; limpiar
             ' re-enables it.
-            Me.TSEnviar.Enabled = False
             ClassBusquedas.MuestraArticulo(DataTablePedidos(), lbIDPedido, txtPedido, 0, 0, Me, 5)
 
             If lbIDPedido.Text.Length > 0 Then
+                Me.TSEnviar.Enabled = False
                 MostrarPedido(CInt(lbIDPedido.Text))
             End If
 
