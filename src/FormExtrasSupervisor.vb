@@ -12,8 +12,9 @@ Public Class FormExtrasSupervisor
     Dim huella As New ClassHuella
     Dim abortachange As Boolean = False
     Public Sub MostrarUnidad(ByVal ID_Articulo As Integer)
+        Dim UNIDAD As MySqlDataReader = Nothing
         Try
-            Dim UNIDAD As MySqlDataReader, id As String = ""
+            Dim id As String = ""
             If cnx.devolverRegistro(Me.Name, "SELECT id_articulorangosucursal FROM articulorangosucursal where id_sucursal='" & IDSucursal & "' and id_articulo='" & ID_Articulo & "' and status=1;") = True Then
                 UNIDAD = cnx.consulta("  select  LTRIM(RTRIM(CONCAT(if(ur.unidad is null,'',concat(ur.unidad, ' ')),  if(rango is null,'',concat(rango, ' '))))) AS UNIDAD, if(rango is null, 1, rango) as RANGO, A.COSTO, U.unidad as UNIDAD2  from  articulo a   " &
                                       " inner join linea l on (l.ID_LINEA = a.ID_linea)  " &
@@ -50,8 +51,12 @@ Public Class FormExtrasSupervisor
             cnx.Desconecta()
         Catch ex As MySqlException
             cnx.Log(ex.Message, Name, "MostrarUnidad")
+            If UNIDAD IsNot Nothing AndAlso Not UNIDAD.IsClosed Then UNIDAD.Close()
+            cnx.Desconecta()
         Catch ex As Exception
             cnx.Log(ex.Message, Name, "MostrarUnidad")
+            If UNIDAD IsNot Nothing AndAlso Not UNIDAD.IsClosed Then UNIDAD.Close()
+            cnx.Desconecta()
         End Try
     End Sub
     Private Sub ModificarText()
@@ -248,7 +253,7 @@ Public Class FormExtrasSupervisor
         End Try
     End Function
     Private Sub MostrarPedido(ByVal idPedido As Integer)
-        Dim cnx2s As MySqlDataReader
+        Dim cnx2s As MySqlDataReader = Nothing
         Dim sucursal As Integer
         Dim extras As Integer
         Try
@@ -276,6 +281,8 @@ Public Class FormExtrasSupervisor
             cnx.Desconecta()
         Catch ex As Exception
             cnx.Log(ex.Message, Name, "DataTablePedidos")
+            If cnx2s IsNot Nothing AndAlso Not cnx2s.IsClosed Then cnx2s.Close()
+            cnx.Desconecta()
         End Try
     End Sub
     Private Sub FormExtras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -469,7 +476,7 @@ Public Class FormExtrasSupervisor
                         End If
                 End Select
 
-                If permitirDecPunto And col2.SelectionLength = col2.TextLength Then
+                If permitirDecPunto And col2.SelectionLength = col2.TextLength And Not Char.IsControl(e.KeyChar) Then
                     col2.Text = String.Empty
                 End If
 
@@ -495,7 +502,7 @@ Public Class FormExtrasSupervisor
         Dim cant As Decimal = 0
         Dim rango As Decimal = 0
         Try
-            If gridPedido.Item(2, e.RowIndex).Value Is DBNull.Value Or Trim(gridPedido.Item(2, e.RowIndex).Value.ToString) = "" Then
+            If gridPedido.Item(2, e.RowIndex).Value Is Nothing OrElse gridPedido.Item(2, e.RowIndex).Value Is DBNull.Value OrElse Trim(gridPedido.Item(2, e.RowIndex).Value.ToString) = "" Then
                 cant = 0
                 gridPedido.Item(2, e.RowIndex).Value = cant
             Else
@@ -507,7 +514,7 @@ Public Class FormExtrasSupervisor
                     gridPedido.Item(2, e.RowIndex).Value = cant
                 End Try
             End If
-            If gridPedido.Item(3, e.RowIndex).Value Is DBNull.Value Or Trim(gridPedido.Item(3, e.RowIndex).Value.ToString) = "" Then
+            If gridPedido.Item(3, e.RowIndex).Value Is Nothing OrElse gridPedido.Item(3, e.RowIndex).Value Is DBNull.Value OrElse Trim(gridPedido.Item(3, e.RowIndex).Value.ToString) = "" Then
                 rango = 0
                 gridPedido.Item(3, e.RowIndex).Value = rango
             Else
@@ -522,6 +529,7 @@ Public Class FormExtrasSupervisor
             gridPedido.Item(6, e.RowIndex).Value = cant * rango
             gridPedido.Item(8, e.RowIndex).Value = 1
         Catch ex As Exception
+            cnx.Log(ex.Message, Name, "gridPedido_CellEndEdit")
         End Try
     End Sub
     Private Sub btnBuscarPedido_Click(sender As Object, e As EventArgs) Handles btnBuscarPedido.Click
