@@ -40,38 +40,38 @@ Public Class FormFormatoCancelarFolioVenta
                         End If
                     End If
 
-                    ' Component units to return to stock: component quantity times sold quantity,
-                    ' e.g. 2 per dish with 3 sold gives 6. An aggregate without GROUP BY always
-                    ' yields one row, and when nothing matches SUM is NULL, so the update is
-                    ' skipped.
+                    ' Component units to return to stock, per component article: component
+                    ' quantity times sold quantity, e.g. 2 per dish with 3 sold gives 6. One row
+                    ' is yielded per component article, and a row whose SUM is NULL is skipped.
                     consultaRegistros = " SELECT coalesce(SUM(c.cantidad * vd.cantidad),NULL),n.id_articulo FROM compuestodetalle c " &
                         " INNER JOIN nivelesproduccion n ON n.id_articulo = c.id_articulo" &
-                        " INNER JOIN ventadetalle vd ON vd.id_articulo = c.id_articulocompuesto WHERE n.id_sucursal = '" & IDSucursal & "' AND vd.id_venta = '" & MySqlHelper.EscapeString(txtFolio.Text) & "' AND n.status = 1"
+                        " INNER JOIN ventadetalle vd ON vd.id_articulo = c.id_articulocompuesto WHERE n.id_sucursal = '" & IDSucursal & "' AND vd.id_venta = '" & MySqlHelper.EscapeString(txtFolio.Text) & "' AND n.status = 1 GROUP BY n.id_articulo"
                     data = cnx.consulta(consultaRegistros)
+                    Dim actualizacionesStock As New List(Of String)
                     If data.HasRows Then
-                        data.Read()
-                        If Not IsDBNull(data.GetValue(0)) And Not IsDBNull(data.GetValue(1)) Then
-                            ' The update text is built from the reader's values before the reader
-                            ' is closed.
-                            consultaRegistros = "UPDATE nivelesproduccion SET cantidad = cantidad + " & data.GetValue(0) & " WHERE id_sucursal = '" & IDSucursal & "' AND id_articulo = '" & data.GetValue(1) & "'"
-                            data.Close()
-                            cnx.Desconecta()
-                            cnx.manipuladorDatos(consultaRegistros, False)
-                        End If
-                    Else
-                        data.Close()
-                        cnx.Desconecta()
+                        While data.Read()
+                            If Not IsDBNull(data.GetValue(0)) And Not IsDBNull(data.GetValue(1)) Then
+                                ' The update text is built from the reader's values before the reader
+                                ' is closed.
+                                actualizacionesStock.Add("UPDATE nivelesproduccion SET cantidad = cantidad + " & data.GetValue(0) & " WHERE id_sucursal = '" & IDSucursal & "' AND id_articulo = '" & data.GetValue(1) & "'")
+                            End If
+                        End While
                     End If
+                    data.Close()
+                    cnx.Desconecta()
 
-                    ' This runs after the stock update, so if it throws, the error is only logged
-                    ' and the stock stays returned.
+                    ' This runs before the stock update, so if it throws, no stock is returned.
                     ventas.CancelarVentaMostrador(Trim(txtFolio.Text), Nothing, Trim(txtMotivo.Text))
+                    For Each actualizacionStock As String In actualizacionesStock
+                        cnx.manipuladorDatos(actualizacionStock, False)
+                    Next
                     ShowMessage.ShowMsg("SE CANCELÓ CON ÉXITO EL FOLIO " & Trim(txtFolio.Text) & ".", ShowMsgImage.Info)
                     limpiar()
                 End If
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "TSCancelar_Click")
+            ShowMessage.ShowMsg("NO SE PUDO COMPLETAR LA CANCELACIÓN DEL FOLIO.", ShowMsgImage.Alert)
         End Try
     End Sub
 
