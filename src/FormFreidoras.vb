@@ -195,6 +195,8 @@ Public Class FormFreidoras
                 bBuscarProximoPedido = True
                 bBuscarProximoPedido2 = True
                 txtDiasParaPedir.Value = CInt(mdr.GetValue(5))
+                bBuscarProximoPedido = False
+                bBuscarProximoPedido2 = False
 
                 TSInsertar.Visible = False
                 TSGuardar.Visible = True
