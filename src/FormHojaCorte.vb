@@ -239,8 +239,8 @@ Public Class FormHojaCorte
 
     ''' <summary>
     ''' Inserts the sheet with both authorizing users and the date shown in txtFecha. Each field is
-    ''' converted implicitly to Decimal, so an empty field throws. The error is only logged and
-    ''' nothing is inserted.
+    ''' converted implicitly to Decimal, so an empty field throws. The error is logged and shown,
+    ''' nothing is inserted, and the sheet is reopened for editing.
     ''' </summary>
     Private Sub Guardar()
         Try
@@ -265,6 +265,12 @@ Public Class FormHojaCorte
             cnx.Log(ex.Message, Name, "Guardar")
         Catch ex As Exception
             cnx.Log(ex.Message, Name, "Guardar")
+            ShowMessage.ShowMsg("No se pudo guardar la hoja de corte virtual, verifique que todos los importes estén capturados.", ShowMsgImage.Alert, "LanneNex")
+            Me.ControlBox = True
+            TSGuardar.Enabled = True
+            TSSalir.Enabled = True
+            botoncancelar = True
+            Habilitar(True)
         End Try
     End Sub
 
