@@ -33,6 +33,9 @@ Public Class FormIncidenciasReparto
 
     Private Sub limpiarRepa()
         txtRepa2.Clear()
+        lbIDRepa2.Text = ""
+        pbBien.Visible = False
+        pbMal.Visible = False
     End Sub
 
     Private Sub TSGuardar_Click(sender As System.Object, e As System.EventArgs) Handles TSGuardar.Click
@@ -115,7 +118,11 @@ Public Class FormIncidenciasReparto
             End If
             cnx.auditoriaSystem(Me.Name, "PUNTODEVENTA", "AUTORIZACIÓN DE COORDINADOR PARA CAMBIO O REGRESO DE REPARTIDOR, MOTIVO: " & Trim(txtMotivo.Text))
             AutorizacionNombre = cnx.DevolverCAMPO(Me.Name, "SELECT CONCAT(NOMBRE,' ',APELLIDO) FROM USUARIO WHERE ID_USUARIO = " & IDUsuarioSupervisor & ";")
-            motivo = "CAMBIO DE REPARTIDOR DE PEDIDOS DE " & txtRepa1.Text & " A " & txtRepa2.Text & " TICKETS: " & IDventas & " AUTORIZADO POR: " & AutorizacionNombre & " MOTIVO: " & txtMotivo.Text
+            If permison = True Then
+                motivo = "REGRESO DEL REPARTIDOR " & txtRepa1.Text & " TICKETS: " & IDventas & " AUTORIZADO POR: " & AutorizacionNombre & " MOTIVO: " & txtMotivo.Text
+            Else
+                motivo = "CAMBIO DE REPARTIDOR DE PEDIDOS DE " & txtRepa1.Text & " A " & txtRepa2.Text & " TICKETS: " & IDventas & " AUTORIZADO POR: " & AutorizacionNombre & " MOTIVO: " & txtMotivo.Text
+            End If
             telegram.configuraMensaje(telegram.prOperativo, "", motivo)
             telegram.configuraMensaje(telegram.prGerencia, "", motivo)
 
