@@ -83,14 +83,14 @@ Public Class FormIncidenciasSucursal
 
                     If Not cnx.devolverRegistro(Me.Name, "select id_incidencias_sucursal from incidencias_sucursal where id_usuario='" & row(0) & "' and id_usuariosucursal='" & row(1) & "' " & "and status=1 and date(fechaalta)=date(now()) and hora_salida is null limit 1") Then
                         If cnx.devolverRegistro(Me.Name, "select id_incidencias_sucursal from incidencias_sucursal where id_usuario='" & row(0) & "' and id_usuariosucursal='" & row(1) & "' " & "and status=1 and date(fechaalta) < date(now()) and hora_salida is null limit 1") Then
-                            cnx.manipuladorDatos("update incidencias_sucursal set id_sucursalactualiza='" & IDSucursal & "', " & "actualizacion=now(), hora_salida=now() " & "where id_usuario='" & row(0) & "' and id_usuariosucursal='" & row(1) & "' " & "and id_sucursal='" & IDSucursal & "' " & "and date(fechaalta) < date(now()) and hora_salida is null;", False)
+                            cnx.manipuladorDatos("update incidencias_sucursal set id_sucursalactualiza='" & IDSucursal & "', " & "actualizacion=now(), hora_salida=now() " & "where id_usuario='" & row(0) & "' and id_usuariosucursal='" & row(1) & "' " & "and status=1 and date(fechaalta) < date(now()) and hora_salida is null;", False)
                             cnx.manipuladorDatos("insert into incidencias_sucursal set id_sucursal='" & IDSucursal & "', " & "id_usuario='" & row(0) & "', id_usuariosucursal='" & row(1) & "', " & "fechaalta=now(), hora_entrada=now(), status=1;", False)
                         Else
                             cnx.manipuladorDatos("insert into incidencias_sucursal set id_sucursal='" & IDSucursal & "', " & "id_usuario='" & row(0) & "', id_usuariosucursal='" & row(1) & "', " & "fechaalta=now(), hora_entrada=now(), status=1;", False)
                         End If
                     Else
                         If ShowMessage.ShowMsg("SE REGISTRARÁ LA SALIDA " & vbNewLine & "DEL USUARIO: " & Trim(txtUsuario.Text) & ", " & vbNewLine & "¿DESEA CONTINUAR?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
-                            cnx.manipuladorDatos("update incidencias_sucursal set id_sucursalactualiza='" & IDSucursal & "', " & "actualizacion=now(), hora_salida=now() " & "where id_usuario='" & row(0) & "' and id_usuariosucursal='" & row(1) & "' " & "and id_sucursal='" & IDSucursal & "' and hora_salida is null;", False)
+                            cnx.manipuladorDatos("update incidencias_sucursal set id_sucursalactualiza='" & IDSucursal & "', " & "actualizacion=now(), hora_salida=now() " & "where id_usuario='" & row(0) & "' and id_usuariosucursal='" & row(1) & "' " & "and status=1 and date(fechaalta)=date(now()) and hora_salida is null;", False)
                         Else
                             Exit Sub
                         End If
