@@ -165,6 +165,7 @@ Public Class FormLogin
                                     Process.Start(Application.StartupPath & "\ActualizadorPuntoVenta.exe")
                                     Me.Close()
                                     Me.Dispose()
+                                    Exit Sub
                                 Else
                                     Application.Exit()
                                 End If
@@ -223,6 +224,11 @@ Public Class FormLogin
                 Catch ex As MySql.Data.MySqlClient.MySqlException
                     ShowMessage.ShowMsg("HUBO UN ERROR CON LA BASE DE DATOS, " & vbNewLine & "FAVOR DE CONTACTAR AL DEPARTAMENTO DE SISTEMAS.", ShowMsgImage.Alert)
                 Catch ex As System.Exception
+                    ShowMessage.ShowMsg("HUBO UN ERROR AL INICIAR SESIÓN, " & vbNewLine & "FAVOR DE CONTACTAR AL DEPARTAMENTO DE SISTEMAS.", ShowMsgImage.Alert)
+                Finally
+                    If consulta IsNot Nothing AndAlso Not consulta.IsClosed Then
+                        consulta.Close()
+                    End If
 
                 End Try
 
