@@ -133,6 +133,10 @@ Partial Public Class FormMermaSucursal
                 ShowMessage.ShowMsg("INTRODUZCA LA CANTIDAD DE MERMA POR FAVOR", ShowMsgImage.Alert)
                 txtCantidad.Focus()
                 Exit Sub
+            ElseIf Not IsNumeric(txtCantidad.Text) Then
+                ShowMessage.ShowMsg("LA CANTIDAD DEBE SER NUMÉRICA", ShowMsgImage.Alert)
+                txtCantidad.Focus()
+                Exit Sub
             ElseIf CDec(txtCantidad.Text) <= 0 Then
                 ShowMessage.ShowMsg("LA CANTIDAD DEBE SER MAYOR A 0", ShowMsgImage.Alert)
                 txtCantidad.Focus()
@@ -177,6 +181,10 @@ Partial Public Class FormMermaSucursal
                 Exit Sub
             ElseIf Trim(txtCantidadRevisada.Text).Length = 0 Then
                 ShowMessage.ShowMsg("INTRODUZCA LA CANTIDAD DE MERMA POR FAVOR", ShowMsgImage.Alert)
+                txtCantidadRevisada.Focus()
+                Exit Sub
+            ElseIf Not IsNumeric(txtCantidadRevisada.Text) Then
+                ShowMessage.ShowMsg("LA CANTIDAD DEBE SER NUMÉRICA", ShowMsgImage.Alert)
                 txtCantidadRevisada.Focus()
                 Exit Sub
             ElseIf CDec(txtCantidadRevisada.Text) <= 0 Then
