@@ -114,12 +114,10 @@ Partial Public Class FormMermaSucursal
                         For i As Integer = 0 To dt.Rows.Count - 1
 
 
-                            ' A movement gets another header row only if no row created today (by
-                            ' fechaalta, not by the shrinkage date) for this branch already
-                            ' references it. Rows from earlier registration days are not checked,
-                            ' so saving a past date again on a later day links its movements once
-                            ' more.
-                            If cnx.DevolverCAMPO(Me.Name, "SELECT id_historial_merma FROM historial_merma WHERE DATE(fechaalta) = CURDATE() AND id_sucursal = " & IDSucursal & " AND id_inventariomovimiento = " & dt.Rows(i)("ID_INVENTARIOMOVIMIENTO") & " limit 1;") = "" Then
+                            ' A movement gets another header row only if no row under this
+                            ' header id for this branch already references it, whatever day
+                            ' that row was registered.
+                            If cnx.DevolverCAMPO(Me.Name, "SELECT id_historial_merma FROM historial_merma WHERE id_historial_merma = " & id_historialMerma & " AND id_sucursal = " & IDSucursal & " AND id_inventariomovimiento = " & dt.Rows(i)("ID_INVENTARIOMOVIMIENTO") & " limit 1;") = "" Then
 
 
                                 cnx.manipuladorDatos("INSERT INTO historial_merma SET" + vbCrLf + _
@@ -175,8 +173,9 @@ Partial Public Class FormMermaSucursal
 
                         Next
                     Else
-                        ' When the date has no shrinkage movements, every save of an existing
-                        ' header adds another header row under the same id with movement 0.
+                        ' When the date has no shrinkage movements, a header row with movement 0
+                        ' is added under the same id only if none exists yet.
+                        If cnx.DevolverCAMPO(Me.Name, "SELECT id_historial_merma FROM historial_merma WHERE id_historial_merma = " & id_historialMerma & " AND id_sucursal = " & IDSucursal & " AND id_inventariomovimiento = 0 limit 1;") = "" Then
                         cnx.manipuladorDatos("INSERT INTO historial_merma SET" + vbCrLf + _
                                                  "id_historial_merma = " + id_historialMerma + vbCrLf + _
                                                  ",id_sucursal = " & IDSucursal & vbCrLf & _
@@ -187,6 +186,7 @@ Partial Public Class FormMermaSucursal
                                                         ",id_inventariomovimiento = " + "0" + vbCrLf + _
                                                         ",observaciones = '" & MySqlHelper.EscapeString(txtObservaciones.Text.Trim()) & "'" + vbCrLf + _
                                                         ",status = 1;", True)
+                        End If
 
                         For x As Integer = 0 To grdMermaDetalles.Rows.Count - 1
                             If cnx.DevolverCAMPO(Me.Name, "SELECT id_historial_mermadetalle FROM historial_mermadetalle WHERE id_historial_merma = " + id_historialMerma + vbCrLf + _
