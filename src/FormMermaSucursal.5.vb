@@ -363,9 +363,9 @@ Partial Public Class FormMermaSucursal
                 If row.HasRows Then
                     While row.Read
                         ' Adds column 7 of the detail row back to existencia for the article in
-                        ' column 4. One UPDATE is built per row read, and the ID filter yields at
-                        ' most one row.
-                        sql = sql & "UPDATE inventario SET existencia = existencia + " & row.GetValue(7) & ",actualizacion = '" & funciones.ConvertirFechaaMysql(Date.Now.ToString) & "' WHERE id_articulo = " & row.GetValue(4) & ";"
+                        ' column 4 in this branch. One UPDATE is built per row read, and the ID
+                        ' filter yields at most one row.
+                        sql = sql & "UPDATE inventario SET existencia = existencia + " & row.GetValue(7) & ",actualizacion = '" & funciones.ConvertirFechaaMysql(Date.Now.ToString) & "' WHERE id_articulo = " & row.GetValue(4) & " AND id_sucursal = " & IDSucursal & ";"
                     End While
                     ' The reader is closed and the connection released before manipuladorDatos
                     ' runs the accumulated UPDATE.
