@@ -52,7 +52,7 @@ Public Class FormModificarFormaPago
 
                 ' When the whole text is selected, it is cleared first so the typed key replaces
                 ' it and the dot checks below see an empty text.
-                If charAccepted = True And txt.SelectionLength = txt.TextLength Then
+                If charAccepted = True And txt.SelectionLength = txt.TextLength And Not Char.IsControl(e.KeyChar) Then
                     txt.Text = String.Empty
                 End If
 
