@@ -67,14 +67,14 @@ Public Class FormMovimientoArticulosSucursal
 
                 ' Entries are operation type 1, or type 0 with produccion=1 and conversion=0.
                 ' Exits are type 2, or type 0 with produccion=0 (either conversion value). Other
-                ' combinations give NULL in both columns. The range runs up to midnight after the
-                ' end date, so a movement stamped exactly 00:00 the next day is also included.
+                ' combinations give NULL in both columns. The range runs up to, but not including,
+                ' midnight after the end date. Rows are ordered by date.
                 sql = "select ifnull(im.id_tabla,im.id_inventariomovimiento ) as folio ,im.fechaalta  as fecha,a.nombre as articulo, case when tm.tipooperacion = 1 then if(MOD(imd.cantidad,1) > 0,truncate(imd.cantidad,3),truncate(imd.cantidad,0)) when tm.tipooperacion=0 and imd.produccion = 1  and imd.conversion = 0 then if(MOD(imd.cantidad,1) > 0,truncate(imd.cantidad,3),truncate(imd.cantidad,0)) else null end as entradas, case when tm.tipooperacion = 2 then if(MOD(imd.cantidad,1) > 0,truncate(imd.cantidad,3),truncate(imd.cantidad,0)) when tm.tipooperacion=0 and imd.produccion = 0  and imd.conversion = 1 then " & _
                               " if(MOD(imd.cantidad,1) > 0,truncate(imd.cantidad,3),truncate(imd.cantidad,0)) when tm.tipooperacion=0 and imd.produccion = 0 and imd.conversion = 0 then if(MOD(imd.cantidad,1) > 0,truncate(imd.cantidad,3),truncate(imd.cantidad,0)) else null end as salidas, null as saldos, tm.tipo as tipomovimiento , if(im.tabla is null, '',   case  WHEN  im.tabla = 'VENTAINTERNA' THEN   (select nombre from sucursal s inner join ventainterna vi on (vi.id_sucursalventa = s.id_sucursal)  where id_ventainterna = im.id_tabla and vi.id_sucursal = im.id_sucursal )   WHEN im.tabla = 'COMPRAINTERNA' or im.tabla = 'COMPRA' THEN  (select nombre from sucursal s inner join comprainterna ci on (ci.id_ventainternasucursal = s.id_sucursal) where id_comprainterna = im.id_tabla and ci.id_sucursal = im.id_sucursal )  Else ''  END) as sucursal" & _
                               " from inventariomovimientodetalle imd inner join  inventariomovimiento im on imd.id_inventariomovimiento = im.id_inventariomovimiento and imd.id_sucursal = im.id_sucursal" & _
                               " inner join tipomovimientoinventario tm on im.id_tipomovimientoinventario = tm.id_tipomovimientoinventario" & _
                               " inner join articulo a on (a.id_articulo = imd.id_articulo) inner join sucursal s on(imd.ID_INVENTARIOMOVIMIENTOSUCURSAL = s.id_sucursal)  " & _
-                              " where imd.id_articulo = '" & Trim(lblIDArticulo.Text) & "' And im.id_sucursal = '" & IDSucursal & "' And imd.id_sucursal = '" & IDSucursal & "' and im.fechaalta between date('" & sqlfecha1 & "') and date_add(date('" & sqlfecha2 & "'), interval 1 day) and im.status=1 and imd.status =1;"
+                              " where imd.id_articulo = '" & Trim(lblIDArticulo.Text) & "' And im.id_sucursal = '" & IDSucursal & "' And imd.id_sucursal = '" & IDSucursal & "' and im.fechaalta >= date('" & sqlfecha1 & "') and im.fechaalta < date_add(date('" & sqlfecha2 & "'), interval 1 day) and im.status=1 and imd.status =1 order by im.fechaalta;"
 
                 conectSource = cnx.consulta(sql)
 
@@ -118,8 +118,15 @@ Public Class FormMovimientoArticulosSucursal
         Catch myerror As MySqlException
             If conectSource IsNot Nothing Then
                 conectSource.Close()
+                cnx.Desconecta()
             End If
             cnx.Log(myerror.Message, Me.Name, "MostrarMovimiento()")
+        Catch ex As Exception
+            If conectSource IsNot Nothing Then
+                conectSource.Close()
+                cnx.Desconecta()
+            End If
+            cnx.Log(ex.Message, Me.Name, "MostrarMovimiento()")
         End Try
     End Sub
 
