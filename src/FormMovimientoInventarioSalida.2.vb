@@ -115,7 +115,7 @@ Partial Public Class FormMovimientoInventarioSalida
           " l.linea AS LINEA, (I.MAXIMO_AUTOMATICO * 1.5) AS MAXIMO_AUTOMATICO, A.COBRO, (I.PORCENTAJE_EXTRA/100) AS PORCENTAJE_EXTRA " &
           " FROM INVENTARIO I  " &
           " INNER JOIN ARTICULO A ON (A.ID_ARTICULO = I.ID_ARTICULO) " &
-          " LEFT JOIN (SELECT id_articulo, preciounitario, fechaalta FROM (SELECT ID_ARTICULO, PRECIOUNITARIO, FECHAALTA FROM compraprecioarticulo WHERE status = 1 ORDER BY fechaalta DESC) AS ids GROUP BY id_articulo) AS c ON c.id_articulo = a.id_articulo" &
+          " LEFT JOIN compraprecioarticulo AS c ON c.ID_COMPRAPRECIOARTICULO = (SELECT cp.ID_COMPRAPRECIOARTICULO FROM compraprecioarticulo cp WHERE cp.status = 1 AND cp.ID_ARTICULO = A.ID_ARTICULO AND cp.ID_SUCURSAL = I.ID_SUCURSAL ORDER BY cp.fechaalta DESC, cp.ID_COMPRAPRECIOARTICULO DESC LIMIT 1)" &
           " INNER JOIN UNIDAD U ON (A.ID_UNIDAD = U.ID_UNIDAD)" &
           " LEFT JOIN FAMILIA F ON (F.ID_FAMILIA = A.ID_FAMILIA) " &
           " left join linea l on (l.id_linea = IF(A.id_linea IS NULL, (SELECT ID_linea FROM LINEA WHERE ID_LINEA = F.ID_LINEA)," &
