@@ -2,11 +2,14 @@ Imports MySql.Data.MySqlClient
 Partial Public Class FormMovimientoInventarioSalida
     Inherits System.Windows.Forms.Form
 
+    Private invFisicoGuardado As Boolean
+
     ''' <summary>
     ''' Writes every grid row to inventariofisico. Cell 1 holds the article id, cell 5 the counted
     ''' amount, cell 6 the cost and cell 8 the observation.
     ''' </summary>
     Private Sub guardarInvFisico(sender As System.Object, e As System.EventArgs)
+        invFisicoGuardado = False
         Try
             FormPrincipal.bgwEspera.RunWorkerAsync()
             TSGuardar.Enabled = False
@@ -86,6 +89,7 @@ Partial Public Class FormMovimientoInventarioSalida
                     End If
                 End If
             Next
+            invFisicoGuardado = True
 
             ' Runs the Shown handler again after all rows are written and before the success
             ' message.
@@ -96,6 +100,7 @@ Partial Public Class FormMovimientoInventarioSalida
         Catch ex As Exception
             cnx.Log(ex.Message, Name, "guardarInvFisico")
             funciones.quitarSplashEspera()
+            TSGuardar.Enabled = True
             ShowMessage.ShowMsg("SURGIÓ UN ERROR AL TRATAR DE GUARDAR EL INVENTARIO FÍSICO", ShowMsgImage.Critical)
         End Try
     End Sub
@@ -198,7 +203,7 @@ Partial Public Class FormMovimientoInventarioSalida
                 End If
 
                 ' When all the text is selected, it is cleared first so the typed key replaces it.
-                If allowIfControl AndAlso (textBox.SelectionLength = textBox.TextLength) Then
+                If allowIfControl AndAlso (textBox.SelectionLength = textBox.TextLength) AndAlso Not Char.IsControl(e.KeyChar) Then
                     textBox.Text = String.Empty
                 End If
 
@@ -261,6 +266,7 @@ Partial Public Class FormMovimientoInventarioSalida
 
             ' Validation must pass before the count is saved. If it fails, nothing is sent.
             If validarInvFisico() Then : Call guardarInvFisico(sender, e) : Else : Exit Sub : End If
+            If Not invFisicoGuardado Then Exit Sub
 
             FormPrincipal.bgwEspera.RunWorkerAsync()
 
@@ -332,7 +338,7 @@ Partial Public Class FormMovimientoInventarioSalida
             ' the save's update no longer touches them.
             For r As Integer = 0 To gridInventarioFisico.Rows.Count - 1
                 Dim id_articulo As Integer
-                id_articulo = gridInventarioFisico.Rows(r).Cells(1).Value
+                id_articulo = If(gridInventarioFisico.Rows(r).Cells(1).Value.ToString = "", 0, CInt(gridInventarioFisico.Rows(r).Cells(1).Value))
                 If id_articulo <> 0 And gridInventarioFisico.Rows(r).Cells(0).Value.ToString <> "" Then
                     cnx.manipuladorDatos(" UPDATE inventariofisico SET   ACTUALIZACION=NOW(),  ID_USUARIO='" & IDUsuario & "', ID_USUARIOSUCURSAL='" & IDUsuarioSuc & "',  ENVIADO=1  WHERE " & _
                     "ID_ARTICULO='" & CStr(id_articulo) & "' AND ID_SUCURSAL='" & IDSucursal & "'  AND STATUS=1 AND ID_INVENTARIOFISICO='" & MySqlHelper.EscapeString(gridInventarioFisico.Rows(r).Cells(0).Value.ToString) & "'; ", False)
@@ -364,6 +370,7 @@ Partial Public Class FormMovimientoInventarioSalida
             End Try
 
         Catch ex As Exception
+            funciones.quitarSplashEspera()
             cnx.Log(ex.Message, Name, "tsEnviar_Click()")
             ShowMessage.ShowMsg("SURGIÓ UN ERROR AL TRATAR DE ENVIAR INVENTARIO FÍSICO", ShowMsgImage.Critical)
         End Try
