@@ -54,7 +54,7 @@ Partial Public Class FormMovimientoInventarioSalida
                             ' filled slot is replaced with today plus three days.
                             If TipoPedido = 1 Then
                                 TipoPedido = 0
-                                If Not FECHA(i + 1) = Nothing Then
+                                If i + 1 < FECHA.Length AndAlso Not FECHA(i + 1) = Nothing Then
                                     FECHA(i + 1) = Date.Now.AddDays(3)
                                 End If
                             End If
@@ -177,7 +177,7 @@ Partial Public Class FormMovimientoInventarioSalida
         Try
 
             If Not dtFolio.Columns.Contains("FOLIOPEDIDO") Then
-                dtFolio.Columns.Add("FOLIOPEDIDO", Type.GetType("System.String"))
+                dtFolio.Columns.Add("FOLIOPEDIDO", Type.GetType("System.Int64"))
             End If
 
             For i As Int32 = 0 To grdPedidoDetalles.Rows.Count - 1
@@ -217,7 +217,7 @@ Partial Public Class FormMovimientoInventarioSalida
 "ENVIADO = 1," & vbCrLf &
 "SURTIDO = 0," & vbCrLf &
 "RANGO = " & ValorNumerico(grdPedidoDetalles.Rows(i).Cells("RANGO").Value) & "," & vbCrLf &
-"TOTAL = " & CDbl(grdPedidoDetalles.Rows(i).Cells("CANTIDAD").Value.ToString()) * CDbl(grdPedidoDetalles.Rows(i).Cells("RANGO").Value.ToString()) & "," & vbCrLf &
+"TOTAL = " & ValorNumerico(CDbl(grdPedidoDetalles.Rows(i).Cells("CANTIDAD").Value.ToString()) * CDbl(grdPedidoDetalles.Rows(i).Cells("RANGO").Value.ToString())) & "," & vbCrLf &
 "FECHAALTA = NOW()," & vbCrLf &
 "STATUS = 1," & vbCrLf &
 "ID_SUCURSALACTUALIZA = " & IDSucursal & "," & vbCrLf &
@@ -237,7 +237,7 @@ Partial Public Class FormMovimientoInventarioSalida
 "CANTIDAD = " & ValorNumerico(grdPedidoDetalles.Rows(i).Cells("CANTIDAD").Value) & "," & vbCrLf &
 "CANTIDADSUGERIDA = " & ValorNumerico(grdPedidoDetalles.Rows(i).Cells("CANTIDAD").Value) & "," & vbCrLf &
 "RANGO = " & ValorNumerico(grdPedidoDetalles.Rows(i).Cells("RANGO").Value) & "," & vbCrLf &
-"TOTAL = " & CDbl(grdPedidoDetalles.Rows(i).Cells("CANTIDAD").Value.ToString()) * CDbl(grdPedidoDetalles.Rows(i).Cells("RANGO").Value.ToString()) & "," & vbCrLf &
+"TOTAL = " & ValorNumerico(CDbl(grdPedidoDetalles.Rows(i).Cells("CANTIDAD").Value.ToString()) * CDbl(grdPedidoDetalles.Rows(i).Cells("RANGO").Value.ToString())) & "," & vbCrLf &
 "ARTICULOEXTRA = 1," & vbCrLf &
 "ID_SUCURSALACTUALIZA = " & IDSucursal & "," & vbCrLf &
 "ARTICULOCANTIDADEXTRA = " & ValorNumerico(grdPedidoDetalles.Rows(i).Cells("ARTICULOCANTIDADEXTRA").Value) & "," & vbCrLf &
