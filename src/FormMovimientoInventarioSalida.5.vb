@@ -180,7 +180,7 @@ ORDER BY a.nombre;")
         For Each row As DataGridViewRow In gridInventarioFisico.Rows
             If gridInventarioFisico.Rows(row.Index).Cells("FISICO").Value Is DBNull.Value Then
             Else
-                If gridInventarioFisico.Rows(row.Index).Cells("FISICO").Value.ToString() = "" Or gridInventarioFisico.Rows(row.Index).Cells("FISICO").Value Is Nothing Then
+                If gridInventarioFisico.Rows(row.Index).Cells("FISICO").Value Is Nothing OrElse gridInventarioFisico.Rows(row.Index).Cells("FISICO").Value.ToString() = "" Then
                     gridInventarioFisico.Rows(row.Index).Cells("TOTAL").Value = Format(0, "$#,##0.00")
                 Else
                     gridInventarioFisico.Rows(row.Index).Cells("TOTAL").Value = Format(gridInventarioFisico.Rows(row.Index).Cells("FISICO").Value * CDec(gridInventarioFisico.Rows(row.Index).Cells("COSTO").Value), "$#,##0.00")
@@ -196,7 +196,7 @@ ORDER BY a.nombre;")
             For Each row As DataRow In dtInventario.Rows
                 If (row(1) < 0) Then : row(1) = 0 : End If
                 cnx.Desconecta()
-                cnx.manipuladorDatos("update inventario set existencia = " & row(2) & " where id_articulo = " & row(0), False)
+                cnx.manipuladorDatos("update inventario set existencia = " & row(1) & " where id_articulo = " & row(0), False)
             Next
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, System.Reflection.MethodBase.GetCurrentMethod.Name)
