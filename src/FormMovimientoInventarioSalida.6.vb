@@ -31,8 +31,8 @@ Partial Public Class FormMovimientoInventarioSalida
                 txtCantidadPedida.Focus()
                 Exit Sub
             End If
-            ' Text that is not a number makes CDec throw. The outer Catch only logs it, so the add
-            ' is silently dropped.
+            ' Text that is not a number makes CDec throw. The outer Catch logs it and tells the
+            ' user, and the add is dropped.
             If CDec(txtCantidadPedida.Text) <= 0 Then
                 ShowMessage.ShowMsg("LA CANTIDAD DEBE SER MAYOR A 0", ShowMsgImage.Alert)
                 txtCantidadPedida.Focus()
@@ -103,6 +103,7 @@ Partial Public Class FormMovimientoInventarioSalida
                         If index = 0 And CDec(lblMaximo_Automatico.Text) > 0 And (CDec(fila.Cells("cantidad").Value) + CDec(txtCantidadPedida.Text)) * CDec(fila.Cells("rango").Value) > (CDec(lblMaximo_Automatico.Text) + (CDec(lblMaximo_Automatico.Text) * CDec(lblPorcentaje_Extra.Text))) Then
                             If ShowMessage.ShowMsg("LA SUMA DE LA CANTIDAD CAPTURADA Y LA CANTIDAD DE LISTA SUPERA SUS MÁXIMOS, FAVOR DE VERIFICAR...", "¿DESEA CONTINUAR CON LA CANTIDAD CAPTURADA?", ShowMsgButtons.YesNo) = DialogResult.Yes Then
                                 If AutorizarMaximo("COORDINADOR") Then
+                                    index = IDUsuarioSupervisor
                                     ' abortachange stops grdPedidoDetalles_CellValueChanged from
                                     ' re-running its checks while these cells are written by code.
                                     ' It must be set back to False afterwards, or later user edits
@@ -148,6 +149,7 @@ Partial Public Class FormMovimientoInventarioSalida
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "AgregarArticulosDetalles")
+            ShowMessage.ShowMsg("NO SE PUDO AGREGAR EL ARTÍCULO, FAVOR DE VERIFICAR LA CANTIDAD", ShowMsgImage.Alert)
         End Try
     End Sub
 
@@ -360,7 +362,7 @@ Partial Public Class FormMovimientoInventarioSalida
                 grdPedidoDetalles.Rows.RemoveAt(grdPedidoDetalles.CurrentRow.Index)
             End If
         Catch ex As Exception
-            cnx.Log(ex.Message & grdPedidoDetalles("id_articulo", grdPedidoDetalles.CurrentRow.Index).Value.ToString, Me.Name, "grdPedidoDetalles_CellValueChanged")
+            cnx.Log(ex.Message & If(grdPedidoDetalles.CurrentRow Is Nothing, "", Convert.ToString(grdPedidoDetalles.CurrentRow.Cells("id_articulo").Value)), Me.Name, "grdPedidoDetalles_CellValueChanged")
         End Try
 
     End Sub
