@@ -23,7 +23,7 @@ Public Class FormMsgStock
     Private Sub ArticuloStock()
         Try
             Dim sql As String
-            sql = "select i.id_articulo,a.nombre,existencia,minimo from inventario i inner join articulo a on i.id_articulo = a.id_articulo where i.recordar = 1 and aviso = 0 and i.status = 1;"
+            sql = "select i.id_articulo,a.nombre,existencia,minimo from inventario i inner join articulo a on i.id_articulo = a.id_articulo where i.recordar = 1 and aviso = 0 and i.status = 1 and i.id_sucursal = " & IDSucursal & ";"
             Dim dtArticulos As DataTable = cnx.DataTable(sql)
             If dtArticulos.Rows.Count > 0 Then
                 For Each rowa As DataRow In dtArticulos.Rows
@@ -58,7 +58,7 @@ Public Class FormMsgStock
         Dim Resp As Boolean = False
         cont = 0
         Try
-            sql = "select i.id_articulo,a.nombre,existencia,minimo from inventario i inner join articulo a on i.id_articulo = a.id_articulo where i.recordar = 1 and aviso = 0 and i.status = 1;"
+            sql = "select i.id_articulo,a.nombre,existencia,minimo from inventario i inner join articulo a on i.id_articulo = a.id_articulo where i.recordar = 1 and aviso = 0 and i.status = 1 and i.id_sucursal = " & IDSucursal & ";"
             Dim dtArticulos As DataTable = cnx.DataTable(sql)
             If dtArticulos.Rows.Count > 0 Then
                 For Each rowa As DataRow In dtArticulos.Rows
