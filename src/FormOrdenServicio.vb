@@ -73,10 +73,11 @@ Public Class FormOrdenServicio
 
             Dim consulta As MySqlDataReader = cnx.consulta("SELECT COALESCE(correo, '') AS correo FROM departamentos WHERE id_departamentos = '" & cmbDepartamento.SelectedValue & "'")
 
-            consulta.Read()
-            If consulta(0) <> "" Then
+            If consulta.Read() AndAlso consulta(0) <> "" Then
                 .To.Add(consulta(0))
             Else
+                consulta.Close()
+                cnx.Desconecta()
                 ShowMessage.ShowMsg("NO SE HA CONFIGURADO EL CORREO, FAVOR DE CONTACTAR A SU ADMINISTRADOR DE SISTEMAS")
                 Return False
             End If
@@ -110,7 +111,7 @@ Public Class FormOrdenServicio
                 "<table border='0' cellpadding='0' cellspacing='0' width='100%'>   <tr>   " & _
                 "<td style='padding: 20px 10px;'><b>SOLICITANTE:</b></td>   <td><b>FECHA DE SOLICITUD:</b></td> </tr>   " & _
                 "<tr> <td style='padding: 0px 10px;'>" & WebUtility.HtmlEncode(encargado) & _
-                "</td> <td>2016-08-31</td> </tr> " & _
+                "</td> <td>" & WebUtility.HtmlEncode(txtFecha.Text) & "</td> </tr> " & _
                 "<tr> <td style='padding: 20px 10px;'><b>AREA DEL PROBLEMA:</b></td> </tr> " & _
                 "<tr> <td style='padding: 0px 10px;'>" & WebUtility.HtmlEncode(txtProblema.Text) & _
                 "</td> </tr> " & _
