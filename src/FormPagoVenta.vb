@@ -486,8 +486,9 @@ Public Class FormPagoVenta
         Catch ex As Exception
             btnRegresar.Enabled = True
             btnCobrar.Enabled = False
-            btnGuardar.Enabled = False
+            btnGuardar.Enabled = True
             cnx.Log(ex.Message, Me.Name, "btnGuardar_Click - " & form.ToUpper)
+            ShowMessage.ShowMsg("NO SE PUDO GUARDAR LA VENTA PENDIENTE." & vbNewLine & "INTENTE NUEVAMENTE, POR FAVOR.", ShowMsgImage.Critical)
         End Try
     End Sub
     Private Sub btnLimpiar_Click(sender As Object, e As EventArgs) Handles btnLimpiar.Click
@@ -671,6 +672,7 @@ Public Class FormPagoVenta
             btnCobrar.Enabled = True
             btnGuardar.Enabled = False
             cnx.Log(ex.Message, Me.Name, "sbCobrar - " & form.ToUpper)
+            ShowMessage.ShowMsg("OCURRIÓ UN ERROR AL COBRAR LA VENTA." & vbNewLine & "VERIFIQUE EL ESTADO DE LA VENTA ANTES DE COBRAR NUEVAMENTE.", ShowMsgImage.Critical)
         End Try
     End Sub
 
