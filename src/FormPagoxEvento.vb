@@ -118,6 +118,7 @@ Public Class FormPagoxEvento
             ' The returned value becomes id_movimientocaja below, which links this expense to its
             ' till movement for reprint and cancel.
             idmovimiento = guardaRetiroGasto(Trim(txtCantidad.Text))
+            If idmovimiento = "0" Then Return False
 
             ' Stored as "event,receiver,amount,description", the layout that mostrardetallepago
             ' splits on commas. Line breaks are already removed from the description.
@@ -251,6 +252,7 @@ Public Class FormPagoxEvento
         txtCantidad.ReadOnly = opcion
         txtCoordinador.ReadOnly = opcion
         txtDescripcion.ReadOnly = opcion
+        CheckBox1.Enabled = Not opcion
 
     End Sub
 
