@@ -106,6 +106,7 @@ Public Class FormPedidoAutomatico
         Dim dia(6) As String
         Dim fecha As Date
         Dim pedidoTipoSurtido As Integer
+        Dim enviado As Boolean = False
         Try
             ' 0 means no single supplier is pending, so supplier 17 goes first.
             If SucursalPendiente = 0 Then
@@ -192,6 +193,7 @@ Public Class FormPedidoAutomatico
             End If
 
             PedidoAutomatico.dtEspecial.Rows.Clear()
+            enviado = True
 
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "tsEnviar_Click()")
@@ -201,7 +203,7 @@ Public Class FormPedidoAutomatico
         ' every inventory row, re-enables the toolbar and closes the form.
         CircularProgress1.Invoke(New MethodInvoker(Sub() CircularProgress1.IsRunning = False))
         cnx.manipuladorDatos("Update inventario set aviso = 0", False)
-        ShowMessage.ShowMsg("SE ENVIÓ LA INFORMACIÓN CON ÉXITO", ShowMsgImage.Info)
+        If enviado Then ShowMessage.ShowMsg("SE ENVIÓ LA INFORMACIÓN CON ÉXITO", ShowMsgImage.Info)
         ToolStrip.Invoke(New MethodInvoker(Sub() ToolStrip.Enabled = True))
         Me.Invoke(New MethodInvoker(Sub() Me.Close()))
     End Sub
@@ -275,6 +277,7 @@ Public Class FormPedidoAutomatico
             Next
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "NumPedidos")
+            Throw
         End Try
         Return dia
     End Function
@@ -310,15 +313,16 @@ Public Class FormPedidoAutomatico
         Dim dt As DataTable = cnx.DataTable(
                             "select id_articulo,fisico,captura from inventariofisico where date(fechaalta) = '" + funciones.ConvertirFechaaMysql(dtpFecha.Value) + "';")
         Try
-            ' Each captured article's existencia is set to its captura value.
+            ' Each captured article's existencia is set to its fisico value, with a negative count as 0.
             For Each i As DataRow In dt.Rows
                 If i(1) < 0 Then i(1) = 0
 
                 cnx.Desconecta()
-                cnx.manipuladorDatos("update inventario set existencia = " & i(2) & " where id_articulo = " & i(0), False)
+                cnx.manipuladorDatos("update inventario set existencia = " & i(1) & " where id_articulo = " & i(0), False)
             Next
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "InventarioCuadre")
+            Throw
         End Try
     End Sub
     Private Sub Progress(ByVal Bandera As Boolean)
@@ -352,6 +356,7 @@ Public Class FormPedidoAutomatico
         ' Same classification as in Load, repeated for the newly chosen date.
         If SucursalPedido2(0) <> Nothing And SucursalPedido2(1) <> Nothing Then
             lblTexto.Text = MensajeEnviado
+            SucursalPendiente = 0
             _Cantidad = 1
         ElseIf SucursalPedido2(0) = Nothing And SucursalPedido2(1) <> Nothing Then
             SucursalPendiente = cnx.DevolverCAMPO(Me.Name, "Select id_sucursal from sucursal where id_sucursal = 17")
@@ -363,6 +368,7 @@ Public Class FormPedidoAutomatico
             _Cantidad = 0
         Else
             lblTexto.Text = MensajeNoEnviado
+            SucursalPendiente = 0
             _Cantidad = 1
         End If
         TSGenerar.Visible = True
