@@ -215,7 +215,7 @@ Public Class FormPedidos
                 ' When the whole text is selected, as when editing starts, it is cleared first so
                 ' the key replaces the old value. A point typed then is turned into "0." by the
                 ' check below.
-                If (validKeyOnDgv = True) And (entrytxt.SelectionLength = entrytxt.TextLength) Then
+                If (validKeyOnDgv = True) And (entrytxt.SelectionLength = entrytxt.TextLength) And Not Char.IsControl(e.KeyChar) Then
                     entrytxt.Text = String.Empty
 
                 End If
@@ -450,7 +450,7 @@ Public Class FormPedidos
                 msg = "¿DESEA GUARDAR EL PEDIDO?"
             End If
             If cnx.devolverRegistro(Me.Name, "SELECT ID_PEDIDOSUCURSAL,ENVIADO,STATUS,SURTIDO,FECHAALTA FROM pedidosucursal " &
-                                    "WHERE DATE(FECHAALTA) = DATE(NOW()) AND ID_SUCURSALPEDIDO=" & ComboPedidos.SelectedValue & " and status=1 and enviado = 0 and surtido=0 and extra=0;") = False Then
+                                    "WHERE DATE(FECHAALTA) = DATE(NOW()) AND ID_SUCURSALPEDIDO=" & ComboPedidos.SelectedValue & " and status=1 and enviado = 0 and surtido=0 and extra=0 and id_sucursal='" & IDSucursal & "';") = False Then
                 If ShowMessage.ShowMsg(msg, "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 
                     With inventario
