@@ -187,7 +187,7 @@ Public Class FormPedidosAutomatico
                     End If
                 End If
                 ' borra el texto cuando el contenido completo del cuadro de texto ya ha sido seleccionado y el usuario continúa escribiendo.
-                If sepEscENTERO And txtNumero.SelectionLength = txtNumero.TextLength Then
+                If sepEscENTERO And txtNumero.SelectionLength = txtNumero.TextLength And Not Char.IsControl(e.KeyChar) Then
                     txtNumero.Text = String.Empty
                 End If
                 ' verifica si el separador decimal ya se ha incluido en el cuadro de texto.
@@ -421,18 +421,18 @@ Public Class FormPedidosAutomatico
                         consumoDiario = dr.GetValue(2)
                         ' When no case matches, cantidadPedido stays at the 0 set at the top of
                         ' the loop, so the item gets no suggestion.
-                        Select Case consumoDiario
+                        Select Case True
                             ' With no stock, or negative stock, the whole raised average computed
                             ' above is ordered.
-                            Case <= 0
+                            Case consumoDiario <= 0
                                 cantidadPedido = promedio
-                            Case < (promedio And promedio > consumoMinimo)
+                            Case consumoDiario < promedio AndAlso promedio > consumoMinimo
                                 cantidadPedido = consumoMinimo - consumoDiario
-                            Case < (promedio And promedio < consumoMinimo)
+                            Case consumoDiario < promedio AndAlso promedio < consumoMinimo
                                 cantidadPedido = promedio - consumoDiario
-                            Case = (promedio And promedio < consumoMinimo)
+                            Case consumoDiario = promedio AndAlso promedio < consumoMinimo
                                 cantidadPedido = consumoMinimo - promedio
-                            Case = (promedio And promedio > consumoMinimo)
+                            Case consumoDiario = promedio AndAlso promedio > consumoMinimo
                                 cantidadPedido = 0
                         End Select
                         rango = dr.GetValue(7)
@@ -505,7 +505,7 @@ Public Class FormPedidosAutomatico
             ' This checks for an unsent, unfilled order for today to the selected supplier. If
             ' none exists, a new header and its details are inserted. Otherwise the existing folio
             ' is updated in place.
-            If Not cnx.devolverRegistro(Me.Name, "SELECT ID_PEDIDOSUCURSAL,ENVIADO,STATUS,SURTIDO,FECHAALTA FROM pedidosucursal WHERE DATE(FECHAALTA) = DATE(NOW()) AND ID_SUCURSALPEDIDO=" & Me.ComboPedidos.SelectedValue & " and status=1 and enviado = 0 and surtido=0 and extra=0;") Then
+            If Not cnx.devolverRegistro(Me.Name, "SELECT ID_PEDIDOSUCURSAL,ENVIADO,STATUS,SURTIDO,FECHAALTA FROM pedidosucursal WHERE DATE(FECHAALTA) = DATE(NOW()) AND ID_SUCURSALPEDIDO=" & Me.ComboPedidos.SelectedValue & " and status=1 and enviado = 0 and surtido=0 and extra=0 and id_sucursal='" & IDSucursal & "';") Then
 
                 If ShowMessage.ShowMsg(MensajeMsgBox, "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
 
