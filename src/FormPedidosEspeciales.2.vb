@@ -12,7 +12,7 @@ Partial Public Class FormPedidosEspeciales
     ''' cases apart before using the value as a price.
     ''' </summary>
     Public Function obtenerPrecioArticulo()
-        Dim Dr As MySqlDataReader
+        Dim Dr As MySqlDataReader = Nothing
         Dim sqlPrecio As String = ""
         Dim precioVenta As String
         Try
@@ -27,6 +27,7 @@ Partial Public Class FormPedidosEspeciales
             Dr.Close()
             Return precioVenta
         Catch ex As Exception
+            If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
             cnx.Log(ex.Message, Me.Name, "obtenerPrecioArticulo")
             ' The failure is already logged, so callers learn of it only through this False value.
             Return False
