@@ -303,6 +303,7 @@ Partial Public Class FormPedidosEspeciales
     '############################################################################################
     '///////////////////////////////////////////////////////////////////////////////////////////
     Private Function validaciones()
+        Dim dr2 As MySqlDataReader = Nothing
 
         Try
 
@@ -353,7 +354,7 @@ Partial Public Class FormPedidosEspeciales
 
             ' Only the first matching setting is read. Without one, no minimum is checked.
             Dim sql2 As String = " SELECT valor FROM configuracionesauditoria WHERE configuracion LIKE '%PEDIDO_ESPECIAL_ANTICIPO_MINIMO%'"
-            Dim dr2 As MySqlDataReader = cnx.consulta(sql2)
+            dr2 = cnx.consulta(sql2)
             Dim anticipoMinimo As Decimal = 0
             Dim piezasVendidas As Decimal = 0
             Dim total As Decimal = 0
@@ -377,7 +378,7 @@ Partial Public Class FormPedidosEspeciales
                 If piezasVendidas = 0 Then piezasVendidas = 1
 
                 'si el total es menor que el anticipo minimo se toma el total para calcular el 60%
-                If total < anticipoMinimo Then anticipoMinimo = total * 0.6
+                If total < anticipoMinimo * piezasVendidas Then anticipoMinimo = total * 0.6D : piezasVendidas = 1
 
                 ' The reader is closed and the connection released before each return from this
                 ' block.
@@ -389,13 +390,20 @@ Partial Public Class FormPedidosEspeciales
                 End If
                 dr2.Close()
                 cnx.Desconecta()
+            Else
+                dr2.Close()
+                cnx.Desconecta()
             End If
 
             Return False
 
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "validaciones")
-            Return False
+            If dr2 IsNot Nothing AndAlso Not dr2.IsClosed Then
+                dr2.Close()
+                cnx.Desconecta()
+            End If
+            Return True
         End Try
 
     End Function
