@@ -19,7 +19,7 @@ Partial Public Class FormPedidosEspeciales
                 ' @contador is seeded in the derived table with COUNT(*) + 1 over all special
                 ' orders and is decremented once per produced row, so "# orden" counts down from
                 ' the total number of orders.
-                sql = "SELECT p.id_pedidoespecial,p.id_sucursal,@contador := @contador - 1 AS '# orden',CONCAT(c.nombre,' ',c.apellido) AS Nombre,t.telefono, (SELECT IFNULL(SUM(anticipo),0.00) FROM anticipos WHERE id_pedidoespecial = p.id_pedidoespecial AND id_pedidoespecialsucursal = p.id_sucursal AND status = 1) AS ANTICIPO,pagototal,IFNULL(fechaentrega,'-') AS 'Fecha entrega'   ,p.id_pedidoespecial AS 'orden sucursal' ,s.nombre AS 'enviado a' ,id_sucursalenviar FROM pedidoespecial p INNER JOIN sucursal s ON s.id_sucursal = p.id_sucursalenviar INNER JOIN (SELECT @contador := (SELECT COUNT(*) + 1 FROM pedidoespecial)) c INNER JOIN cliente c ON c.id_cliente = p.id_cliente AND c.id_sucursal = p.id_clientesucursal INNER JOIN telefono t ON t.id_telefono  = c.id_telefono AND t.id_sucursal = c.id_telefonosucursal WHERE p.status in(1,2) " & textoMostrar & " ORDER BY p.id_pedidoespecial DESC;"
+                sql = "SELECT p.id_pedidoespecial,p.id_sucursal,@contador := @contador - 1 AS '# orden',CONCAT(c.nombre,' ',c.apellido) AS Nombre,t.telefono, (SELECT IFNULL(SUM(anticipo),0.00) FROM anticipos WHERE id_pedidoespecial = p.id_pedidoespecial AND id_pedidoespecialsucursal = p.id_sucursal AND status = 1) AS ANTICIPO,pagototal,IFNULL(fechaentrega,'-') AS 'Fecha entrega'   ,p.id_pedidoespecial AS 'orden sucursal' ,s.nombre AS 'enviado a' ,id_sucursalenviar FROM pedidoespecial p INNER JOIN sucursal s ON s.id_sucursal = p.id_sucursalenviar INNER JOIN (SELECT @contador := (SELECT COUNT(*) + 1 FROM pedidoespecial)) cnt INNER JOIN cliente c ON c.id_cliente = p.id_cliente AND c.id_sucursal = p.id_clientesucursal INNER JOIN telefono t ON t.id_telefono  = c.id_telefono AND t.id_sucursal = c.id_telefonosucursal WHERE p.status in(1,2) " & textoMostrar & " ORDER BY p.id_pedidoespecial DESC;"
                 ' The picked row fills the branch and order boxes. If nothing is picked,
                 ' lblIdOrden stays empty, a new id is fetched instead and the load stops.
                 ClassBusquedas.ConsultaPedidosEspeciales(cnx.DataTable(sql), {txtIdOrdenSucursal, txtOrden, Me.lblIdOrden}, {1, 0, 0}, Me, 5, True)
@@ -190,8 +190,6 @@ Partial Public Class FormPedidosEspeciales
                             cnx.manipuladorDatos(SQL, False)
 
                         End If
-
-                    Case 3
                         If TSGuardar.Visible Then
                             SQL = "INSERT INTO pedidoespecialdetalle SET id_sucursal = '" & IDSucursal & "'" & consulta & ", id_pedidoespecialsucursal = '" & Escapar(IdsucursalPedidoEspecial) & "'," & " id_articulo = '" & Escapar(fila.Cells("id_articulo").Value) & "', cantidad = '" & Escapar(fila.Cells("cantidad").Value) & "' ," & " costo = '" & Escapar(fila.Cells("precio").Value.ToString.TrimStart("$")) & "'" & ",fechaalta = NOW() "
                             cnx.manipuladorDatos(SQL, False)
