@@ -85,9 +85,9 @@ Partial Public Class FormPedidosEspeciales
     End Function
 
     Public Sub buscarCliente(Optional ByVal Registrado As Boolean = False)
+        Dim dr As MySqlDataReader = Nothing
         Try
             Dim consultaCliente = ""
-            Dim dr As MySqlDataReader
             If lblIdCliente.Text.Length > 0 And lblIdClienteSucursal.Text.Length > 0 Then
                 consultaCliente = "SELECT CONCAT(c.nombre,' ' ,c.apellido) AS nombre,c.calle,col.nombre,numero,t.telefono " & _
                             " FROM cliente  c INNER JOIN colonia col ON col.id_colonia = c.id_colonia" & _
@@ -107,6 +107,8 @@ Partial Public Class FormPedidosEspeciales
                     dr.Read()
                     If Not Registrado Then
                         If dr.GetValue(1) = "" Then
+                            dr.Close()
+                            cnx.Desconecta()
                             ShowMessage.ShowMsg("EL CLIENTE SELECCIONADO NO CUENTA CON APELLIDOS REGISTRADOS")
                             FormAltaClientes.Show()
                             FormAltaClientes.formularioRetorna = Me.Name
@@ -120,7 +122,7 @@ Partial Public Class FormPedidosEspeciales
                     txtNombre.Text = dr.GetValue(0)
 
                     txtCalle.Text = dr.GetValue(2)
-                    txtColonia.Text = dr.GetValue(3)
+                    txtColonia.Text = dr.GetValue(3).ToString()
                     txtNumero.Text = dr.GetValue(4)
                     txtTelefono.Text = dr.GetValue(5)
 
@@ -131,6 +133,10 @@ Partial Public Class FormPedidosEspeciales
             End If
 
         Catch ex As Exception
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then
+                dr.Close()
+                cnx.Desconecta()
+            End If
             cnx.Log(ex.Message, Me.Name, "buscarCliente")
         End Try
     End Sub
