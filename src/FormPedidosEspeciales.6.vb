@@ -6,6 +6,8 @@ Imports System.Windows.Forms.VisualStyles.VisualStyleElement.ToolBar
 Partial Public Class FormPedidosEspeciales
     Inherits System.Windows.Forms.Form
 
+    Private actualizarPedidoFallo As Boolean = False
+
     Private Sub btnBuscar_Click(sender As Object, e As EventArgs) Handles btnBuscar.Click
         Try
             FormAltaClientes.Show()
@@ -158,6 +160,10 @@ Partial Public Class FormPedidosEspeciales
             ' The header goes first so that pagado and the total are updated before the line and
             ' advance changes.
             Call actualizarPedido()
+            If actualizarPedidoFallo Then
+                ShowMessage.ShowMsg("HA SURGIDO UN PROBLEMA AL MODIFICAR EL PEDIDO")
+                Exit Sub
+            End If
             Call actualizarArticulos()
             Call actualizarAnticipo()
         Else
@@ -216,6 +222,7 @@ Partial Public Class FormPedidosEspeciales
     End Sub
 
     Private Sub actualizarPedido()
+        actualizarPedidoFallo = False
         Try
 
             Dim registro As String = ""
@@ -246,6 +253,7 @@ Partial Public Class FormPedidosEspeciales
             cnx.manipuladorDatos(registro, False)
             cnx.Bitacora(lblIdOrden.Text, "pedidoespecial", "UPDATE")
         Catch ex As Exception
+            actualizarPedidoFallo = True
             cnx.Log(ex.Message, Me.Name, "actualizarPedido")
         End Try
     End Sub
@@ -277,7 +285,7 @@ Partial Public Class FormPedidosEspeciales
                         ' shared roll count. Because & binds more loosely than -, the difference
                         ' is worked out before it is joined into the text. For example, new 5 with
                         ' original 3 gives valor - 2.
-                        cnx.manipuladorDatos("UPDATE variablessistemaglobales SET valor = valor - " & CInt(row.Cells("cantidad").Value) - ValorOriginalRollos & ", id_sucursalactualiza = '" & ModuloVariablesGlobales.IDSucursal & "' WHERE configuracion LIKE '%ROLLOS PARA VENTA%'", False)
+                        cnx.manipuladorDatos("UPDATE variablessistemaglobales SET valor = valor - " & (CDec(row.Cells("cantidad").Value) - CDec(ValorOriginalRollos)).ToString(Globalization.CultureInfo.InvariantCulture) & ", id_sucursalactualiza = '" & ModuloVariablesGlobales.IDSucursal & "' WHERE configuracion LIKE '%ROLLOS PARA VENTA%'", False)
 
                     Case "3"
                         registro = "UPDATE pedidoespecialdetalle SET status = 0 ,actualizacion = NOW()" & _
