@@ -394,7 +394,7 @@ Public Class FormReporteCompensacionesSucursal
 
                 End If
 
-                If (ok And txtBox.SelectionLength = txtBox.TextLength) Then
+                If (ok And txtBox.SelectionLength = txtBox.TextLength And Not Char.IsControl(e.KeyChar)) Then
 
                     txtBox.Text = String.Empty
 
