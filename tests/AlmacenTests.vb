@@ -223,4 +223,25 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PedidoAlAlmacenSeGuardaAunqueOtraSucursalTengaElSuyoAbierto()
+        Campo("DELETE d FROM pedidosucursaldetalle d INNER JOIN pedidosucursal p ON (p.id_pedidosucursal = d.id_pedidosucursal) WHERE p.id_sucursal = 1 AND DATE(p.fechaalta) = CURDATE()")
+        Campo("DELETE FROM pedidosucursal WHERE id_sucursal = 1 AND DATE(fechaalta) = CURDATE()")
+        Campo("INSERT INTO pedidosucursal SET id_sucursal = 2, id_sucursalpedido = 16, fechaalta = NOW(), status = 1, enviado = 0, surtido = 0, extra = 0")
+        Dim otra As Object = Campo("SELECT MAX(id_pedidosucursal) FROM pedidosucursal WHERE id_sucursal = 2")
+        Try
+            Using f As New FormPedidos
+                f.Show()
+                Application.DoEvents()
+                f.DataGridPedidos.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("ID_ARTICULO").Value) = "202").Cells("PEDIDO").Value = 4
+                f.TSGuardar.PerformClick()
+            End Using
+            Assert.Equal("4.0000", CStr(Campo("SELECT d.cantidad FROM pedidosucursaldetalle d INNER JOIN pedidosucursal p ON (p.id_pedidosucursal = d.id_pedidosucursal) WHERE p.id_sucursal = 1 AND p.id_sucursalpedido = 16 AND DATE(p.fechaalta) = CURDATE() AND d.id_articulo = 202")))
+        Finally
+            Campo("DELETE FROM pedidosucursal WHERE id_pedidosucursal = " & otra)
+            Campo("DELETE d FROM pedidosucursaldetalle d INNER JOIN pedidosucursal p ON (p.id_pedidosucursal = d.id_pedidosucursal) WHERE p.id_sucursal = 1 AND DATE(p.fechaalta) = CURDATE()")
+            Campo("DELETE FROM pedidosucursal WHERE id_sucursal = 1 AND DATE(fechaalta) = CURDATE()")
+        End Try
+    End Sub
+
 End Class

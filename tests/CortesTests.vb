@@ -343,4 +343,24 @@ Public Class CortesTests
         Assert.Contains("PARAM 5=350", ticket)
     End Sub
 
+    <Fact>
+    Public Sub CopiarElImporteDelRepartidorNoLoBorra()
+        AbrirTurno()
+        Dim folio As Integer = VenderDomicilio(200D)
+        Dim f As New FormModificarFormaPago()
+        f.Show()
+        Application.DoEvents()
+        f.buscarRepartidor("repartidor")
+        f.gridVentas.CurrentCell = f.gridVentas.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CInt(r.Cells("id_venta").Value) = folio).Cells("efectivo")
+        f.gridVentas.BeginEdit(True)
+        Dim txt As TextBox = CType(f.gridVentas.EditingControl, TextBox)
+        Dim antes As String = txt.Text
+        txt.SelectAll()
+        ' Ctrl+C over the whole amount.
+        txt.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(txt, {New KeyPressEventArgs(ChrW(3))})
+        Assert.NotEqual("", antes)
+        Assert.Equal(antes, txt.Text)
+        f.Close()
+    End Sub
+
 End Class
