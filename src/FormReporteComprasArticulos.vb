@@ -78,7 +78,7 @@ Public Class FormReporteComprasArticulos
                 dr.Close()
                 cnx.Desconecta()
 
-                ' Internal sales with traspaso = 0 of type 1 articles, valued at a
+                ' Internal sales with traspaso = 0 of type 1 articles, valued at the latest
                 ' compraprecioarticulo price dated up to the end date. Articles with no price
                 ' count at 0. For example, 3 units at 10 give importe 30 and MEDIA 10. An article
                 ' can show twice, once from purchases and once from here.
@@ -93,11 +93,11 @@ Public Class FormReporteComprasArticulos
               " INNER Join ventainternadetalle vd ON vd.id_ventainterna = v.id_ventainterna" & _
               " AND vd.id_ventainternasucursal = v.id_sucursal" & _
               " INNER Join articulo a ON a.id_articulo = vd.id_articulo" & _
-              " Left Join (SELECT id_articulo, preciounitario, fechaalta" & _
-              " FROM (SELECT id_articulo, preciounitario, fechaalta" & _
-              " FROM compraprecioarticulo" & _
-              " WHERE status = 1 AND DATE(fechaalta) <= '" & FechaF & "' ORDER BY fechaalta DESC) AS ids" & _
-              " GROUP BY id_articulo) AS c ON c.id_articulo = a.id_articulo" & _
+              " Left Join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p" & _
+              " WHERE p.status = 1 AND p.id_articulo = ids.id_articulo AND DATE(p.fechaalta) <= '" & FechaF & "' ORDER BY p.fechaalta DESC LIMIT 1) AS preciounitario" & _
+              " FROM compraprecioarticulo ids" & _
+              " WHERE ids.status = 1 AND DATE(ids.fechaalta) <= '" & FechaF & "'" & _
+              " GROUP BY ids.id_articulo) AS c ON c.id_articulo = a.id_articulo" & _
               " WHERE DATE(v.fechaalta) BETWEEN '" & FechaI & "'" & _
               " AND '" & FechaF & "' AND v.id_sucursalventa = '" & IDSucursal & "' AND v.traspaso= 0 AND a.ID_TIPOARTICULO = 1 AND v.status = 1 And vd.status = 1" & _
               " group by a.id_Articulo;"
@@ -150,9 +150,9 @@ Public Class FormReporteComprasArticulos
               " FROM ventainterna v " & _
               " INNER JOIN ventainternadetalle vd ON vd.id_ventainterna = v.id_ventainterna AND vd.id_ventainternasucursal = v.id_sucursal " & _
               " INNER JOIN articulo a ON a.id_articulo = vd.id_articulo " & _
-              " INNER JOIN sucursal s on s.id_sucursal = v.id_sucursal LEFT JOIN (SELECT id_articulo, preciounitario, fechaalta " & _
-              " FROM (SELECT id_articulo, preciounitario, fechaalta FROM compraprecioarticulo WHERE status = 1 AND DATE(fechaalta) <= '" & FechaF & "' ORDER BY fechaalta DESC) AS ids " & _
-              "GROUP BY id_articulo) AS c ON c.id_articulo = a.id_articulo WHERE DATE(v.fechaalta) BETWEEN '" & FechaI & "' AND '" & FechaF & "' AND v.id_sucursalventa = '" & IDSucursal & "' AND v.traspaso= 0 AND a.ID_TIPOARTICULO = 1 AND v.status = 1 AND vd.status = 1 GROUP BY v.id_sucursal;"
+              " INNER JOIN sucursal s on s.id_sucursal = v.id_sucursal LEFT JOIN (SELECT ids.id_articulo, (SELECT p.preciounitario " & _
+              " FROM compraprecioarticulo p WHERE p.status = 1 AND p.id_articulo = ids.id_articulo AND DATE(p.fechaalta) <= '" & FechaF & "' ORDER BY p.fechaalta DESC LIMIT 1) AS preciounitario FROM compraprecioarticulo ids WHERE ids.status = 1 AND DATE(ids.fechaalta) <= '" & FechaF & "' " & _
+              "GROUP BY ids.id_articulo) AS c ON c.id_articulo = a.id_articulo WHERE DATE(v.fechaalta) BETWEEN '" & FechaI & "' AND '" & FechaF & "' AND v.id_sucursalventa = '" & IDSucursal & "' AND v.traspaso= 0 AND a.ID_TIPOARTICULO = 1 AND v.status = 1 AND vd.status = 1 GROUP BY v.id_sucursal;"
                 dr = cnx.consulta(sqlC)
                 If dr.HasRows Then
                     While dr.Read
