@@ -105,6 +105,33 @@ Public Class CortesTests
     End Sub
 
     <Fact>
+    Public Sub CorteDeTurnoNoCuentaDosVecesLosGastos()
+        AbrirTurno()
+        Vender(1, 300D)
+        ' An expense of 50 paid from the box (movement 5) is already among the shift's withdrawals.
+        Campo("INSERT INTO cajamovimiento SET id_sucursal=1, id_tipomovimientocaja=5, id_tipoventa=1, cantidad=50, fechaalta=NOW(), status=1, id_caja=" & IDCaja & ", id_cajasucursal=1, id_cajaturno=" & ID_TURNO & ", id_cajaturnosucursal=1, id_usuario=1, id_usuariosucursal=1")
+        Campo("UPDATE sucursal SET puntero=500 WHERE id_sucursal=1")
+        Try
+            Dim f As New FormCorteParcial()
+            f.Show()
+            Application.DoEvents()
+            f.txtOperacion.Text = "4712"
+            Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
+            f.dgvDenominaciones.Rows(1).Cells(2).Value = 1
+            f.dgvDenominaciones.Rows(2).Cells(2).Value = 1
+            f.dgvDenominaciones.Rows(4).Cells(2).Value = 1
+            f.txtTotalPuntero.Text = "750.00"
+            f.btnAceptarPuntero.PerformClick()
+            f.txtRespuesta.Text = "ESTOY DE ACUERDO"
+            f.btnRetiro.PerformClick()
+            Assert.Equal("1|300.00|300.00|0.00", CStr(Campo("SELECT concat_ws('|', finturno, totalretiros, totalsistema, diferencia) FROM cajaturno WHERE id_cajaturno=" & ID_TURNO)))
+            f.Close()
+        Finally
+            Campo("UPDATE sucursal SET puntero=0 WHERE id_sucursal=1")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CorteDelDiaCierraLaCajaYCortaElInventario()
         AbrirTurno()
         Vender(1, 250D)
