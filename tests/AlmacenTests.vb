@@ -190,6 +190,38 @@ Public Class AlmacenTests
     End Sub
 
     <Fact>
+    Public Sub MermaCanceladaVuelveSoloAlInventarioDeLaSucursal()
+        Dim antes As Decimal = Existencia(202)
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_inventariomovimiento), 0) FROM inventariomovimiento")
+        ' The same article in another branch's stock.
+        Campo("INSERT INTO inventario SET id_articulo = 202, id_sucursal = 2, existencia = 40, status = 1, fechaalta = NOW()")
+        Dim otra As Object = Campo("SELECT MAX(id_inventario) FROM inventario")
+        Dim f As FormMermaSucursal = Global.WindowsApplication1.My.MyProject.Forms.FormMermaSucursal
+        Try
+            Using autoriza As Timer = Autorizar("admin")
+                f.Show()
+                Application.DoEvents()
+                Buscar(f.txtNombreArticulo, f.DataGridBusquedaCodigo, "REFRESCO", 202)
+                f.txtCantidad.Text = "3"
+                f.btnAgregar.PerformClick()
+                f.TSGuardar.PerformClick()
+            End Using
+            Assert.Equal(antes - 3, Existencia(202))
+            ' Delete on the day's line cancels it and puts the 3 back.
+            Dim folio As Object = Campo("SELECT id_inventariomovimiento FROM inventariomovimiento WHERE id_sucursal = 1 AND id_tipomovimientoinventario = 10 AND id_inventariomovimiento > " & ultimo)
+            f.DataGridMermaDia.CurrentCell = f.DataGridMermaDia.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("FOLIO").Value) = CInt(folio)).Cells("FOLIO")
+            Evento(f, "DataGridMermaDia_KeyDown", New KeyEventArgs(Keys.Delete))
+            Assert.Equal(antes, Existencia(202))
+            Assert.Equal(40D, CDec(Campo("SELECT existencia FROM inventario WHERE id_inventario = " & otra)))
+        Finally
+            f.Close()
+            Campo("DELETE FROM inventario WHERE id_inventario = " & otra)
+            Campo("UPDATE inventariomovimiento SET status = 0 WHERE id_tipomovimientoinventario = 10")
+            Campo("UPDATE inventario SET existencia = " & antes & " WHERE id_sucursal = 1 AND id_articulo = 202")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InventarioFisicoGuardaLoContado()
         Campo("DELETE FROM inventariofisico WHERE id_sucursal = 1 AND DATE(fechaalta) = CURDATE()")
         ' The cost column holds "$0.00" and is read back with CDec, which takes "$" only where it is
