@@ -898,7 +898,7 @@ Public Class FormCargarComprasManual
     ''' Adds Cantidad to Existencia and stamps actualizacion with the local clock.
     ''' </summary>
     Public Sub AumentaInventario(ByVal IdArticulo As Integer, ByVal Cantidad As Double)
-        cnx.manipuladorDatos("UPDATE inventario SET Existencia = Existencia + " & Cantidad & ",actualizacion = '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE id_articulo = " & IdArticulo)
+        cnx.manipuladorDatos("UPDATE inventario SET Existencia = Existencia + " & Cantidad & ",actualizacion = '" & DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss") & "' WHERE id_articulo = " & IdArticulo & " AND id_sucursal = " & IDSucursal)
     End Sub
 
     Public Sub DiminuyeInventario(ByVal IdArticulo As Integer, ByVal Cantidad As Double)
