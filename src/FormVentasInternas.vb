@@ -794,7 +794,7 @@ Public Class FormVentasInternas
     Public Sub DisminuyeInventario(ByVal idArticulo As Integer, ByVal Cantidad As Double)
         cnx.manipuladorDatos("UPDATE inventario SET Existencia = (Existencia - " & Cantidad & ")," & _
                             "actualizacion = '" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "'" & _
-                                   " WHERE id_articulo = " & idArticulo, False)
+                                   " WHERE id_articulo = " & idArticulo & " AND id_sucursal = " & IDSucursal, False)
     End Sub
 
     Public Sub AumentaInventario(ByVal idArticulo As Integer, ByVal Cantidad As Double)
