@@ -103,6 +103,38 @@ Public Class AlmacenTests
     End Sub
 
     <Fact>
+    Public Sub CompraDeMilesRetiraElTotalYSoloSumaALaSucursal()
+        Campo("INSERT INTO cajaturno SET id_sucursal=1, status=1, finturno=0, fechaalta=NOW(), id_caja=1, id_cajasucursal=1, id_usuario=1, id_usuariosucursal=1, punteroinicial=0, punteroinicialntb=0")
+        Dim turno As Object = Campo("SELECT MAX(id_cajaturno) FROM cajaturno")
+        Dim antes As Decimal = Existencia(202)
+        Campo("INSERT INTO inventario SET id_sucursal = 2, id_articulo = 202, existencia = 50, status = 1")
+        Try
+            Using f As New FormCompraProveedor
+                f.Show()
+                Application.DoEvents()
+                Dim g As DataGridView = f.DataGridCompraProveedor
+                Elegir(f.ComboProveedor, 1)
+                g.CurrentCell = g.Rows(0).Cells("CANTIDAD")
+                g.BeginEdit(True)
+                g.EditingControl.Text = "100"
+                g.EndEdit()
+                f.txtFolioCompra.Text = "NOTA-32"
+                f.TSGuardar.PerformClick()
+            End Using
+            Assert.Equal("1200.0000", CStr(Campo("SELECT cantidad FROM cajamovimiento WHERE id_tipomovimientocaja = 5 AND id_movimientocaja = (SELECT factura FROM compra WHERE folio = 'NOTA-32')")))
+            Assert.Equal(antes + 100, Existencia(202))
+            Assert.Equal(50D, CDec(Campo("SELECT existencia FROM inventario WHERE id_sucursal = 2 AND id_articulo = 202")))
+        Finally
+            Campo("DELETE FROM compradetalle WHERE id_compra IN (SELECT id_compra FROM compra WHERE folio = 'NOTA-32')")
+            Campo("DELETE FROM compra WHERE folio = 'NOTA-32'")
+            Campo("UPDATE inventario SET existencia = " & antes & " WHERE id_sucursal = 1 AND id_articulo = 202")
+            Campo("DELETE FROM inventario WHERE id_sucursal = 2 AND id_articulo = 202")
+            Campo("DELETE FROM cajamovimiento WHERE id_cajaturno = " & turno)
+            Campo("DELETE FROM cajaturno WHERE id_cajaturno = " & turno)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PedidoAlAlmacenSeEnviaYLaPlantaLoConfirma()
         Campo("DELETE d FROM pedidosucursaldetalle d INNER JOIN pedidosucursal p ON (p.id_pedidosucursal = d.id_pedidosucursal) WHERE p.id_sucursal = 1 AND DATE(p.fechaalta) = CURDATE()")
         Campo("DELETE FROM pedidosucursal WHERE id_sucursal = 1 AND DATE(fechaalta) = CURDATE()")
