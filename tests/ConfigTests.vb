@@ -51,6 +51,27 @@ Public Class ConfigTests
     End Sub
 
     <Fact>
+    Public Sub ChecadorGuardaElDescansoAlEntrarEnSuDiaDeDescanso()
+        Dim dia As Object = Campo("SELECT diadescanso FROM empleados WHERE id_empleado = 3 AND id_sucursal = 1")
+        Campo("DELETE FROM asistencias WHERE id_empleado = 3 AND DATE(fechaalta) = CURDATE()")
+        Campo("UPDATE empleados SET diadescanso = DAYOFWEEK(NOW()) WHERE id_empleado = 3 AND id_sucursal = 1")
+        Try
+            Using f As New FormChecadorSucursal
+                f.Show()
+                Application.DoEvents()
+                f.txtUsuario.Text = "repartidor"
+                f.txtPassword.Text = "repartidor"
+                f.Registrarse()
+                Assert.Equal("1", Campo("SELECT descanso FROM asistencias WHERE id_empleado = 3 AND DATE(fechaalta) = CURDATE() AND hora_salida IS NULL").ToString())
+            End Using
+        Finally
+            Campo("UPDATE empleados SET diadescanso = " & dia & " WHERE id_empleado = 3 AND id_sucursal = 1")
+            Campo("DELETE FROM asistencias WHERE id_empleado = 3 AND DATE(fechaalta) = CURDATE()")
+            Campo("DELETE FROM descansospendientes WHERE id_empleado = 3 AND DATE(fechaalta) = CURDATE()")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DescansoSeCambiaUnaVezPorSemana()
         Campo("UPDATE empleados SET diadescanso = 0, diadescansoactualizacion = NULL WHERE id_empleado = 2 AND id_sucursal = 1")
         Using f As New FormDescansoCambio
