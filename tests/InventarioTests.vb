@@ -72,6 +72,21 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
+    Public Sub ConsultaInventarioAnterior_SumaElInventarioInicialCargadoEnDosMovimientos()
+        Sesion()
+        Ejecutar("INSERT INTO caja SET id_sucursal = 1, corte = 1, fechaalta = '2001-03-09 08:00:00', fechacorte = '2001-03-09 22:00:00', status = 1",
+                 "INSERT INTO inventariomovimiento SET id_tipomovimientoinventario = 8, fechaalta = '2001-03-09 22:30:00', id_sucursal = 1, id_usuario = 1, id_usuariosucursal = 1, status = 1, detalles = ''",
+                 "INSERT INTO inventariomovimientodetalle SET id_sucursal = 1, id_inventariomovimiento = LAST_INSERT_ID(), id_inventariomovimientosucursal = 1, id_articulo = 202, produccion = 0, conversion = 0, cantidad = 4, fechaalta = '2001-03-09 22:30:00', status = 1")
+        Using f As New FormConsultaInventario
+            f.Show()
+            Application.DoEvents()
+            f.DateTimeFecha.Value = Dia.AddDays(-1)
+            f.TSBuscar.PerformClick()
+            Assert.Equal(14D, CDec(Fila(f.DataGridInventario, "Codigo", "B202").Cells("Inicial").Value))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub InventarioActual_ComparaElConteoEnviadoConLoEsperado()
         Using f As New FormInventarioActual
             f.Show()
