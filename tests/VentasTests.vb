@@ -155,6 +155,30 @@ Public Class VentasTests
     End Sub
 
     <Fact>
+    Public Sub TicketDeVentaDeMasDeMilPesosLlevaSuSubtotal()
+        CajaAbierta()
+        Dim tickets As String = IO.Path.Combine(IO.Path.GetTempPath(), "tickets-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("TICKETS_DIR", tickets)
+        Try
+            Dim f As FormVentaNew = Mostrador()
+            Tocar(f, "POLLOS")
+            For i As Integer = 1 To 13
+                Tocar(f, "MEDIO POLLO")
+            Next
+            Cobrar(f, Function(s) s.btnEfectivo, Sub(p)
+                                                     p.txtEfectivo.Text = "1100"
+                                                     p.btnEfectivo.PerformClick()
+                                                     p.btnCobrar.PerformClick()
+                                                 End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("TICKETS_DIR", Nothing)
+        End Try
+        Dim ticket As String = IO.File.ReadAllText(IO.Directory.GetFiles(tickets).First())
+        Dim subtotal As String = Text.RegularExpressions.Regex.Match(ticket, "\|subtotal=([^|]*)\|").Groups(1).Value
+        Assert.Equal(1040D, Decimal.Parse(subtotal, Globalization.CultureInfo.InvariantCulture))
+    End Sub
+
+    <Fact>
     Public Sub VentaPendienteSeGuardaYSeCobraDesdePendientes()
         CajaAbierta()
         Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp"))
