@@ -12,9 +12,9 @@ Partial Public Class FormVentaNew
         Try
             Dim filaRow As DataRow() = Nothing
             If tablaPendientes.Rows.Count > 0 Then
-                ' Only pending orders flagged pasoporel=1 whose diferencia is under minutosAviso
-                ' make the button flash.
-                filaRow = tablaPendientes.Select("pasoporel=1 and diferencia < " & minutosAviso & "")
+                ' Only pending orders flagged pasoporel=1 whose diferencia, in seconds, is under
+                ' minutosAviso minutes make the button flash.
+                filaRow = tablaPendientes.Select("pasoporel=1 and diferencia < " & minutosAviso * 60 & "")
                 If filaRow.Length > 0 Then
                     If filaRow.Count > 0 Then
                         ' The blink field flips on every tick, so the button alternates between
