@@ -149,7 +149,7 @@ Partial Public Class FormVentaTelefonoNew
             Dim results As DataRow() = Nothing
 
             If tablaPendientes.Rows.Count > 0 Then
-                results = tablaPendientes.Select("pasoporel=0 and diferencia < " & minutosAviso & "")
+                results = tablaPendientes.Select("pasoporel=0 and diferencia < " & minutosAviso * 60 & "")
                 If results.Length > 0 Then
                     If results.Count > 0 Then
                         If blink Then 'pedidos con aviso del tiempo de duración de la llamada excedido
