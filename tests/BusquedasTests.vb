@@ -79,6 +79,21 @@ Public Class BusquedasTests
     End Sub
 
     <Fact>
+    Public Sub Buscar_PorUnaColumnaNumericaFiltraLasFilas()
+        Dim dt As New DataTable
+        dt.Columns.Add("NUM", GetType(Integer))
+        dt.Columns.Add("NOMBRE", GetType(String))
+        dt.Rows.Add(12, "POLLO")
+        dt.Rows.Add(7, "PAPAS")
+        Using cb As New ComboBox, cbBool As New ComboBox, dtp As New DateTimePicker, grid As New DataGridView
+            ClassBusquedas.CargarCriteriosDeBusqueda(dt, cb)
+            cb.SelectedIndex = 0
+            Assert.Equal("", ClassBusquedas.Buscar(cb, cbBool, dt, "12", dtp, grid))
+            Assert.Equal(1, DirectCast(grid.DataSource, BindingSource).Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MuestraMovimientoInventario_BuscaPorElCriterioIndicado()
         Dim dt As New DataTable
         dt.Columns.Add("NUM", GetType(Integer))
