@@ -281,6 +281,22 @@ Public Class RepartoTests
         End Try
     End Sub
 
+    ' Job 7: a received phone order due within minutosAviso minutes is counted by the monitor.
+    <Fact>
+    Public Sub MonitorCuentaLaVentaRecibidaQueSeEntregaDentroDelAviso()
+        Sesion()
+        Dim idCliente As Integer = Cliente("5553" & Now.ToString("HHmmss"))
+        Assert.True(New ClassConexion().ActualizarPendientes())
+        Dim antes As Integer = pendTelefono
+        Dim folio As Object = Campo("INSERT INTO ventatmp SET id_sucursal=1, id_sucursalenvia=1, id_usuario=1, id_usuariosucursal=1, id_cliente=" & idCliente & ", id_clientesucursal=1, id_tipoventa=2, id_tipopagoventa=1, status=1, recibido=1, pasoporel=0, cobrado=0, pagototal=150, fechaalta=NOW(), fechaentrega=LEAST(NOW() + INTERVAL 2 MINUTE, CONCAT(CURDATE(),' 23:59:59')); SELECT LAST_INSERT_ID()")
+        Try
+            Assert.True(New ClassConexion().ActualizarPendientes())
+            Assert.True(pendTelefono > antes)
+        Finally
+            Campo("UPDATE ventatmp SET status=0 WHERE id_venta=" & folio)
+        End Try
+    End Sub
+
     ' Job 8: an unpacked phone order is listed in FormArmadoPedido, opened in its detail with its
     ' lines, and packed with two bags by an authorised steamer.
     <Fact>
