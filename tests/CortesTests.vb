@@ -7,6 +7,14 @@
 ''' The forms read dd/mm/yyyy dates, so the run needs the program's culture (LANG=es_MX.UTF-8).
 ''' </summary>
 Public Class CortesTests
+    Implements IDisposable
+
+    ''' <summary>Waits for the main window's waiting splash, which the cuts start on a worker, to end before the next job.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        While Global.WindowsApplication1.My.MyProject.Forms.FormPrincipal.bgwEspera.IsBusy
+            Application.DoEvents()
+        End While
+    End Sub
 
     ''' <summary>Closes every open shift and register of branch 1, so that a job starts on a fresh day.</summary>
     Private Shared Sub CerrarDia()
