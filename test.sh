@@ -17,10 +17,10 @@ export MONO_IOMAP=all
 # The program writes and reads dates as day/month/year: it runs in the branches' culture (Spanish, Mexico).
 export LANG=es_MX.UTF-8
 # Each test class runs in a mono process of its own; a class whose process dies before xunit's summary
-# (Mono's WinForms has crashed natively here now and then) is run once more.
+# (Mono's WinForms has crashed natively here now and then) is run again, up to three times in all.
 passed=0; failed=0; skipped=0; rc=0
 for class in $(sed -n 's/^Public Class \([A-Za-z]*Tests\)$/\1/p' tests/*.vb); do
-  for try in 1 2; do
+  for try in 1 2 3; do
     cmd=(timeout 900 mono "$runner" "$out/Tests.dll" -noshadow -parallel none -class "WindowsApplication1.Tests.$class")
     if [ -z "$DISPLAY" ]; then cmd=(xvfb-run -a -s "-screen 0 1366x768x24" "${cmd[@]}"); fi
     "${cmd[@]}" > /tmp/xunit.out 2>&1 || true
