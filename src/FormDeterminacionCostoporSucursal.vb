@@ -47,12 +47,7 @@ Public Class FormDeterminacionCostoporSucursal
                     ' through ifnull.
                     inventarioinicialquery = "select sum(ifnull(i.fisico,0) * ifnull(c.preciounitario,0)) as total from inventariofisico i inner join articulo a on " & _
                                     "a.id_articulo=i.id_articulo " & _
-                                    "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
-                                    "where p.status=1 and p.id_articulo=ids.id_articulo " & _
-                                    "and date(p.fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
-                                    "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
-                                    "and date(ids.fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
-                                    "group by ids.id_articulo) " & _
+                                    "left join " & PreciosHasta("date(date_add('" & fechainicio & "', interval -1 day))") & " " & _
                                     "as c on c.id_articulo=a.id_articulo " & _
                                     "where i.id_sucursal='" & fila.Item(0) & "' " & _
                                     "and date(i.fechaalta)=date(date_add('" & fechainicio & "', " & _
@@ -68,12 +63,7 @@ Public Class FormDeterminacionCostoporSucursal
                     If Trim(ultimoinventario).Length > 0 Then
                         inventarioinicialquery = "select  sum(ifnull(i.fisico,0) * ifnull(c.preciounitario,0)) as total from inventariofisico i inner join articulo a on " & _
                         "a.id_articulo=i.id_articulo " & _
-                        "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
-                        "where p.status=1 and p.id_articulo=ids.id_articulo " & _
-                        "and date(p.fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
-                        "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
-                        "and date(ids.fechaalta) <= date(date_add('" & fechainicio & "', interval -1 day)) " & _
-                        "group by ids.id_articulo) " & _
+                        "left join " & PreciosHasta("date(date_add('" & fechainicio & "', interval -1 day))") & " " & _
                         "as c on c.id_articulo=a.id_articulo " & _
                         "where i.id_sucursal='" & fila.Item(0) & "' " & _
                         "and date(i.fechaalta)='" & funciones.ConvertirFechaaMysql(ultimoinventario) & "' " & _
@@ -117,12 +107,7 @@ Public Class FormDeterminacionCostoporSucursal
                                     "inner join ventainternadetalle vd on vd.id_ventainterna = v.id_ventainterna " & _
                                     "and vd.id_ventainternasucursal=v.id_sucursal " & _
                                     "inner join articulo a on a.id_articulo=vd.id_articulo " & _
-                                    "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
-                                    "where p.status=1 and p.id_articulo=ids.id_articulo " & _
-                                    "and date(p.fechaalta) <= '" & fechafin & "' " & _
-                                    "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
-                                    "and date(ids.fechaalta) <= '" & fechafin & "' " & _
-                                    "group by ids.id_articulo) as c on c.id_articulo=a.id_articulo " & _
+                                    "left join " & PreciosHasta("'" & fechafin & "'") & " as c on c.id_articulo=a.id_articulo " & _
                                     "where date(v.fechaalta) between '" & fechainicio & "' and '" & fechafin & "'  " & _
                                     "and v.id_sucursalventa='" & fila.Item(0) & "' and a.ID_TIPOARTICULO=1 and v.status=1 and vd.status=1 AND v.traspaso = 0;")
                 If Trim(return_string).Length > 0 Then traspasoventas = CDec(return_string)
@@ -134,12 +119,7 @@ Public Class FormDeterminacionCostoporSucursal
                                                           "(imd.ID_INVENTARIOMOVIMIENTO = im.ID_INVENTARIOMOVIMIENTO and " & _
                                                           "imd.ID_INVENTARIOMOVIMIENTOsucursal=im.id_sucursal) inner join " & _
                                                           "articulo a on (a.id_articulo=imd.id_articulo) " & _
-                                                          "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
-                                                          "where p.status=1 and p.id_articulo=ids.id_articulo " & _
-                                                          "and date(p.fechaalta) <= '" & fechafin & "' " & _
-                                                          "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
-                                                          "and date(ids.fechaalta) <= '" & fechafin & "' " & _
-                                                          "group by ids.id_articulo) as c on c.id_articulo=a.id_articulo " & _
+                                                          "left join " & PreciosHasta("'" & fechafin & "'") & " as c on c.id_articulo=a.id_articulo " & _
                                                           "where im.id_sucursal='" & fila.Item(0) & "' and " & _
                                                           "date(im.fechaalta) between '" & fechainicio & "' and '" & fechafin & "' " & _
                                                           "and im.status=1 and imd.status=1  and " & _
@@ -153,12 +133,7 @@ Public Class FormDeterminacionCostoporSucursal
                                                            "(imd.ID_INVENTARIOMOVIMIENTO = im.ID_INVENTARIOMOVIMIENTO and " & _
                                                            "imd.ID_INVENTARIOMOVIMIENTOsucursal=im.id_sucursal) inner join " & _
                                                            "articulo a on (a.id_articulo=imd.id_articulo) " & _
-                                                           "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
-                                                           "where p.status=1 and p.id_articulo=ids.id_articulo " & _
-                                                           "and date(p.fechaalta) <= '" & fechafin & "' " & _
-                                                           "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
-                                                           "and date(ids.fechaalta) <= '" & fechafin & "' " & _
-                                                           "group by ids.id_articulo) as c on c.id_articulo=a.id_articulo " & _
+                                                           "left join " & PreciosHasta("'" & fechafin & "'") & " as c on c.id_articulo=a.id_articulo " & _
                                                            "where im.id_sucursal='" & fila.Item(0) & "' and " & _
                                                            "date(im.fechaalta) between '" & fechainicio & "' and '" & fechafin & "' " & _
                                                            "and im.status=1 and imd.status=1  and " & _
@@ -172,12 +147,7 @@ Public Class FormDeterminacionCostoporSucursal
                 return_string = cnx.DevolverCAMPO(Me.Name, "select sum(i.fisico * ifnull(c.preciounitario,0)) as costo from inventariofisico i " & _
                                                            "inner join articulo a on " & _
                                                            "a.id_articulo=i.id_articulo " & _
-                                                           "left join (SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
-                                                           "where p.status=1 and p.id_articulo=ids.id_articulo " & _
-                                                           "and date(p.fechaalta) <= '" & fechafin & "' " & _
-                                                           "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
-                                                           "and date(ids.fechaalta) <= '" & fechafin & "' " & _
-                                                           "group by ids.id_articulo) as c on c.id_articulo=a.id_articulo " & _
+                                                           "left join " & PreciosHasta("'" & fechafin & "'") & " as c on c.id_articulo=a.id_articulo " & _
                                                            "where i.id_sucursal='" & fila.Item(0) & "' " & _
                                                            "and date(i.fechaalta)='" & fechafin & "' and i.status=1 and a.id_tipoarticulo=1;")
                 If Trim(return_string).Length > 0 Then baseinventariofinal = CDec(return_string)
@@ -268,4 +238,16 @@ Public Class FormDeterminacionCostoporSucursal
                 Me.Close()
         End Select
     End Sub
+
+    ''' <summary>The latest active purchase price of each article dated on or before fechaLimite
+    ''' (an SQL date expression), as a table to join on id_articulo.</summary>
+    Private Function PreciosHasta(fechaLimite As String) As String
+        Return "(SELECT ids.id_articulo, (SELECT p.preciounitario FROM compraprecioarticulo p " & _
+            "where p.status=1 and p.id_articulo=ids.id_articulo " & _
+            "and date(p.fechaalta) <= " & fechaLimite & " " & _
+            "order by p.fechaalta desc limit 1) as preciounitario FROM compraprecioarticulo ids where ids.status=1 " & _
+            "and date(ids.fechaalta) <= " & fechaLimite & " " & _
+            "group by ids.id_articulo)"
+    End Function
+
 End Class
