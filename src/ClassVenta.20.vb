@@ -61,7 +61,7 @@ Partial Public Class ClassVenta
                     FormVentaTelefonoNew.groupDatosClientes.Enabled = False
                     FormVentaTelefonoNew.groupDatosClientes.BackColor = Color.White
                     ' Both pending timers stay stopped while the form is refilled. They are
-                    ' started again at the end of the success path or in the error handler.
+                    ' started again when the click ends, in the Finally block.
                     FormVentaTelefonoNew.timerPendientes.Stop()
                     FormVentaTelefonoNew.TimerCreaPendientes.Stop()
                     timersDetenidos = True
@@ -350,23 +350,16 @@ Partial Public Class ClassVenta
                 FormPagoVenta.btnLimpiar.Enabled = False
 
 
-                ' Each form restarts the timers it stopped above. The counter form has only
-                ' timerPendientes.
-                If formulario = "FormVentaTelefono" Or formulario = "FormVentaTelefonoNew" Then
-                    FormVentaTelefonoNew.timerPendientes.Start()
-                    FormVentaTelefonoNew.TimerCreaPendientes.Start()
-
-                ElseIf formulario = "FormVenta" Or formulario = "FormVentaNew" Then
-                    FormVentaNew.timerPendientes.Start()
-                End If
             End If
 
 
         Catch ex As Exception
-            ' Errors are only logged, with nothing shown to the user. The timers stopped above are
-            ' restarted on this path.
+            ' Errors are only logged, with nothing shown to the user.
             cnx.Desconecta()
             cnx.Log(ex.Message, "ClassVenta", "BotonVentaPendienteClick()")
+        Finally
+            ' Each form restarts the timers it stopped above. The counter form has only
+            ' timerPendientes.
             If timersDetenidos Then
                 If formulario = "FormVentaTelefono" Or formulario = "FormVentaTelefonoNew" Then
                     FormVentaTelefonoNew.timerPendientes.Start()
