@@ -30,10 +30,11 @@ Partial Public Class FormPedidosEspeciales
                     End If
                 Else
                     gridPagos.Rows.Add(1, "PAGO EN EFECTIVO", txtEfectivo.Text, 0)
-                    ' limpiarFormaPago sets the missing amount to "0.00". Zero here means no
-                    ' advance was applied yet, so the count starts from the sale total.
+                    ' limpiarFormaPago sets the missing amount to "0.00". Zero here means no advance
+                    ' was subtracted yet (none, or one that covers the total), so the count starts
+                    ' from the sale total less the advance.
                     If CDec(txtFaltante.Text) = 0 Then
-                        txtFaltante.Text = CDec(txtTotalVenta.Text) - CDec(txtEfectivo.Text)
+                        txtFaltante.Text = CDec(txtTotalVenta.Text) - CDec(txtAnticipoTotales.Text) - CDec(txtEfectivo.Text)
                     Else
                         ' The missing amount already holds total minus advance. For example, with
                         ' a total of 500.00 and an advance of 200.00 it is 300.00; cash of 350.00
