@@ -167,15 +167,15 @@ Partial Public Class FormPedidosEspeciales
                 Return False
             End If
 
+            ' The sale is charged before the order is closed. A failed charge makes the
+            ' function return False with the order still open.
+            If Not hacerDescuento() Then Return False
+
             ' entregado = 2 closes the order. The order is keyed by txtOrden together with
             ' txtIdOrdenSucursal.
             qry = "UPDATE pedidoespecial SET entregado = 2, actualizacion = NOW(), id_usuarioactualiza = '" & IDUsuario & "' ,id_sucursalactualiza = '" & IDSucursal & "' WHERE id_pedidoespecial = '" & EscaparValorSql(txtOrden.Text) & "' AND id_sucursal = '" & EscaparValorSql(txtIdOrdenSucursal.Text) & "'"
             Dim idbitacora As Integer = cnx.manipuladorDatos(qry, True)
             cnx.Bitacora(idbitacora, "pedidoespecial", "UPDATE")
-
-            ' The UPDATE above has already run when this executes. An exception here makes the
-            ' function return False without reversing it.
-            hacerDescuento()
 
             ShowMessage.ShowMsg("EL PEDIDO HA SIDO TERMINADO")
             Return True
@@ -186,14 +186,14 @@ Partial Public Class FormPedidosEspeciales
 
     End Function
 
-    Private Sub hacerDescuento()
+    Private Function hacerDescuento() As Boolean
         Dim cVenta As New ClassVenta()
         ' The payment type comes from the latest deposit (highest id_anticipos). Rows(0) requires
         ' at least one deposit row, otherwise it throws.
         Dim InfoUltimoAnticipo As DataTable = cnx.DataTable("SELECT a.id_tipopagoventa, t.tipo FROM anticipos a INNER JOIN tipopagoventa t on t.id_tipopagoventa = a.id_tipopagoventa WHERE a.id_pedidoespecial = '" & EscaparValorSql(lblIdOrden.Text) & "' AND a.id_pedidoespecialsucursal = '" & EscaparValorSql(txtIdOrdenSucursal.Text) & "' ORDER BY a.id_anticipos DESC LIMIT 1;")
 
-        cVenta.CobrarVentaEspecial(1, lblIdCliente.Text, lblIdClienteSucursal.Text, txtNombre.Text, txtTotalVenta.Text, txtAnticipoTotales.Text, 9, gridProducto, Me.Name, InfoUltimoAnticipo.Rows(0).Item(0), InfoUltimoAnticipo.Rows(0).Item(1), txtTotal.Text, txtAnticipoTotales.Text, False, "")
-    End Sub
+        Return cVenta.CobrarVentaEspecial(1, lblIdCliente.Text, lblIdClienteSucursal.Text, txtNombre.Text, txtTotalVenta.Text, txtAnticipoTotales.Text, 9, gridProducto, Me.Name, InfoUltimoAnticipo.Rows(0).Item(0), InfoUltimoAnticipo.Rows(0).Item(1), txtTotal.Text, txtAnticipoTotales.Text, False, "")
+    End Function
 
     ''' <summary>
     ''' True when delivery is not today, or when the chosen time is at least two whole hours from
@@ -273,7 +273,7 @@ Partial Public Class FormPedidosEspeciales
     End Sub
     ''' <summary>
     ''' Returns True to block the change when the requested quantity is over the rolls available.
-    ''' Only rows with article "598" are checked, so with no such row it always returns False. The
+    ''' Only the current row is checked, and only when its article is "598", otherwise it returns False. The
     ''' limit is the global stock plus ValorOriginalRollos: a stock of 10 and an original 4 allows
     ''' up to 14.
     ''' </summary>
@@ -285,7 +285,7 @@ Partial Public Class FormPedidosEspeciales
         ' CInt throws if the configuration value or ValorOriginalRollos is empty or not numeric.
         Dim rollosTotales As Integer = CInt(ExistenciaDB) + CInt(ValorOriginalRollos)
         For Each Row As DataGridViewRow In Me.gridProducto.Rows
-            If Row.Cells("id_articulo").Value = "598" Then
+            If Row.Cells("id_articulo").Value = "598" AndAlso Row.Index = gridProducto.CurrentRow.Index Then
                 ' The number shown to the user is the global stock minus this row's current
                 ' quantity, floored at 0. It is not the limit tested below.
                 Dim rollosDisponibles As Integer = CInt(ExistenciaDB) - CInt(Row.Cells("cantidad").Value)
