@@ -28,8 +28,8 @@ Partial Public Class FormPrincipal
             ' The current time comes from the database server, so the comparison with horaConfig
             ' follows the server clock, not this workstation's.
             horaActual = TimeSpan.Parse(cnx.DevolverCAMPO(Me.Name, "SELECT CONCAT(TIME(NOW())) HORA;"))
-            totalCompras = cnx.DevolverCAMPO(Me.Name, "SELECT COUNT(ID_VENTAINTERNA) FROM ventainterna WHERE SURTIDO = 0 AND STATUS = 1 AND TRASPASO = 0 AND DATE(FECHAALTA) BETWEEN DATE(CURDATE()-5) AND CURDATE();")
-            totalTraspasos = cnx.DevolverCAMPO(Me.Name, "SELECT COUNT(ID_VENTAINTERNA) FROM ventainterna WHERE SURTIDO = 0 AND STATUS = 1 AND TRASPASO = 1 AND DATE(FECHAALTA) BETWEEN DATE(CURDATE()-5) AND CURDATE();")
+            totalCompras = cnx.DevolverCAMPO(Me.Name, "SELECT COUNT(ID_VENTAINTERNA) FROM ventainterna WHERE SURTIDO = 0 AND STATUS = 1 AND TRASPASO = 0 AND DATE(FECHAALTA) BETWEEN DATE_SUB(CURDATE(), INTERVAL 5 DAY) AND CURDATE();")
+            totalTraspasos = cnx.DevolverCAMPO(Me.Name, "SELECT COUNT(ID_VENTAINTERNA) FROM ventainterna WHERE SURTIDO = 0 AND STATUS = 1 AND TRASPASO = 1 AND DATE(FECHAALTA) BETWEEN DATE_SUB(CURDATE(), INTERVAL 5 DAY) AND CURDATE();")
             mensajeEnviado = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'MSJ TELEGRAM COMPRA PENDEINTE ENVIADO';")
 
             ' mensajeEnviado is a string compared with 0, so VB converts it at run time. A
