@@ -394,8 +394,8 @@ Partial Public Class FormPrincipal
                 Next
 
                 If ShowMessage.ShowMsg("LAS VENTAS CAPTURADAS DE PLATAFORMA SON:" & Chr(13) + Chr(10) & mensajeDePlataformas & Chr(13) + Chr(10) & "¿ESTÁ SGURO QUE SON TODAS?", "", ShowMsgButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
-                    ' If the supervisor ids stay 0 in this branch, the flow still goes on to the
-                    ' merma check without approval.
+                    ' If the supervisor ids stay 0 in this branch, the handler stops without a
+                    ' message.
                     cnx.permisoCoordinador()
 
                     If IDUsuarioSupervisor <> 0 And IDUsuarioSupervisorSuc <> 0 Then
@@ -409,6 +409,8 @@ Partial Public Class FormPrincipal
                         Else
                             'Sin proceso
                         End If
+                    Else
+                        Exit Sub
                     End If
 
 
@@ -474,10 +476,10 @@ Partial Public Class FormPrincipal
     End Sub
 
     ''' <summary>
-    ''' Any inventory movement of type 10 dated today counts, whatever its branch.
+    ''' Any inventory movement of type 10 dated today for this branch counts.
     ''' </summary>
     Function ValidarEnvioMerma()
-        If cnx.devolverRegistro(Me.Name, "SELECT * FROM inventariomovimiento WHERE id_tipomovimientoinventario = 10 AND date(fechaalta) = date(now());") Then
+        If cnx.devolverRegistro(Me.Name, "SELECT * FROM inventariomovimiento WHERE id_tipomovimientoinventario = 10 AND date(fechaalta) = date(now()) AND id_sucursal='" & IDSucursal & "';") Then
             Return True
         Else
             Return False
