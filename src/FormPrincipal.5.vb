@@ -340,11 +340,11 @@ Partial Public Class FormPrincipal
             End If
             If hora = "15" And bMsgRetirosTombola = True Then
                 ShowMessage.ShowMsg("SE LES RECUERDA QUE DEBEN HECHAR SUS RETIROS A LA TÓMBOLA")
-                bMsgRetirosTombola = True
+                bMsgRetirosTombola = False
             End If
             If hora = "17" And bMsgRetirosTombola2 = True Then
                 ShowMessage.ShowMsg("SE LES RECUERDA QUE DEBEN HECHAR SUS RETIROS A LA TÓMBOLA")
-                bMsgRetirosTombola2 = True
+                bMsgRetirosTombola2 = False
             End If
 
 
