@@ -304,7 +304,7 @@ Partial Public Class FormPrincipal
             HoraDesde = cnx.DevolverCAMPO(Me.Name, consulta).Split("-").GetValue(0)
             HoraHasta = cnx.DevolverCAMPO(Me.Name, consulta).Split("-").GetValue(1)
 
-            If ToolStripHora.Text.Substring(0, 5) < HoraDesde Or ToolStripHora.Text.Substring(0, 5) > HoraHasta Then
+            If Not (ToolStripHora.Text.Substring(0, 5) < HoraDesde Or ToolStripHora.Text.Substring(0, 5) > HoraHasta) Then
                 FormExtras.Show()
             Else
                 MsgBox("SE ENCUENTRA FUERA DE HORARIO PARA PEDIR EXTRAS", MsgBoxStyle.Information, "GRANJA EJEMPLO")
@@ -384,7 +384,8 @@ Partial Public Class FormPrincipal
 
     Public Sub HacerRespaldo()
         ' RunWorkerAsync raises InvalidOperationException while a previous backup is still
-        ' running, so a second request must wait until the worker finishes.
+        ' running, so a request made while the worker is busy is ignored.
+        If WorkerRespaldos.IsBusy Then Exit Sub
         WorkerRespaldos.RunWorkerAsync()
     End Sub
 
@@ -481,8 +482,8 @@ Partial Public Class FormPrincipal
                     ' The updater is started first, then this form closes; FormClosing disconnects
                     ' and exits the application.
                     Process.Start(Application.StartupPath & "\ActualizadorPuntoVenta.exe")
-                    Me.Dispose()
                     Me.Close()
+                    Me.Dispose()
                 End If
             Else
                 msginfo = "NO HAY VERSIONES RECIENTES DE SISTEMA," & vbNewLine & "SOPORTE SISTEMAS EXT 110"
