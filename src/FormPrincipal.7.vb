@@ -343,8 +343,15 @@ Partial Public Class FormPrincipal
         activar = cnx.DevolverCAMPO(Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ACTIVAR TIMER ACTIVA SYNC%';")
         ip_server = "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP SINCRONIZADOR SUCURSAL';"
         timer = cnx.DevolverCAMPO(Name, ip_server)
-        ' Takes the first IPv4 address that DNS resolves for this computer's name.
-        ip = Dns.GetHostEntry(My.Computer.Name).AddressList.FirstOrDefault(Function(a) a.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork).ToString
+        Try
+            ' Takes the first IPv4 address that DNS resolves for this computer's name.
+            Dim ipv4 As IPAddress = Dns.GetHostEntry(My.Computer.Name).AddressList.FirstOrDefault(Function(a) a.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork)
+            If ipv4 Is Nothing Then Exit Sub
+            ip = ipv4.ToString
+        Catch ex As Exception
+            cnx.Log(ex.Message, Name, "Timer_Update_Tick")
+            Exit Sub
+        End Try
         If timer = ip.Split(".").GetValue(3) Then
             If activar = "1" Then
                 SbActivarSincronizador(True)
