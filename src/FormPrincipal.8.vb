@@ -386,7 +386,7 @@ Partial Public Class FormPrincipal
 
         ' Profiles other than 15 get neither the form nor a message.
         If IDPerfil = 15 Then
-            If ToolStripHora.Text.Substring(0, 5) < HorarioInicio Or ToolStripHora.Text.Substring(0, 5) > HorarioFin Then
+            If ToolStripHora.Text.Substring(0, 5) >= HorarioInicio And ToolStripHora.Text.Substring(0, 5) <= HorarioFin Then
                 FormExtrasSupervisor.Show()
             Else
                 MsgBox("SE ENCUENTRA FUERA DE HORARIO PARA PEDIR EXTRAS", vbInformation, "PUNTO DE VENTA")
