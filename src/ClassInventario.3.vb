@@ -98,7 +98,7 @@ Partial Public Class ClassInventario
         End Try
         Return True
     End Function
-    Public Sub Producir()
+    Public Function Producir() As Boolean
         Dim Consulta As String
         Try
             Consulta = "call AltaProduccion(" & iID_ARTICULO & "," & dCANTIDAD & "," & IDSucursal & "," & IDUsuario & ", " & IDUsuarioSuc & ", " & iID_TIPOMOVIMIENTOINVENTARIO & ",@detalles,'" & funciones.ConvertirFechaHoraaMysql(fechaHora) & "' )"
@@ -112,8 +112,10 @@ Partial Public Class ClassInventario
             cnx.Desconecta()
             cnx.Log(ex.Message, "ClassInventario", "Producir")
             ShowMessage.ShowMsg(ex.Message & " :Producir", ShowMsgImage.Critical)
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
     Public Sub CargarTraspaso(ByVal DataGrid As DataGridView)
         Try
             DataGrid.DataSource = cnx.DataTable("SELECT t.ID_ARTICULO, a.NOMBRE, CANTIDAD,U.UNIDAD ,CANTIDADTOTAL as TOTAL, " & " if(US.UNIDAD is not null,US.UNIDAD,U.UNIDAD) AS RANGO " & " ,APS.PRECIOVENTA as PRECIO, " & " round((CANTIDAD * APS.PRECIOVENTA),2) as PRECIOTOTAL " & " FROM traspasoentradadetalle t " & " inner join ARTICULO a on (a.ID_ARTICULO = t.ID_ARTICULO) " & " INNER JOIN ARTICULOSUNIDADESVENTA AUV ON (AUV.ID_ARTICULOSUNIDADESVENTA = T.ID_ARTICULOSUNIDADESVENTA) " & " INNER JOIN UNIDAD U ON (U.ID_UNIDAD = AUV.ID_UNIDADENTRADAPRINCIPAL) " & " LEFT JOIN UNIDAD US ON (US.ID_UNIDAD = AUV.ID_UNIDADENTRADASECUNDARIO)  " & " INNER JOIN ARTICULOPRECIOSUCURSAL APS ON (APS.ID_ARTICULO = A.ID_ARTICULO) " & " where APS.STATUS = 1 AND t.ID_TRASPASOENTRADA=" & iID_TRASPASOENTRADA & "   AND AUV.STATUS=1 and  APS.ID_SUCURSAL=1  ; ")
