@@ -63,13 +63,14 @@ Public Class FormProduccion
             If ShowMessage.ShowMsg("¿DESEA DAR PRODUCCIÓN AL PRODUCTO?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
 
                 If DataGridProduccion.RowCount > 0 Then
-                    If txtCantidad.Text > 0 Then
+                    If txtCantidad.Text.Length = 0 OrElse txtCantidad.Text > 0 Then
                         With Inventario
                             .iID_ARTICULO = lblIDCompuesto.Text
                             If txtCantidad.Text.Length > 0 Then
                                 .dCANTIDADNECESARIA = txtCantidad.Text
                             Else
                                 .dCANTIDADNECESARIA = 1
+                                txtCantidad.Text = .dCANTIDADNECESARIA
                             End If
 
                             .MostrarArticulosCompuesto(DataGridProduccion)
@@ -132,12 +133,14 @@ Public Class FormProduccion
                     .sDETALLES = ""
                 End If
                 .dCosto = txtCosto.Text
-                .Producir()
+                If Not .Producir() Then Return False
                 Limpiar()
             End With
 
         Catch ex As MySql.Data.MySqlClient.MySqlException
-
+            cnx.Desconecta()
+            cnx.Log(ex.Message, "FormProduccion", "Producir")
+            Return False
         Catch ex As Exception
             cnx.Desconecta()
             cnx.Log(ex.Message, "FormProduccion", "Producir")
