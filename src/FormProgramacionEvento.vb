@@ -35,6 +35,9 @@ Public Class FormProgramacionEvento
         Catch ex As Exception
             ' Errors are only logged; the user sees no message.
             cnx.Log(ex.Message, Me.Name, "btnBuscar_Click_1")
+            lblIdCliente.Text = ""
+            txtSucursal.Text = ""
+            txtCliente.Text = ""
         End Try
     End Sub
 
