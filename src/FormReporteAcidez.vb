@@ -42,7 +42,7 @@ Public Class FormReporteAcidez
             Next
             sql = "SELECT '" & funciones.ConvertirFechaaMysql(DTP_INICIO) & "' AS fecha" & camposSelect & camposSelectPedido
             Dim cantidadAceite As String
-            cantidadAceite = cnx.DevolverCAMPO("", "SELECT COUNT(*) FROM historialpedidosaceite WHERE tipopedido LIKE '%automatico%' AND DATE(fechaalta) = '" & funciones.ConvertirFechaaMysql(DTP_INICIO) & "';")
+            cantidadAceite = cnx.DevolverCAMPO("", "SELECT COUNT(*) FROM historialpedidosaceite WHERE tipopedido LIKE '%automatico%' AND id_freidora IN (SELECT id_freidora FROM freidoras WHERE id_sucursal = '" & IDSucursal & "') AND DATE(fechaalta) = '" & funciones.ConvertirFechaaMysql(DTP_INICIO) & "';")
             rs = cnx.consulta(sql)
             ' One value per field: the date, one acidity per fryer, then one quantity per fryer.
             ' With 3 fryers that is 1 + 3 + 3 = 7 values, matching the 7 table columns.
