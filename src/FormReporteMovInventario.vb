@@ -29,7 +29,7 @@ Public Class FormReporteMovInventario
             ' IN clause below.
             tipomovimiento = cnx.DevolverCAMPO(Me.Name, "select group_concat(id_tipomovimientoinventario) from tipomovimientoinventario where (traspaso=1 or compra=1 or merma=1 or comprainterna=1 or produccion=1) and status=1;")
             ' An empty list would make "in ()" invalid SQL, so the query is skipped and the grid
-            ' keeps whatever rows it already had.
+            ' is emptied.
             If Trim(tipomovimiento).Length > 0 Then
                 gridMovimientos.DataSource = cnx.DataTable("select im.id_inventariomovimiento as IDMOVIMIENTO," _
          & "tm.tipo, " _
@@ -41,6 +41,8 @@ Public Class FormReporteMovInventario
          & " where im.status = 1 " _
          & " and im.ID_TIPOMOVIMIENTOINVENTARIO in (" & tipomovimiento & ")" _
          & " and im.id_sucursal='" & IDSucursal & "'" & busqueda & " order by im.id_inventariomovimiento;")
+            Else
+                gridMovimientos.DataSource = Nothing
             End If
             With gridMovimientos
                 If .RowCount > 0 Then
