@@ -79,7 +79,7 @@ Public Class FormReporteMovimientoArticulosSucursal
             Else
                 ' Lists the dates of the registers without a closing so the user knows which days
                 ' block the report.
-                mCorte = cnx.DevolverCAMPO(Me.Name, "select group_concat(date_format(fechaalta,'%d-%m-%Y')) from CAJA  where ID_SUCURSAL=" & IDSucursal & " and  FECHAALTA between date('" & fecha & "') and DATE_ADD(DATE('" & fechafin & "'), INTERVAL 1 DAY)  AND CORTE=0  group by id_caja;")
+                mCorte = cnx.DevolverCAMPO(Me.Name, "select group_concat(date_format(fechaalta,'%d-%m-%Y')) from CAJA  where ID_SUCURSAL=" & IDSucursal & " and  FECHAALTA between date('" & fecha & "') and DATE_ADD(DATE('" & fechafin & "'), INTERVAL 1 DAY)  AND CORTE=0 and status=1;")
                 lblCorte.Text = "NO SE HA HECHO EL CORTE DE CAJA DE LOS DÍAS: " & mCorte & ""
                 DataGridAnalisisVenta.Rows.Clear()
 
@@ -133,6 +133,7 @@ Public Class FormReporteMovimientoArticulosSucursal
         ' When Busqueda is True, one text change skips the search, and the flag is reset after
         ' every change.
         If Not Busqueda Then
+            lbIDArticulo.Text = ""
             With mClassArticulo
                 If txtArticulo.Text.Length > 0 Then
                     .LlenarGrid(cnx.DataTable("SELECT a.id_articulo,a.nombre,a.clave from inventario i inner join articulo a on (a.id_articulo=i.id_articulo) where i.id_sucursal='" & IDSucursal & "' and i.status=1 and a.status=1 and a.venta=if(a.venta=1 and compuesto=1,0,a.venta) and id_tipoarticulo=1  and a.nombre like '%" & Replace(Replace(Trim(txtArticulo.Text), "\", "\\"), "'", "''") & "%';"))
