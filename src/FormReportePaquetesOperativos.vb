@@ -118,7 +118,7 @@ SET @Porcentajecomision = (SELECT VALOR FROM configuracionesauditoria WHERE CONF
 SELECT TotalVenta, @refresco TotalRefresco, ROUND((TotalVenta),2) TotalVentaSinRefresco, CONCAT(@Porcentajecomision,'%') Porcentajecomision
 ,ROUND((TotalVenta) * (@Porcentajecomision/100),2) ComisionSinRefresco
 FROM (
-SELECT SUM(vdp.IMPORTEREAL) TotalVenta
+SELECT IFNULL(SUM(vdp.IMPORTEREAL),0) TotalVenta
 FROM venta v
 INNER JOIN ventadetallepago vdp ON vdp.id_venta = v.id_venta and vdp.id_sucursal = v.id_sucursal
 WHERE DATE(v.FECHAALTA) = '" & funciones.ConvertirFechaaMysql(dtpFechaInicio.Value) & "' AND v.STATUS = 1 AND v.ID_TIPOVENTA IN (1,2) ) T;#AND vdp.id_tipopagoventa = 1")
@@ -179,13 +179,13 @@ WHERE DATE(v.FECHAALTA) BETWEEN '" & funciones.ConvertirFechaaMysql(dtpFechaInic
 ,SUM(vd.CANTIDADPAQUETES) CANTIDADPAQUETES
 ,SUM(VDP.IMPORTEREAL) TOTALVENTA
 FROM venta v 
-INNER JOIN (SELECT v.ID_VENTA, SUM(vd.CANTIDAD) CANTIDADPAQUETES
+INNER JOIN (SELECT v.ID_VENTA, v.ID_SUCURSAL, SUM(vd.CANTIDAD) CANTIDADPAQUETES
 			FROM VENTA v
-			INNER JOIN ventadetalle vd ON vd.ID_VENTA = v.ID_VENTA
+			INNER JOIN ventadetalle vd ON vd.ID_VENTA = v.ID_VENTA AND vd.ID_SUCURSAL = v.ID_SUCURSAL
 			WHERE DATE(v.FECHAALTA) BETWEEN '" & funciones.ConvertirFechaaMysql(dtpFechaInicio.Value) & "' AND '" & funciones.ConvertirFechaaMysql(dtpFechaFin.Value) & "' AND v.STATUS = 1 #AND vd.STATUS = 1
-			GROUP BY v.ID_VENTA) vd ON vd.ID_VENTA = v.ID_VENTA
+			GROUP BY v.ID_VENTA, v.ID_SUCURSAL) vd ON vd.ID_VENTA = v.ID_VENTA AND vd.ID_SUCURSAL = v.ID_SUCURSAL
 INNER JOIN tipoventa tv ON tv.ID_TIPOVENTA = v.ID_TIPOVENTA
-INNER JOIN ventadetallepago vdp ON vdp.ID_VENTA = V.ID_VENTA
+INNER JOIN ventadetallepago vdp ON vdp.ID_VENTA = V.ID_VENTA AND vdp.ID_SUCURSAL = v.ID_SUCURSAL
 INNER JOIN tipopagoventa tpv ON tpv.ID_TIPOPAGOVENTA = vdp.ID_TIPOPAGOVENTA
 WHERE DATE(v.FECHAALTA) BETWEEN '" & funciones.ConvertirFechaaMysql(dtpFechaInicio.Value) & "' AND '" & funciones.ConvertirFechaaMysql(dtpFechaFin.Value) & "' AND v.STATUS = 1 #AND vd.STATUS = 1
 GROUP BY tv.ID_TIPOVENTA, tpv.ID_TIPOPAGOVENTA;")
@@ -193,6 +193,8 @@ GROUP BY tv.ID_TIPOVENTA, tpv.ID_TIPOPAGOVENTA;")
                 ' If either query returns no rows, the method leaves without printing or showing
                 ' any message.
                 If dt.Rows.Count = 0 Or dtDetalle.Rows.Count = 0 Then
+                    _FOLIOSF.Close()
+                    _FOLIOSF.Dispose()
                     Exit Sub
                 End If
 
