@@ -67,10 +67,10 @@ Public Class FormReporteTiempo
                 txtTotal.Text = tickets
                 ' Only orders that are no longer pending are spread across the bands.
                 Dim total As Integer = (tickets - Pendientes)
-                ' The loop ends once UnMinuto passes the completed-order count. Each pass adds the
-                ' band's TOTAL count plus the loop's own step of one, so a band with no orders
-                ' still moves the loop forward.
-                For UnMinuto = UnMinuto To total
+                ' The loop ends once UnMinuto reaches the completed-order count. Each pass advances
+                ' by the band's TOTAL count, the loop's own step of one standing in for one of
+                ' them, so a band with no orders still moves the loop forward.
+                For UnMinuto = UnMinuto To total - 1
                     ' The first band has no lower bound. Later bands start at the previous upper
                     ' bound. With an interval of 10, the bands are 0–10, then 10–20, then 20–30.
                     If MinutosA = 0 Then
@@ -79,9 +79,9 @@ Public Class FormReporteTiempo
                         Rengo3 = ""
                         rengo5 = ""
                     Else
-                        Rengo1 = " AND V2.STATUS=1 and time_to_sec(TIMEDIFF(HORAPAQUETE,HORAVENTA)) /60 >= " & MinutosA & " "
-                        Rengo2 = " AND V2.STATUS=1 and time_to_sec(TIMEDIFF(HORASALIDA,HORAPAQUETE)) /60 >= " & MinutosA & ""
-                        Rengo3 = " AND V2.STATUS=1 and time_to_sec(TIMEDIFF(HORAVUELTA,HORASALIDA)) /60 >= " & MinutosA & " "
+                        Rengo1 = " AND V2.STATUS=1 and time_to_sec(TIMEDIFF(HORAPAQUETE,HORAVENTA)) /60 > " & MinutosA & " "
+                        Rengo2 = " AND V2.STATUS=1 and time_to_sec(TIMEDIFF(HORASALIDA,HORAPAQUETE)) /60 > " & MinutosA & ""
+                        Rengo3 = " AND V2.STATUS=1 and time_to_sec(TIMEDIFF(HORAVUELTA,HORASALIDA)) /60 > " & MinutosA & " "
                         ' The counter sale type (MOSTRADOR=1) is timed from sale to packing. Other
                         ' types are timed from sale to return.
                         rengo5 = " and time_to_sec(TIMEDIFF(if((SELECT ID_TIPOVENTA FROM TIPOVENTA WHERE MOSTRADOR=1 AND STATUS=1 LIMIT 1) = " & id_tipoventa & " , HORAPAQUETE,HORAVUELTA), HORAVENTA)) /60  >= " & MinutosA & " "
@@ -97,7 +97,7 @@ Public Class FormReporteTiempo
                             contador = registros.GetValue(8)
                             DataGridTiempo.Rows.Add(registros.GetValue(0), registros.GetValue(1), registros.GetValue(2), registros.GetValue(3), registros.GetValue(4), registros.GetValue(5), registros.GetValue(6), registros.GetValue(7), registros.GetValue(8), registros.GetValue(9))
                         End While
-                        UnMinuto = UnMinuto + contador
+                        UnMinuto = UnMinuto + Math.Max(contador - 1, 0)
                         ' MinutosA must take the old upper bound before Minutos grows, or the next
                         ' band would have no width.
                         MinutosA = Minutos
@@ -122,9 +122,11 @@ Public Class FormReporteTiempo
         Catch emysql As MySql.Data.MySqlClient.MySqlException
 
             cnx.Log(emysql.Message, Name, "MostrarReporte()")
+            ShowMessage.ShowMsg("NO SE PUDO GENERAR EL REPORTE", ShowMsgImage.Alert)
         Catch ex As Exception
 
             cnx.Log(ex.Message, Name, "MostrarReporte()")
+            ShowMessage.ShowMsg("NO SE PUDO GENERAR EL REPORTE", ShowMsgImage.Alert)
         End Try
     End Sub
 
