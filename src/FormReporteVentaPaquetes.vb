@@ -326,7 +326,7 @@ Public Class FormReporteVentaPaquetes
                 nomcorte = cnx.DevolverCAMPO(Me.Name, "select group_concat(date_format(fechaalta,'%d-%m-%Y')) from CAJA " &
                                                            " where ID_SUCURSAL=" & IDSucursal & " and " &
                                                            " FECHAALTA between date('" & auxfechainicio & "') and DATE_ADD(DATE('" & auxfechamaximacorte & "'), INTERVAL 1 DAY) " &
-                                                           " AND CORTE=0 /*AND FECHACORTE IS NOT NULL*/ group by id_caja;")
+                                                           " AND CORTE=0 and status=1 /*AND FECHACORTE IS NOT NULL*/;")
 
                 lblCorte.Text = "NO SE HA HECHO EL CORTE DE CAJA DE LOS DÍAS: " & nomcorte & ""
                 DataGridAnalisisVenta.Rows.Clear()
