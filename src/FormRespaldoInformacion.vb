@@ -6,7 +6,7 @@ Public Class FormRespaldoInformacion
 
     Private Sub FormRespaldoInformacion_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' One stamp names both files, so the local and mapped-drive copies match.
-        Dim currentDate2 As String = DateTime.Now.ToString("ddMMyy_hhmmss")
+        Dim currentDate2 As String = DateTime.Now.ToString("ddMMyy_HHmmss")
         Dim archivoOrigen As String = ""
         Dim archivoDestino As String = ""
 
@@ -31,8 +31,10 @@ Public Class FormRespaldoInformacion
             If DataGridView1.RowCount > 0 Then
 
                 'RESPALDO EN ARCHIVOS TEXTO PURO
-                Funciones.RespaldoInformacionSqlconsulta(DataGridView1, archivoOrigen & "\ConsultaSql-" & nombreSuc & "-" & currentDate2)
-                Funciones.RespaldoInformacionSqlconsulta(DataGridView1, archivoDestino & "ConsultaSql-" & nombreSuc & "-" & currentDate2)
+                If Not (Funciones.RespaldoInformacionSqlconsulta(DataGridView1, archivoOrigen & "\ConsultaSql-" & nombreSuc & "-" & currentDate2) And
+                        Funciones.RespaldoInformacionSqlconsulta(DataGridView1, archivoDestino & "ConsultaSql-" & nombreSuc & "-" & currentDate2)) Then
+                    Throw New IOException("NO SE PUDO ESCRIBIR EL ARCHIVO DE RESPALDO.")
+                End If
 
                 ' Rows are marked sent only after both files are written, so a failed copy leaves
                 ' them pending. Column 0 holds ID_CONSULTASQL.
@@ -45,8 +47,10 @@ Public Class FormRespaldoInformacion
             Me.Close()
 
         Catch ex As Exception
-            ' Errors are only logged; no message is shown and the form stays open.
+            ' Errors are logged and shown to the user, then the form is closed.
             cnx.Log(ex.Message(), Me.Name, "FormRespaldoInformacion_Shown")
+            ShowMessage.ShowMsg("NO SE PUDO REALIZAR EL RESPALDO: " & ex.Message, ShowMsgImage.Alert)
+            Me.Close()
         End Try
     End Sub
 
