@@ -254,13 +254,13 @@ dr.GetValue(17))
                         gridSalidas.Rows.Add(0, dr.GetValue(0), dr.GetValue(1), Nothing, Nothing, Nothing, Nothing, "PEDIDO ESPECIAL", Nothing, dr.GetValue(2), "-", "-", "-", "-", "-", "-")
                     End If
 
-                End While
+                    ' Keeps the id and branch of the special order for the UPDATE in btnSalida. With
+                    ' LIMIT 1 this is the only special row.
+                    Dim PARTIR As String() = dr.GetValue(1).ToString().Split("-")
+                    idPedidoEspecial = PARTIR(0)
+                    idPedidoEspecialSucursal = PARTIR(1)
 
-                ' Keeps the id and branch of the special order for the UPDATE in btnSalida. With
-                ' LIMIT 1 this is the only special row.
-                Dim PARTIR As String() = dr.GetValue(1).ToString().Split("-")
-                idPedidoEspecial = PARTIR(0)
-                idPedidoEspecialSucursal = PARTIR(1)
+                End While
             End If
             dr.Close()
             cnx.Desconecta()
@@ -306,6 +306,9 @@ dr.GetValue(17))
 
         Else
 
+            If e.RowIndex < 0 Then
+                Exit Sub
+            End If
             Dim token = ""
             ' A DBNull colonia goes to Formapas as an empty string.
             token = IIf(gridSalidas("colonia", e.RowIndex).Value Is DBNull.Value, "", gridSalidas("colonia", e.RowIndex).Value)
@@ -638,6 +641,9 @@ dr.GetValue(17))
                     ' downward keeps every index not yet visited valid.
                     For i = gridSalidas.Rows.Count - 1 To 0 Step -1
                         If gridSalidas.Rows(i).Cells(0).Value = True Or gridSalidas.Rows(i).Cells(0).Value = 1 Then
+                            If gridSalidas.Rows(i).Cells(7).Value = "PEDIDO ESPECIAL" Then
+                                cnx.manipuladorDatos("UPDATE pedidoespecial SET recordatorio = 2 WHERE id_pedidoespecial = '" & idPedidoEspecial & "' AND id_sucursal = '" & idPedidoEspecialSucursal & "'", False)
+                            End If
                             actualizarTiempo(Nothing, gridSalidas.Rows(i).Cells(1).Value)
                             siEsta = siEsta & gridSalidas.Rows(i).Cells(1).Value & ", "
 
