@@ -93,7 +93,7 @@ Public Class FormTiemposProduccion
             HoraActual = HoraActual.Substring(0, 2) & ":00:00"
             HoraSiguiente = CDbl(HoraActual.Substring(0, 2)) + 1 & ":00:00"
             Dim consultatmp As String = "select concat(v.id_venta, '-', vd.id_articulo),vd.id_articulo,concat('- ', vd.cantidad, ' ', a.nombre), v.fechaalta, tp.tiempo_produccion from venta v inner join ventadetalle vd ON v.id_venta = vd.id_venta and v.id_sucursal = vd.id_ventasucursal inner join tiempoproduccion tp ON vd.id_articulo = tp.id_articulo inner join articulo a ON vd.id_articulo = a.id_articulo where v.status = 1 and vd.status = 1 and armado = 0 and date(v.fechaalta) = curdate() and id_tipoventa = 1 and tp.status = 1 and vd.produccion = 0;"
-            Dim consulta As String = "select concat(ifnull(v.id_venta,''),'-',ifnull(vd.id_articulo,'')), vtd.id_articulo,concat('- ',vtd.cantidad,' ',a.nombre),vt.fechaalta,tp.tiempo_produccion, concat(vt.id_venta,'-',vtd.id_articulo) from ventatmp vt inner join ventatmpdetalle vtd on vt.id_venta = vtd.id_venta and vt.id_sucursal = vtd.id_ventasucursal inner join tiempoproduccion tp ON vtd.id_articulo = tp.id_articulo inner join articulo a on tp.id_articulo = a.id_articulo left join venta v on vt.id_tabla = v.id_venta and vt.id_tablasucursal = v.ID_SUCURSAL left join ventadetalle vd on v.id_venta = vd.id_venta and v.id_sucursal = vd.id_ventasucursal  and vd.produccion = 0 where date(vt.fechaalta) = curdate() and vtd.status = 1 and vt.status <> 0;"
+            Dim consulta As String = "select concat(ifnull(v.id_venta,''),'-',ifnull(vd.id_articulo,'')), vtd.id_articulo,concat('- ',vtd.cantidad,' ',a.nombre),vt.fechaalta,tp.tiempo_produccion, concat(vt.id_venta,'-',vtd.id_articulo) from ventatmp vt inner join ventatmpdetalle vtd on vt.id_venta = vtd.id_venta and vt.id_sucursal = vtd.id_ventasucursal inner join tiempoproduccion tp ON vtd.id_articulo = tp.id_articulo inner join articulo a on tp.id_articulo = a.id_articulo left join venta v on vt.id_tabla = v.id_venta and vt.id_tablasucursal = v.ID_SUCURSAL left join ventadetalle vd on v.id_venta = vd.id_venta and v.id_sucursal = vd.id_ventasucursal where ifnull(vd.produccion, 0) = 0 and date(vt.fechaalta) = curdate() and vtd.status = 1 and vt.status <> 0;"
             Dim consultacalle As String = "select concat(v.id_venta, '-', vd.id_articulo),vd.id_articulo, concat('- ', vd.cantidad, ' ', a.nombre),v.fechaalta,tp.tiempo_produccion from venta v inner join ventadetalle vd ON v.id_venta = vd.id_venta and v.id_sucursal = vd.id_ventasucursal inner join tiempoproduccion tp ON vd.id_articulo = tp.id_articulo inner join articulo a ON vd.id_articulo = a.id_articulo left join ventatmp vt ON v.id_venta <> vt.id_tabla and v.id_sucursal <> vt.id_tablasucursal and date(vt.fechaalta) = curdate() where v.status = 1 and date(v.fechaalta) = curdate() and v.armado = 0 and v.id_tipoventa = 2 and v.id_sucursal = " & IDSucursal & " and vd.produccion = 0;"
             ' The label text records the hour last loaded; the production grid is cleared and
             ' reloaded only when both its start and its end differ from the current hour.
@@ -135,6 +135,8 @@ Public Class FormTiemposProduccion
                             If r0.Item(5) = dgvTickets.Rows(i).Cells(5).Value Then
                                 r = True
                             End If
+                        ElseIf r0.Item(0) = dgvTickets.Rows(i).Cells(0).Value Then
+                            r = True
                         End If
                     Next
                     If r = False Then
@@ -213,7 +215,7 @@ Public Class FormTiemposProduccion
         Try
             ' Polling is paused while the hourly totals load and restarted at 500 ms afterwards.
             Timer2.Stop()
-            Dim consulta As String = "select a.nombre, sum(cantidad) from inventariomovimiento im inner join inventariomovimientodetalle imd on im.id_inventariomovimiento = imd.id_inventariomovimiento and im.id_sucursal = imd.id_inventariomovimientosucursal inner join articulo a on imd.id_articulo = a.id_articulo where imd.id_articulo in(57,58) and imd.id_sucursal = " & IDSucursal & " and date(imd.fechaalta) between '2017-12-01' and '2017-12-31' and time(imd.fechaalta) between '" & HoraActual & "' and '" & HoraSiguiente & "' and imd.status = 1 and id_tipomovimientoinventario = 15 and im.status = 1 group by imd.id_articulo;"
+            Dim consulta As String = "select a.nombre, sum(cantidad) from inventariomovimiento im inner join inventariomovimientodetalle imd on im.id_inventariomovimiento = imd.id_inventariomovimiento and im.id_sucursal = imd.id_inventariomovimientosucursal inner join articulo a on imd.id_articulo = a.id_articulo where imd.id_articulo in(57,58) and imd.id_sucursal = " & IDSucursal & " and date(imd.fechaalta) = curdate() and time(imd.fechaalta) between '" & HoraActual & "' and '" & HoraSiguiente & "' and imd.status = 1 and id_tipomovimientoinventario = 15 and im.status = 1 group by imd.id_articulo;"
             Dim dtp = cnx.DataTable(consulta)
             If dtp.Rows.Count > 0 Then
                 For Each r As DataRow In dtp.Rows
@@ -225,6 +227,8 @@ Public Class FormTiemposProduccion
             Timer2.Start()
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CargarProduccion")
+            Timer2.Interval = 500
+            Timer2.Start()
         End Try
     End Sub
 
