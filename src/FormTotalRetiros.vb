@@ -191,6 +191,8 @@ Public Class FormTotalRetiros
                 If IDUsuariopaquete = 0 And IDUsuariopaqueteSuc = 0 Then
                     Exit Sub
                 End If
+                IDUsuarioSupervisor = IDUsuariopaquete
+                IDUsuarioSupervisorSuc = IDUsuariopaqueteSuc
             Else
                 FormAutorizaciones.opcion = "VIDEOS"
                 FormAutorizaciones.ShowDialog()
@@ -204,14 +206,15 @@ Public Class FormTotalRetiros
             ' typed in. The returned idretiro is taken as the new row's id.
             idretiro = cnx.manipuladorDatos("insert into valoresretiros set id_sucursalalta='" & IDSucursal & "', id_sucursal='" & IDSucursal & "', id_usuario='" & IDUsuario & "', id_usuariosucursal='" & IDUsuarioSuc & "', totalentregado='" & Trim(txtTotal.Text) & "', totalrecibido='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(Trim(txtRetirar.Text)) & "', observacion='" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(observ) & "', fecharecoleccion='" & fecha & "', fechaalta=now(), status=1;", True)
             ' Ties the supervisor approval to the valoresretiros row just inserted.
-            cnx.Autorizaciones(IDUsuarioSupervisor, IDUsuarioSupervisorSuc, idretiro, "valoresretiros", "AUTORIZA EL NÚMERO DE RETIROS QUE LLEVA VALORES.", IDUsuario, IDUsuarioSuc)
             If idretiro > 0 Then
+                cnx.Autorizaciones(IDUsuarioSupervisor, IDUsuarioSupervisorSuc, idretiro, "valoresretiros", "AUTORIZA EL NÚMERO DE RETIROS QUE LLEVA VALORES.", IDUsuario, IDUsuarioSuc)
                 ShowMessage.ShowMsg("SE GUARDÓ CON ÉXITO", ShowMsgImage.Info)
             End If
             ' Reloading makes the new collection count against the pending total.
             MostrarTotales()
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "guardar()")
+            ShowMessage.ShowMsg("NO SE PUDO GUARDAR LA INFORMACIÓN: " & ex.Message, ShowMsgImage.Alert)
         End Try
     End Sub
 
