@@ -289,8 +289,8 @@ Public Class FormTraspasoEntradaManual
 
                         IDVentaInterna = .AltaTraspasoEntrada
 
-                        ' Only the per-row work depends on a positive header id; the event log,
-                        ' ticket and reset after this block run either way.
+                        ' The per-row work, event log, ticket and reset all depend on a positive
+                        ' header id; otherwise an alert is shown and the grid is kept.
                         If IDVentaInterna > 0 Then
 
                             For Each Elerow As DataGridViewRow In DataGridCompra.Rows
@@ -304,7 +304,7 @@ Public Class FormTraspasoEntradaManual
                                     cnx.manipuladorDatos(" INSERT INTO INVENTARIO SET " _
                                 & " ID_SUCURSAL = " & ModuloVariablesGlobales.IDSucursal & ", " _
                                  & " ID_ARTICULO = " & .iID_ARTICULO & ", " _
-                                 & " EXISTENCIA = " & Elerow.Cells("CANTIDAD").Value & ", " _
+                                 & " EXISTENCIA = 0, " _
                                 & " ID_TIPOSALIDA =1, " _
                                   & " REORDEN = 1, " _
                                   & " MINIMO = 1, " _
@@ -338,6 +338,9 @@ Public Class FormTraspasoEntradaManual
                             Next
 
                             ArticulosAfectados = ArticulosAfectados.TrimEnd(",")
+                        Else
+                            ShowMessage.ShowMsg("ERROR AL GUARDAR EL TRASPASO DE ENTRADA", ShowMsgImage.Alert)
+                            Exit Sub
                         End If
 
                         ' The acceptance criterion comes from the event type picked in the motive
@@ -705,6 +708,7 @@ Public Class FormTraspasoEntradaManual
         Dim columna As Integer = Me.DataGridCompra.CurrentCell.ColumnIndex
         If (columna = 4) Then
             Dim validar As TextBox = CType(e.Control, TextBox)
+            RemoveHandler validar.KeyPress, AddressOf validar_Keypress
             AddHandler validar.KeyPress, AddressOf validar_Keypress
         End If
     End Sub
