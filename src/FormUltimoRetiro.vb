@@ -106,6 +106,7 @@ Public Class FormUltimoRetiro
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "btnRetiro_Click")
+            ShowMessage.ShowMsg("NO SE PUDO COMPLETAR EL ÚLTIMO RETIRO." & vbCrLf & "VERIFIQUE EL MOVIMIENTO CON SU COORDINADOR ANTES DE INTENTARLO DE NUEVO.", ShowMsgImage.Alert)
         End Try
     End Sub
 
