@@ -13,7 +13,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             Dim PosY = 2
             Dim FilasTotal, ResidueBotones, FilaActual As Decimal
             Dim Filasdisponibles As Integer
-            panelArticulos.Controls.Clear()
+            LimpiarPanelArticulos()
 
             If (BotonFamilia Is Nothing) Then
                 Exit Sub
@@ -113,18 +113,18 @@ Partial Public Class FormVentaCortesiaSupervisor
 
     Private Sub CrearBotonesArticulos(ByVal IDFamilia As String, id_articulo_depende As Integer, Optional promo As Boolean = False, Optional cambio As Boolean = False)
         Dim indice As Integer = 0
+        Dim Query As MySqlDataReader = Nothing
         Try
 
             ' Kept so BotonArticuloClick knows these buttons belong to a promotion.
             promocion = promo
 
-            panelArticulos.Controls.Clear()
+            LimpiarPanelArticulos()
 
             ' Cleared before the query so an empty result leaves no buttons from the previous
             ' family.
             BotonArticulo = Nothing
             BotonImagen = Nothing
-            Dim Query As MySqlDataReader
             Dim Imagen As Byte()
             If (id_articulo_depende = 0) Then
                 Query = cnx.consulta(" select a.ID_ARTICULO,if(NOMBRE is null,'S/NOMBRE',nombre) as nombre,IMAGEN,PRECIOVENTA, PUNTOS FROM ARTICULO A " _
@@ -199,6 +199,11 @@ Partial Public Class FormVentaCortesiaSupervisor
         Catch ex As Exception
 
             cnx.Log(ex.Message, Me.Name(), "CrearBotones")
+        Finally
+            If Query IsNot Nothing AndAlso Not Query.IsClosed Then
+                Query.Close()
+                cnx.Desconecta()
+            End If
         End Try
 
 
@@ -213,7 +218,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             Dim Filasdisponibles As Integer
 
 
-            panelArticulos.Controls.Clear()
+            LimpiarPanelArticulos()
             If (BotonArticulo Is Nothing) Then
                 Exit Sub
             End If
@@ -500,6 +505,15 @@ Partial Public Class FormVentaCortesiaSupervisor
             cnx.Log(ex.Message, Me.Name, "CalcularTotalVenta")
         End Try
 
+    End Sub
+
+    Private Sub LimpiarPanelArticulos()
+        Dim anteriores(panelArticulos.Controls.Count - 1) As Control
+        panelArticulos.Controls.CopyTo(anteriores, 0)
+        panelArticulos.Controls.Clear()
+        For Each anterior As Control In anteriores
+            anterior.Dispose()
+        Next
     End Sub
 
 End Class
