@@ -12,7 +12,7 @@ Partial Public Class FormVentaCortesiaSupervisor
     Private Sub AgregaArticuloyCompuesto(ByVal id_articulo As Integer, ByVal id_cambio As Integer, Optional ByVal cantidad As Decimal = 1)
 
         Dim distinct_id_padre As Integer
-        Dim data As MySqlDataReader
+        Dim data As MySqlDataReader = Nothing
         Dim filas As Integer
         Dim Articulos As New ArrayList()
         Dim id_promo As String
@@ -46,11 +46,13 @@ Partial Public Class FormVentaCortesiaSupervisor
             Else
                 ' An article with no sale price, or a price of 0, takes the price of a promotion
                 ' that contains it, and 0 if there is none.
-                data = cnx.consulta("SELECT ID_ARTICULO, NOMBRE, compuesto, if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "'),0),precioventa) as precio, PUNTOS FROM articulo WHERE ID_ARTICULO ='" & id_articulo & "' AND status=1 LIMIT 0,1;")
+                data = cnx.consulta("SELECT ID_ARTICULO, NOMBRE, compuesto, if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "' LIMIT 1),0),precioventa) as precio, PUNTOS FROM articulo WHERE ID_ARTICULO ='" & id_articulo & "' AND status=1 LIMIT 0,1;")
             End If
 
             If data.HasRows Then
                 data.Read()
+            End If
+            If data.HasRows AndAlso Not data.IsDBNull(0) Then
 
                 If promocion = True Then
                     ' With no parent preset, the promotion groups under the first article id of
@@ -114,6 +116,11 @@ Partial Public Class FormVentaCortesiaSupervisor
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
+        Finally
+            If data IsNot Nothing AndAlso Not data.IsClosed Then
+                data.Close()
+                cnx.Desconecta()
+            End If
         End Try
 
     End Sub
@@ -211,7 +218,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             txtTotalVenta.Text = "0.00"
 
             ' Old article buttons are cleared before the family buttons are rebuilt.
-            panelArticulos.Controls.Clear()
+            LimpiarPanelArticulos()
             funciones.RecorrerControles(PanelVentaFinal, False)
             PanelVentaFinal.Visible = False
 
@@ -287,7 +294,6 @@ Partial Public Class FormVentaCortesiaSupervisor
     ''' </summary>
     Private Sub MoverRegistro(ByVal Mover As Integer)
         Dim Fila, Total, siguiente_visible, i, anterior_visible, validador_desc As Integer
-        Dim primero As Boolean
         Try
             Total = DataGridVenta.RowCount
             If Total > 0 Then
@@ -310,12 +316,10 @@ Partial Public Class FormVentaCortesiaSupervisor
                         End If
                         If DataGridVenta.Rows(anterior_visible).Visible = False Then
                             For i = Fila - 1 To 0 Step -1
-                                If DataGridVenta.Rows(anterior_visible).Visible = True Or primero = True Then
-                                    DataGridVenta.Rows(anterior_visible - 1).Selected = True
-                                    DataGridVenta.CurrentCell = DataGridVenta.Item(0, anterior_visible - 1)
-                                    primero = False
-                                Else
-                                    primero = True
+                                If DataGridVenta.Rows(i).Visible = True Then
+                                    DataGridVenta.Rows(i).Selected = True
+                                    DataGridVenta.CurrentCell = DataGridVenta.Item(0, i)
+                                    Exit For
                                 End If
                             Next
                         Else
@@ -326,13 +330,11 @@ Partial Public Class FormVentaCortesiaSupervisor
                         If Fila < Total - 1 Then
                             siguiente_visible = Fila + 1
                             If DataGridVenta.Rows(siguiente_visible).Visible = False Then
-                                For i = Fila To Total - 1 Step 1
-                                    If DataGridVenta.Rows(siguiente_visible).Visible = True Or primero = True Then
-                                        DataGridVenta.Rows(siguiente_visible + 1).Selected = True
-                                        DataGridVenta.CurrentCell = DataGridVenta.Item(0, siguiente_visible + 1)
-                                        primero = False
-                                    Else
-                                        primero = True
+                                For i = Fila + 1 To Total - 1 Step 1
+                                    If DataGridVenta.Rows(i).Visible = True Then
+                                        DataGridVenta.Rows(i).Selected = True
+                                        DataGridVenta.CurrentCell = DataGridVenta.Item(0, i)
+                                        Exit For
                                     End If
                                 Next
                             Else
