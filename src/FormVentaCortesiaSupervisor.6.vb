@@ -22,6 +22,7 @@ Partial Public Class FormVentaCortesiaSupervisor
         Try
             'Comparamos si la cantidad removida en el datagrid corresponde a la requerida para aplicar la promocion
             For i As Integer = (DataGridVenta.Rows.Count() - 1) To 0 Step -1
+                If i > DataGridVenta.Rows.Count() - 1 Then Continue For
                 'Primeramente hay que validar si la promocion se cumplio. Esto es cuando la compra minima es menor al total de la venta
                 If Not (DataGridVenta.Rows(i).Cells("id_promocion").Value.ToString() = "") And DataGridVenta.Rows(i).Cells("promo").Value = 1 And Not (DataGridVenta.Rows(i).Cells("cantidad").Value.ToString() = "") And Not (DataGridVenta.Rows(i).Cells("compraminima").Value.ToString() = "") Then
                     ' If the promotion's minimum purchase is above the current total, the
@@ -186,6 +187,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "btnPendiente_Click()")
+            ShowMsg("OCURRIÓ UN ERROR AL GUARDAR LA CORTESÍA" & vbCrLf & ex.Message, ShowMsgImage.Alert)
         End Try
     End Sub
     Private Sub cmbSucursales_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbSucursales.KeyPress
