@@ -30,7 +30,7 @@ Partial Public Class FormVentaNew
         Try
             lbTitulo.Text = "ARTÍCULOS DE PROMOCIÓN"
 
-            panelArticulos.Controls.Clear()
+            LimpiarPanelArticulos()
             BotonArticulo = Nothing
             BotonImagen = Nothing
 
@@ -63,10 +63,10 @@ LEFT JOIN promocionaplica pa ON (pa.ID_PROMOCION = p.ID_PROMOCION)
 LEFT JOIN promociondias pd ON (pd.ID_PROMOCION = p.ID_PROMOCION AND pd.STATUS = 1)
 WHERE (CURDATE() BETWEEN p.FECHAINICIO AND p.FECHAFIN)
 AND p.status = 1 AND ps.status = 1 AND ps.id_sucursal = '" & IDSucursal & "' AND '" & CDec(txtTotalVenta.Text) & "' >= p.compraminima
-AND IF(pa.ID_ARTICULO IS NULL,1,pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND ligadoarticulo = 1
+AND IF(pa.ID_ARTICULO IS NULL,1,pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND (ligadoarticulo = 1" & filtro & ")
 AND IF(pd.ID_DIA IS NULL,1,pd.ID_DIA = DAYOFWEEK(NOW())) = 1
 AND aplicahora = 0 AND (p.MOSTDOM = 0 OR p.MOSTDOM = 1 OR p.MOSTDOM = 4)
-" & filtro & " GROUP BY p.id_promocion
+ GROUP BY p.id_promocion
 UNION ALL
 SELECT p.id_promocion,p.nombre,p.imagen,p.especial,p.cantidadespecial,p.aplicahora,p.horainicio,p.horafin,p.cantidadxticket
 FROM promocion p
@@ -75,10 +75,10 @@ LEFT JOIN promocionaplica pa ON (pa.ID_PROMOCION = p.ID_PROMOCION)
 LEFT JOIN promociondias pd ON (pd.ID_PROMOCION = p.ID_PROMOCION AND pd.STATUS = 1)
 WHERE (CURDATE() BETWEEN p.FECHAINICIO AND p.FECHAFIN)
 AND p.status = 1 AND ps.status = 1 AND ps.id_sucursal = '" & IDSucursal & "' AND '" & CDec(txtTotalVenta.Text) & "' >= p.compraminima
-AND IF(pa.ID_ARTICULO IS NULL,1,pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND ligadoarticulo = 1
+AND IF(pa.ID_ARTICULO IS NULL,1,pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND (ligadoarticulo = 1" & filtro & ")
 AND IF(pd.ID_DIA IS NULL,1,pd.ID_DIA = DAYOFWEEK(NOW())) = 1
 AND aplicahora = 1 AND TIME(NOW()) >= TIME(p.horainicio) AND TIME(NOW()) <= TIME(p.horafin) AND (p.MOSTDOM = 0 OR p.MOSTDOM = 1 OR p.MOSTDOM = 4)
-" & filtro & " GROUP BY p.id_promocion;")
+ GROUP BY p.id_promocion;")
                 ElseIf id_promocion > 0 And especial = True Then
 
                     ' Set here and in the next branch but never cleared in this method.
@@ -315,6 +315,7 @@ AND TIME(NOW()) >= TIME(horainicio) AND TIME(NOW()) <= TIME(horafin) AND p.id_pr
             If e.KeyCode = Keys.F4 And e.Modifiers = Keys.Alt Then
                 If DataGridVenta.RowCount > 0 Then
                     If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
+                        LiberarControles()
                         Me.Controls.Clear()
                         Me.Close()
                         e.Handled = True
@@ -322,6 +323,7 @@ AND TIME(NOW()) >= TIME(horainicio) AND TIME(NOW()) <= TIME(horafin) AND p.id_pr
                         e.Handled = True
                     End If
                 Else
+                    LiberarControles()
                     Me.Controls.Clear()
                     Me.Close()
                     e.Handled = True
