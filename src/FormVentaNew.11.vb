@@ -135,6 +135,7 @@ Partial Public Class FormVentaNew
 
     Private Sub btnAplicaCortesia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAplicaCortesia.Click
         Dim tieneCoord As Boolean = False
+        Dim ventaCobrada As Boolean = False
         Dim IDVenta As Integer = 0
         Dim FpagoID As Integer = 6
         Try
@@ -215,6 +216,7 @@ Partial Public Class FormVentaNew
                                                    Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text),
                                                    txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, FpagoID, codigoCortesia, DataGridVenta, "FormVenta",
                                                    0, False, False, "", "", "", "", "", 0, False, 0, 0, 0, False, 0D)
+                                ventaCobrada = True
                                 ' RelacionVentaCortesia and Autorizaciones both read
                                 ' ventas.FolioConfirmacion, so they must stay after CobrarVenta.
                                 ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, Nothing, Nothing, Trim(lbIDCortesia.Text), Trim(lbIDSuc.Text), IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
@@ -243,6 +245,7 @@ Partial Public Class FormVentaNew
                                                        Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text),
                                                        txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, FpagoID, " CÓDIGO DE CORTESÍA: " & codigoCortesia, DataGridVenta, "FormVenta",
                                                        0, False, False, "", "", "", "", "", 0, False, 0, 0, 0, False, 0D)
+                                    ventaCobrada = True
                                     ' In this path the courtesy ids go in the third and fourth
                                     ' arguments. The card path passes its ids in the fifth and
                                     ' sixth, and the manual path passes none. These ids come from
@@ -294,6 +297,7 @@ Partial Public Class FormVentaNew
                                            Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text),
                                            txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, FpagoID, codigoCortesia, DataGridVenta, "FormVenta",
                                            0, False, False, "", "", "", "", "", 0, False, 0, 0, 0, False, 0D)
+                        ventaCobrada = True
                         ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, Nothing, Nothing, Nothing, Nothing, IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
 
                         cnx.Autorizaciones(IDUsuarioSupervisor, IDUsuarioSupervisorSuc, ventas.FolioConfirmacion, "CORTESIA", Trim(txtMotivoCortesia.Text), IDUsuario, IDUsuarioSuc)
@@ -308,8 +312,13 @@ Partial Public Class FormVentaNew
             End If
 
         Catch ex As Exception
-            ' Errors are only logged. Steps that finished before the error are not undone here.
+            ' Steps that finished before the error are not undone here. If the sale was already
+            ' charged, the user is told and the panel is cleared so it is not applied twice.
             cnx.Log(ex.Message, Me.Name, "btnAplicaCortesia_Click()")
+            If ventaCobrada Then
+                ShowMessage.ShowMsg("LA CORTESÍA SE REGISTRÓ PERO OCURRIÓ UN ERROR AL COMPLETARLA." & vbNewLine & "VERIFICA LA VENTA ANTES DE VOLVER A APLICARLA.", ShowMsgImage.Alert)
+                Limpiar(False)
+            End If
         End Try
     End Sub
 
@@ -322,6 +331,7 @@ Partial Public Class FormVentaNew
                 Dim cantidad As Double = 0
                 If Trim(txtFolioCortesia.Text) <> "" Then
                     promocion = False
+                    chkRegalo.Checked = False
                     ' A matching loyalty card takes priority over a courtesy code. LIMIT 1 picks a
                     ' single holder if the number repeats.
                     registroEncontrado = cnx.devolverRegistro(Me.Name, "SELECT CONCAT(NOMBRE,' ',IF(APELLIDO IS NULL,'',APELLIDO)) AS CLIENTE FROM TARJETAPUNTOS T  INNER JOIN CLIENTE C ON (T.ID_CLIENTE = C.ID_CLIENTE AND T.ID_CLIENTESUCURSAL = C.ID_SUCURSAL)  WHERE T.STATUS=1 AND T.CLAVE=1 AND T.NUMERO='" & MySqlHelper.EscapeString(Trim(txtFolioCortesia.Text)) & "' LIMIT 1;")
