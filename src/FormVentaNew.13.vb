@@ -15,7 +15,7 @@ Partial Public Class FormVentaNew
                 ' Only pending orders flagged pasoporel=1 whose diferencia, in seconds, is under
                 ' minutosAviso minutes make the button flash.
                 filaRow = tablaPendientes.Select("pasoporel=1 and diferencia < " & minutosAviso * 60 & "")
-                If filaRow.Length > 0 Then
+                If filaRow IsNot Nothing Then
                     If filaRow.Count > 0 Then
                         ' The blink field flips on every tick, so the button alternates between
                         ' two blues for as long as a matching order exists.
@@ -80,11 +80,13 @@ Partial Public Class FormVentaNew
                     ' checked, and the total is recalculated after each removal so it matches the
                     ' grid.
                     For i = 0 To DataGridVenta.RowCount - 1
+                        If fila >= DataGridVenta.RowCount Then Exit For
                         If DataGridVenta.Rows(fila).Cells("ID_ARTICULO").Value = 1311 Then
                             EliminaProductoLista(DataGridVenta.Rows(fila).Cells("ID_ARTICULO").Value, DataGridVenta.Rows(fila).Cells("promo").Value, DataGridVenta.Rows(fila).Cells("id_promocion").Value, DataGridVenta.Rows(fila).Cells("id_depende").Value, False)
                             CalcularTotalVenta()
+                        Else
+                            fila = fila + 1
                         End If
-                        fila = fila + 1
                     Next
                 End If
                 txtHora.Focus()
