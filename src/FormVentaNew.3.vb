@@ -14,7 +14,7 @@ Partial Public Class FormVentaNew
             ' Zero id_padre marks that the screen is at the top-level menu.
             id_padre = 0 'VENIMOS DE UN BOTON PADRE
             lbTitulo.Text = "MENÚ PRINCIPAL"
-            panelArticulos.Controls.Clear()
+            LimpiarPanelArticulos()
             If BotonFamilia Is Nothing Then 'SI LA FAMILIA NO TIENE SUBFAMILIAS SALIR
                 Return
             End If
@@ -102,13 +102,13 @@ Partial Public Class FormVentaNew
 
     Private Sub CrearBotonesArticulos(ByVal IDFamilia As String, ByVal id_articulo_depende As Integer, Optional promo As Boolean = False, Optional cambio As Boolean = False)
         Dim i As Integer = 0
+        Dim consulta As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             promocion = promo
-            panelArticulos.Controls.Clear()
+            LimpiarPanelArticulos()
             ' Emptied first so that a query with no rows leaves nothing from the previous list.
             BotonArticulo = Nothing
             BotonImagen = Nothing
-            Dim consulta As MySql.Data.MySqlClient.MySqlDataReader
             If id_articulo_depende = 0 Then 'DEPENDENCIA SIGIFICA QUE LA OPCION TIENE HIJOS POSIBLES A CAMBIAR, SUS PRODUCTOS PODRIA SER UNA COCA O FANTA Y LOS HIJOS DE LA COCA PODRIA COCA ZERO,LIGTH, NORMAL, ETC
                 ' Only articles active in ARTICULO and for this branch, for sale and with a
                 ' non-zero price; GROUP BY keeps one row per article. The name falls back from
@@ -169,6 +169,11 @@ Partial Public Class FormVentaNew
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
+        Finally
+            If consulta IsNot Nothing AndAlso Not consulta.IsClosed Then
+                consulta.Close()
+                cnx.Desconecta()
+            End If
         End Try
     End Sub
 
@@ -177,7 +182,7 @@ Partial Public Class FormVentaNew
         Dim columna As Integer = 2
         Dim max_columnas, maxcolumnasdefault As Integer
         Try
-            panelArticulos.Controls.Clear()
+            LimpiarPanelArticulos()
             If BotonArticulo Is Nothing Then
                 Return
             End If
@@ -254,6 +259,17 @@ Partial Public Class FormVentaNew
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "MostrarBotones")
         End Try
+    End Sub
+
+    Private Sub LimpiarPanelArticulos()
+        Dim anteriores As New System.Collections.Generic.List(Of System.Windows.Forms.Control)
+        For Each ctl As System.Windows.Forms.Control In panelArticulos.Controls
+            If TypeOf ctl Is System.Windows.Forms.Button Then anteriores.Add(ctl)
+        Next
+        panelArticulos.Controls.Clear()
+        For Each ctl As System.Windows.Forms.Control In anteriores
+            ctl.Dispose()
+        Next
     End Sub
 
 End Class
