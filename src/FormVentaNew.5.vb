@@ -92,7 +92,7 @@ Partial Public Class FormVentaNew
                     End If
                 Else
                     'PRODUCTO NO TIENE PROMOCION
-                    cdr = cnx.consulta("SELECT ID_ARTICULO, IFNULL(DESCRIPCION_TICKET, NOMBRE) as NOMBRE, compuesto, if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "'),0),precioventa) as precio, PUNTOS FROM articulo WHERE ID_ARTICULO ='" & id_articulo & "' AND status=1 LIMIT 0,1;")
+                    cdr = cnx.consulta("SELECT ID_ARTICULO, IFNULL(DESCRIPCION_TICKET, NOMBRE) as NOMBRE, compuesto, if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "' LIMIT 1),0),precioventa) as precio, PUNTOS FROM articulo WHERE ID_ARTICULO ='" & id_articulo & "' AND status=1 LIMIT 0,1;")
 
                 End If
             End If
@@ -180,6 +180,11 @@ Partial Public Class FormVentaNew
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
+        Finally
+            If cdr IsNot Nothing AndAlso Not cdr.IsClosed Then
+                cdr.Close()
+                cnx.Desconecta()
+            End If
         End Try
     End Sub
 
@@ -235,10 +240,12 @@ Partial Public Class FormVentaNew
         Try
             If DataGridVenta.RowCount > 0 Then
                 If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = System.Windows.Forms.DialogResult.Yes Then
+                    LiberarControles()
                     Controls.Clear()
                     Me.Close()
                 End If
             Else
+                LiberarControles()
                 Controls.Clear()
                 Me.Close()
             End If
@@ -247,6 +254,14 @@ Partial Public Class FormVentaNew
             cnx.Log(ex.Message, Me.Name, "btnSalir_Click")
         End Try
 
+    End Sub
+
+    Private Sub LiberarControles()
+        Dim lista(Controls.Count - 1) As Control
+        Controls.CopyTo(lista, 0)
+        For Each c As Control In lista
+            c.Dispose()
+        Next
     End Sub
 
     Private Sub btnPagar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPagar.Click
