@@ -196,9 +196,9 @@ Partial Public Class FormVentaNew
                             End If
                             Dim totalAplica As Integer
                             For Each row As DataGridViewRow In DataGridVenta.Rows
-                                ' APLICA is tested as one string, so an article counts when its ID
-                                ' appears anywhere in it.
-                                If row.Cells("COMPUESTO").Value = "padre" And aplica.Contains(row.Cells("ID_ARTICULO").Value) Then
+                                ' An article counts when its ID is one of the comma-separated
+                                ' entries of APLICA.
+                                If row.Cells("COMPUESTO").Value = "padre" And Array.IndexOf(aplicaLista, row.Cells("ID_ARTICULO").Value.ToString()) >= 0 Then
                                     totalAplica += row.Cells("CANTIDAD").Value
                                 End If
                             Next
