@@ -12,6 +12,7 @@ Partial Public Class FormVentaNew
     Private Function eliminarArtPromocionRelacionadoACompuestoPadre()
         Dim existePromoCompuesta As Boolean = False
         Dim xDeleted As Boolean = False
+        Dim porEliminar As New List(Of Object())
 
         For Each row As DataGridViewRow In DataGridVenta.Rows()
             If row.Cells("COMPUESTO").Value = "padre" And row.Cells("promo").Value = "1" And row.Cells("id_promocion").Value.ToString <> "" Then
@@ -22,18 +23,21 @@ Partial Public Class FormVentaNew
                         existePromoCompuesta = True
                         If ShowMessage.ShowMsg("SE ELIMINARA EL " & row.Cells("ARTICULO").Value & " DE LA LISTA ¿DESEA CONTINUAR?", "",
                                    ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
-                            EliminaProductoLista(CInt(row.Cells("ID_ARTICULO").Value),
+                            porEliminar.Add(New Object() {CInt(row.Cells("ID_ARTICULO").Value),
                                                  CInt(row.Cells("promo").Value),
                                                  CStr(row.Cells("id_promocion").Value),
-                                                 CStr(row.Cells("ID_DEPENDE").Value), False)
+                                                 CStr(row.Cells("ID_DEPENDE").Value)})
                             xDeleted = True
                         Else
-                            xDeleted = False
+                            Return False
                         End If
                     End If
                 End If
 
             End If
+        Next
+        For Each datosFila As Object() In porEliminar
+            EliminaProductoLista(datosFila(0), datosFila(1), datosFila(2), datosFila(3), False)
         Next
         If existePromoCompuesta And xDeleted Then
             Return True
@@ -62,10 +66,10 @@ LEFT JOIN promocionaplica pa ON (pa.ID_PROMOCION = p.ID_PROMOCION)
 LEFT JOIN promociondias pd ON (pd.ID_PROMOCION = p.ID_PROMOCION AND pd.STATUS = 1)
 WHERE (CURDATE() BETWEEN p.FECHAINICIO AND p.FECHAFIN)
 AND p.status = 1 AND ps.status = 1 AND ps.id_sucursal = '" & IDSucursal & "' AND '" & CDec(Me.txtTotalVenta.Text) & "' >= p.compraminima
-AND IF(pa.ID_ARTICULO IS NULL,1,pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND ligadoarticulo = 1
+AND IF(pa.ID_ARTICULO IS NULL,1,pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND (ligadoarticulo = 1" & valida & ")
 AND IF(pd.ID_DIA IS NULL,1,pd.ID_DIA = DAYOFWEEK(NOW())) = 1
 AND aplicahora = 0
-" & valida & " GROUP BY p.id_promocion
+ GROUP BY p.id_promocion
 UNION ALL
 SELECT p.id_promocion,p.nombre,p.imagen,p.especial,p.cantidadespecial,p.aplicahora,p.horainicio,p.horafin,p.cantidadxticket
 FROM promocion p
@@ -74,10 +78,10 @@ LEFT JOIN promocionaplica pa ON (pa.ID_PROMOCION = p.ID_PROMOCION)
 LEFT JOIN promociondias pd ON (pd.ID_PROMOCION = p.ID_PROMOCION AND pd.STATUS = 1)
 WHERE (CURDATE() BETWEEN p.FECHAINICIO AND p.FECHAFIN)
 AND p.status = 1 AND ps.status = 1 AND ps.id_sucursal = '" & IDSucursal & "' AND '" & CDec(Me.txtTotalVenta.Text) & "' >= p.compraminima
-AND IF(pa.ID_ARTICULO IS NULL,1,pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND ligadoarticulo = 1
+AND IF(pa.ID_ARTICULO IS NULL,1,pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND (ligadoarticulo = 1" & valida & ")
 AND IF(pd.ID_DIA IS NULL,1,pd.ID_DIA = DAYOFWEEK(NOW())) = 1
 AND aplicahora = 1 AND TIME(NOW()) >= TIME(p.horainicio) AND TIME(NOW()) <= TIME(p.horafin)
-" & valida & " GROUP BY p.id_promocion;")
+ GROUP BY p.id_promocion;")
             Dim foundRows = dt2.Select("id_promocion=" & CInt(promoID))
             If foundRows.Length > 0 Then
                 found = True
