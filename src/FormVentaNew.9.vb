@@ -90,7 +90,7 @@ Partial Public Class FormVentaNew
                 ' row.
                 For i = DataGridVenta.Rows.Count - 1 To 0 Step -1
 
-                    If DataGridVenta.Rows(i).Cells("COMPUESTO") IsNot DBNull.Value Then
+                    If DataGridVenta.Rows(i).Cells("COMPUESTO").Value IsNot Nothing AndAlso DataGridVenta.Rows(i).Cells("COMPUESTO").Value IsNot DBNull.Value Then
 
                         If DataGridVenta.Rows(i).Cells("COMPUESTO").Value.ToString = "puntos" Then
 
@@ -373,7 +373,6 @@ Partial Public Class FormVentaNew
 
                                 num_tarjeta = 0
                                 btnAplicaPuntos.Enabled = False
-                                txtSaldo.Text = Format(CDec(CDbl(txtSaldo.Text) - CDbl(txtPuntosGastados.Text)), "##,##0")
                                 txtTarjetaPuntos.Text = ""
 
                                 ShowMessage.ShowMsg("EL NÚMERO DE MOVIMIENTOS DE LA TARJETA " & vbNewLine & _
@@ -596,6 +595,7 @@ Partial Public Class FormVentaNew
 
                 lbIDTarjeta.Text = ""
                 lbIDTarjetaPuntosSuc.Text = ""
+                txtTarjetaPuntos.Text = ""
                 calcularTarjetadePuntos()
 
                 Exit Sub
