@@ -133,7 +133,7 @@ Partial Public Class FormVentaTelefonoNew
             btnPendiente.Enabled = True
         ElseIf Me.checkPasoporel.Checked = True Then
             If Me.DataGridVenta.RowCount > 0 Then
-                For j As Integer = 0 To Me.DataGridVenta.RowCount - 1
+                For j As Integer = Me.DataGridVenta.RowCount - 1 To 0 Step -1
                     If Me.DataGridVenta.Rows(j).Cells("ID_ARTICULO").Value = 1311 Then
                         EliminaProductoLista(Me.DataGridVenta.Rows(j).Cells("ID_ARTICULO").Value, Me.DataGridVenta.Rows(j).Cells("promo").Value, Me.DataGridVenta.Rows(j).Cells("id_promocion").Value, Me.DataGridVenta.Rows(j).Cells("id_depende").Value)
                         CalcularTotalVenta()
@@ -147,11 +147,13 @@ Partial Public Class FormVentaTelefonoNew
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timerPendientes.Tick
         Try
             Dim results As DataRow() = Nothing
+            Dim avisoPendientes As Boolean = False
 
             If tablaPendientes.Rows.Count > 0 Then
                 results = tablaPendientes.Select("pasoporel=0 and diferencia < " & minutosAviso * 60 & "")
                 If results.Length > 0 Then
                     If results.Count > 0 Then
+                        avisoPendientes = True
                         If blink Then 'pedidos con aviso del tiempo de duración de la llamada excedido
                             Me.btnPendientes.BackColor = Color.AliceBlue
                             blink = False
@@ -169,7 +171,9 @@ Partial Public Class FormVentaTelefonoNew
                 Me.btnPendientes.BackColor = Color.White
             End If
 
-            recordatorioPedidosEspecialesParpatedo()
+            If Not avisoPendientes Then
+                recordatorioPedidosEspecialesParpatedo()
+            End If
 
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "Timer1_Tick()")
@@ -390,7 +394,7 @@ Partial Public Class FormVentaTelefonoNew
 
         If Me.checkPasoporel.Checked = True Then
             If Me.DataGridVenta.RowCount > 0 Then
-                For j As Integer = 0 To Me.DataGridVenta.RowCount - 1
+                For j As Integer = Me.DataGridVenta.RowCount - 1 To 0 Step -1
                     If Me.DataGridVenta.Rows(j).Cells("ID_ARTICULO").Value = 1311 Then
                         EliminaProductoLista(Me.DataGridVenta.Rows(j).Cells("ID_ARTICULO").Value, Me.DataGridVenta.Rows(j).Cells("promo").Value, Me.DataGridVenta.Rows(j).Cells("id_promocion").Value, Me.DataGridVenta.Rows(j).Cells("id_depende").Value)
                         CalcularTotalVenta()
@@ -407,7 +411,7 @@ Partial Public Class FormVentaTelefonoNew
     Private Sub chkRappi_CheckedChanged(sender As Object, e As EventArgs) Handles chkRappi.CheckedChanged
         If chkRappi.Checked Then
             If Me.DataGridVenta.RowCount > 0 Then
-                For j As Integer = 0 To Me.DataGridVenta.RowCount - 1
+                For j As Integer = Me.DataGridVenta.RowCount - 1 To 0 Step -1
                     If Me.DataGridVenta.Rows(j).Cells("ID_ARTICULO").Value = 1311 Then
                         EliminaProductoLista(Me.DataGridVenta.Rows(j).Cells("ID_ARTICULO").Value, Me.DataGridVenta.Rows(j).Cells("promo").Value, Me.DataGridVenta.Rows(j).Cells("id_promocion").Value, Me.DataGridVenta.Rows(j).Cells("id_depende").Value)
                         CalcularTotalVenta()
