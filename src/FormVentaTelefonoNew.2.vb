@@ -258,7 +258,7 @@ Partial Public Class FormVentaTelefonoNew
     Private Sub AgregaArticuloyCompuesto(ByVal id_articulo As Integer, ByVal id_cambio As Integer, Optional ByVal cantidad As Double = 1, Optional ByVal Cortesia As Boolean = False)
 
         Dim idPadre As Integer
-        Dim data As MySqlDataReader
+        Dim data As MySqlDataReader = Nothing
         Dim array_id As New ArrayList
         Dim padre As String = ""
         Dim id_plataforma As Integer = 0
@@ -297,7 +297,7 @@ Partial Public Class FormVentaTelefonoNew
                                         "a.ID_ARTICULO, " & _
                                         "IFNULL(a.DESCRIPCION_TICKET, a.NOMBRE) as NOMBRE, " & _
                                         "a.compuesto, " &
-                                        "IFNULL(p.precio,IfNULL(ROUND((if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "'),0),precioventa) * (porcentaje/100))+if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "'),0),precioventa)),if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "'),0),precioventa))) PRECIO, " & _
+                                        "IFNULL(p.precio,IfNULL(ROUND((if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "' LIMIT 1),0),precioventa) * (porcentaje/100))+if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "' LIMIT 1),0),precioventa)),if(precioventa is null or precioventa=0,ifnull((select precio from promocion p inner join promociondetalle pd on (pd.id_promocion=p.id_promocion) where pd.id_articulo='" & id_articulo & "' LIMIT 1),0),precioventa))) PRECIO, " & _
                                         "a.PUNTOS " & _
                                         "FROM articulo a " & _
                                         "LEFT JOIN plataforma_articulo_precio p on p.id_articulo = a.id_articulo AND p.id_plataforma = " & id_plataforma & " AND p.status = 1 " & _
@@ -395,6 +395,10 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
+        Finally
+            If data IsNot Nothing AndAlso Not data.IsClosed Then
+                data.Close()
+            End If
         End Try
     End Sub
 
