@@ -66,6 +66,7 @@ Partial Public Class FormVentaTelefonoNew
                 If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 
                     funciones.cerrarVentaTelefono()
+                    LiberarControles()
                     Me.Controls.Clear()
                     Me.Close()
                 End If
@@ -75,6 +76,7 @@ Partial Public Class FormVentaTelefonoNew
                 TimerCreaPendientes.Stop()
                 TimerMoverPanel.Stop()
                 timerPendientes.Stop()
+                LiberarControles()
                 Me.Controls.Clear()
                 Me.Close()
             End If
@@ -82,6 +84,14 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "btnSalir_Click")
         End Try
 
+    End Sub
+
+    Private Sub LiberarControles()
+        Dim lista(Controls.Count - 1) As Control
+        Controls.CopyTo(lista, 0)
+        For Each c As Control In lista
+            c.Dispose()
+        Next
     End Sub
 
     Private Sub btnPagar_Click(sender As Object, e As EventArgs) Handles btnPagar.Click
@@ -228,6 +238,9 @@ Partial Public Class FormVentaTelefonoNew
 
             btnPendiente.Enabled = True
 
+            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
+                PanelArticulos.Controls(i).Dispose()
+            Next
             PanelArticulos.Controls.Clear()
 
             PanelVentaFinal.Visible = False
@@ -257,8 +270,8 @@ Partial Public Class FormVentaTelefonoNew
             cnx.LlenarCombo("select * from sucursal where status=1 and venta=1;", cmbSucursales, "nombre", "id_sucursal")
 
             ' IdUsuariosOpEsp is pasted in as a comma-separated id list. If the setting is empty
-            ' the query becomes "IN ()", MySQL rejects it, and the Catch ends Limpiar before the
-            ' platform and pending-sales steps run.
+            ' NULL is used instead, so the query stays valid and the combo is left empty.
+            If String.IsNullOrWhiteSpace(IdUsuariosOpEsp) Then IdUsuariosOpEsp = "NULL"
             cnx.LlenarCombo("SELECT ID_USUARIO, CONCAT(NOMBRE,' ',APELLIDO) NOMBRE, NOMBRE AS NOMBRE2, APELLIDO AS APELLIDO2 FROM USUARIO WHERE ID_USUARIO IN (" & IdUsuariosOpEsp & ");",
                             cmbOperativoEvento, "NOMBRE", "ID_USUARIO")
 
@@ -378,7 +391,7 @@ Partial Public Class FormVentaTelefonoNew
         Try
             Dim Renglones As Integer = DataGridVenta.RowCount
             If Renglones > 0 Then
-                Dim posicion As Integer, pos As Integer, i As Integer, ocultosAnt As Boolean
+                Dim posicion As Integer, pos As Integer, i As Integer
                 ' This needs a current row. Without one it throws and is only logged.
                 posicion = DataGridVenta.CurrentRow.Index
                 Select Case Mover
@@ -403,12 +416,10 @@ Partial Public Class FormVentaTelefonoNew
                             DataGridVenta.CurrentCell = DataGridVenta(0, pos)
                         Else
                             For i = posicion - 1 To 0 Step -1
-                                If DataGridVenta.Rows(pos).Visible = True Or ocultosAnt = True Then
-                                    DataGridVenta.Rows(pos - 1).Selected = True
-                                    DataGridVenta.CurrentCell = DataGridVenta(0, pos - 1)
-                                    ocultosAnt = False
-                                Else
-                                    ocultosAnt = True
+                                If DataGridVenta.Rows(i).Visible = True Then
+                                    DataGridVenta.Rows(i).Selected = True
+                                    DataGridVenta.CurrentCell = DataGridVenta(0, i)
+                                    Exit For
                                 End If
                             Next
                         End If
@@ -420,13 +431,11 @@ Partial Public Class FormVentaTelefonoNew
                                 DataGridVenta.Rows(pos).Selected = True
                                 DataGridVenta.CurrentCell = DataGridVenta(0, pos)
                             Else
-                                For i = posicion To Renglones - 1
-                                    If DataGridVenta.Rows(pos).Visible = True Or ocultosAnt = True Then
-                                        DataGridVenta.Rows(pos + 1).Selected = True
-                                        DataGridVenta.CurrentCell = DataGridVenta(0, pos + 1)
-                                        ocultosAnt = False
-                                    Else
-                                        ocultosAnt = True
+                                For i = posicion + 1 To Renglones - 1
+                                    If DataGridVenta.Rows(i).Visible = True Then
+                                        DataGridVenta.Rows(i).Selected = True
+                                        DataGridVenta.CurrentCell = DataGridVenta(0, i)
+                                        Exit For
                                     End If
                                 Next
                             End If
