@@ -32,13 +32,14 @@ Partial Public Class FormVentaTelefonoNew
                                      " WHERE ID_SUCURSALENVIA='" & IDSucursal & "' AND  DATE(FECHAALTA)='" & funciones.ConvertirFechaaMysql(fecha) & "' AND STATUS=1 AND RECIBIDO=0;", False)
 
 
-            ' This is reached only when both steps succeed. On an exception the Catch just logs
-            ' and the timer stays stopped.
+            ' This is reached only when both steps succeed. On an exception the Catch logs
+            ' and starts the timer again.
             TimerCreaPendientes.Start()
 
 
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "crearVentasPendientes()")
+            TimerCreaPendientes.Start()
         End Try
     End Sub
 
@@ -215,10 +216,10 @@ fin_padre_real:
 
                             'calculamos cuanto de padre extra esta en la venta
                             For Each filas As DataGridViewRow In DataGridVenta.Rows
-                                ' This sums CANTIDAD over "padre" rows whose ID_ARTICULO text
-                                ' occurs in APLICA. With APLICA empty no row is counted, so the
+                                ' This sums CANTIDAD over "padre" rows whose ID_ARTICULO is
+                                ' one of the ids in APLICA. With APLICA empty no row is counted, so the
                                 ' total stays 0 and the Else branch decides.
-                                If filas.Cells("COMPUESTO").Value = "padre" And APLICA.Contains(filas.Cells("ID_ARTICULO").Value) Then
+                                If filas.Cells("COMPUESTO").Value = "padre" And APLICAS.Contains(CStr(filas.Cells("ID_ARTICULO").Value)) Then
                                     cant_padre_extra += filas.Cells("CANTIDAD").Value
                                 End If
                             Next
@@ -450,8 +451,9 @@ fin_padre_real2:
 
         Dim aplicaFila As String
         Dim APLICAS As String()
-        ' The loop does not stop at a match. Each matching padre row gets its own prompt, and the
-        ' last answer sets continuar.
+        Dim porEliminar As New List(Of Object())
+        ' The loop does not stop at a match. Each matching padre row gets its own prompt; a No
+        ' returns False before anything is deleted.
         For Each fila As DataGridViewRow In DataGridVenta.Rows
             ''si encontro un padre aplicado a la promocion
             If fila.Cells("COMPUESTO").Value = "padre" And fila.Cells("promo").Value = "1" And Not fila.Cells("id_promocion").Value.ToString() = "" Then
@@ -467,10 +469,11 @@ fin_padre_real2:
                         If ShowMessage.ShowMsg("SE ELIMINARA EL " & fila.Cells("ARTICULO").Value & " DE LA LISTA " & vbCrLf & "¿DESEA CONTINUAR?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = 6 Then
                             'se elimina de la lista
                             'si contesto que si la primer coincidencia de APLICAS,no buscara en las sig filas
-                            EliminaProductoLista(fila.Cells("ID_ARTICULO").Value, fila.Cells("promo").Value, fila.Cells("id_promocion").Value, fila.Cells("ID_DEPENDE").Value)
+                            porEliminar.Add(New Object() {fila.Cells("ID_ARTICULO").Value, fila.Cells("promo").Value, fila.Cells("id_promocion").Value, fila.Cells("ID_DEPENDE").Value})
                             continuar = True
                         Else
                             continuar = False
+                            Return False
                         End If
 
                     End If
@@ -479,7 +482,11 @@ fin_padre_real2:
 
         Next
 
-        ' The result is False only when a matching padre was found and the last prompt was
+        For Each datosFila As Object() In porEliminar
+            EliminaProductoLista(datosFila(0), datosFila(1), datosFila(2), datosFila(3))
+        Next
+
+        ' The result is False only when a matching padre was found and a prompt was
         ' answered No. With no match, the caller may continue.
         If encontroEnListaArtCampoAplica = True And continuar = True Then
             Return True
