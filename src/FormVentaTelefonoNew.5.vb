@@ -363,6 +363,8 @@ WHERE f.status = 1 AND f.FAMILIA LIKE '%PLATAFORMA%' AND a.ID_ARTICULO = " & id_
 
         Catch ex As Exception
             cnx.Log(ex.ToString, Me.Name, "sbCobrar")
+            btnCobrar.Enabled = True
+            Me.Enabled = True
         End Try
     End Sub
 
