@@ -131,6 +131,8 @@ Partial Public Class FormVentaTelefonoNew
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "cobrarVentaTelefono()")
+            ShowMessage.ShowMsg("NO SE PUDO COBRAR LA VENTA. VERIFIQUE E INTENTE DE NUEVO.", ShowMsgImage.Critical)
+            btnCobrar.Enabled = True
         End Try
     End Sub
 
@@ -330,7 +332,7 @@ Partial Public Class FormVentaTelefonoNew
         Dim contador As Integer = 0
         Dim blob As Byte()
 
-        Dim dr As MySqlDataReader
+        Dim dr As MySqlDataReader = Nothing
         Try
             If cmbPlataformas.SelectedValue > 2 Then
                 ShowMessage.ShowMsg("NO SE PUEDEN CAPTURAR PROMOCIONES PARA PLATAFORMAS, VERIFIQUE POR FAVOR...", ShowMsgImage.Alert, "ASADERO DEMO")
@@ -338,6 +340,9 @@ Partial Public Class FormVentaTelefonoNew
             End If
 
             lbTitulo.Text = "ARTÍCULOS DE PROMOCIÓN"
+            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
+                PanelArticulos.Controls(i).Dispose()
+            Next
             PanelArticulos.Controls.Clear()
 
             Me.BotonArticulo = Nothing
@@ -399,6 +404,11 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "CrearBotonesPromociones")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotonesPromociones")
+        Finally
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then
+                dr.Close()
+                cnx.Desconecta()
+            End If
         End Try
     End Sub
 End Class
