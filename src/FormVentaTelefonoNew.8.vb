@@ -105,6 +105,7 @@ Partial Public Class FormVentaTelefonoNew
             ' Walks the grid from the bottom because rows are removed inside the loop. A promotion
             ' whose minimum equals the current total matches neither branch and is kept.
             For i = DataGridVenta.Rows.Count - 1 To 0 Step -1
+                If i > DataGridVenta.Rows.Count - 1 Then Continue For
 
                 If Not DataGridVenta.Rows(i).Cells("id_promocion").Value.ToString() = "" And DataGridVenta.Rows(i).Cells("promo").Value = 1 And Not DataGridVenta.Rows(i).Cells("cantidad").Value.ToString() = "" And Not DataGridVenta.Rows(i).Cells("compraminima").Value.ToString() = "" Then
                     If Not DataGridVenta.Rows(i).Cells("compraminima").Value.ToString() = "" And Convert.ToDouble(DataGridVenta.Rows(i).Cells("compraminima").Value.ToString()) > Convert.ToDouble(Me.txtTotalVenta.Text) Then
@@ -241,8 +242,8 @@ Partial Public Class FormVentaTelefonoNew
                 limpiaDatosCliente()
 
                 If encontrado = 1 Then
-                    lbIDCliente.Text = cnx.DevolverCAMPO(Me.Name, "select cli.id_cliente  from cliente cli   inner join telefono t on (t.id_telefono=cli.id_telefono AND t.id_sucursal = cli.id_telefonosucursal)   WHERE t.TELEFONO = '" & MySqlHelper.EscapeString(Trim(telefono)) & "' AND CLI.STATUS=1;")
-                    lbIDClienteSuc.Text = cnx.DevolverCAMPO(Me.Name, "select cli.id_sucursal  from cliente cli   inner join telefono t on (t.id_telefono=cli.id_telefono AND t.id_sucursal = cli.id_telefonosucursal)   WHERE t.TELEFONO = '" & MySqlHelper.EscapeString(Trim(telefono)) & "' AND CLI.STATUS=1;")
+                    lbIDCliente.Text = cnx.DevolverCAMPO(Me.Name, "select cli.id_cliente  from cliente cli   inner join telefono t on (t.id_telefono=cli.id_telefono AND t.id_sucursal = cli.id_telefonosucursal)   WHERE t.TELEFONO = '" & MySqlHelper.EscapeString(Trim(telefono)) & "' AND CLI.STATUS=1 AND CLI.ID_CLIENTEREMOTO = 0;")
+                    lbIDClienteSuc.Text = cnx.DevolverCAMPO(Me.Name, "select cli.id_sucursal  from cliente cli   inner join telefono t on (t.id_telefono=cli.id_telefono AND t.id_sucursal = cli.id_telefonosucursal)   WHERE t.TELEFONO = '" & MySqlHelper.EscapeString(Trim(telefono)) & "' AND CLI.STATUS=1 AND CLI.ID_CLIENTEREMOTO = 0;")
                     'llenar datos cliente
                     buscarCliente("", operativosalidaregreso, nombreoperativo, apellidooperativo)
                 Else
