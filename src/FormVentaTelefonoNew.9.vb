@@ -453,8 +453,9 @@ Partial Public Class FormVentaTelefonoNew
 
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "datosCliente()")
+            datos.Clear()
         End Try
-        ' On an exception the list may hold fewer than two items, or none.
+        ' On an exception the list is empty.
         Return datos
     End Function
 
@@ -496,7 +497,7 @@ Partial Public Class FormVentaTelefonoNew
         btnLimpiarCliente.Enabled = opcion
         btnPendiente.Enabled = opcion
         cmbSucursales.Enabled = opcion
-        checkTodoPagado.Checked = opcion
+        checkTodoPagado.Enabled = opcion
         panelHora.Enabled = opcion
     End Sub
 
