@@ -48,6 +48,7 @@ Partial Public Class FormVentaTelefonoNew
             ' by writing 1.
             If CDbl(cnx.DevolverCAMPO(Me.Name, "Select Valor From ConfiguracionesAuditoria Where ID_ConfiguracionesAuditoria = 23")) = 1 Then
                 ShowMessage.ShowMsg("Ya se encuentra una ventana de venta de telefono abierta en alguno de los equipos")
+                LiberarControles()
                 Me.Controls.Clear()
                 Me.Close()
             Else
@@ -109,7 +110,7 @@ Partial Public Class FormVentaTelefonoNew
         mClassBuscaTel.closeList()
     End Sub 'Funcion Crear Botones de la Familia
     Private Sub CrearBotonesFamilia()
-        Dim TodosArticulos As MySqlDataReader
+        Dim TodosArticulos As MySqlDataReader = Nothing
         Dim WHEREARTICULOS As String = ""
         Dim tag As Integer = 0
         Try
@@ -154,6 +155,11 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "CrearBotonesFamilia()")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotonesFamilia()")
+        Finally
+            If TodosArticulos IsNot Nothing AndAlso Not TodosArticulos.IsClosed Then
+                TodosArticulos.Close()
+                cnx.Desconecta()
+            End If
         End Try
     End Sub 'Mostrar Botones Familia
     Private Sub MostrarBotonesFamilia(ByVal BotonIniciaList As Integer)
@@ -162,6 +168,9 @@ Partial Public Class FormVentaTelefonoNew
         Try
             lbTitulo.Text = "MENÚ PRINCIPAL"
             'Limpiar el panel
+            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
+                PanelArticulos.Controls(i).Dispose()
+            Next
             PanelArticulos.Controls.Clear()
 
 
@@ -258,6 +267,9 @@ Partial Public Class FormVentaTelefonoNew
         Try
 
             promocion = promo
+            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
+                PanelArticulos.Controls(i).Dispose()
+            Next
             PanelArticulos.Controls.Clear()
             BotonArticulo = Nothing
             BotonImagen = Nothing
@@ -354,6 +366,11 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
+        Finally
+            If TodosArticulos IsNot Nothing AndAlso Not TodosArticulos.IsClosed Then
+                TodosArticulos.Close()
+                cnx.Desconecta()
+            End If
         End Try
     End Sub
 
@@ -371,6 +388,9 @@ Partial Public Class FormVentaTelefonoNew
         Dim DX As Integer
         Dim TX As Integer = 2
         Try
+            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
+                PanelArticulos.Controls(i).Dispose()
+            Next
             PanelArticulos.Controls.Clear()
 
             If BotonArticulo Is Nothing Then
