@@ -152,8 +152,8 @@ Public Class FormVentasCortesias
                 txtCantidad.Focus()
                 Exit Sub
             End If
-            ' Text that is not numeric, such as a lone ".", makes CDec throw. The empty Catch then
-            ' ends the click with nothing added.
+            ' Text that is not numeric, such as a lone ".", makes CDec throw. The Catch then
+            ' reports it and ends the click with nothing added.
             If CDec(Trim(txtCantidad.Text)) <= 0 Then
                 ShowMessage.ShowMsg("LA CANTIDAD DE ARTÍCULOS DEBE SER MAYOR A CERO", ShowMsgImage.Alert)
                 txtCantidad.Focus()
@@ -165,7 +165,9 @@ Public Class FormVentasCortesias
             limpiarArticulo()
 
         Catch ex As Exception
-
+            cnx.Log(ex.Message, Name, "btnAgregar_Click")
+            ShowMessage.ShowMsg("LA CANTIDAD INGRESADA NO ES VÁLIDA", ShowMsgImage.Alert)
+            txtCantidad.Focus()
         End Try
 
 
@@ -194,7 +196,8 @@ Public Class FormVentasCortesias
                 txtNombreArticulo.Focus()
             End If
         Catch ex As Exception
-
+            cnx.Log(ex.Message, Name, "agregaArticulo")
+            ShowMessage.ShowMsg("EL PRECIO O LA CANTIDAD NO ES VÁLIDO, EL ARTÍCULO NO SE AGREGÓ", ShowMsgImage.Alert)
         End Try
     End Sub
 
