@@ -18,8 +18,8 @@ Public Class MysqlBackup
     ''' IP; otherwise does nothing.
     ''' </summary>
     Public Sub q()
-        ' "hh" is the 12-hour clock, so 3:07:09 AM and PM both give "03.07.09" in the name.
-        Dim actual As String = DateTime.Now.ToString("dd.MM.yyyy.hh.mm.ss") 'formato del nombre del achivo con fecha y hora.
+        ' "HH" is the 24-hour clock, so 3:07:09 AM and PM give "03.07.09" and "15.07.09" in the name.
+        Dim actual As String = DateTime.Now.ToString("dd.MM.yyyy.HH.mm.ss") 'formato del nombre del achivo con fecha y hora.
 
         Dim IP As String = GetMyIp()
         Dim newip As String = cnx.DevolverCAMPO("", "SELECT IP FROM sucursal WHERE id_sucursal = " & IDSucursal & " AND activa = 1")
