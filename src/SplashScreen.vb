@@ -6,7 +6,7 @@ Public NotInheritable Class SplashScreen
         Timer_ProgressBar.Start()
         Version_System = "1.1.5.5"
         Version.Text = "Versión " & Version_System
-        Copyright.Text = Version.Text & " 2024"
+        Copyright.Text = "Copyright © 2024"
     End Sub
     Private Sub SplashScreen_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         initValues()
