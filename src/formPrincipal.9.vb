@@ -140,7 +140,7 @@ Partial Public Class FormPrincipal
                             ' 30 minutes it stays at 0, and at 10 or less, including overdue, it
                             ' goes to 3. The diferencia value is refreshed only while
                             ' pedido_mas_tarde is 1.
-                            If (iPasoMasTarde >= 21 And iPasoMasTarde <= 30 And row.Item("alarma") = 0) Then
+                            If (iPasoMasTarde >= 21 And iPasoMasTarde <= 30 And row.Item("alarma") = 0 And row.Item("pedido_mas_tarde") = 0) Then
                                 row.Item("alarma") = 1
                             ElseIf (iPasoMasTarde >= 11 And iPasoMasTarde <= 20 And row.Item("alarma") = 0) Then
                                 row.Item("alarma") = 2
@@ -189,7 +189,7 @@ Partial Public Class FormPrincipal
                         If (pedido_mas_tarde = 1) Then
                             row.Item("diferencia") = iPasoMasTarde
 
-                            If (iPasoMasTarde >= 21 And iPasoMasTarde <= 30 And row.Item("alarma") = 0) Then
+                            If (iPasoMasTarde >= 21 And iPasoMasTarde <= 30 And row.Item("alarma") = 0 And row.Item("pedido_mas_tarde") = 0) Then
                                 row.Item("alarma") = 1
                             ElseIf (iPasoMasTarde >= 11 And iPasoMasTarde <= 20 And row.Item("alarma") = 0) Then
                                 row.Item("alarma") = 2
