@@ -27,6 +27,9 @@ Partial Public Class FormVentaNew
             ' Walks backwards so that removing rows does not shift the rows still to be visited.
             For i As Integer = (DataGridVenta.Rows.Count - 1) To 0 Step -1
 
+                ' Rows removed in an earlier pass may leave i past the last row.
+                If i > DataGridVenta.Rows.Count - 1 Then Continue For
+
                 ' Only promotion rows (promo = 1) with a promotion id, a quantity and a minimum
                 ' purchase are tested.
                 If ((DataGridVenta.Rows(i).Cells("id_promocion").Value.ToString <> "") And (DataGridVenta.Rows(i).Cells("promo").Value = 1)) And (DataGridVenta.Rows(i).Cells("cantidad").Value.ToString <> "") And (DataGridVenta.Rows(i).Cells("compraminima").Value.ToString <> "") Then
@@ -246,7 +249,7 @@ Partial Public Class FormVentaNew
 
                 'Elimina los artículos de trratamiento si es que tiene, se elgió la opcion TODO PAGADO y por el
                 If DataGridVenta.RowCount > 0 Then
-                    For nRecorrerLista As Integer = 0 To DataGridVenta.RowCount - 1
+                    For nRecorrerLista As Integer = DataGridVenta.RowCount - 1 To 0 Step -1
 
                         If DataGridVenta.Rows(nRecorrerLista).Cells("ID_ARTICULO").Value = 1311 Then
 
@@ -431,7 +434,7 @@ Partial Public Class FormVentaNew
                         Exit Sub
                     End If
 
-                    If cmbampm.SelectedValue < 0 Then
+                    If cmbampm.SelectedIndex < 0 Then
                         cmbampm.Focus()
                         ShowMessage.ShowMsg("DEBES SELECCIONAR AM O PM EN LA HORA", ShowMsgImage.Alert)
                         Exit Sub
