@@ -229,6 +229,42 @@ Public Class VentasTests
         Assert.Equal("MATRIZ", f.txtSucursalPuntos.Text)
     End Sub
 
+    ''' <summary>Loads a new points card of branch 1 into the sale's card box, as typing it and leaving the box does.</summary>
+    Private Shared Sub ConTarjeta(f As FormVentaNew)
+        movTarjeta = 3                       ' the daily card movements FormLogin reads from configuraciones
+        Dim numero As String = "7" & DateTime.Now.ToString("HHmmssff")
+        Campo("INSERT INTO cliente SET id_sucursal=1, id_clienteremoto=0, nombre='RAUL', apellido='TARJETA', status=1, fechaalta=NOW()")
+        Campo("INSERT INTO tarjetapuntos SET id_sucursal=1, numero='" & numero & "', saldo=10, status=1, fechaalta=NOW(), id_clientesucursal=1, id_cliente=(SELECT MAX(id_cliente) FROM cliente)")
+        f.txtTarjetaPuntos.Text = numero
+        Evento(f, "txtTarjetaPuntos_Leave")
+        Assert.NotEqual("", f.lbIDTarjeta.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ConsumoSeIniciaTrasQuitarLaTarjetaDePuntos()
+        CajaAbierta()
+        Dim f As FormVentaNew = Mostrador()
+        ConTarjeta(f)
+        ' A card is not allowed in a staff meal: the first press drops it, the second starts the meal.
+        f.btnConsumos.PerformClick()
+        f.btnConsumos.PerformClick()
+        Assert.Equal("PRODUCTOS DE CONSUMO", f.lbTitulo.Text)
+    End Sub
+
+    <Fact>
+    Public Sub PromocionSoloTarjetaVencidaNoSeOfreceConTarjeta()
+        CajaAbierta()
+        Dim nombre As String = "VENCIDA " & DateTime.Now.ToString("HHmmssfff")
+        Campo("INSERT INTO promocion (id_promocion, nombre, solotarjeta, ligadoarticulo, fechainicio, fechafin, status) SELECT IFNULL(MAX(id_promocion),0)+1, '" & nombre & "', 1, 1, '2020-01-01', '2020-01-31', 1 FROM promocion")
+        Campo("INSERT INTO promocionsucursal SET id_sucursal=1, status=1, id_promocion=(SELECT MAX(id_promocion) FROM promocion)")
+        Dim f As FormVentaNew = Mostrador()
+        Tocar(f, "POLLOS")
+        Tocar(f, "MEDIO POLLO")
+        ConTarjeta(f)
+        f.btnPromociones.PerformClick()
+        Assert.DoesNotContain(f.panelArticulos.Controls.OfType(Of Button)(), Function(b) b.Text = nombre)
+    End Sub
+
     ''' <summary>A customer of colony 1 with a new phone number (returned in numero); returns the customer's id.</summary>
     Private Shared Function ClienteConTelefono(nombre As String, apellido As String, ByRef numero As String) As Long
         numero = "55" & DateTime.Now.ToString("HHmmssfff")
