@@ -356,4 +356,43 @@ Public Class VentasTests
         Assert.Equal("1.0000|2|80.00,1.0000|1311|30.00", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo, '|', costo ORDER BY id_articulo) FROM ventatmpdetalle WHERE id_ventasucursal=1 AND id_venta=" & folio)))
     End Sub
 
+    <Fact>
+    Public Sub VentaTelefonoEncuentraAlClienteLocalDeUnTelefonoCompartidoConLaApp()
+        CajaAbierta()
+        Dim numero As String = "56" & DateTime.Now.ToString("HHmmssfff")
+        Campo("INSERT INTO telefono SET id_sucursal=1, telefono='" & numero & "', status=1, fechaalta=NOW()")
+        ' An app customer (id_clienteremoto) came first with the same phone; the operator serves the local one.
+        For Each c As String In {"id_clienteremoto=9, nombre='APP'", "id_clienteremoto=0, nombre='EVA'"}
+            Campo("INSERT INTO cliente SET id_sucursal=1, " & c & ", calle='JUAREZ', numero='12', id_colonia=1, id_coloniasucursal=1, status=1, fechaalta=NOW(), id_telefonosucursal=1, id_telefono=(SELECT MAX(id_telefono) FROM telefono)")
+        Next
+        Dim idCliente As Long = CLng(Campo("SELECT MAX(id_cliente) FROM cliente"))
+        Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")
+        Dim f As FormVentaTelefonoNew = PedidoADomicilio()
+        f.btnPagar.PerformClick()
+        f.txtTelefono.Text = numero
+        Evento(f, "txtTelefono_KeyPress", New KeyPressEventArgs(ChrW(Keys.Return)))
+        Application.DoEvents()
+        Assert.Equal(CStr(idCliente), f.lbIDCliente.Text)
+        Assert.Equal("EVA", f.txtNombre.Text)
+        f.Limpiar(False)
+    End Sub
+
+    <Fact>
+    Public Sub VentaTelefonoSeLimpiaSinOperativosDeEventoConfigurados()
+        CajaAbierta()
+        Dim operativos As String = CStr(Campo("SELECT valor FROM configuracionesauditoria WHERE configuracion='OPERATIVOS PARA EVENTO'"))
+        Campo("UPDATE configuracionesauditoria SET valor='' WHERE configuracion='OPERATIVOS PARA EVENTO'")
+        Try
+            Dim f As FormVentaTelefonoNew = PedidoADomicilio()
+            f.btnLimpiar.PerformClick()          ' the message box is answered Yes
+            Assert.Equal(0, f.DataGridVenta.RowCount)
+            ' The screen is ready for the next order: pending orders keep refreshing and it is not prepaid.
+            Assert.True(f.TimerCreaPendientes.Enabled)
+            Assert.True(f.timerPendientes.Enabled)
+            Assert.False(f.checkTodoPagado.Checked)
+        Finally
+            Campo("UPDATE configuracionesauditoria SET valor='" & operativos & "' WHERE configuracion='OPERATIVOS PARA EVENTO'")
+        End Try
+    End Sub
+
 End Class
