@@ -202,6 +202,7 @@ Partial Public Class FormVentaNew
             End With
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CobrarVenta()")
+            ShowMessage.ShowMsg("NO SE PUDO COBRAR LA VENTA. VERIFIQUE E INTENTE DE NUEVO.", ShowMsgImage.Critical)
         End Try
     End Sub
 
