@@ -439,13 +439,18 @@ Public Class FormVentasInternas
             Me.DataGridVentas.Rows.Clear()
             '----------------------------------------------
             Dim dr As MySqlDataReader
+            Dim idVentaInterna As Integer
+            If Not Integer.TryParse(txtID.Text, idVentaInterna) Then
+                Exit Sub
+            End If
 
             dr = cnx.consulta(" SELECT ID_VENTAINTERNA,FECHAALTA,ID_SUCURSALVENTA,PAGOTOTAL,DETALLE," & _
                               " SURTIDO,STATUS  FROM ventainterna" & _
-                              " WHERE ID_SUCURSAL = " & IDSucursal & "  and ID_VENTAINTERNA = " & lblID.Text & "  /*AND SURTIDO = 0 AND STATUS = 1*/;")
+                              " WHERE ID_SUCURSAL = " & IDSucursal & "  and ID_VENTAINTERNA = " & idVentaInterna & "  /*AND SURTIDO = 0 AND STATUS = 1*/;")
 
             If dr.HasRows Then
                 dr.Read()
+                lblID.Text = idVentaInterna
                 If Not dr.GetValue(1) Is System.DBNull.Value Then
                     txtFecha.Text = dr.GetValue(1)
                 End If
@@ -467,7 +472,6 @@ Public Class FormVentasInternas
             dr.Close()
             cnx.Desconecta()
 
-            Dim idVentaInterna As Integer
             If HasData AndAlso Integer.TryParse(txtID.Text, idVentaInterna) Then
                 dr = cnx.consulta(" SELECT VID.ID_ARTICULO, A.NOMBRE, CANTIDADTOTAL AS CANTIDAD, UNIDAD,ID_VENTAINTERNADETALLE" & _
                                   " /*, PRECIOTOTAL,  " & _
