@@ -189,6 +189,27 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ' A transfer's folio typed in the ID box and loaded with F1 shows its header and its lines.
+    <Fact>
+    Public Sub TraspasoSeCargaPorFolioConF1()
+        Campo("INSERT INTO ventainterna SET id_sucursal = 1, id_sucursalventa = 16, detalle = 'CARGA CON F1', fechaalta = NOW(), traspaso = 1, status = 1, surtido = 0")
+        Dim folio As Object = Campo("SELECT MAX(id_ventainterna) FROM ventainterna")
+        Campo("INSERT INTO ventainternadetalle SET id_sucursal = 1, id_ventainterna = " & folio & ", id_articulo = 202, cantidad = 3, cantidadtotal = 3, fechaalta = NOW(), status = 1")
+        Try
+            Using f As New FormVentasInternas
+                f.Show()
+                Application.DoEvents()
+                f.txtID.Text = folio.ToString()
+                Evento(f, "txtID_KeyDown", New KeyEventArgs(Keys.F1))
+                Assert.Equal("CARGA CON F1", f.txtDetalles.Text)
+                Assert.Equal(1, f.DataGridVentas.RowCount)
+            End Using
+        Finally
+            Campo("DELETE FROM ventainternadetalle WHERE id_ventainterna = " & folio)
+            Campo("DELETE FROM ventainterna WHERE id_ventainterna = " & folio)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MermaAutorizadaDescuentaInventarioEImprime()
         Dim antes As Decimal = Existencia(202)

@@ -140,6 +140,27 @@ Public Class RepartoTests
         f.Close()
     End Sub
 
+    ' With rolls (article 598) in the order, another article's quantity can still pass the roll limit.
+    <Fact>
+    Public Sub PedidoEspecialConRollosNoLimitaOtroArticulo()
+        Sesion()
+        Dim rollos As Integer = CInt(Campo("SELECT valor FROM variablessistemaglobales WHERE configuracion LIKE '%ROLLOS PARA VENTA%' AND status = 1"))
+        Dim f As New FormPedidosEspeciales()
+        f.Show()
+        Application.DoEvents()
+        For Each a In {Tuple.Create("598", "1"), Tuple.Create("1", rollos.ToString())}
+            f.lblIdArticulo.Text = a.Item1
+            f.txtPrecio.Text = "10.00"
+            f.txtCantidad.Text = a.Item2
+            f.btnAgregarProducto.PerformClick()
+        Next
+        Assert.Equal(2, f.gridProducto.Rows.Count)
+        f.gridProducto.CurrentCell = f.gridProducto.Rows(1).Cells("cantidad")
+        Evento(f, "gridProducto_CellClick", New DataGridViewCellEventArgs(6, 1))
+        Assert.Equal(rollos + 1, CInt(f.gridProducto.Rows(1).Cells("cantidad").Value))
+        f.Close()
+    End Sub
+
     ' A packed phone sale of today for the customer, with its tiempo row; returns id_tiempo.
     Private Shared Function VentaTelefono(idCliente As Integer) As Integer
         Campo("INSERT INTO venta SET id_sucursal=1, id_tipoventa=2, id_cliente=" & idCliente & ", id_clientesucursal=1, armado=1, fechaalta=NOW(), status=1, todopagado=0, pagototal=180, id_usuario=1, id_usuariosucursal=1")
