@@ -57,6 +57,18 @@ Public Class ProduccionTests
     End Sub
 
     <Fact>
+    Public Sub ProduccionConCantidadVaciaProduceUno()
+        Dim pollo As Decimal = CDec(Campo("SELECT existencia FROM inventario WHERE id_articulo = 1 AND id_sucursal = 1"))
+        Using f As FormProduccion = Abrir(Of FormProduccion)()
+            f.lblIDCompuesto.Text = "1"
+            Llamar(f, "ComprobarCompuestos")
+            f.txtCantidad.Text = ""
+            Llamar(f, "Alta")
+        End Using
+        Assert.Equal(pollo + 1, CDec(Campo("SELECT existencia FROM inventario WHERE id_articulo = 1 AND id_sucursal = 1")))
+    End Sub
+
+    <Fact>
     Public Sub NivelesDeProduccionRestaLaMerma()
         ' Ctrl+A on the main window opens the levels; the search lists the products that have one.
         Dim principal As FormPrincipal = Global.WindowsApplication1.My.MyProject.Forms.FormPrincipal

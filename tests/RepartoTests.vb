@@ -231,6 +231,35 @@ Public Class RepartoTests
         End Try
     End Sub
 
+    ' Job 10: FormReporteTiempo reports one delivered order in each of three bands of minutes.
+    <Fact>
+    Public Sub ReporteDeTiemposMuestraCadaBandaConPedidos()
+        Sesion()
+        Dim dia As String = Today.AddYears(-1).AddDays(-2).ToString("yyyy-MM-dd")
+        Dim ventas As New List(Of String)
+        Try
+            For Each vuelta As String In {"10:05:00", "10:15:00", "10:25:00"}
+                ventas.Add(Campo("INSERT INTO venta SET id_sucursal=1, id_tipoventa=2, fechaalta='" & dia & " 10:00:00', status=1, todopagado=0, id_usuario=1, id_usuariosucursal=1; SELECT LAST_INSERT_ID()").ToString())
+                Campo("INSERT INTO tiempo SET id_sucursal=1, id_venta=" & ventas.Last() & ", id_ventasucursal=1, horaventa='10:00:00', horapaquete='10:01:00', horasalida='10:02:00', horavuelta='" & vuelta & "', status=1, fechaalta='" & dia & " 10:00:00'")
+            Next
+            Dim g As New FormReporteTiempo()
+            g.Show()
+            Application.DoEvents()
+            g.ComboTipoVenta.SelectedValue = 2
+            g.DateTimeInicio.Value = CDate(dia)
+            g.DateTimeFin.Value = CDate(dia)
+            g.txtMinutos.Text = "10"
+            g.btnBuscar.PerformClick()
+            Assert.Equal({1, 1, 1}, g.DataGridTiempo.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("TOTAL").Value)))
+            g.Close()
+        Finally
+            If ventas.Count > 0 Then
+                Campo("DELETE FROM tiempo WHERE id_sucursal=1 AND id_venta IN (" & String.Join(",", ventas) & ")")
+                Campo("DELETE FROM venta WHERE id_venta IN (" & String.Join(",", ventas) & ")")
+            End If
+        End Try
+    End Sub
+
     ' Job 10: a delivered phone order shows its stage times in FormConsultaTiempos (CALL
     ' TiemposReparto), and FormReporteTiempo counts it in the first band of minutes.
     <Fact>
