@@ -110,7 +110,7 @@ Public Class ProduccionTests
     Public Sub ReporteDeArticulosBuscaAlAbrirseOtraVez()
         ' The menu shows the program's one instance as a dialog each time. Each time an article is
         ' picked from its list with Enter, and the next one typed over it opens the list again, in
-        ' front (the screen shows its selected first line) and enabled.
+        ' front (the screen shows its selected first line) and enabled, and the picked id is dropped.
         Dim f As FormReporteMovimientoArticulosSucursal = Global.WindowsApplication1.My.MyProject.Forms.FormReporteMovimientoArticulosSucursal
         Dim listas As New List(Of String)
         For vez As Integer = 1 To 2
@@ -118,6 +118,7 @@ Public Class ProduccionTests
                                               If Not f.Visible Then Exit Sub
                                               f.txtArticulo.Text = "POLLO"
                                               Llamar(f.DataGridView1, "OnKeyDown", New KeyEventArgs(Keys.Return))
+                                              Dim elegido As String = f.lbIDArticulo.Text
                                               f.txtArticulo.Text = "REF"
                                               Dim lista As Form = f.DataGridView1.FindForm()
                                               lista.Refresh()
@@ -125,13 +126,13 @@ Public Class ProduccionTests
                                               Dim celda As Drawing.Rectangle = f.DataGridView1.RectangleToScreen(f.DataGridView1.GetCellDisplayRectangle(1, 0, False))
                                               Using pantalla As New Drawing.Bitmap(1, 1)
                                                   Drawing.Graphics.FromImage(pantalla).CopyFromScreen(celda.Left + 2, celda.Top + 2, 0, 0, New Drawing.Size(1, 1))
-                                                  listas.Add(f.lbIDArticulo.Text & "|" & (lista.Enabled AndAlso pantalla.GetPixel(0, 0).ToArgb() = f.DataGridView1.DefaultCellStyle.SelectionBackColor.ToArgb()))
+                                                  listas.Add(elegido & "|" & f.lbIDArticulo.Text & "|" & (lista.Enabled AndAlso pantalla.GetPixel(0, 0).ToArgb() = f.DataGridView1.DefaultCellStyle.SelectionBackColor.ToArgb()))
                                               End Using
                                               lista.Visible = False
                                               f.TSSalir.PerformClick()
                                           End Sub)
         Next
-        Assert.Equal({"2|True", "2|True"}, listas)
+        Assert.Equal({"2||True", "2||True"}, listas)
     End Sub
 
     <Fact>
