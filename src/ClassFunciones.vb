@@ -912,9 +912,9 @@ Public Class ClassFunciones
 
     'crear un respaldo automático
     Public Function Respaldos(ByRef cnx As ClassConexion) As Boolean
-        ' The hh specifier is the 12-hour clock. For example, 7 May 2013 at 14:05:09 gives
-        ' "070513-02-05-09", and the file is named <branch>_070513-02-05-09.sql.
-        Dim NData = DateTime.Now.ToString("ddMMyy-hh-mm-ss")
+        ' The HH specifier is the 24-hour clock. For example, 7 May 2013 at 14:05:09 gives
+        ' "070513-14-05-09", and the file is named <branch>_070513-14-05-09.sql.
+        Dim NData = DateTime.Now.ToString("ddMMyy-HH-mm-ss")
         Dim p As New Process
         Try
             Dim dir As String = "C:\Dropbox\" & nombreSuc
