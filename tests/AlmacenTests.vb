@@ -309,6 +309,20 @@ Public Class AlmacenTests
     End Sub
 
     <Fact>
+    Public Sub MermaDeOtraSucursalNoCuentaComoLaDelDia()
+        ' Branch 1 records its waste today; branch 2 has none of its own.
+        Campo("INSERT INTO inventariomovimiento SET id_tipomovimientoinventario = 10, fechaalta = NOW(), id_sucursal = 1, id_usuario = 1, id_usuariosucursal = 1, status = 1, tabla = 'MERMA', id_tabla = 0, detalles = ''")
+        Dim id As Object = Campo("SELECT MAX(id_inventariomovimiento) FROM inventariomovimiento WHERE id_sucursal = 1")
+        IDSucursal = 2
+        Try
+            Assert.False(New FormPrincipal().ValidarEnvioMerma())
+        Finally
+            IDSucursal = 1
+            Campo("DELETE FROM inventariomovimiento WHERE id_sucursal = 1 AND id_inventariomovimiento = " & id)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PedidoAlAlmacenSeGuardaAunqueOtraSucursalTengaElSuyoAbierto()
         Campo("DELETE d FROM pedidosucursaldetalle d INNER JOIN pedidosucursal p ON (p.id_pedidosucursal = d.id_pedidosucursal) WHERE p.id_sucursal = 1 AND DATE(p.fechaalta) = CURDATE()")
         Campo("DELETE FROM pedidosucursal WHERE id_sucursal = 1 AND DATE(fechaalta) = CURDATE()")

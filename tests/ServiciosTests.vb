@@ -93,6 +93,16 @@ Public Class ServiciosTests
     End Sub
 
     <Fact>
+    Public Sub RespaldoPedidoOtraVezMientrasCorreNoFalla()
+        Dim f As New FormPrincipal()
+        f.HacerRespaldo()
+        f.HacerRespaldo()
+        While f.WorkerRespaldos.IsBusy
+            Application.DoEvents()
+        End While
+    End Sub
+
+    <Fact>
     Public Sub CalculadoraAbreUnaVentana()
         Dim antes = Process.GetProcessesByName("xcalc").Select(Function(p) p.Id).ToList()
         Menu("TSCalculadora_Click_")
