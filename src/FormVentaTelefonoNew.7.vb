@@ -32,11 +32,13 @@ Partial Public Class FormVentaTelefonoNew
                     If DataGridVenta.RowCount > 0 Then
                         If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA QUE ESTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                             funciones.cerrarVentaTelefono()
+                            LiberarControles()
                             Controls.Clear()
                             Me.Close()
                         End If
                     Else
                         funciones.cerrarVentaTelefono()
+                        LiberarControles()
                         Controls.Clear()
                         Me.Close()
                     End If
@@ -55,6 +57,7 @@ Partial Public Class FormVentaTelefonoNew
                 If DataGridVenta.RowCount > 0 Then
                     If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         funciones.cerrarVentaTelefono()
+                        LiberarControles()
                         Me.Controls.Clear()
                         Me.Close()
                         e.Handled = True
@@ -63,6 +66,7 @@ Partial Public Class FormVentaTelefonoNew
                     End If
                 Else
                     funciones.cerrarVentaTelefono()
+                    LiberarControles()
                     Me.Controls.Clear()
                     Me.Close()
                     e.Handled = True
