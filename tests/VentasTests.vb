@@ -265,6 +265,25 @@ Public Class VentasTests
         Assert.DoesNotContain(f.panelArticulos.Controls.OfType(Of Button)(), Function(b) b.Text = nombre)
     End Sub
 
+    <Fact>
+    Public Sub CortesiaDeArticuloSinPrecioEnDosPromocionesSeAgrega()
+        CajaAbierta()
+        ' The article has no price of its own and sits in two promotions; the voucher is not a gift.
+        Campo("INSERT INTO articulo SET nombre='SALSA CORTESIA', precioventa=0, puntos=0, compuesto=0, status=1, venta=1")
+        Dim idArticulo As String = CStr(Campo("SELECT MAX(id_articulo) FROM articulo"))
+        For Each precio As String In {"15", "20"}
+            Campo("INSERT INTO promocion (id_promocion, nombre, precio, status) SELECT MAX(id_promocion)+1, 'SALSA', " & precio & ", 1 FROM promocion")
+            Campo("INSERT INTO promociondetalle SET id_promocion=(SELECT MAX(id_promocion) FROM promocion), id_articulo=" & idArticulo & ", cantidad=1, status=1")
+        Next
+        Dim codigo As String = DateTime.Now.ToString("HHmmssfff")
+        Campo("INSERT INTO cortesia (id_cortesia, id_sucursal, codigo, id_articulo, cantidad, status, canjeado, id_usuarioautoriza, id_usuarioautorizasucursal) SELECT IFNULL(MAX(id_cortesia),0)+1, 1, '" & codigo & "', " & idArticulo & ", 1, 1, 0, 1, (SELECT id_sucursal FROM usuario WHERE id_usuario=1) FROM cortesia")
+        Campo("INSERT INTO cortesiasucursal SET id_cortesia=(SELECT MAX(id_cortesia) FROM cortesia), id_cortesiasuc=1, id_sucursal=1, status=1")
+        Dim f As FormVentaNew = Mostrador()
+        f.txtFolioCortesia.Text = "1" & codigo
+        Evento(f, "txtFolioCortesia_KeyDown", New KeyEventArgs(Keys.Return))
+        Assert.Contains(f.DataGridVenta.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("ID_ARTICULO").Value) = idArticulo)
+    End Sub
+
     ''' <summary>A customer of colony 1 with a new phone number (returned in numero); returns the customer's id.</summary>
     Private Shared Function ClienteConTelefono(nombre As String, apellido As String, ByRef numero As String) As Long
         numero = "55" & DateTime.Now.ToString("HHmmssfff")
