@@ -230,6 +230,18 @@ Public Class ClassFunciones
 
         Return True
     End Function
+    ''' <summary>
+    ''' Takes every control out of Contenedor and disposes it, so that removed buttons and
+    ''' controls do not keep their window handles and images.
+    ''' </summary>
+    Public Sub LiberarControles(ByVal Contenedor As Control)
+        Dim anteriores(Contenedor.Controls.Count - 1) As Control
+        Contenedor.Controls.CopyTo(anteriores, 0)
+        Contenedor.Controls.Clear()
+        For Each anterior As Control In anteriores
+            anterior.Dispose()
+        Next
+    End Sub
     'Recorrer controles del formulario y bloquear los textbox
     Public Sub RecorrerControles(ByVal Contenedor As Object, ByVal ValidarText As Boolean)
         If TypeOf Contenedor Is Form Then

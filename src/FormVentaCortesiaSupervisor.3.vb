@@ -13,7 +13,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             Dim PosY = 2
             Dim FilasTotal, ResidueBotones, FilaActual As Decimal
             Dim Filasdisponibles As Integer
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
 
             If (BotonFamilia Is Nothing) Then
                 Exit Sub
@@ -119,7 +119,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             ' Kept so BotonArticuloClick knows these buttons belong to a promotion.
             promocion = promo
 
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
 
             ' Cleared before the query so an empty result leaves no buttons from the previous
             ' family.
@@ -218,7 +218,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             Dim Filasdisponibles As Integer
 
 
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
             If (BotonArticulo Is Nothing) Then
                 Exit Sub
             End If
@@ -505,15 +505,6 @@ Partial Public Class FormVentaCortesiaSupervisor
             cnx.Log(ex.Message, Me.Name, "CalcularTotalVenta")
         End Try
 
-    End Sub
-
-    Private Sub LimpiarPanelArticulos()
-        Dim anteriores(panelArticulos.Controls.Count - 1) As Control
-        panelArticulos.Controls.CopyTo(anteriores, 0)
-        panelArticulos.Controls.Clear()
-        For Each anterior As Control In anteriores
-            anterior.Dispose()
-        Next
     End Sub
 
 End Class

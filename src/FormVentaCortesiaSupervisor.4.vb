@@ -218,7 +218,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             txtTotalVenta.Text = "0.00"
 
             ' Old article buttons are cleared before the family buttons are rebuilt.
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
             funciones.RecorrerControles(PanelVentaFinal, False)
             PanelVentaFinal.Visible = False
 

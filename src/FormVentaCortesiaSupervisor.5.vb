@@ -224,7 +224,7 @@ Partial Public Class FormVentaCortesiaSupervisor
         Dim Condicion As String = ""
         Try
             lbTitulo.Text = "ARTÍCULOS DE PROMOCIÓN"
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
             BotonArticulo = Nothing
             BotonImagen = Nothing
             ' A card number other than "0" also admits promotions restricted to card holders.

@@ -30,7 +30,7 @@ Partial Public Class FormVentaNew
         Try
             lbTitulo.Text = "ARTÍCULOS DE PROMOCIÓN"
 
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
             BotonArticulo = Nothing
             BotonImagen = Nothing
 
@@ -315,7 +315,7 @@ AND TIME(NOW()) >= TIME(horainicio) AND TIME(NOW()) <= TIME(horafin) AND p.id_pr
             If e.KeyCode = Keys.F4 And e.Modifiers = Keys.Alt Then
                 If DataGridVenta.RowCount > 0 Then
                     If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
-                        LiberarControles()
+                        funciones.LiberarControles(Me)
                         Me.Controls.Clear()
                         Me.Close()
                         e.Handled = True
@@ -323,7 +323,7 @@ AND TIME(NOW()) >= TIME(horainicio) AND TIME(NOW()) <= TIME(horafin) AND p.id_pr
                         e.Handled = True
                     End If
                 Else
-                    LiberarControles()
+                    funciones.LiberarControles(Me)
                     Me.Controls.Clear()
                     Me.Close()
                     e.Handled = True

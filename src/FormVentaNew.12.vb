@@ -203,9 +203,7 @@ Partial Public Class FormVentaNew
 
     Private Sub imgCerrarVentasPendientes_Click(sender As System.Object, e As System.EventArgs) Handles imgCerrarVentasPendientes.Click
         ' Removes the listed entries so none remain after the panel is hidden.
-        For i As Integer = panelMuestraVentasPendientes.Controls.Count - 1 To 0 Step -1
-            panelMuestraVentasPendientes.Controls(i).Dispose()
-        Next
+        funciones.LiberarControles(panelMuestraVentasPendientes)
         panelMuestraVentasPendientes.Controls.Clear()
         PanelVentasPendientes.Visible = False
     End Sub

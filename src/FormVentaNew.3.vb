@@ -14,7 +14,7 @@ Partial Public Class FormVentaNew
             ' Zero id_padre marks that the screen is at the top-level menu.
             id_padre = 0 'VENIMOS DE UN BOTON PADRE
             lbTitulo.Text = "MENÚ PRINCIPAL"
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
             If BotonFamilia Is Nothing Then 'SI LA FAMILIA NO TIENE SUBFAMILIAS SALIR
                 Return
             End If
@@ -105,7 +105,7 @@ Partial Public Class FormVentaNew
         Dim consulta As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             promocion = promo
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
             ' Emptied first so that a query with no rows leaves nothing from the previous list.
             BotonArticulo = Nothing
             BotonImagen = Nothing
@@ -182,7 +182,7 @@ Partial Public Class FormVentaNew
         Dim columna As Integer = 2
         Dim max_columnas, maxcolumnasdefault As Integer
         Try
-            LimpiarPanelArticulos()
+            funciones.LiberarControles(panelArticulos)
             If BotonArticulo Is Nothing Then
                 Return
             End If
@@ -259,17 +259,6 @@ Partial Public Class FormVentaNew
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "MostrarBotones")
         End Try
-    End Sub
-
-    Private Sub LimpiarPanelArticulos()
-        Dim anteriores As New System.Collections.Generic.List(Of System.Windows.Forms.Control)
-        For Each ctl As System.Windows.Forms.Control In panelArticulos.Controls
-            If TypeOf ctl Is System.Windows.Forms.Button Then anteriores.Add(ctl)
-        Next
-        panelArticulos.Controls.Clear()
-        For Each ctl As System.Windows.Forms.Control In anteriores
-            ctl.Dispose()
-        Next
     End Sub
 
 End Class

@@ -240,12 +240,12 @@ Partial Public Class FormVentaNew
         Try
             If DataGridVenta.RowCount > 0 Then
                 If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = System.Windows.Forms.DialogResult.Yes Then
-                    LiberarControles()
+                    funciones.LiberarControles(Me)
                     Controls.Clear()
                     Me.Close()
                 End If
             Else
-                LiberarControles()
+                funciones.LiberarControles(Me)
                 Controls.Clear()
                 Me.Close()
             End If
@@ -254,14 +254,6 @@ Partial Public Class FormVentaNew
             cnx.Log(ex.Message, Me.Name, "btnSalir_Click")
         End Try
 
-    End Sub
-
-    Private Sub LiberarControles()
-        Dim lista(Controls.Count - 1) As Control
-        Controls.CopyTo(lista, 0)
-        For Each c As Control In lista
-            c.Dispose()
-        Next
     End Sub
 
     Private Sub btnPagar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPagar.Click

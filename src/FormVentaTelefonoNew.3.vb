@@ -66,7 +66,7 @@ Partial Public Class FormVentaTelefonoNew
                 If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 
                     funciones.cerrarVentaTelefono()
-                    LiberarControles()
+                    funciones.LiberarControles(Me)
                     Me.Controls.Clear()
                     Me.Close()
                 End If
@@ -76,7 +76,7 @@ Partial Public Class FormVentaTelefonoNew
                 TimerCreaPendientes.Stop()
                 TimerMoverPanel.Stop()
                 timerPendientes.Stop()
-                LiberarControles()
+                funciones.LiberarControles(Me)
                 Me.Controls.Clear()
                 Me.Close()
             End If
@@ -84,14 +84,6 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "btnSalir_Click")
         End Try
 
-    End Sub
-
-    Private Sub LiberarControles()
-        Dim lista(Controls.Count - 1) As Control
-        Controls.CopyTo(lista, 0)
-        For Each c As Control In lista
-            c.Dispose()
-        Next
     End Sub
 
     Private Sub btnPagar_Click(sender As Object, e As EventArgs) Handles btnPagar.Click
@@ -238,9 +230,7 @@ Partial Public Class FormVentaTelefonoNew
 
             btnPendiente.Enabled = True
 
-            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
-                PanelArticulos.Controls(i).Dispose()
-            Next
+            funciones.LiberarControles(PanelArticulos)
             PanelArticulos.Controls.Clear()
 
             PanelVentaFinal.Visible = False

@@ -340,9 +340,7 @@ Partial Public Class FormVentaTelefonoNew
             End If
 
             lbTitulo.Text = "ARTÍCULOS DE PROMOCIÓN"
-            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
-                PanelArticulos.Controls(i).Dispose()
-            Next
+            funciones.LiberarControles(PanelArticulos)
             PanelArticulos.Controls.Clear()
 
             Me.BotonArticulo = Nothing

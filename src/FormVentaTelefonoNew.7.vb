@@ -32,13 +32,13 @@ Partial Public Class FormVentaTelefonoNew
                     If DataGridVenta.RowCount > 0 Then
                         If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA QUE ESTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                             funciones.cerrarVentaTelefono()
-                            LiberarControles()
+                            funciones.LiberarControles(Me)
                             Controls.Clear()
                             Me.Close()
                         End If
                     Else
                         funciones.cerrarVentaTelefono()
-                        LiberarControles()
+                        funciones.LiberarControles(Me)
                         Controls.Clear()
                         Me.Close()
                     End If
@@ -57,7 +57,7 @@ Partial Public Class FormVentaTelefonoNew
                 If DataGridVenta.RowCount > 0 Then
                     If ShowMessage.ShowMsg("SE BORRARÁ LA VENTA EN PROCESO", "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                         funciones.cerrarVentaTelefono()
-                        LiberarControles()
+                        funciones.LiberarControles(Me)
                         Me.Controls.Clear()
                         Me.Close()
                         e.Handled = True
@@ -66,7 +66,7 @@ Partial Public Class FormVentaTelefonoNew
                     End If
                 Else
                     funciones.cerrarVentaTelefono()
-                    LiberarControles()
+                    funciones.LiberarControles(Me)
                     Me.Controls.Clear()
                     Me.Close()
                     e.Handled = True

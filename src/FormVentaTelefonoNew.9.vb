@@ -464,9 +464,7 @@ Partial Public Class FormVentaTelefonoNew
     End Sub
 
     Public Sub imgCerrarVentasPendientes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles imgCerrarVentasPendientes.Click
-        For i As Integer = panelMuestraVentasPendientes.Controls.Count - 1 To 0 Step -1
-            panelMuestraVentasPendientes.Controls(i).Dispose()
-        Next
+        funciones.LiberarControles(panelMuestraVentasPendientes)
         panelMuestraVentasPendientes.Controls.Clear()
         PanelVentasPendientes.Visible = False
     End Sub

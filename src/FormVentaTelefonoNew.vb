@@ -48,7 +48,7 @@ Partial Public Class FormVentaTelefonoNew
             ' by writing 1.
             If CDbl(cnx.DevolverCAMPO(Me.Name, "Select Valor From ConfiguracionesAuditoria Where ID_ConfiguracionesAuditoria = 23")) = 1 Then
                 ShowMessage.ShowMsg("Ya se encuentra una ventana de venta de telefono abierta en alguno de los equipos")
-                LiberarControles()
+                funciones.LiberarControles(Me)
                 Me.Controls.Clear()
                 Me.Close()
             Else
@@ -168,9 +168,7 @@ Partial Public Class FormVentaTelefonoNew
         Try
             lbTitulo.Text = "MENÚ PRINCIPAL"
             'Limpiar el panel
-            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
-                PanelArticulos.Controls(i).Dispose()
-            Next
+            funciones.LiberarControles(PanelArticulos)
             PanelArticulos.Controls.Clear()
 
 
@@ -267,9 +265,7 @@ Partial Public Class FormVentaTelefonoNew
         Try
 
             promocion = promo
-            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
-                PanelArticulos.Controls(i).Dispose()
-            Next
+            funciones.LiberarControles(PanelArticulos)
             PanelArticulos.Controls.Clear()
             BotonArticulo = Nothing
             BotonImagen = Nothing
@@ -388,9 +384,7 @@ Partial Public Class FormVentaTelefonoNew
         Dim DX As Integer
         Dim TX As Integer = 2
         Try
-            For i As Integer = PanelArticulos.Controls.Count - 1 To 0 Step -1
-                PanelArticulos.Controls(i).Dispose()
-            Next
+            funciones.LiberarControles(PanelArticulos)
             PanelArticulos.Controls.Clear()
 
             If BotonArticulo Is Nothing Then
