@@ -15,10 +15,10 @@ Partial Public Class FormVentaCortesiaSupervisor
     ''' first set of family buttons.
     ''' </summary>
     Private Sub CrearBotonesFamilia()
-        Dim dr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             'leer query
             RecordCount = 0
+            Dim dr As MySql.Data.MySqlClient.MySqlDataReader
             ' GROUP BY keeps one row per family even when several of its articles are sold at the
             ' branch. The result is ordered by ORDEN, and a null family name is shown as
             ' 'S/FAMILIA'.
@@ -54,11 +54,6 @@ Partial Public Class FormVentaCortesiaSupervisor
             cnx.Log(ex.Message, Name, "CrearBotones")
         Catch ex As Exception
             cnx.Log(ex.Message, Name, "CrearBotones")
-        Finally
-            If dr IsNot Nothing AndAlso Not dr.IsClosed Then
-                dr.Close()
-                cnx.Desconecta()
-            End If
         End Try
 
     End Sub

@@ -113,7 +113,6 @@ Partial Public Class FormVentaCortesiaSupervisor
 
     Private Sub CrearBotonesArticulos(ByVal IDFamilia As String, id_articulo_depende As Integer, Optional promo As Boolean = False, Optional cambio As Boolean = False)
         Dim indice As Integer = 0
-        Dim Query As MySqlDataReader = Nothing
         Try
 
             ' Kept so BotonArticuloClick knows these buttons belong to a promotion.
@@ -125,6 +124,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             ' family.
             BotonArticulo = Nothing
             BotonImagen = Nothing
+            Dim Query As MySqlDataReader
             Dim Imagen As Byte()
             If (id_articulo_depende = 0) Then
                 Query = cnx.consulta(" select a.ID_ARTICULO,if(NOMBRE is null,'S/NOMBRE',nombre) as nombre,IMAGEN,PRECIOVENTA, PUNTOS FROM ARTICULO A " _
@@ -199,11 +199,6 @@ Partial Public Class FormVentaCortesiaSupervisor
         Catch ex As Exception
 
             cnx.Log(ex.Message, Me.Name(), "CrearBotones")
-        Finally
-            If Query IsNot Nothing AndAlso Not Query.IsClosed Then
-                Query.Close()
-                cnx.Desconecta()
-            End If
         End Try
 
 

@@ -12,7 +12,7 @@ Partial Public Class FormVentaCortesiaSupervisor
     Private Sub AgregaArticuloyCompuesto(ByVal id_articulo As Integer, ByVal id_cambio As Integer, Optional ByVal cantidad As Decimal = 1)
 
         Dim distinct_id_padre As Integer
-        Dim data As MySqlDataReader = Nothing
+        Dim data As MySqlDataReader
         Dim filas As Integer
         Dim Articulos As New ArrayList()
         Dim id_promo As String
@@ -116,11 +116,6 @@ Partial Public Class FormVentaCortesiaSupervisor
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
-        Finally
-            If data IsNot Nothing AndAlso Not data.IsClosed Then
-                data.Close()
-                cnx.Desconecta()
-            End If
         End Try
 
     End Sub

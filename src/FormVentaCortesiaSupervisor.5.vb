@@ -249,31 +249,28 @@ Partial Public Class FormVentaCortesiaSupervisor
                                                            " WHERE (curdate() BETWEEN p.FECHAINICIO AND p.FECHAFIN) AND p.status=1  AND ps.status=1" & _
                                                            " AND ps.id_sucursal='" & IDSucursal & "' " & _
                                                            " AND '" & CStr(CDec(txtTotalVenta.Text)) & "' >= p.compraminima /*AND pa.id_articulo is null*/ AND if(pa.ID_ARTICULO IS NULL, 1, pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 and (ligadoarticulo=1 " & Condicion & ") GROUP BY p.id_promocion;")
-                Try
-                    If dt.HasRows = True Then
-                        Do While dt.Read()
-                            ' ReDim Preserve can only grow the last dimension, so the article index is
-                            ' kept there. Slots 0 and 1 hold the id and the name.
-                            ReDim Preserve BotonArticulo(2, i), BotonImagen(i)
-                            BotonArticulo(0, i) = dt.GetValue(0)
-                            BotonArticulo(1, i) = dt.GetValue(1)
-                            If dt.GetValue(2) IsNot DBNull.Value Then
-                                Dim imagen() As Byte
-                                imagen = dt.GetValue(2)
-                                BotonImagen(i) = funciones.Bytes_Imagen(imagen)
-                            Else
-                                BotonImagen(i) = Nothing
-                            End If
-                            i = i + 1
-                        Loop
-                    Else
-                        ' When no promotion qualifies, the screen falls back to the family buttons.
-                        MostrarBotonesFamilia(0)
-                    End If
-                Finally
-                    dt.Close()
-                    cnx.Desconecta()
-                End Try
+                If dt.HasRows = True Then
+                    Do While dt.Read()
+                        ' ReDim Preserve can only grow the last dimension, so the article index is
+                        ' kept there. Slots 0 and 1 hold the id and the name.
+                        ReDim Preserve BotonArticulo(2, i), BotonImagen(i)
+                        BotonArticulo(0, i) = dt.GetValue(0)
+                        BotonArticulo(1, i) = dt.GetValue(1)
+                        If dt.GetValue(2) IsNot DBNull.Value Then
+                            Dim imagen() As Byte
+                            imagen = dt.GetValue(2)
+                            BotonImagen(i) = funciones.Bytes_Imagen(imagen)
+                        Else
+                            BotonImagen(i) = Nothing
+                        End If
+                        i = i + 1
+                    Loop
+                Else
+                    ' When no promotion qualifies, the screen falls back to the family buttons.
+                    MostrarBotonesFamilia(0)
+                End If
+                dt.Close()
+                cnx.Desconecta()
             Else
                 promocion = True
                 Dim dt As MySqlDataReader
@@ -285,28 +282,25 @@ Partial Public Class FormVentaCortesiaSupervisor
                                                            " WHERE (curdate() BETWEEN p.FECHAINICIO AND p.FECHAFIN) AND p.status=1  AND ps.status=1" & _
                                                            " AND ps.id_sucursal='" & IDSucursal & "' " & _
                                                            " AND '" & CStr(CDec(txtTotalVenta.Text)) & "' >= p.compraminima AND if(pa.ID_ARTICULO IS NULL, 1, pa.ID_ARTICULO IN (" & ArregloIdArticulo & ")) = 1 AND pa.id_articulo ='" & id_articulo & "' AND ligadoarticulo=0 " & " GROUP BY p.id_promocion;")
-                Try
-                    If dt.HasRows = True Then
-                        Do While dt.Read()
-                            ReDim Preserve BotonArticulo(2, i), BotonImagen(i)
-                            BotonArticulo(0, i) = dt.GetValue(0)
-                            BotonArticulo(1, i) = dt.GetValue(1)
-                            If dt.GetValue(2) IsNot DBNull.Value Then
-                                Dim imagen() As Byte
-                                imagen = dt.GetValue(2)
-                                BotonImagen(i) = funciones.Bytes_Imagen(imagen)
-                            Else
-                                BotonImagen(i) = Nothing
-                            End If
-                            i = i + 1
-                        Loop
-                    Else
-                        MostrarBotonesFamilia(0)
-                    End If
-                Finally
-                    dt.Close()
-                    cnx.Desconecta()
-                End Try
+                If dt.HasRows = True Then
+                    Do While dt.Read()
+                        ReDim Preserve BotonArticulo(2, i), BotonImagen(i)
+                        BotonArticulo(0, i) = dt.GetValue(0)
+                        BotonArticulo(1, i) = dt.GetValue(1)
+                        If dt.GetValue(2) IsNot DBNull.Value Then
+                            Dim imagen() As Byte
+                            imagen = dt.GetValue(2)
+                            BotonImagen(i) = funciones.Bytes_Imagen(imagen)
+                        Else
+                            BotonImagen(i) = Nothing
+                        End If
+                        i = i + 1
+                    Loop
+                Else
+                    MostrarBotonesFamilia(0)
+                End If
+                dt.Close()
+                cnx.Desconecta()
             End If
 
             ' Buttons are only drawn when at least one promotion was read.

@@ -135,7 +135,6 @@ Partial Public Class FormVentaNew
 
 #Region "BOTONES DE FAMILIA DE ARTICULO"
     Private Sub CrearBotonesFamilia()
-        Dim MyDataReader As MySqlDataReader = Nothing
         Try
 
             ' RecordCount ends equal to the number of family buttons loaded.
@@ -144,7 +143,7 @@ Partial Public Class FormVentaNew
             ' listed. Consumption families and names containing RAPPI are excluded. The GROUP BY
             ' removes the repeats the article joins produce, and a null family name shows as
             ' 'S/FAMILIA'.
-            MyDataReader = cnx.consulta(" SELECT f.id_familia, if(f.familia is null,'S/FAMILIA',f.familia) as familia FROM familia f  INNER join articulo a on (a.id_familia = f.id_familia)  INNER JOIN ARTICULOPORSUCURSAL APS ON (APS.ID_ARTICULO = A.ID_ARTICULO) where f.status = 1 and a.venta=1 and a.status=1 and f.consumo=0  AND APS.STATUS=1 AND NOT f.FAMILIA LIKE '%RAPPI%' AND APS.ID_SUCURSAL = '" & IDSucursal & "'  group by f.id_familia order by f.ORDEN asc;")
+            Dim MyDataReader As MySqlDataReader = cnx.consulta(" SELECT f.id_familia, if(f.familia is null,'S/FAMILIA',f.familia) as familia FROM familia f  INNER join articulo a on (a.id_familia = f.id_familia)  INNER JOIN ARTICULOPORSUCURSAL APS ON (APS.ID_ARTICULO = A.ID_ARTICULO) where f.status = 1 and a.venta=1 and a.status=1 and f.consumo=0  AND APS.STATUS=1 AND NOT f.FAMILIA LIKE '%RAPPI%' AND APS.ID_SUCURSAL = '" & IDSucursal & "'  group by f.id_familia order by f.ORDEN asc;")
 
             Dim i As Integer = 0
 
@@ -168,11 +167,6 @@ Partial Public Class FormVentaNew
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
-        Finally
-            If MyDataReader IsNot Nothing AndAlso Not MyDataReader.IsClosed Then
-                MyDataReader.Close()
-                cnx.Desconecta()
-            End If
         End Try
     End Sub
 

@@ -102,13 +102,13 @@ Partial Public Class FormVentaNew
 
     Private Sub CrearBotonesArticulos(ByVal IDFamilia As String, ByVal id_articulo_depende As Integer, Optional promo As Boolean = False, Optional cambio As Boolean = False)
         Dim i As Integer = 0
-        Dim consulta As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Try
             promocion = promo
             funciones.LiberarControles(panelArticulos)
             ' Emptied first so that a query with no rows leaves nothing from the previous list.
             BotonArticulo = Nothing
             BotonImagen = Nothing
+            Dim consulta As MySql.Data.MySqlClient.MySqlDataReader
             If id_articulo_depende = 0 Then 'DEPENDENCIA SIGIFICA QUE LA OPCION TIENE HIJOS POSIBLES A CAMBIAR, SUS PRODUCTOS PODRIA SER UNA COCA O FANTA Y LOS HIJOS DE LA COCA PODRIA COCA ZERO,LIGTH, NORMAL, ETC
                 ' Only articles active in ARTICULO and for this branch, for sale and with a
                 ' non-zero price; GROUP BY keeps one row per article. The name falls back from
@@ -169,11 +169,6 @@ Partial Public Class FormVentaNew
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
-        Finally
-            If consulta IsNot Nothing AndAlso Not consulta.IsClosed Then
-                consulta.Close()
-                cnx.Desconecta()
-            End If
         End Try
     End Sub
 

@@ -180,11 +180,6 @@ Partial Public Class FormVentaNew
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
-        Finally
-            If cdr IsNot Nothing AndAlso Not cdr.IsClosed Then
-                cdr.Close()
-                cnx.Desconecta()
-            End If
         End Try
     End Sub
 

@@ -258,7 +258,7 @@ Partial Public Class FormVentaTelefonoNew
     Private Sub AgregaArticuloyCompuesto(ByVal id_articulo As Integer, ByVal id_cambio As Integer, Optional ByVal cantidad As Double = 1, Optional ByVal Cortesia As Boolean = False)
 
         Dim idPadre As Integer
-        Dim data As MySqlDataReader = Nothing
+        Dim data As MySqlDataReader
         Dim array_id As New ArrayList
         Dim padre As String = ""
         Dim id_plataforma As Integer = 0
@@ -395,10 +395,6 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "AgregaArticuloyCompuesto()")
-        Finally
-            If data IsNot Nothing AndAlso Not data.IsClosed Then
-                data.Close()
-            End If
         End Try
     End Sub
 

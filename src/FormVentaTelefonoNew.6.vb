@@ -332,7 +332,7 @@ Partial Public Class FormVentaTelefonoNew
         Dim contador As Integer = 0
         Dim blob As Byte()
 
-        Dim dr As MySqlDataReader = Nothing
+        Dim dr As MySqlDataReader
         Try
             If cmbPlataformas.SelectedValue > 2 Then
                 ShowMessage.ShowMsg("NO SE PUEDEN CAPTURAR PROMOCIONES PARA PLATAFORMAS, VERIFIQUE POR FAVOR...", ShowMsgImage.Alert, "ASADERO DEMO")
@@ -402,11 +402,6 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "CrearBotonesPromociones")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotonesPromociones")
-        Finally
-            If dr IsNot Nothing AndAlso Not dr.IsClosed Then
-                dr.Close()
-                cnx.Desconecta()
-            End If
         End Try
     End Sub
 End Class

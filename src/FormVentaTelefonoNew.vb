@@ -110,7 +110,7 @@ Partial Public Class FormVentaTelefonoNew
         mClassBuscaTel.closeList()
     End Sub 'Funcion Crear Botones de la Familia
     Private Sub CrearBotonesFamilia()
-        Dim TodosArticulos As MySqlDataReader = Nothing
+        Dim TodosArticulos As MySqlDataReader
         Dim WHEREARTICULOS As String = ""
         Dim tag As Integer = 0
         Try
@@ -155,11 +155,6 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "CrearBotonesFamilia()")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotonesFamilia()")
-        Finally
-            If TodosArticulos IsNot Nothing AndAlso Not TodosArticulos.IsClosed Then
-                TodosArticulos.Close()
-                cnx.Desconecta()
-            End If
         End Try
     End Sub 'Mostrar Botones Familia
     Private Sub MostrarBotonesFamilia(ByVal BotonIniciaList As Integer)
@@ -362,11 +357,6 @@ Partial Public Class FormVentaTelefonoNew
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "CrearBotones")
-        Finally
-            If TodosArticulos IsNot Nothing AndAlso Not TodosArticulos.IsClosed Then
-                TodosArticulos.Close()
-                cnx.Desconecta()
-            End If
         End Try
     End Sub
 
