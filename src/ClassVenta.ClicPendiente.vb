@@ -127,7 +127,7 @@ Partial Public Class ClassVenta
                     ' The "tt" designator depends on the current culture. Spanish cultures can
                     ' return "a. m." or "p. m.", so several spellings are reduced to "AM" or "PM"
                     ' to match cmbampm.
-                    ampm = CDate(fechaVE).ToString("tt")
+                    ampm = fechaVE.ToString("tt")
 
                     If ampm.ToUpper() = "A. M." Or ampm.ToUpper() = "AM" Or ampm.ToUpper() = "A M" Or ampm.ToUpper() = "A.M." Then
                         ampm = "AM"
@@ -149,8 +149,8 @@ Partial Public Class ClassVenta
                     FormVentaTelefonoNew.cmbampm.SelectedIndex = index
                     ' "hh" is the 12-hour clock. For example, 14:05 gives "02" and "05" with "PM"
                     ' selected.
-                    FormVentaTelefonoNew.txtHora.Text = CDate(fechaVE).ToString("hh")
-                    FormVentaTelefonoNew.txtMinutos.Text = CDate(fechaVE).ToString("mm")
+                    FormVentaTelefonoNew.txtHora.Text = fechaVE.ToString("hh")
+                    FormVentaTelefonoNew.txtMinutos.Text = fechaVE.ToString("mm")
 
                     FormVentaTelefonoNew.PanelVentaFinal.Visible = True
                     FormVentaTelefonoNew.PanelVentaFinal.BringToFront()
@@ -274,7 +274,7 @@ Partial Public Class ClassVenta
                     FormVentaNew.lbl_ESVENTAAPP.Text = CStr(ESVENTAAPP)
                     FormVentaNew.txt_ComisionTarjeta.Text = CStr(ComisionTarjeta)
 
-                    ampm = CDate(fechaVE).ToString("tt")
+                    ampm = fechaVE.ToString("tt")
 
                     If ampm.ToUpper() = "A. M." Or ampm.ToUpper() = "AM" Or ampm.ToUpper() = "A M" Or ampm.ToUpper() = "A.M." Then
                         ampm = "AM"
@@ -293,8 +293,8 @@ Partial Public Class ClassVenta
                         FormVentaNew.checkHora.Checked = False
                     End If
                     FormVentaNew.cmbampm.SelectedIndex = index
-                    FormVentaNew.txtHora.Text = CDate(fechaVE).ToString("hh")
-                    FormVentaNew.txtMinutos.Text = CDate(fechaVE).ToString("mm")
+                    FormVentaNew.txtHora.Text = fechaVE.ToString("hh")
+                    FormVentaNew.txtMinutos.Text = fechaVE.ToString("mm")
 
                     FormVentaNew.PanelVentaFinal.Visible = True
 

@@ -68,12 +68,12 @@ Partial Public Class ClassVenta
             dtArticulosCantidades.Clear()
 
             ArticulosVentaSinExistencia = ""
-            Dim pArtsVtaSinExis = cnx.DevolverCAMPO("ClassVenta", "SELECT IFNULL(VALOR,'') VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ARTICULOS ALERTA VTA S/E SUCURSAL%';").ToString
+            Dim pArtsVtaSinExis = cnx.DevolverCAMPO("ClassVenta", "SELECT IFNULL(VALOR,'') VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ARTICULOS ALERTA VTA S/E SUCURSAL%';")
             tblRestaExtre = pArtsVtaSinExis.Split(",")
             For tipoC = 0 To tblRestaExtre.Length - 1
                 If tblRestaExtre(tipoC) <> "" Then dTable.Rows.Add(tblRestaExtre(tipoC))
             Next
-            Dim pArtsAlertaTmp = cnx.DevolverCAMPO("ClassVenta", "SELECT IFNULL(VALOR,'') VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ARTICULOS ALERTA ENVIADA VTA S/E SUCURSAL%';").ToString
+            Dim pArtsAlertaTmp = cnx.DevolverCAMPO("ClassVenta", "SELECT IFNULL(VALOR,'') VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ARTICULOS ALERTA ENVIADA VTA S/E SUCURSAL%';")
             tblAlertaExTmp = pArtsAlertaTmp.Split(",")
             For idSub = 0 To tblAlertaExTmp.Length - 1
                 If tblAlertaExTmp(idSub) <> "" Then dTable2.Rows.Add(tblAlertaExTmp(idSub))
