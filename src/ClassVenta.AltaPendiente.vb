@@ -8,7 +8,6 @@ Partial Public Class ClassVenta
 
     Public Function VentasPendientes(ByVal idTipoPago As Integer, ByVal idTarjeta As String, ByVal numTarjeta As String, ByVal idTarjetaSuc As String, ByVal idCliente As String, ByVal idClienteSuc As String, ByVal nombreCliente As String, ByVal totalVenta As String, ByVal efectivo As String, ByVal saldo As String, ByVal pGenerados As Integer, ByVal pGastados As Integer, ByVal tipoVenta As Integer, numCortesia As String, ByRef grid As DataGridView, ByVal Form As String, ByVal fechaHoraPedido As String, ByVal idSucursal As Integer, ByVal todoPagado As Integer, ByVal operacion As String, Optional ByVal iPedido_Mas_Tarde As Integer = 0) As String
         Dim id_venta As String = ""
-        Dim exitoDetalle As Integer
         Dim exitoDetalleSub As Integer
         Dim duplicidadPromos As String
         Dim duplicidadArticulosPromo As String
@@ -53,8 +52,9 @@ Partial Public Class ClassVenta
             End If
             ' Totals are written with two decimals, so 1234.5 becomes 1234.50. SALDOPUNTOS is
             ' saldo plus the points earned, so "120" and 15 store 135. A non-numeric total, cash
-            ' or balance throws before anything is inserted.
-            exitoDetalle = cnx.manipuladorDatos("INSERT into ventatmp SET  " & _
+            ' or balance throws before anything is inserted. The insert's result becomes the sale
+            ' id that every detail and payment row points to.
+            id_venta = cnx.manipuladorDatos("INSERT into ventatmp SET  " & _
                                             "FECHAALTA = now(), " & _
                                             " ID_TIPOVENTA = '" & tipoVenta & "', " & _
                                             " ID_TIPOPAGOVENTA = '" & idTipoPago & "', " & _
@@ -76,9 +76,6 @@ Partial Public Class ClassVenta
                                             " ID_SUCURSALENVIA='" & idSucursal & "', " & _
                                             " PASOPOREL='" & pasoporel & "', " & _
                                             sqlFechaHora & ", PEDIDO_MAS_TARDE=" & iPedido_Mas_Tarde & "; ", True)
-            ' The header insert's result becomes the sale id that every detail and payment row
-            ' points to.
-            id_venta = exitoDetalle
 
             ' Rows with a quantity in column 0 are item lines. Rows with column 0 empty and column
             ' 1 above zero are sub-items. Rows with both empty are skipped.
@@ -180,11 +177,7 @@ Partial Public Class ClassVenta
     ''' "00:00".
     ''' </summary>
     Public Function soloHora(ByVal fecha As String) As String
-        Dim f1 As DateTime
-        f1 = Convert.ToDateTime(fecha)
-
-        fecha = String.Format("{0:HH:mm}", f1)
-        Return fecha
+        Return String.Format("{0:HH:mm}", Convert.ToDateTime(fecha))
     End Function
 
 End Class
