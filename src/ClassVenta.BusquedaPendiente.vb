@@ -14,22 +14,22 @@ Partial Public Class ClassVenta
         Dim articuloDescuento As String = ""
         ' The point totals add up over every header row the final query returns, because each
         ' loyalty movement of the sale arrives as its own row.
-        Dim Regalo As New ArrayList, pGeneradosTotal, pGastadosTotal As Decimal
+        Dim idsVentaDetalle As New ArrayList, pGeneradosTotal, pGastadosTotal As Decimal
         pGeneradosTotal = 0 : pGastadosTotal = 0
         Try
-            Dim opcion As String = ""
+            Dim columnaFechaEntrega As String = ""
             Dim Compuesto As Boolean = False
             Dim primeraConsulta As Boolean = False
-            Dim idrcompuesto As Integer
+            Dim cantidadLinea As Integer
 
-            idrcompuesto = 1
+            cantidadLinea = 1
             ' Reset first, so a sale whose header is not found leaves the platform at 0 rather
             ' than the value from the previous call.
             id_plataforma = 0
             Dim condicion As String
             Dim idArticuloRegalo As String
             Dim dat As MySqlDataReader
-            Dim cuerpo, contador, fechaRef As String
+            Dim tablaDetalle, tablaVenta, tablaDetalleSub As String
 
             ' Both tables are shared class state, so they are emptied before anything else to keep
             ' repeated calls from stacking rows.
@@ -44,19 +44,19 @@ Partial Public Class ClassVenta
                 condicion = "vd.ID_VENTA ='" & MySqlHelper.EscapeString(If(folio, "")) & "' "
             End If
 
-            ' The three table names and opcion must switch together. opcion adds fechaentrega as
-            ' header column 32. The ordinals read from 32 onward below assume that layout, where
+            ' The three table names and columnaFechaEntrega must switch together. It adds
+            ' fechaentrega as header column 32. The ordinals read from 32 onward below assume that layout, where
             ' ID_CLIENTEREMOTO is 33 and COMISIONTARJETA is 38.
             If ventaPendiente = False Then
-                contador = "venta"
-                cuerpo = "ventadetalle"
-                fechaRef = "ventadetallesub"
-                opcion = ""
+                tablaVenta = "venta"
+                tablaDetalle = "ventadetalle"
+                tablaDetalleSub = "ventadetallesub"
+                columnaFechaEntrega = ""
             Else
-                contador = "ventatmp"
-                cuerpo = "ventatmpdetalle"
-                fechaRef = "ventatmpdetallesub"
-                opcion = ", fechaentrega"
+                tablaVenta = "ventatmp"
+                tablaDetalle = "ventatmpdetalle"
+                tablaDetalleSub = "ventatmpdetallesub"
+                columnaFechaEntrega = ", fechaentrega"
             End If
 
             ' A blank folio skips all loading, but the tables above have already been cleared and
@@ -80,7 +80,7 @@ Partial Public Class ClassVenta
                                                 " if(vd.id_promocion is not null, (SELECT compraminima FROM promocion where id_promocion=vd.id_promocion), 0) as compraminima, " & _
                                                 " if(vd.id_promocion is not null, (SELECT GROUP_CONCAT(id_articulo) FROM promocionaplica where id_promocion=vd.id_promocion), 0) " & _
                                                 " as aplica, if(vd.id_articulopromo is null,vd.id_articulo,vd.id_articulopromo) " & _
-                                                " FROM " & cuerpo & " vd " & _
+                                                " FROM " & tablaDetalle & " vd " & _
                                                 " inner join articulo a on (vd.id_articulo = a.ID_ARTICULO) " & _
                                                 " where " & condicion & " AND " & _
                                                 "vd.STATUS = 1 AND a.STATUS=1 " & _
@@ -93,7 +93,7 @@ Partial Public Class ClassVenta
                 If dat.HasRows Then
                     Do While dat.Read
 
-                        Regalo.Add(dat.GetValue(0))
+                        idsVentaDetalle.Add(dat.GetValue(0))
 
                         ' One "padre" row per sale line. Column 1 carries ID_VENTADETALLE so the
                         ' component queries can find their children. Column 7 is the promo article
@@ -111,10 +111,9 @@ Partial Public Class ClassVenta
 
                 'LLENAMOS DADO EL CASO LOS PRODUCTOS COMPUESTOS
                 For Each rc As DataRow In VentaTableSub.Rows
-                    ' Despite the name, this holds rc(1), the ID_VENTADETALLE, which is the value
-                    ' the component queries filter on.
-                    Dim id_articulo As Integer = rc(1)
-                    idrcompuesto = rc(0)
+                    ' rc(1) is the ID_VENTADETALLE, the value the component queries filter on.
+                    Dim id_ventadetalle As Integer = rc(1)
+                    cantidadLinea = rc(0)
                     ' Column 1 is cleared here, so the ID_VENTADETALLE never reaches the grid.
                     VentaTable.Rows.Add(rc(0), Nothing, rc(2), rc(3), rc(4),
                                         rc(5), rc(6), rc(7), rc(8), rc(9),
@@ -140,11 +139,11 @@ Partial Public Class ClassVenta
                                             " if(vd.id_promocion is not null, " &
                                                 "(SELECT GROUP_CONCAT(id_articulo) FROM promocionaplica where id_promocion=vd.id_promocion), vd.id_promocion) as aplica, " &
                                             " if(vsd.cambio=0,'hijo','hijoCambio') as compuesto, 0 as id_articulocompuesto/*cd.id_articulocompuesto*/,0 as id_compuestodetalle/* cd.id_compuestodetalle*/ " &
-                                            " FROM " & fechaRef & " vsd " &
+                                            " FROM " & tablaDetalleSub & " vsd " &
                                             " inner join articulo a on (vsd.id_articulo = a.ID_ARTICULO) " &
-                                            " inner join " & cuerpo & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.ID_VENTASUCURSAL = vsd.id_ventadetallesucursal) " &
+                                            " inner join " & tablaDetalle & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.ID_VENTASUCURSAL = vsd.id_ventadetallesucursal) " &
                                             " /*inner join compuestodetalle cd on (cd.ID_ARTICULOCOMPUESTO = vd.id_articulo and cd.ID_ARTICULO= if(vsd.cambio = 0, vsd.ID_ARTICULO,vsd.CAMBIO))*/ " &
-                                            " where vsd.ID_VENTAdetalle ='" & id_articulo & "' AND " & _
+                                            " where vsd.ID_VENTAdetalle ='" & id_ventadetalle & "' AND " & _
                                             "vsd.STATUS = 1 AND a.STATUS=1 " & _
                                             " AND vsd.id_sucursal='" & IDSucursal & "' " & _
                                             " /*AND CD.status=1*/" & _
@@ -185,11 +184,11 @@ Partial Public Class ClassVenta
                                                   " if(vd.id_promocion is not null, " &
                                                       "(SELECT GROUP_CONCAT(id_articulo) FROM promocionaplica where id_promocion=vd.id_promocion), vd.id_promocion) as aplica, " &
                                                   " if(vsd.cambio=0,'hijo','hijoCambio') as compuesto, 0 as id_articulocompuesto/*cd.id_articulocompuesto*/,0 as id_compuestodetalle/* cd.id_compuestodetalle*/ " &
-                                                  " FROM " & fechaRef & " vsd " &
+                                                  " FROM " & tablaDetalleSub & " vsd " &
                                                   " inner join articulo a on (vsd.id_articulo = a.ID_ARTICULO) " &
-                                                  " inner join " & cuerpo & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.ID_VENTASUCURSAL = vsd.id_ventadetallesucursal) " &
+                                                  " inner join " & tablaDetalle & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.ID_VENTASUCURSAL = vsd.id_ventadetallesucursal) " &
                                                   " /*inner join compuestodetalle cd on (cd.ID_ARTICULOCOMPUESTO = vd.id_articulo and cd.ID_ARTICULO= if(vsd.cambio = 0, vsd.ID_ARTICULO,vsd.CAMBIO))*/ " &
-                                                  " where vsd.ID_VENTAdetalle ='" & id_articulo & "' AND " &
+                                                  " where vsd.ID_VENTAdetalle ='" & id_ventadetalle & "' AND " &
                                                   "vsd.STATUS = 1 AND a.STATUS=1 " &
                                                   " AND vsd.id_sucursal='" & IDSucursal & "' " &
                                                   " /*AND CD.status=1*/" &
@@ -224,11 +223,11 @@ Partial Public Class ClassVenta
                                                 " if(vd.id_promocion is not null, " &
                                                     "(SELECT GROUP_CONCAT(id_articulo) FROM promocionaplica where id_promocion=vd.id_promocion), vd.id_promocion) as aplica, " &
                                                 " if(vsd.cambio=0,'hijo','hijoCambio') as compuesto, 0 as id_articulocompuesto/*cd.id_articulocompuesto*/,0 as id_compuestodetalle/* cd.id_compuestodetalle*/ " &
-                                                " FROM " & fechaRef & " vsd " &
+                                                " FROM " & tablaDetalleSub & " vsd " &
                                                 " inner join articulo a on (vsd.id_articulo = a.ID_ARTICULO) " &
-                                                " inner join " & cuerpo & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.ID_VENTASUCURSAL = vsd.id_ventadetallesucursal) " &
+                                                " inner join " & tablaDetalle & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.ID_VENTASUCURSAL = vsd.id_ventadetallesucursal) " &
                                                 " /*inner join compuestodetalle cd on (cd.ID_ARTICULOCOMPUESTO = vd.id_articulo and cd.ID_ARTICULO= if(vsd.cambio = 0, vsd.ID_ARTICULO,vsd.CAMBIO))*/ " &
-                                                " where vsd.ID_VENTAdetalle ='" & id_articulo & "' AND " & _
+                                                " where vsd.ID_VENTAdetalle ='" & id_ventadetalle & "' AND " & _
                                                 "vsd.STATUS = 1 AND a.STATUS=1 " & _
                                                 " AND vsd.id_sucursal='" & MySqlHelper.EscapeString(If(Sucursal, "")) & "' " & _
                                                 " /*AND CD.status=1*/" & _
@@ -311,10 +310,10 @@ Partial Public Class ClassVenta
                                                 "if (ID_VentaWeb = 0,if(c.id_sucursal is null,c2.id_sucursal,c.id_sucursal),c3.id_sucursal) as id_sucursal, " & vbCrLf &
                                                 "v.observacion, " & vbCrLf &
                                                 "v.pasoporel, " & vbCrLf &
-                                                "v.id_tipopagoventa " & opcion &
+                                                "v.id_tipopagoventa " & columnaFechaEntrega &
                                                 ",c2.ID_CLIENTEREMOTO, v.PEDIDO_MAS_TARDE, v.id_plataforma, v.ID_VENTAWEB, ESVENTAAPP, " & vbCrLf &
                                                 "(SELECT COMISIONTARJETA FROM ventatmpdetallepago WHERE ID_VENTATMP = v.id_venta LIMIT 1) AS COMISIONTARJETA" & vbCrLf &
-                                                " FROM " & contador & " v " & vbCrLf &
+                                                " FROM " & tablaVenta & " v " & vbCrLf &
                                                 " left join cliente c on (c.ID_CLIENTE = v.ID_CLIENTE and c.id_sucursal = v.id_clientesucursal) " & vbCrLf &
                                                 " left join cliente_app c2 on (c2.ID_CLIENTEREMOTO = v.ID_CLIENTEREMOTO and c2.id_sucursal = v.id_clientesucursal) " & vbCrLf &
                                                 " LEFT JOIN cliente_web c3 ON c3.id_cliente_web = v.id_cliente and c3.id_sucursal = v.ID_CLIENTESUCURSAL " & vbCrLf &
@@ -339,7 +338,7 @@ Partial Public Class ClassVenta
                         End If
                         ' A pending sale takes its date from fechaentrega, and a completed one
                         ' from fechaalta. A NULL date keeps the previous fechaVenta.
-                        If opcion <> "" Then
+                        If columnaFechaEntrega <> "" Then
                             If Not (dat.GetValue(32) Is DBNull.Value) Then
                                 fechaVenta = dat.GetValue(32) 'venta tmp
                             End If
