@@ -9,15 +9,15 @@ Partial Public Class ClassVenta
         Dim i As Integer = 0
         Dim sComprobante As String = ""
         Dim rMostrar As MySqlDataReader
-        Dim sConcatena2 As String = ""
-        Dim column3 As Decimal
-        Dim columnPG As Decimal
+        Dim articuloDescuento As String = ""
+        Dim puntosGenerados As Decimal
+        Dim puntosGastados As Decimal
         Dim al As Boolean
-        Dim id2AbusaVB As ArrayList
-        column3 = 0
-        columnPG = 0
+        Dim idsVentaDetalle As ArrayList
+        puntosGenerados = 0
+        puntosGastados = 0
         al = False
-        id2AbusaVB = New ArrayList()
+        idsVentaDetalle = New ArrayList()
         Dim soloFecha As String = ""
         Try
             ' Both tables are emptied first so a new search never keeps rows from the last one. If
@@ -61,7 +61,7 @@ Partial Public Class ClassVenta
 " AND date(vd.fechaalta) = curdate();")
                 If rMostrar.HasRows() Then
                     Do While rMostrar.Read()
-                        id2AbusaVB.Add(rMostrar.GetValue(0))
+                        idsVentaDetalle.Add(rMostrar.GetValue(0))
                         ' Every row added to VentaTableSub or VentaTable needs 16 values in this
                         ' column order. Column 4 is the line amount, cantidad × COSTO, e.g. 2 ×
                         ' 35.50 = 71.00. "padre" marks a sold line that may have components.
@@ -77,7 +77,7 @@ Partial Public Class ClassVenta
                 ' after it, so children always follow their parent in the grid. The parent's
                 ' ID_VENTADETALLE is dropped from column 1 there.
                 For Each dr2 In VentaTableSub.Rows
-                    Dim id2 As Integer = dr2(1)
+                    Dim idVentaDetalle As Integer = dr2(1)
                     VentaTable.Rows.Add({dr2(0), Nothing, dr2(2), dr2(3), dr2(4), dr2(5), dr2(6), dr2(7), dr2(8), dr2(9), dr2(10), dr2(11), dr2(12), dr2(13), dr2(14), dr2(15)})
                     ' When vsd.cambio is nonzero, the component was swapped. The recipe row is
                     ' then matched on the replacement item, and the row is tagged 'hijoCambio'
@@ -92,7 +92,7 @@ Partial Public Class ClassVenta
 " inner join articulo a on (vsd.id_articulo = a.ID_ARTICULO) " & _
 " inner join " & ventadetalleTab & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.id_sucursal = vsd.id_ventadetallesucursal) " & _
 " inner join compuestodetalle cd on (cd.ID_ARTICULOCOMPUESTO = vd.id_articulo and cd.ID_ARTICULO= if(vsd.cambio = 0, vsd.ID_ARTICULO,vsd.CAMBIO)) " & _
-" where vsd.ID_VENTAdetalle ='" & id2 & "' AND vsd.STATUS = 1 AND a.STATUS=1 " & _
+" where vsd.ID_VENTAdetalle ='" & idVentaDetalle & "' AND vsd.STATUS = 1 AND a.STATUS=1 " & _
 " AND vsd.id_sucursal='" & sucursalSegura & "'" & _
 " AND date(vsd.fechaalta) = curdate() " & _
 " AND CD.status=1;")
@@ -142,8 +142,8 @@ Partial Public Class ClassVenta
                         ' A movement with spent points becomes a negative line, -(cantidad ×
                         ' costo). For example, 1 × 50 gives -50.
                         If rMostrar.GetValue(5) IsNot DBNull.Value And rMostrar.GetValue(10) IsNot DBNull.Value Then
-                            sConcatena2 = "DESCUENTO DE PUNTOS " & rMostrar.GetValue(5)
-                            VentaTable.Rows.Add({Nothing, Nothing, rMostrar.GetValue(7), sConcatena2, -(rMostrar.GetValue(8) * rMostrar.GetValue(14)),
+                            articuloDescuento = "DESCUENTO DE PUNTOS " & rMostrar.GetValue(5)
+                            VentaTable.Rows.Add({Nothing, Nothing, rMostrar.GetValue(7), articuloDescuento, -(rMostrar.GetValue(8) * rMostrar.GetValue(14)),
                                                 rMostrar.GetValue(14), "puntos", rMostrar.GetValue(15), Nothing, rMostrar.GetValue(8), rMostrar.GetValue(10), 0, Nothing,
                                                 Nothing, Nothing, Nothing})
                         End If
@@ -163,8 +163,8 @@ Partial Public Class ClassVenta
                         End If
                         ' Points are summed over every movement row. Each scalar field keeps the
                         ' value from the last row read.
-                        If rMostrar.GetValue(9) IsNot DBNull.Value Then column3 += rMostrar.GetValue(9)
-                        If rMostrar.GetValue(10) IsNot DBNull.Value Then columnPG += rMostrar.GetValue(10)
+                        If rMostrar.GetValue(9) IsNot DBNull.Value Then puntosGenerados += rMostrar.GetValue(9)
+                        If rMostrar.GetValue(10) IsNot DBNull.Value Then puntosGastados += rMostrar.GetValue(10)
                         tipoVenta = rMostrar.GetValue(11)
                         id_tipoVenta = rMostrar.GetValue(27)
                         todopagado = rMostrar.GetValue(16)
@@ -183,8 +183,8 @@ Partial Public Class ClassVenta
                     ' id_venta ends as the folio exactly as passed in, not the value read from the
                     ' rows.
                     id_venta = folio
-                    pGenerados = Convert.ToInt32(column3)
-                    pGastados = Convert.ToInt32(columnPG)
+                    pGenerados = Convert.ToInt32(puntosGenerados)
+                    pGastados = Convert.ToInt32(puntosGastados)
                     ' existeVenta is only ever set to True, and only when the header query
                     ' returned rows.
                     existeVenta = True
