@@ -13,28 +13,28 @@ Partial Public Class ClassVenta
         Dim sql As String
         Dim existe As Boolean
         Dim fila As DataRow
-        Dim index As Integer
+        Dim idVentaDetalle As Integer
         Dim puntosGen, puntosGas As Decimal
         puntosGen = 0
         puntosGas = 0
         existe = False
-        Dim folios As ArrayList = New ArrayList()
+        Dim idsVentaDetalle As ArrayList = New ArrayList()
         Dim cadenaColumn As String = ""
         Try
             VentaTable.Clear()
             VentaTableSub.Clear()
             Dim tablaorigen As String
-            Dim tablaorigensub As String
-            Dim tablaorigendetallepago As String
+            Dim tablaorigendetalle As String
+            Dim tablaorigendetallesub As String
             If ventaPendiente = False Then
                 tablaorigen = "venta"
-                tablaorigensub = "ventadetalle"
-                tablaorigendetallepago = "ventadetallesub"
+                tablaorigendetalle = "ventadetalle"
+                tablaorigendetallesub = "ventadetallesub"
                 cadenaColumn = ""
             Else
                 tablaorigen = "ventatmp"
-                tablaorigensub = "ventatmpdetalle"
-                tablaorigendetallepago = "ventatmpdetallesub"
+                tablaorigendetalle = "ventatmpdetalle"
+                tablaorigendetallesub = "ventatmpdetallesub"
                 cadenaColumn = ", fechaentrega"
             End If
             If Trim(folio) <> "" Then
@@ -46,14 +46,14 @@ Partial Public Class ClassVenta
                                         " if(vd.id_promocion is not null, (SELECT compraminima FROM promocion where id_promocion=vd.id_promocion), vd.id_promocion) as compraminima, " & _
                                         " if(vd.id_promocion is not null, (SELECT GROUP_CONCAT(id_articulo) FROM promocionaplica where id_promocion=vd.id_promocion), vd.id_promocion) " & _
                                         " as aplica, if(vd.id_articulopromo is null,vd.id_articulo,vd.id_articulopromo) " & _
-                                        " FROM " & tablaorigensub & " vd " & _
+                                        " FROM " & tablaorigendetalle & " vd " & _
                                         " inner join articulo a on (vd.id_articulo = a.ID_ARTICULO) " & _
                                         " where vd.ID_VENTA ='" & MySqlHelper.EscapeString(folio) & "' /*AND vd.STATUS = 1*/ AND a.STATUS=1 " & _
                                         " AND vd.id_sucursal='" & MySqlHelper.EscapeString(Sucursal) & "' " & _
                                         " AND date(vd.fechaalta) = curdate();")
                 If (reader.HasRows) Then
                     While reader.Read()
-                        folios.Add(reader.GetValue(0))
+                        idsVentaDetalle.Add(reader.GetValue(0))
                         Me.VentaTableSub.Rows.Add(reader.GetValue(2), _
                                                  reader.GetValue(0), _
                                                  reader.GetValue(1), _
@@ -71,7 +71,7 @@ Partial Public Class ClassVenta
                 reader.Close()
                 cnx.Desconecta()
                 For Each fila In VentaTableSub.Rows
-                    index = CInt(fila(1))
+                    idVentaDetalle = CInt(fila(1))
                     Me.VentaTable.Rows.Add(fila(0), Nothing, fila(2), fila(3), fila(4), fila(5), fila(6), fila(7), fila(8), _
                                            fila(9), fila(10), fila(11), fila(12), fila(13), fila(14), fila(15))
 
@@ -82,11 +82,11 @@ Partial Public Class ClassVenta
                         " if(vd.id_promocion is not null,  (SELECT compraminima FROM promocion where id_promocion=vd.id_promocion), vd.id_promocion) as compraminima, " & _
                         " if(vd.id_promocion is not null, (SELECT GROUP_CONCAT(id_articulo) FROM promocionaplica where id_promocion=vd.id_promocion), vd.id_promocion) as aplica, " & _
                         " if(vsd.cambio=0,'hijo','hijoCambio') as compuesto,cd.id_articulocompuesto, cd.id_compuestodetalle " & _
-                        " FROM " & tablaorigendetallepago & " vsd " & _
+                        " FROM " & tablaorigendetallesub & " vsd " & _
                         " inner join articulo a on (vsd.id_articulo = a.ID_ARTICULO) " & _
-                        " inner join " & tablaorigensub & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.id_sucursal = vsd.id_ventadetallesucursal) " & _
+                        " inner join " & tablaorigendetalle & " vd on (vd.id_ventadetalle = vsd.ID_VENTADETALLE AND vd.id_sucursal = vsd.id_ventadetallesucursal) " & _
                         " inner join compuestodetalle cd on (cd.ID_ARTICULOCOMPUESTO = vd.id_articulo and cd.ID_ARTICULO= if(vsd.cambio = 0, vsd.ID_ARTICULO,vsd.CAMBIO)) " & _
-                        " where vsd.ID_VENTAdetalle ='" & index & "' /*AND vsd.STATUS = 1*/ AND a.STATUS=1 " & _
+                        " where vsd.ID_VENTAdetalle ='" & idVentaDetalle & "' /*AND vsd.STATUS = 1*/ AND a.STATUS=1 " & _
                         " AND vsd.id_sucursal='" & MySqlHelper.EscapeString(Sucursal) & "' AND date(vsd.fechaalta) = curdate() " & _
                         " AND CD.status=1;")
 
