@@ -15,7 +15,7 @@ Partial Public Class ClassVenta
         Dim cadenaCliente As String
         Dim cadenaTarjeta As String
         Dim cadenaObservacion As String
-        Dim id_ventadetallesucursal As Integer
+        Dim id_ventadetalle As Integer
         Dim id_cambio As Integer
         Dim sqlFechaHora As String = ""
         Try
@@ -90,7 +90,7 @@ Partial Public Class ClassVenta
                     End If
                     ' Kept across iterations, so each sub-item attaches to the nearest item line
                     ' above it. The grid order must put sub-items after their item.
-                    id_ventadetallesucursal = cnx.manipuladorDatos(" INSERT into ventatmpdetalle SET  " &
+                    id_ventadetalle = cnx.manipuladorDatos(" INSERT into ventatmpdetalle SET  " &
                                                                    "ID_VENTA = '" & id_venta & "', " &
                                                                    " ID_VENTASUCURSAL='" & ModuloVariablesGlobales.IDSucursal & "', " &
                                                                    " ID_ARTICULO = '" & textoSql(grid.Rows(i).Cells(2).Value.ToString) & "', " &
@@ -109,7 +109,7 @@ Partial Public Class ClassVenta
                                 id_cambio = 0
                             End If
                             exitoDetalleSub = cnx.manipuladorDatos(" INSERT into ventatmpdetallesub SET  " &
-                                                                           "ID_VENTADETALLE = '" & id_ventadetallesucursal & "', " &
+                                                                           "ID_VENTADETALLE = '" & id_ventadetalle & "', " &
                                                                            " ID_VENTADETALLESUCURSAL = '" & ModuloVariablesGlobales.IDSucursal & "', " &
                                                                            " ID_ARTICULO = '" & textoSql(grid.Rows(i).Cells(2).Value.ToString) & "', " &
                                                                            " CANTIDAD = '" & textoSql(grid.Rows(i).Cells(1).Value) & "', " &
