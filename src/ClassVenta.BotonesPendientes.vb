@@ -11,10 +11,10 @@ Partial Public Class ClassVenta
         Dim hora_inicio_porGrid As Date
         Dim hora_entrega_porGrid As Date
         Dim marcador As Integer = 0
-        Dim i As Integer
+        Dim minutosRestantes As Integer
         Dim rs As MySqlDataReader
         Dim hora_inicio As String = ""
-        i = 0
+        minutosRestantes = 0
         Try
             For indice As Integer = panel.Controls.Count - 1 To 0 Step -1
                 panel.Controls(indice).Dispose()
@@ -69,9 +69,9 @@ Partial Public Class ClassVenta
 
                 hora_inicio_porGrid = DateTime.Parse(hora_inicio)
                 hora_entrega_porGrid = DateTime.Parse(rs.GetValue(1))
-                ' Both times are parsed on today's date, so i is the minutes left until delivery.
-                ' A delivery already past gives a negative i, which lands in the i <= 10 branch.
-                i = DateDiff(DateInterval.Minute, hora_inicio_porGrid, hora_entrega_porGrid)
+                ' Both times are parsed on today's date. A delivery already past gives a negative
+                ' count, which lands in the <= 10 branch.
+                minutosRestantes = DateDiff(DateInterval.Minute, hora_inicio_porGrid, hora_entrega_porGrid)
 
                 ' Web orders always show the WEB color; the paid, late-order and phone checks
                 ' never apply to them.
@@ -89,13 +89,13 @@ Partial Public Class ClassVenta
                         ' 11-20 and 10 or fewer minutes left. Beyond 30 minutes they fall through
                         ' to the 20-minute MAYOR/MENOR test done in SQL.
                         BotonArticulo(2, marcador) = "ANARANJADO"
-                    ElseIf rs.GetValue(7) = 1 And (i >= 21 And i <= 30) Then
+                    ElseIf rs.GetValue(7) = 1 And (minutosRestantes >= 21 And minutosRestantes <= 30) Then
                         BotonArticulo(2, marcador) = "AMARILLO"
                         'PEDIDO MAS TARDE
-                    ElseIf rs.GetValue(7) = 1 And (i >= 11 And i <= 20) Then
+                    ElseIf rs.GetValue(7) = 1 And (minutosRestantes >= 11 And minutosRestantes <= 20) Then
                         BotonArticulo(2, marcador) = "LIMON"
                         'pedido mas tarde
-                    ElseIf rs.GetValue(7) = 1 And (i <= 10) Then
+                    ElseIf rs.GetValue(7) = 1 And (minutosRestantes <= 10) Then
                         BotonArticulo(2, marcador) = "LILA"
                         'PEDIDO MAS TARDE
                     ElseIf rs.GetValue(6) = "MAYOR" Then
@@ -198,12 +198,11 @@ Partial Public Class ClassVenta
         End Try
     End Sub
     ''' <summary>
-    ''' Lays out buttons three per row, 160x90 each, 168 px apart across and 98 px down. posicion_X
-    ''' holds the vertical position.
+    ''' Lays out buttons three per row, 160x90 each, 168 px apart across and 98 px down.
     ''' </summary>
     Private Sub MostrarBotonesVentasPendientes(panel As Panel, formulario As String)
         Dim limite As Integer
-        Dim posicion_X As Integer = 2
+        Dim posicion_Y As Integer = 2
         Dim marcador As Integer = 0
         Dim residuo_campo As Decimal
         Try
@@ -246,7 +245,7 @@ Partial Public Class ClassVenta
                     BOTON.Parent = panel
                     BOTON.Height = 90
                     BOTON.Width = 160
-                    BOTON.Location = New Point(1 + (fila * 168), posicion_X)
+                    BOTON.Location = New Point(1 + (fila * 168), posicion_Y)
                     BOTON.Cursor = Cursors.Hand
                     Select Case BotonArticulo(2, marcador)
                         Case "ANARANJADO"
@@ -277,7 +276,7 @@ Partial Public Class ClassVenta
                     ' AddHandler.
                     AddHandler BOTON.Click, AddressOf BotonVentaPendienteClick
                 Next
-                posicion_X = posicion_X + 98
+                posicion_Y = posicion_Y + 98
                 itera_limite = itera_limite - 3
                 If itera_limite <= 2 Then
                     limite = itera_limite
