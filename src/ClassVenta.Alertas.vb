@@ -482,11 +482,11 @@ WHERE a.id_articulo = " & id_articulo & ";"
     ''' when there is none. On an exception the public fields keep whatever the last call left.
     ''' </summary>
     Public Function buscaCortesia(ByVal folio As String) As String
-        Dim precio As String = ""
+        Dim idArticulo As String = ""
         Try
-            Dim dr_precio As MySql.Data.MySqlClient.MySqlDataReader
+            Dim drCortesia As MySql.Data.MySqlClient.MySqlDataReader
             'Buscamos los datos de la cortesia con los cuales trabajaremos
-            dr_precio = cnx.consulta(" SELECT C.ID_ARTICULO, C.CANTIDAD, IF(C.EMPRESA='' OR C.EMPRESA IS NULL,'AL PORTADOR',C.EMPRESA) AS EMPRESA, " & _
+            drCortesia = cnx.consulta(" SELECT C.ID_ARTICULO, C.CANTIDAD, IF(C.EMPRESA='' OR C.EMPRESA IS NULL,'AL PORTADOR',C.EMPRESA) AS EMPRESA, " & _
             " CONCAT(U.NOMBRE,' ',U.APELLIDO) AS AUTORIZA, concat(c.id_sucursal,C.codigo) as codigo, c.id_sucursal,c.id_cortesia, c.id_venta " & _
             " FROM cortesia C " & _
             " INNER JOIN usuario U on (U.ID_USUARIO = C.ID_USUARIOAUTORIZA AND U.ID_SUCURSAL = C.ID_USUARIOAUTORIZASUCURSAL) " & _
@@ -495,30 +495,30 @@ WHERE a.id_articulo = " & id_articulo & ";"
             "' AND  C.status=1 AND cs.status=1 AND C.canjeado=0;")
 
             ' Only the first matching row is read.
-            If dr_precio.HasRows Then
-                dr_precio.Read()
+            If drCortesia.HasRows Then
+                drCortesia.Read()
                 ' A voucher with no article returns "" while encontroCortesia is True, so callers
                 ' must test encontroCortesia rather than the return value.
-                If dr_precio.GetValue(0) Is DBNull.Value Then
-                    precio = ""
+                If drCortesia.GetValue(0) Is DBNull.Value Then
+                    idArticulo = ""
                 Else
-                    precio = dr_precio.GetValue(0)
+                    idArticulo = drCortesia.GetValue(0)
                 End If
-                cortesia_id = dr_precio.GetValue(4)
-                cortesia_cantidad = dr_precio.GetValue(1)
-                cortesia_empresa = dr_precio.GetValue(2)
-                cortesia_autoriza = dr_precio.GetValue(3)
-                cortesia_idsucursal = dr_precio.GetValue(5)
-                cortesia_idcortesia = dr_precio.GetValue(6)
-                If Not dr_precio.GetValue(7) Is DBNull.Value Then
-                    Cortesia_Venta = dr_precio.GetValue(7)
+                cortesia_id = drCortesia.GetValue(4)
+                cortesia_cantidad = drCortesia.GetValue(1)
+                cortesia_empresa = drCortesia.GetValue(2)
+                cortesia_autoriza = drCortesia.GetValue(3)
+                cortesia_idsucursal = drCortesia.GetValue(5)
+                cortesia_idcortesia = drCortesia.GetValue(6)
+                If Not drCortesia.GetValue(7) Is DBNull.Value Then
+                    Cortesia_Venta = drCortesia.GetValue(7)
                 Else
                     Cortesia_Venta = 0
                 End If
 
                 encontroCortesia = True
             Else
-                precio = ""
+                idArticulo = ""
                 cortesia_id = ""
                 cortesia_cantidad = 0
                 cortesia_empresa = ""
@@ -527,14 +527,14 @@ WHERE a.id_articulo = " & id_articulo & ";"
                 cortesia_idcortesia = ""
                 encontroCortesia = False
             End If
-            dr_precio.Close()
+            drCortesia.Close()
             cnx.Desconecta()
         Catch ex As Exception
 
             cnx.Log(ex.Message, "ClassVenta", "buscaCortesia()")
 
         End Try
-        Return precio
+        Return idArticulo
     End Function
 
     ''' <summary>
