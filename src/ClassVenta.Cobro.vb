@@ -17,7 +17,7 @@ Partial Public Class ClassVenta
         Dim consultaTiempo As String
         Dim tipoPagoVenta As String
         Dim articulosPuntos As Integer = 0
-        Dim puntosGExtra As String
+        Dim articulosExcluidos As String
         Dim idventa As Integer
         Dim idp As Integer
         Dim idPSub As Integer
@@ -28,8 +28,8 @@ Partial Public Class ClassVenta
         dTable.Columns.Add("ID_ARTICULO", Type.GetType("System.Int32"))
         Dim dTable2 As New DataTable()
         dTable2.Columns.Add("ID_ARTICULO", Type.GetType("System.Int32"))
-        Dim tipoC As Integer
-        Dim idSub As Integer
+        Dim indiceEvaluar As Integer
+        Dim indiceAlertado As Integer
         Dim idCambio As Integer
         Dim compuestoArt As Integer
         Dim produccionArt As Integer
@@ -70,13 +70,13 @@ Partial Public Class ClassVenta
             ArticulosVentaSinExistencia = ""
             Dim pArtsVtaSinExis = cnx.DevolverCAMPO("ClassVenta", "SELECT IFNULL(VALOR,'') VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ARTICULOS ALERTA VTA S/E SUCURSAL%';")
             tblRestaExtre = pArtsVtaSinExis.Split(",")
-            For tipoC = 0 To tblRestaExtre.Length - 1
-                If tblRestaExtre(tipoC) <> "" Then dTable.Rows.Add(tblRestaExtre(tipoC))
+            For indiceEvaluar = 0 To tblRestaExtre.Length - 1
+                If tblRestaExtre(indiceEvaluar) <> "" Then dTable.Rows.Add(tblRestaExtre(indiceEvaluar))
             Next
             Dim pArtsAlertaTmp = cnx.DevolverCAMPO("ClassVenta", "SELECT IFNULL(VALOR,'') VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ARTICULOS ALERTA ENVIADA VTA S/E SUCURSAL%';")
             tblAlertaExTmp = pArtsAlertaTmp.Split(",")
-            For idSub = 0 To tblAlertaExTmp.Length - 1
-                If tblAlertaExTmp(idSub) <> "" Then dTable2.Rows.Add(tblAlertaExTmp(idSub))
+            For indiceAlertado = 0 To tblAlertaExTmp.Length - 1
+                If tblAlertaExTmp(indiceAlertado) <> "" Then dTable2.Rows.Add(tblAlertaExTmp(indiceAlertado))
             Next
             If IDRemoto <> "" And Codigoout <> "" Then repar = "PAGADO CON TARJETA"
 
@@ -340,20 +340,20 @@ Partial Public Class ClassVenta
 
                         articulosPuntos = articulosPuntos + cnx.DevolverCAMPO("cobrarventa", "Select puntos From articulo Where id_articulo = " & grid.Rows(fila).Cells(2).Value.ToString)
 
-                        puntosGExtra = ""
+                        articulosExcluidos = ""
                         For i As Integer = 0 To grid.RowCount - 1
                             If grid.Rows(i).Cells("compuesto").Value = "hijo" And Not grid.Rows(i).Cells("cantidad_extra_detalle").Value Is DBNull.Value Then
                                 If grid.Rows(i).Cells("id_depende_extra").Value = grid.Rows(fila).Cells("id_articulo").Value Then
-                                    If puntosGExtra = "" Then
-                                        puntosGExtra = puntosGExtra + "AND NOT cd.id_articulo IN (" & grid.Rows(i).Cells("id_articulo").Value
+                                    If articulosExcluidos = "" Then
+                                        articulosExcluidos = articulosExcluidos + "AND NOT cd.id_articulo IN (" & grid.Rows(i).Cells("id_articulo").Value
                                     Else
-                                        puntosGExtra = puntosGExtra + "," & grid.Rows(i).Cells("id_articulo").Value
+                                        articulosExcluidos = articulosExcluidos + "," & grid.Rows(i).Cells("id_articulo").Value
                                     End If
                                 End If
                             End If
                         Next
-                        If puntosGExtra <> "" Then puntosGExtra = puntosGExtra & ")"
-                        Inventario.InventarioPromocion(grid.Rows(fila).Cells("id_articulo").Value.ToString, grid.Rows(fila).Cells("cantidad_extra").Value, "VENTADETALLE", idp, False, ArmaTiempo, puntosGExtra)
+                        If articulosExcluidos <> "" Then articulosExcluidos = articulosExcluidos & ")"
+                        Inventario.InventarioPromocion(grid.Rows(fila).Cells("id_articulo").Value.ToString, grid.Rows(fila).Cells("cantidad_extra").Value, "VENTADETALLE", idp, False, ArmaTiempo, articulosExcluidos)
 
                     End If
 
