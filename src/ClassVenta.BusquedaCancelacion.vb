@@ -17,7 +17,7 @@ Partial Public Class ClassVenta
         Dim puntosGenerados As Decimal = 0
         Dim puntosGastados As Decimal = 0
         Try
-            Dim com As String = ""
+            Dim columnaFecha As String = ""
             VentaTable.Clear()
             VentaTableSub.Clear()
             Dim tabla As String
@@ -29,12 +29,12 @@ Partial Public Class ClassVenta
                 tabla = "venta"
                 tabladetalle = "ventadetalle"
                 tabladetallesub = "ventadetallesub"
-                com = ""
+                columnaFecha = ""
             Else
                 tabla = "ventatmp"
                 tabladetalle = "ventatmpdetalle"
                 tabladetallesub = "ventatmpdetallesub"
-                com = ", fechaentrega"
+                columnaFecha = ", fechaentrega"
             End If
             ' With a blank folio nothing is queried. Both tables stay cleared, but the grid is not
             ' rebound.
@@ -104,7 +104,7 @@ Partial Public Class ClassVenta
                                   " IFNULL(a.DESCRIPCION_TICKET, a.NOMBRE), concat(c.nombre, ' ', c.apellido) as nombreCliente, tp.numero, tpm.cantidad, " & _
                                   " tpm.PUNTOSGENERADOS, tpm.PUNTOSCANJEADOS, tv.tipo, s.nombre, v.ALIAS_CLIENTE, tpm.costo, tpm.id_articulo, v.todopagado, " & _
                                   " c.id_cliente, c.id_telefono, c.extension, c.nombre, c.apellido, c.calle, c.numero, c.interior, c.id_colonia, c.detalles, v.id_tipoventa, " & _
-                                  " c.id_sucursal, v.id_caja, v.id_cajasucursal " & com & _
+                                  " c.id_sucursal, v.id_caja, v.id_cajasucursal " & columnaFecha & _
                                   " FROM " & tabla & " v " & _
                                   " left join cliente c on (c.ID_CLIENTE = v.ID_CLIENTE and c.id_sucursal = v.id_clientesucursal) " & _
                                   " left join tarjetapuntos tp on (tp.id_tarjetapuntos = v.id_tarjetapuntos and tp.id_sucursal = v.id_tarjetapuntossucursal) " & _
@@ -122,9 +122,9 @@ Partial Public Class ClassVenta
                             Me.id_venta = ""
                         End If
 
-                        ' com is non-empty only for pending sales, so index 31 exists only in that
-                        ' case.
-                        If com <> "" Then
+                        ' columnaFecha is non-empty only for pending sales, so index 31 exists only
+                        ' in that case.
+                        If columnaFecha <> "" Then
                             If Not dr.GetValue(31) Is DBNull.Value Then
                                 fechaVenta = dr.GetValue(31)
                             Else
@@ -254,17 +254,18 @@ Partial Public Class ClassVenta
 
         Try
             Dim tipoUser As Integer
-            ' comv is spliced in just before noTeBajes, so it must be blank or end with a comma.
-            Dim comv As String = ""
-            Dim persona As String = cnx.DevolverCAMPO("ClassVenta", "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
-            If persona = "0" Then
+            ' tieneArmado is spliced in just before noTeBajes, so it must be blank or end with a
+            ' comma.
+            Dim tieneArmado As String = ""
+            Dim operativoRepartidor As String = cnx.DevolverCAMPO("ClassVenta", "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
+            If operativoRepartidor = "0" Then
                 If tipoUser = 2 Then
-                    comv = " "
+                    tieneArmado = " "
                 Else
-                    comv = " armado = 1, "
+                    tieneArmado = " armado = 1, "
                 End If
             Else
-                comv = " armado = 1, "
+                tieneArmado = " armado = 1, "
             End If
 
             Dim iFolio As Integer
@@ -300,7 +301,7 @@ Partial Public Class ClassVenta
                                 " " & sObservacion & _
                                 " ID_CAJA='" & IDCaja & "', " & _
                                 " ID_CAJASUCURSAL='" & IDCajaSuc & "'," & _
-                                " " & comv & _
+                                " " & tieneArmado & _
                                 " noTeBajes= 0; ", True)
                 sFolioConfirmacion = iFolio
 
