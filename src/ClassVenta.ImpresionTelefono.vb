@@ -18,12 +18,12 @@ Partial Public Class ClassVenta
     ''' tipoImpresora. The pagado text is passed straight to the report.
     ''' </summary>
     Public Sub ImprimirTicketVentaTelefono(ByVal ID_venta As Integer, Optional ByVal reimpresion As Boolean = False, Optional ByVal pagado As String = "")
-        Dim promoRepuesta As String = ""
+        Dim colorColonia As String = ""
         Dim Param As New ParameterField()
         Dim param1 As New ParameterDiscreteValue()
         Dim param2 As New ParameterDiscreteValue()
         Dim todopagados As Boolean = False
-        Dim msgPromo As String = "", plataforma As String = ""
+        Dim msgTodoPagado As String = "", plataforma As String = ""
         Dim RFC As String = "", razonsocial As String = ""
         Dim QR As String = ""
 
@@ -34,7 +34,7 @@ Partial Public Class ClassVenta
             ' This is the colour name of the customer's neighbourhood. It is a left join, so the
             ' value is empty when the neighbourhood has no colour, and then nothing is prefixed.
             ' LIMIT 1 keeps a single value.
-            promoRepuesta = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVentaTelefono", "select cl.nombre from venta v inner join cliente c on c.id_cliente=v.id_cliente and c.id_sucursal=v.id_clientesucursal  inner join colonia co on co.id_colonia=c.id_colonia and co.id_sucursal=c.id_coloniasucursal left join color cl on cl.id_color =co.id_color where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' limit 1;")
+            colorColonia = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVentaTelefono", "select cl.nombre from venta v inner join cliente c on c.id_cliente=v.id_cliente and c.id_sucursal=v.id_clientesucursal  inner join colonia co on co.id_colonia=c.id_colonia and co.id_sucursal=c.id_coloniasucursal left join color cl on cl.id_color =co.id_color where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' limit 1;")
             ' The DOMICILIO platform prints as is. Any other platform name N prints as "PLATAFORMA
             ' N".
             plataforma = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVentaTelefono", "SELECT IF(P.NOMBRE = 'DOMICILIO',P.NOMBRE, CONCAT('PLATAFORMA',' ',P.NOMBRE)) PLATAFORMA FROM VENTA V INNER JOIN PLATAFORMA P ON P.ID_PLATAFORMA = V.ID_PLATAFORMA WHERE V.ID_VENTA = " & ID_venta & " AND V.ID_SUCURSAL = '" & IDSucursal & "';")
@@ -43,11 +43,11 @@ Partial Public Class ClassVenta
                 Case "TERMICA"
                     infoTelefonoT.Refresh()
                     If reimpresion Then
-                        msgPromo = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
+                        msgTodoPagado = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
                                                                       "inner join sucursal s on (s.id_sucursal=v.id_suctodopagado) " &
                                                                       "where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' and v.todopagado=1 limit 1")
-                        If Trim(msgPromo).Length > 0 Then
-                            param1.Value = msgPromo
+                        If Trim(msgTodoPagado).Length > 0 Then
+                            param1.Value = msgTodoPagado
                         Else
                             param1.Value = "REIMPRESION DE TICKET"
                         End If
@@ -60,10 +60,10 @@ Partial Public Class ClassVenta
                         End If
                     End If
 
-                    If (Trim(param1.Value).Length = 0) And (Trim(promoRepuesta).Length > 0) Then
-                        param1.Value = promoRepuesta
-                    ElseIf Trim(promoRepuesta).Length > 0 Then
-                        param1.Value = promoRepuesta + " " & param1.Value
+                    If (Trim(param1.Value).Length = 0) And (Trim(colorColonia).Length > 0) Then
+                        param1.Value = colorColonia
+                    ElseIf Trim(colorColonia).Length > 0 Then
+                        param1.Value = colorColonia + " " & param1.Value
                     End If
 
                     ' This is the branch's active ticket message. Both the message and its branch
@@ -155,11 +155,11 @@ Partial Public Class ClassVenta
                 Case "EPSON"
                     infoTelefonoO.Refresh()
                     If reimpresion Then
-                        msgPromo = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
+                        msgTodoPagado = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
                                                                       "inner join sucursal s on (s.id_sucursal=v.id_suctodopagado) " &
                                                                       "where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' and v.todopagado=1 limit 1")
-                        If Trim(msgPromo).Length > 0 Then
-                            param1.Value = msgPromo
+                        If Trim(msgTodoPagado).Length > 0 Then
+                            param1.Value = msgTodoPagado
                         Else
                             param1.Value = "REIMPRESION DE TICKET"
                         End If
@@ -172,10 +172,10 @@ Partial Public Class ClassVenta
                         End If
                     End If
 
-                    If (Trim(param1.Value).Length = 0) And (Trim(promoRepuesta).Length > 0) Then
-                        param1.Value = promoRepuesta
-                    ElseIf Trim(promoRepuesta).Length > 0 Then
-                        param1.Value = promoRepuesta + " " & param1.Value
+                    If (Trim(param1.Value).Length = 0) And (Trim(colorColonia).Length > 0) Then
+                        param1.Value = colorColonia
+                    ElseIf Trim(colorColonia).Length > 0 Then
+                        param1.Value = colorColonia + " " & param1.Value
                     End If
 
                     param2.Value = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVentaTelefono", "select m.mensaje from mensajeticket m inner join " &
@@ -216,11 +216,11 @@ Partial Public Class ClassVenta
                 Case Else
                     infoTelefono.Refresh()
                     If reimpresion Then
-                        msgPromo = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
+                        msgTodoPagado = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
                                                                       "inner join sucursal s on (s.id_sucursal=v.id_suctodopagado) " &
                                                                       "where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' and v.todopagado=1 limit 1")
-                        If Trim(msgPromo).Length > 0 Then
-                            param1.Value = msgPromo
+                        If Trim(msgTodoPagado).Length > 0 Then
+                            param1.Value = msgTodoPagado
                         Else
                             param1.Value = "REIMPRESION DE TICKET"
                         End If
@@ -233,10 +233,10 @@ Partial Public Class ClassVenta
                         End If
                     End If
 
-                    If (Trim(param1.Value).Length = 0) And (Trim(promoRepuesta).Length > 0) Then
-                        param1.Value = promoRepuesta
-                    ElseIf Trim(promoRepuesta).Length > 0 Then
-                        param1.Value = promoRepuesta + " " & param1.Value
+                    If (Trim(param1.Value).Length = 0) And (Trim(colorColonia).Length > 0) Then
+                        param1.Value = colorColonia
+                    ElseIf Trim(colorColonia).Length > 0 Then
+                        param1.Value = colorColonia + " " & param1.Value
                     End If
 
                     param2.Value = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVentaTelefono", "select m.mensaje from mensajeticket m inner join " &
@@ -296,18 +296,18 @@ Partial Public Class ClassVenta
         Dim param As New ParameterField()
         Dim param1 As New ParameterDiscreteValue()
         Dim todopagados As Boolean = False
-        Dim msgPromo As String = ""
+        Dim msgTodoPagado As String = ""
 
         Try
             Select Case tipoImpresora.ToUpper
                 Case "TERMICA"
                     infoConsumoT.Refresh()
                     If reimpresion Then
-                        msgPromo = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
+                        msgTodoPagado = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
                                                                       "inner join sucursal s on (s.id_sucursal=v.id_suctodopagado) " &
                                                                       "where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' and v.todopagado=1 limit 1")
-                        If Trim(msgPromo).Length > 0 Then
-                            param1.Value = msgPromo
+                        If Trim(msgTodoPagado).Length > 0 Then
+                            param1.Value = msgTodoPagado
                         Else
                             param1.Value = "REIMPRESION DE TICKET"
                         End If
@@ -342,11 +342,11 @@ Partial Public Class ClassVenta
                 Case "EPSON"
                     infoConsumoO.Refresh()
                     If reimpresion Then
-                        msgPromo = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
+                        msgTodoPagado = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
                                                                       "inner join sucursal s on (s.id_sucursal=v.id_suctodopagado) " &
                                                                       "where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' and v.todopagado=1 limit 1")
-                        If Trim(msgPromo).Length > 0 Then
-                            param1.Value = msgPromo
+                        If Trim(msgTodoPagado).Length > 0 Then
+                            param1.Value = msgTodoPagado
                         Else
                             param1.Value = "REIMPRESION DE TICKET"
                         End If
@@ -373,11 +373,11 @@ Partial Public Class ClassVenta
                 Case Else
                     infoConsumo.Refresh()
                     If reimpresion Then
-                        msgPromo = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
+                        msgTodoPagado = cnx.DevolverCAMPO("ClassVenta", "select concat('TODO PAGADO EN SUC ',s.nombre) as msg from venta v " &
                                                                       "inner join sucursal s on (s.id_sucursal=v.id_suctodopagado) " &
                                                                       "where v.id_venta='" & ID_venta & "' and v.id_sucursal='" & IDSucursal & "' and v.todopagado=1 limit 1")
-                        If Trim(msgPromo).Length > 0 Then
-                            param1.Value = msgPromo
+                        If Trim(msgTodoPagado).Length > 0 Then
+                            param1.Value = msgTodoPagado
                         Else
                             param1.Value = "REIMPRESION DE TICKET"
                         End If
