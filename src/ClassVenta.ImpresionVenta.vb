@@ -24,13 +24,13 @@ Partial Public Class ClassVenta
         Dim SucursalTexto As New ParameterDiscreteValue
         Dim AvisoTexto As New ParameterDiscreteValue
         Dim todoPagadoBool As Boolean = False
-        Dim sucursalTP, rfcsuc, mensajeT, razonsoc, pos, rutaIMG, PRODUCTOQR, TIPOPIN As String
+        Dim sucursalTP, rfcsuc, mensajeT, razonsoc, plataforma, rutaIMG, PRODUCTOQR, TIPOPIN As String
         Dim PCid_ImX As String
 
         sucursalTP = ""
         rfcsuc = ""
         mensajeT = ""
-        pos = ""
+        plataforma = ""
         razonsoc = ""
         rutaIMG = ""
         TIPOPIN = ""
@@ -39,7 +39,7 @@ Partial Public Class ClassVenta
 
         ' DOMICILIO is kept as it is and any other platform gets the prefix, so a platform named X
         ' prints as "MOSTRADOR PLATAFORMA X". An empty result prints plain MOSTRADOR.
-        pos = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVenta", "SELECT IF(P.NOMBRE = 'DOMICILIO',P.NOMBRE, CONCAT('PLATAFORMA',' ',P.NOMBRE)) PLATAFORMA FROM VENTA V INNER JOIN PLATAFORMA P ON P.ID_PLATAFORMA = V.ID_PLATAFORMA WHERE V.ID_VENTA = " & ID_venta & ";")
+        plataforma = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVenta", "SELECT IF(P.NOMBRE = 'DOMICILIO',P.NOMBRE, CONCAT('PLATAFORMA',' ',P.NOMBRE)) PLATAFORMA FROM VENTA V INNER JOIN PLATAFORMA P ON P.ID_PLATAFORMA = V.ID_PLATAFORMA WHERE V.ID_VENTA = " & ID_venta & ";")
         ' This path goes to report parameter 5 only when the file exists. Otherwise the report
         ' gets "x".
         rutaIMG = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVenta", "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'RUTA IMAGEN QR EN TICKET';")
@@ -84,14 +84,14 @@ Partial Public Class ClassVenta
                 ' parameter 1 on the main ticket and as parameter 0 on the second copy.
                 mensajeT = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVenta", "select m.mensaje from mensajeticket m inner join mensajeticketsucursal ms on (m.id_mensajeticket = ms.id_mensajeticket) where ms.id_sucursal='" & IDSucursal & "' and m.status=1 and ms.status=1;")
                 AvisoTexto.Value = mensajeT
-                If pos = "" Then
+                If plataforma = "" Then
                     ' Both thermal layouts get the same platform label, so the copy matches the
                     ' main ticket.
                     CType(infoVentaT.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR"
                     CType(infoVentaT_2.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR"
                 Else
-                    CType(infoVentaT.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR " & pos
-                    CType(infoVentaT_2.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR " & pos
+                    CType(infoVentaT.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR " & plataforma
+                    CType(infoVentaT_2.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR " & plataforma
                 End If
                 infoVentaT.SetDataSource(llenarDataSetTicket(ID_venta))
                 ' The second copy loads its own dataset for the same sale and takes only the store
@@ -196,10 +196,10 @@ Partial Public Class ClassVenta
                 razonsoc = cnx.DevolverCAMPO("ClassVenta", "SELECT razonsocial FROM sucursalfactura WHERE id_sucursal = " & IDSucursal & " AND status = 1")
                 mensajeT = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVenta", "select m.mensaje from mensajeticket m inner join mensajeticketsucursal ms on (m.id_mensajeticket = ms.id_mensajeticket) where ms.id_sucursal='" & IDSucursal & "' and m.status=1 and ms.status=1;")
                 AvisoTexto.Value = mensajeT
-                If pos = "" Then
+                If plataforma = "" Then
                     CType(infoVentaO.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR"
                 Else
-                    CType(infoVentaO.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR " & pos
+                    CType(infoVentaO.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR " & plataforma
                 End If
                 infoVentaO.SetDataSource(llenarDataSetTicket(ID_venta))
                 FormReporte.CrystalReportViewer1.ReportSource = infoVentaO
@@ -242,10 +242,10 @@ Partial Public Class ClassVenta
 
                 mensajeT = cnx.DevolverCAMPO("ClassVenta-ImprimirTicketVenta", "select m.mensaje from mensajeticket m inner join mensajeticketsucursal ms on (m.id_mensajeticket = ms.id_mensajeticket) where ms.id_sucursal='" & IDSucursal & "' and m.status=1 and ms.status=1;")
                 AvisoTexto.Value = mensajeT
-                If pos = "" Then
+                If plataforma = "" Then
                     CType(infoVenta.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR"
                 Else
-                    CType(infoVenta.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR " & pos
+                    CType(infoVenta.ReportDefinition.ReportObjects("txtPlataforma"), TextObject).Text = "MOSTRADOR " & plataforma
                 End If
                 infoVenta.SetDataSource(llenarDataSetTicket(ID_venta))
                 FormReporte.CrystalReportViewer1.ReportSource = infoVenta
