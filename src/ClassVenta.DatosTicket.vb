@@ -10,7 +10,7 @@ Partial Public Class ClassVenta
         Dim lastQuery As String = ""
         Dim queries As ArrayList = New ArrayList()
         Dim query As String = ""
-        Dim preciopromo As String
+        Dim idArticuloPromo As String
         Dim dtPromos As New DataTable
         Dim filaVentaDetalle As DataRow()
         Try
@@ -85,12 +85,12 @@ Partial Public Class ClassVenta
                 ' article id: "999" followed by the promotion id. For example, promotion 12 gives
                 ' 99912.
                 If row.Item("especial").ToString = "1" Then
-                    preciopromo = "999" & row.Item("id_promocion").ToString
-                    filaVentaDetalle = VentaTable.Select("especial = '1' AND cantidad not is null AND id_articulo = " & preciopromo)
+                    idArticuloPromo = "999" & row.Item("id_promocion").ToString
+                    filaVentaDetalle = VentaTable.Select("especial = '1' AND cantidad not is null AND id_articulo = " & idArticuloPromo)
                     If filaVentaDetalle.Length > 0 Then
                         ' dtPromos records which promotion headers are already queued. This makes
                         ' a promotion's header print once, however many of its items follow.
-                        Dim articuloVendido = dtPromos.Select("id_promocion = " & row.Item("id_promocion") & " AND id_articulo = " & preciopromo)
+                        Dim articuloVendido = dtPromos.Select("id_promocion = " & row.Item("id_promocion") & " AND id_articulo = " & idArticuloPromo)
                         If articuloVendido.Length = 0 Then
                             ' This header line is built from the in-memory values, so no table is
                             ' read for it. The id 0 separates it from real sale lines.
@@ -99,7 +99,7 @@ Partial Public Class ClassVenta
                             queries.Add(query)
                             'Mandar a una tabla para dejar seleccionado que el articulo en promoción ha sido vendido, no se debe volver a mostrar de esa promoción
 
-                            dtPromos.Rows.Add(row.Item("id_promocion"), preciopromo)
+                            dtPromos.Rows.Add(row.Item("id_promocion"), idArticuloPromo)
                         End If
                     End If
                 End If
