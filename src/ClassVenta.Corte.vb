@@ -388,12 +388,12 @@ Partial Public Class ClassVenta
     ''' False. No return type is declared, so the Boolean comes back as Object.
     ''' </summary>
     Public Function RevisarMediciones()
-        Dim mensaje As String
+        Dim idMedicion As String
         Dim entroMedicion As Boolean = False
         Try
-            mensaje = cnx.DevolverCAMPO("ClassVenta", "select id_medicion from medicion where id_sucursal = " & IDSucursal & " and date(fechaalta) = curdate() and time(fechaalta) >= '17:00:00' order by id_medicion desc limit 1")
+            idMedicion = cnx.DevolverCAMPO("ClassVenta", "select id_medicion from medicion where id_sucursal = " & IDSucursal & " and date(fechaalta) = curdate() and time(fechaalta) >= '17:00:00' order by id_medicion desc limit 1")
 
-            If mensaje <> "" Then
+            If idMedicion <> "" Then
                 entroMedicion = True
             End If
 
@@ -408,12 +408,12 @@ Partial Public Class ClassVenta
     ''' the RevisarMediciones name.
     ''' </summary>
     Public Function RevisarMedicionesInicio()
-        Dim mensaje As String
+        Dim idMedicion As String
         Dim entroMedicion As Boolean = False
         Try
-            mensaje = cnx.DevolverCAMPO("ClassVenta", "select id_medicion from medicion where id_sucursal = " & IDSucursal & " and date(fechaalta) = curdate() and time(fechaalta) <= '12:00:00' order by id_medicion desc limit 1")
+            idMedicion = cnx.DevolverCAMPO("ClassVenta", "select id_medicion from medicion where id_sucursal = " & IDSucursal & " and date(fechaalta) = curdate() and time(fechaalta) <= '12:00:00' order by id_medicion desc limit 1")
 
-            If mensaje <> "" Then
+            If idMedicion <> "" Then
                 entroMedicion = True
             End If
 
