@@ -100,7 +100,7 @@ Partial Public Class FormVentaNew
                             'Si existe otro producto extra
                             If arr_venta.Length > 0 Then
                                 'Revisamos si existe mas de un producto extra
-                                arr_repetidos = ventas.VentaTable.Select("id_articulo = '" & arr_venta(0)("id_depende_extra") & "' AND especial = '1' AND id_promocion = '" & CType(IDPromo, String) & "' AND id_depende = '" & arr_venta(0)("id_depende") & "'")
+                                arr_repetidos = ventas.VentaTable.Select("id_articulo = '" & arr_venta(0)("id_depende_extra") & "' AND especial = '1' AND id_promocion = '" & IDPromo & "' AND id_depende = '" & arr_venta(0)("id_depende") & "'")
 
                                 If arr_repetidos.Length > 0 Then
                                     'Le sumamos la cantidad del producto a su detalle extra

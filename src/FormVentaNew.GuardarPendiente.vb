@@ -546,9 +546,9 @@ Partial Public Class FormVentaNew
                 If Trim(lblD_Venta.Text) <> "" Then GoTo imprimeNoVenta
                 If consumo = True Then
                     'En caso de consumo es pagado hay que abrir el formulario de pago
-                    .VentasPendientes(CInt(totalRow), lbIDTarjeta.Text, txtTarjetaPuntos.Text, lbIDTarjetaPuntosSuc.Text, lbIDCliente.Text, lbIDClienteSuc.Text, txtCliente.Text, txtTotalVenta.Text, totalEfectivo, txtSaldo.Text, CInt(txtPuntosGenerados.Text), CInt(txtPuntosGastados.Text), CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, funciones.ConvertirFechaHoraaMysql(horaEntrega), cmbSucursales.SelectedValue, empaquetar, operacion, horaAcodar)
+                    .VentasPendientes(totalRow, lbIDTarjeta.Text, txtTarjetaPuntos.Text, lbIDTarjetaPuntosSuc.Text, lbIDCliente.Text, lbIDClienteSuc.Text, txtCliente.Text, txtTotalVenta.Text, totalEfectivo, txtSaldo.Text, CInt(txtPuntosGenerados.Text), CInt(txtPuntosGastados.Text), CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, funciones.ConvertirFechaHoraaMysql(horaEntrega), cmbSucursales.SelectedValue, empaquetar, operacion, horaAcodar)
                 Else
-                    .VentasPendientes(CInt(totalRow), lbIDTarjeta.Text, txtTarjetaPuntos.Text, lbIDTarjetaPuntosSuc.Text, lbIDCliente.Text, lbIDClienteSuc.Text, txtCliente.Text, txtTotalVenta.Text, totalEfectivo, txtSaldo.Text, CInt(txtPuntosGenerados.Text), CInt(txtPuntosGastados.Text), CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, funciones.ConvertirFechaHoraaMysql(horaEntrega), cmbSucursales.SelectedValue, empaquetar, operacion, horaAcodar)
+                    .VentasPendientes(totalRow, lbIDTarjeta.Text, txtTarjetaPuntos.Text, lbIDTarjetaPuntosSuc.Text, lbIDCliente.Text, lbIDClienteSuc.Text, txtCliente.Text, txtTotalVenta.Text, totalEfectivo, txtSaldo.Text, CInt(txtPuntosGenerados.Text), CInt(txtPuntosGastados.Text), CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, funciones.ConvertirFechaHoraaMysql(horaEntrega), cmbSucursales.SelectedValue, empaquetar, operacion, horaAcodar)
                 End If
 imprimeNoVenta:
             End With
