@@ -21,13 +21,13 @@ Partial Public Class FormVentaCortesiaSupervisor
 
             ' LadoX is the last column index, capped at 2 for three columns per row. With fewer
             ' than three buttons the single row stops at the last one.
-            If ((CInt(BotonFamilia.GetLength(1) - 1)) <= 2) Then
-                LadoX = CInt(BotonFamilia.GetLength(1) - 1)
+            If ((BotonFamilia.GetLength(1) - 1) <= 2) Then
+                LadoX = BotonFamilia.GetLength(1) - 1
             Else
-                LadoX = CInt(2)
+                LadoX = 2
             End If
 
-            Filasdisponibles = CInt(BotonFamilia.GetLength(1) - 1)
+            Filasdisponibles = BotonFamilia.GetLength(1) - 1
 
             ' A negative start is clamped to the first button and also resets Recorrer.
             If (BotonIniciaList < 0) Then
@@ -163,7 +163,7 @@ Partial Public Class FormVentaCortesiaSupervisor
                     BotonArticulo(1, indice) = CStr(Query.GetValue(1))
                     If (Query.GetValue(2) IsNot DBNull.Value) Then
                         Imagen = Query.GetValue(2)
-                        BotonImagen(indice) = funciones.Bytes_Imagen(CType(Imagen, Byte()))
+                        BotonImagen(indice) = funciones.Bytes_Imagen(Imagen)
 
                     Else
                         BotonImagen(indice) = Nothing
@@ -218,13 +218,13 @@ Partial Public Class FormVentaCortesiaSupervisor
                 Exit Sub
             End If
 
-            If ((CInt(BotonArticulo.GetLength(1) - 1)) <= 2) Then
-                LadoX = CInt(BotonArticulo.GetLength(1) - 1)
+            If ((BotonArticulo.GetLength(1) - 1) <= 2) Then
+                LadoX = BotonArticulo.GetLength(1) - 1
             Else
-                LadoX = CInt(2)
+                LadoX = 2
             End If
 
-            Filasdisponibles = CInt(BotonArticulo.GetLength(1) - 1)
+            Filasdisponibles = BotonArticulo.GetLength(1) - 1
 
             If (BotonIniciaList < 0) Then
 
