@@ -296,9 +296,8 @@ Partial Public Class FormVentaNew
     Private Sub GenerarPuntos()
         Try
             Dim aux0 As Decimal = cnx.DevolverCAMPO(Me.Name, "SELECT (PORCENTAJEPUNTOS /100) * " & CDec(txtTotalVenta.Text) & " AS PORCENTAJE FROM configuraciones;")
-            Dim porcentaje As Decimal = Decimal.Round(aux0, 0)
 
-            txtPuntosGenerados.Text = porcentaje
+            txtPuntosGenerados.Text = Decimal.Round(aux0, 0)
         Catch ex As MySqlException
             cnx.Log(ex.Message, Me.Name, "GenerarPuntos")
         Catch ex As Exception

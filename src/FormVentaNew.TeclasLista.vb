@@ -34,8 +34,7 @@ Partial Public Class FormVentaNew
                                 If DataGridVenta(0, DataGridVenta.CurrentRow.Index).Value.ToString <> "" Then
 
 
-                                    Dim message = ShowMessage.ShowMsg("¿DESEA ELIMINAR ESTE ARTICULO?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1)
-                                    If message = DialogResult.Yes Then
+                                    If ShowMessage.ShowMsg("¿DESEA ELIMINAR ESTE ARTICULO?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
                                         ' Columns 12 and 7 are passed only when column 11 holds 1;
                                         ' otherwise empty strings go in their place.
                                         If DataGridVenta(11, DataGridVenta.CurrentRow.Index).Value = 1 Then
@@ -55,8 +54,7 @@ Partial Public Class FormVentaNew
                             Else
                                 If DataGridVenta("cantidad", DataGridVenta.CurrentRow.Index).Value.ToString <> "" Or DataGridVenta("cantidad_extra", DataGridVenta.CurrentRow.Index).Value.ToString <> "" Then
 
-                                    Dim message = ShowMessage.ShowMsg("¿DESEA ELIMINAR ESTE ARTICULO?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1)
-                                    If message = DialogResult.Yes Then
+                                    If ShowMessage.ShowMsg("¿DESEA ELIMINAR ESTE ARTICULO?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
                                         EliminaProductoLista(DataGridVenta("ID_ARTICULO", DataGridVenta.CurrentRow.Index).Value, DataGridVenta("promo", DataGridVenta.CurrentRow.Index).Value, DataGridVenta("id_promocion", DataGridVenta.CurrentRow.Index).Value, DataGridVenta("id_depende", DataGridVenta.CurrentRow.Index).Value, True)
 
                                         CalcularTotalVenta()
