@@ -308,7 +308,7 @@ AND TIME(NOW()) >= TIME(horainicio) AND TIME(NOW()) <= TIME(horafin) AND p.id_pr
                 btnPagar_Click(sender, e)
             End If
             If e.KeyCode = Keys.F8 Then
-                btnRetiroCaja_Click(sender, e)
+                btnPendientes_Click(sender, e)
             End If
             ' Every path marks the key handled. Closing asks for confirmation only when the grid
             ' has rows.
@@ -339,7 +339,7 @@ AND TIME(NOW()) >= TIME(horainicio) AND TIME(NOW()) <= TIME(horafin) AND p.id_pr
     ''' This also runs from F8 and opens pending sales. Declining the prompt leaves the current sale
     ''' untouched. Accepting discards it before the list is shown.
     ''' </summary>
-    Private Sub btnRetiroCaja_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPendientes.Click
+    Private Sub btnPendientes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPendientes.Click
 
         If DataGridVenta.RowCount > 0 Then
 

@@ -4,7 +4,7 @@ Partial Public Class FormVentaNew
 
     ''' <summary>
     ''' Leaves the form ready for a new sale. vieneRetiro is True when the call comes from the
-    ''' pending-sales list (btnRetiroCaja_Click, or a "NO TE BAJES" pending button); only a False
+    ''' pending-sales list (btnPendientes_Click, or a "NO TE BAJES" pending button); only a False
     ''' call checks for a pending "no te bajes" sale, which would otherwise send the list back.
     ''' </summary>
     Public Sub Limpiar(ByVal vieneRetiro As Boolean)

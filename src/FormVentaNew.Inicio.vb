@@ -75,7 +75,7 @@ Partial Public Class FormVentaNew
 
     ''' <summary>
     ''' Returns True only when a "no te bajes" sale from today is still pending (STATUS = 1). In
-    ''' that case it warns and opens the cash withdrawal flow. No matching row leaves the result
+    ''' that case it warns and opens the pending-sales list. No matching row leaves the result
     ''' False.
     ''' </summary>
     Private Function fnValidaVtatmpNoTeBajes()
@@ -89,7 +89,7 @@ Partial Public Class FormVentaNew
             If VtaTmpNTB Then
                 ShowMessage.ShowMsg("EXISTE UNA VENTA NO TE BAJES PENDIENTE, FAVOR DE IMPRIMIRLA.")
                 ' The handler is called directly with a dummy sender and no event args.
-                btnRetiroCaja_Click(New Object, Nothing)
+                btnPendientes_Click(New Object, Nothing)
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "fnValidaVtatmpNoTeBajes")
