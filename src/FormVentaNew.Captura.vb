@@ -16,7 +16,7 @@ Partial Public Class FormVentaNew
 #Region "CAPTURA VENTA"
 
     Private Sub BotonArticuloClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim n As String = ""
+        Dim idArticulo As String = ""
         Dim CambioProducto As Boolean = False
         Dim cantidad_detalle As Decimal = 0
         Dim aux_extra As Boolean = False
@@ -26,11 +26,11 @@ Partial Public Class FormVentaNew
             ACTITUD_REPARTIDOR = cnx.DevolverCampo(Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
 
             'Obtenemos la ID del Articulo
-            n = CType(sender, Button).Name
-            Dim N2 As String = CType(sender, Button).Tag
-            ' n is a String compared with a number, so it is converted here. A Name that is not
-            ' numeric throws, and the general Catch logs it.
-            If n = 1311 Then
+            idArticulo = CType(sender, Button).Name
+            Dim nombreArticulo As String = CType(sender, Button).Tag
+            ' idArticulo is a String compared with a number, so it is converted here. A Name
+            ' that is not numeric throws, and the general Catch logs it.
+            If idArticulo = 1311 Then
                 If fnValidarSAD() = True Then
                     ' fnValidarSAD returning True always ends the tap. The message is shown only
                     ' when the configuration value is "0".
@@ -60,14 +60,14 @@ Partial Public Class FormVentaNew
             If id_producto_cambio <> 0 Then
                 Dim cantidadExtra As Decimal = 1
                 'Si ya existe el registro del cliente cambia la cantidad y los puntos en el GridView, si no existe se crea uno nuevo
-                If funciones.BuscarGridVentaCambio(n, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False) = False Then
+                If funciones.BuscarGridVentaCambio(idArticulo, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False) = False Then
 
                     'Pregunta al cajero si desea hacer un cambio del producto
                     If funciones.MensajeRespuesta("¿Desea hacer cambio del producto?") = MsgBoxResult.Ok Then
                         If aux_extra = False Then
 
                             'mandamos llamar a la funcion que carga todos los hijos del articulo
-                            AgregaCompuestoCambio(n, id_padre, IDPromo, False, 0)
+                            AgregaCompuestoCambio(idArticulo, id_padre, IDPromo, False, 0)
 
                             ' The reads of column 9 and the write to column 1 act on
                             ' DataGridVenta.CurrentRow. The search must run first so the row being
@@ -94,7 +94,7 @@ Partial Public Class FormVentaNew
                             iddepende = 0
 
                             'Buscamos Uno de los productos Nuevos para saber que otro iddepende tiene esa venta
-                            Dim arr_venta() As DataRow = ventas.VentaTable.Select("id_articulo = '" & n & "' AND especial = '1' AND id_promocion = '" & IDPromo & "' AND id_depende_extra = '" & CType(id_padre, String) & "'")
+                            Dim arr_venta() As DataRow = ventas.VentaTable.Select("id_articulo = '" & idArticulo & "' AND especial = '1' AND id_promocion = '" & IDPromo & "' AND id_depende_extra = '" & CType(id_padre, String) & "'")
                             Dim arr_repetidos() As DataRow
 
                             'Si existe otro producto extra
@@ -126,7 +126,7 @@ Partial Public Class FormVentaNew
                                 If arr_venta_cambio.Length > 0 Then
                                     iddepende = arr_venta_cambio(0)("id_depende")
                                 End If
-                                AgregaCompuestoCambio(n, id_padre, IDPromo, aux_extra, iddepende)
+                                AgregaCompuestoCambio(idArticulo, id_padre, IDPromo, aux_extra, iddepende)
 
                                 funciones.BuscarGridVentaCambio(id_producto_cambio, "ID_ARTICULO", "ID_DEPENDE_EXTRA", id_padre, IDPromo, DataGridVenta, promocion, False)
 
@@ -138,7 +138,7 @@ Partial Public Class FormVentaNew
 
                                 End If
 
-                                Dim arr_extra() As DataRow = ventas.VentaTable.Select("id_articulo = '" & n & "' AND especial = '1' AND id_promocion = '" & IDPromo & "' AND id_depende_extra = '" & CType(id_padre, String) & "'")
+                                Dim arr_extra() As DataRow = ventas.VentaTable.Select("id_articulo = '" & idArticulo & "' AND especial = '1' AND id_promocion = '" & IDPromo & "' AND id_depende_extra = '" & CType(id_padre, String) & "'")
 
                                 If arr_extra.Length > 0 Then
 
@@ -173,7 +173,7 @@ Partial Public Class FormVentaNew
                         ' Order matters. Column 1 gains cantidadExtra and column 8 receives
                         ' id_producto_cambio while the tapped product's row is current. Only then
                         ' is the swapped-out row selected and reduced.
-                        funciones.BuscarGridVentaCambio(n, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
+                        funciones.BuscarGridVentaCambio(idArticulo, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
 
                         If DataGridVenta.Item(9, DataGridVenta.CurrentRow.Index).Value > 1 Then
                             cantidadExtra = DataGridVenta.Item(9, DataGridVenta.CurrentRow.Index).Value / DataGridVenta.Item(9, DataGridVenta.CurrentRow.Index).Value
@@ -216,9 +216,9 @@ Partial Public Class FormVentaNew
                 ' ID_DEPENDE_EXTRA and regular items by ID_DEPENDE.
                 If CambioProducto = True Then
                     If aux_extra = False Then
-                        funciones.BuscarGridVentaCambio(n, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
+                        funciones.BuscarGridVentaCambio(idArticulo, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
                     Else
-                        funciones.BuscarGridVentaCambio(n, "ID_ARTICULO", "ID_DEPENDE_EXTRA", id_padre, IDPromo, DataGridVenta, promocion, False)
+                        funciones.BuscarGridVentaCambio(idArticulo, "ID_ARTICULO", "ID_DEPENDE_EXTRA", id_padre, IDPromo, DataGridVenta, promocion, False)
                     End If
                 End If
 
@@ -226,7 +226,7 @@ Partial Public Class FormVentaNew
                 IDPromo = ""
             Else
 
-                If funciones.BuscarTextoGridVenta(n, "ID_ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion) = False Then
+                If funciones.BuscarTextoGridVenta(idArticulo, "ID_ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion) = False Then
                     If promocion = True And promocion = True And consumo = False Then
 
                         If id_padre <> 0 Then
@@ -234,7 +234,7 @@ Partial Public Class FormVentaNew
 
                             idPromoExtra = id_padre
                             'Buscamos que si no se encuentra el articulo La primera Vez agregue todo el combo (Familia)
-                            If funciones.BuscarPromocion(N2, "ARTICULO", "id_depende", idPromoExtra, DataGridVenta, promocion) = False Then
+                            If funciones.BuscarPromocion(nombreArticulo, "ARTICULO", "id_depende", idPromoExtra, DataGridVenta, promocion) = False Then
                                 'Selecciona todo el contenido para meterlo ala promocion
                                 If aux_extra = True Then
 
@@ -243,7 +243,7 @@ Partial Public Class FormVentaNew
                                     ' This sums cantidad_extra over rows under the same parent,
                                     ' excluding the parent row and the tapped article. Blank
                                     ' values are skipped.
-                                    Dim ARR_DEPENDE() As DataRow = ventas.VentaTable.Select("id_depende = '" & idPromoExtra & "' AND id_articulo <> '" & idPromoExtra & "' AND id_articulo <> '" & n & "'")
+                                    Dim ARR_DEPENDE() As DataRow = ventas.VentaTable.Select("id_depende = '" & idPromoExtra & "' AND id_articulo <> '" & idPromoExtra & "' AND id_articulo <> '" & idArticulo & "'")
 
                                     If ARR_DEPENDE.Length > 0 Then
 
@@ -275,11 +275,11 @@ Partial Public Class FormVentaNew
                                         ShowMessage.ShowMsg("YA SE LLEGÓ AL LÍMITE DE PRODUCTOS DE LA PROMOCIÓN", ShowMsgImage.Alert, "RESTAURANTE DEMO")
 
                                     Else
-                                        AgregaArticuloyCompuesto(n, id_producto_cambio, 1, False, aux_extra)
+                                        AgregaArticuloyCompuesto(idArticulo, id_producto_cambio, 1, False, aux_extra)
 
                                     End If
                                 Else
-                                    AgregaArticuloyCompuesto(n, id_producto_cambio, 1, False, aux_extra)
+                                    AgregaArticuloyCompuesto(idArticulo, id_producto_cambio, 1, False, aux_extra)
                                 End If
                             Else
                                 'AUMENTO Y DISMINUCION DE PRODUCTOS DEL COMBO
@@ -309,8 +309,8 @@ Partial Public Class FormVentaNew
                             End If
                         Else
 
-                            If funciones.BuscarTextoGridVenta(N2, "ARTICULO", Nothing, 0, DataGridVenta, promocion) = False Then
-                                AgregaArticuloyCompuesto(n, id_producto_cambio, 1, False, aux_extra)
+                            If funciones.BuscarTextoGridVenta(nombreArticulo, "ARTICULO", Nothing, 0, DataGridVenta, promocion) = False Then
+                                AgregaArticuloyCompuesto(idArticulo, id_producto_cambio, 1, False, aux_extra)
                             Else
                                 cantidad_detalle = DataGridVenta.Item(0, DataGridVenta.CurrentRow.Index).Value
                                 ' When columns 2 and 7 hold equal values, the quantity rises with
@@ -341,9 +341,9 @@ Partial Public Class FormVentaNew
                         End If
 
                     ElseIf consumo = True Then
-                        mostrarOcultarPanelConsumo(n, id_producto_cambio, N2, True)
+                        mostrarOcultarPanelConsumo(idArticulo, id_producto_cambio, nombreArticulo, True)
                     Else 'Caso Normal
-                        AgregaArticuloyCompuesto(n, id_producto_cambio, 1, False, aux_extra)
+                        AgregaArticuloyCompuesto(idArticulo, id_producto_cambio, 1, False, aux_extra)
 
                     End If
                     CalcularTotalVenta()
@@ -352,7 +352,7 @@ Partial Public Class FormVentaNew
 
                     ' This selects the tapped product again after recalculation, so later reads of
                     ' CurrentRow point at it.
-                    funciones.BuscarTextoGridVenta(N2, "ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion)
+                    funciones.BuscarTextoGridVenta(nombreArticulo, "ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion)
 
                 Else
                     If consumo = True Then
