@@ -29,7 +29,7 @@ Partial Public Class FormVentaNew
     End Function
 
     Private Sub AgregaArticuloyCompuesto(ByVal id_articulo As Integer, ByVal id_cambio As Integer, Optional ByVal cantidad As Decimal = 1, Optional ByVal Cortesia As Boolean = False, Optional ByVal especial As Boolean = False)
-        Dim empresas As New ArrayList
+        Dim idsArticulos As New ArrayList
         Dim id_depende As Integer
         Dim cdr As MySqlDataReader
         Dim nom_articulo As String = ""
@@ -109,7 +109,7 @@ Partial Public Class FormVentaNew
                     especial = cdr.GetValue(8)
 
                     If id_padre > 0 And especial = True Then
-                        empresas.Add(cdr.GetValue(0))
+                        idsArticulos.Add(cdr.GetValue(0))
                         ventas.VentaTable.Rows.Add(Nothing, cantidad, cdr.GetValue(0), cdr.GetValue(1), cdr.GetValue(3) * cantidad, cdr.GetValue(3), "hijo", id_depende, Nothing, 1, cdr.GetValue(4), Convert.ToInt32(promocion), id_promo, txtNombreConsumo.Text, cdr.GetValue(6), cdr.GetValue(7), Nothing, Nothing, Nothing, Nothing, cdr.GetValue(8), cdr.GetValue(9), Nothing, cdr.GetValue(0))
                     Else
                         ventas.VentaTable.Rows.Add(cantidad, Nothing, cdr.GetValue(0), cdr.GetValue(1), cdr.GetValue(3) * cantidad, cdr.GetValue(3), "padre", id_depende, Nothing, 1, cdr.GetValue(4), Convert.ToInt32(promocion), id_promo, txtNombreConsumo.Text, cdr.GetValue(6), cdr.GetValue(7), Nothing, Nothing, Nothing, Nothing, cdr.GetValue(8), cdr.GetValue(9), Nothing, Nothing, cdr.GetValue(10))
@@ -125,7 +125,7 @@ Partial Public Class FormVentaNew
                         CortesiaVenta = ""
                     End If
 
-                    empresas.Add(cdr.GetValue(0))
+                    idsArticulos.Add(cdr.GetValue(0))
                     ventas.VentaTable.Rows.Add(cantidad, Nothing, cdr.GetValue(0), cdr.GetValue(1), precioSP, precio, "padre", cdr.GetValue(0), Nothing, 1, cdr.GetValue(4), Convert.ToInt32(promocion), id_promo, txtNombreConsumo.Text, Nothing, Nothing, CortesiaVenta, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
                 End If
 
@@ -133,7 +133,7 @@ Partial Public Class FormVentaNew
             cdr.Close()
             cnx.Desconecta()
 
-            For Each id_articulo_foreach As String In empresas
+            For Each id_articulo_foreach As String In idsArticulos
                 If promocion = True And id_padre > 0 And especial = True Then
                     cdr = cnx.consulta(" SELECT a2.ID_ARTICULO, IFNULL(a2.DESCRIPCION_TICKET, a2.NOMBRE) as compuesto, ac.CANTIDAD " &
                                        " FROM compuestodetalle ac " &
@@ -295,9 +295,9 @@ Partial Public Class FormVentaNew
 
     Private Sub GenerarPuntos()
         Try
-            Dim aux0 As Decimal = cnx.DevolverCAMPO(Me.Name, "SELECT (PORCENTAJEPUNTOS /100) * " & CDec(txtTotalVenta.Text) & " AS PORCENTAJE FROM configuraciones;")
+            Dim puntosGenerados As Decimal = cnx.DevolverCAMPO(Me.Name, "SELECT (PORCENTAJEPUNTOS /100) * " & CDec(txtTotalVenta.Text) & " AS PORCENTAJE FROM configuraciones;")
 
-            txtPuntosGenerados.Text = Decimal.Round(aux0, 0)
+            txtPuntosGenerados.Text = Decimal.Round(puntosGenerados, 0)
         Catch ex As MySqlException
             cnx.Log(ex.Message, Me.Name, "GenerarPuntos")
         Catch ex As Exception
