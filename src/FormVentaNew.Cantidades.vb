@@ -20,13 +20,13 @@ Partial Public Class FormVentaNew
                 Exit Sub
             End If
             Dim Posicion, idArticuloTemp, PromoTemp, tipo_precio_temp As Integer
-            Dim id_promocion_temp, nombre_corto_temp As String
+            Dim id_promocion_temp, id_cambio_temp As String
 
             PromoTemp = DataGridVenta.Item(2, DataGridVenta.CurrentRow.Index).Value
             idArticuloTemp = DataGridVenta.Item(7, DataGridVenta.CurrentRow.Index).Value
             tipo_precio_temp = DataGridVenta.Item(11, DataGridVenta.CurrentRow.Index).Value
             id_promocion_temp = DataGridVenta.Item(12, DataGridVenta.CurrentRow.Index).Value.ToString
-            nombre_corto_temp = DataGridVenta.Item(8, DataGridVenta.CurrentRow.Index).Value.ToString
+            id_cambio_temp = DataGridVenta.Item(8, DataGridVenta.CurrentRow.Index).Value.ToString
             Dim SolicitudArticulo As String = DataGridVenta.Item(3, DataGridVenta.CurrentRow.Index).Value.ToString
             Dim myCellIndex As Integer = DataGridVenta.CurrentRow.Index
             ' CAMBIA LA CANTIDAD DE PRODUCTOS COMO EXTRA E INGREDIENTES 
@@ -323,10 +323,10 @@ Partial Public Class FormVentaNew
                                                 ' row. A result of 0 is treated as not found.
                                                 ' seEncontroPromocion limits this transfer to one
                                                 ' row per call.
-                                                Dim idProductoPadre As Integer = funciones.regresarPosicionBusqueda(row.Cells("id_articulo").Value.ToString, "id_cambio", "id_depende", idArticuloTemp, Nothing, DataGridVenta, Not tipo_precio_temp = 0)
-                                                If Not idProductoPadre = 0 Then
+                                                Dim filaEncontrada As Integer = funciones.regresarPosicionBusqueda(row.Cells("id_articulo").Value.ToString, "id_cambio", "id_depende", idArticuloTemp, Nothing, DataGridVenta, Not tipo_precio_temp = 0)
+                                                If Not filaEncontrada = 0 Then
                                                     DataGridVenta.Item(1, row.Index).Value += cantidad * DataGridVenta.Item(9, row.Index).Value
-                                                    DataGridVenta.Item(1, idProductoPadre).Value -= cantidad * DataGridVenta.Item(9, idProductoPadre).Value
+                                                    DataGridVenta.Item(1, filaEncontrada).Value -= cantidad * DataGridVenta.Item(9, filaEncontrada).Value
                                                     seEncontroPromocion = True
                                                 End If
                                             End If
