@@ -197,7 +197,7 @@ Partial Public Class FormVentaNew
         Dim cantidad As Decimal = 0
         Dim cantidadExtra As Decimal = 0
         Dim idArticulo As Integer = 0
-        Dim cantidadSeleccionada As Integer
+        Dim idSeleccionado As Integer
         Dim i As Integer
         Try
             ' Header clicks arrive with row index -1 and are ignored.
@@ -217,21 +217,21 @@ Partial Public Class FormVentaNew
                     If Not DataGridVenta.Rows(e.RowIndex).Cells(1).Value.ToString = "" Then
                         cantidad = DataGridVenta.Rows(e.RowIndex).Cells(1).Value
                         If cantidad > 0 Then
-                            cantidadSeleccionada = DataGridVenta.Rows(e.RowIndex).Cells(2).Value
+                            idSeleccionado = DataGridVenta.Rows(e.RowIndex).Cells(2).Value
                             id_padre = DataGridVenta.Rows(e.RowIndex).Cells(7).Value
                             IDPromo = DataGridVenta.Rows(e.RowIndex).Cells(12).Value.ToString
                             ' A value in cell 8 marks a swapped item: cell 8 then gives the
                             ' article to offer and cell 2 the product being replaced.
                             If Not DataGridVenta.Rows(e.RowIndex).Cells(8).Value.ToString = "" Then
-                                cantidadSeleccionada = DataGridVenta.Rows(e.RowIndex).Cells(8).Value
+                                idSeleccionado = DataGridVenta.Rows(e.RowIndex).Cells(8).Value
                                 id_producto_cambio = DataGridVenta.Rows(e.RowIndex).Cells(2).Value
                                 esCambio = True
                             Else
-                                id_producto_cambio = cantidadSeleccionada
+                                id_producto_cambio = idSeleccionado
                             End If
                             ' Cell 11 equal to 1 marks the line as part of a promotion.
                             If DataGridVenta.Rows(e.RowIndex).Cells(11).Value = 1 Then promocion = True Else promocion = False
-                            CrearBotonesArticulos(cantidadSeleccionada, id_padre, promocion, esCambio)
+                            CrearBotonesArticulos(idSeleccionado, id_padre, promocion, esCambio)
                         Else
                             MostrarBotonesFamilia(0)
                         End If
@@ -241,7 +241,7 @@ Partial Public Class FormVentaNew
                 Else
                     ' Promotion row: cell 0 is how many items the promotion allows.
                     cantidadPromo = CDec(DataGridVenta.Rows(e.RowIndex).Cells(0).Value)
-                    cantidadSeleccionada = DataGridVenta.Rows(e.RowIndex).Cells(2).Value
+                    idSeleccionado = DataGridVenta.Rows(e.RowIndex).Cells(2).Value
                     Dim especabierto As Integer = 0
                     especabierto = DataGridVenta.Rows(e.RowIndex).Cells(11).Value
                     ' Rows flagged 1 in cell 11 are themselves promotion children and cannot be
@@ -250,7 +250,7 @@ Partial Public Class FormVentaNew
                     ' Adds up the quantities of child rows whose parent (cell 7) is this row's
                     ' article (cell 2).
                     For i = 0 To DataGridVenta.RowCount - 1
-                        If cantidadSeleccionada = DataGridVenta.Rows(i).Cells(7).Value And DataGridVenta.Rows(i).Cells(11).Value = 1 Then
+                        If idSeleccionado = DataGridVenta.Rows(i).Cells(7).Value And DataGridVenta.Rows(i).Cells(11).Value = 1 Then
                             cantidadExtra = cantidadExtra + DataGridVenta.Rows(i).Cells(0).Value
                         End If
                     Next
@@ -285,7 +285,7 @@ Partial Public Class FormVentaNew
         Dim cantidad As Decimal = 0
         Dim cantidadExtra As Decimal = 0
         Dim idArticulo As Integer = 0
-        Dim cantidadSeleccionada As Integer
+        Dim idSeleccionado As Integer
         Dim i As Integer
         Try
             ' A "padre" row reopens its whole promotion group; child rows use named columns
@@ -293,10 +293,10 @@ Partial Public Class FormVentaNew
             If DataGridVenta.Rows(e.RowIndex).Cells("compuesto").Value.ToString = "padre" Then
                 cantidad = DataGridVenta.Rows(e.RowIndex).Cells(0).Value
                 If cantidad > 0 Then
-                    cantidadSeleccionada = DataGridVenta.Rows(e.RowIndex).Cells(2).Value
+                    idSeleccionado = DataGridVenta.Rows(e.RowIndex).Cells(2).Value
                     id_padre = DataGridVenta.Rows(e.RowIndex).Cells(7).Value
                     IDPromo = DataGridVenta.Rows(e.RowIndex).Cells(12).Value.ToString
-                    CrearBotonesPromocion(cantidadSeleccionada, True, IDPromo, False, 0)
+                    CrearBotonesPromocion(idSeleccionado, True, IDPromo, False, 0)
                 End If
             Else
                 ' Only child rows linked through id_depende_extra with a positive extra quantity
@@ -305,19 +305,19 @@ Partial Public Class FormVentaNew
                     If Not DataGridVenta.Rows(e.RowIndex).Cells("cantidad_extra_detalle").Value.ToString = "" Then
                         cantidad = DataGridVenta.Rows(e.RowIndex).Cells("cantidad_extra_detalle").Value
                         If cantidad > 0 Then
-                            cantidadSeleccionada = DataGridVenta.Rows(e.RowIndex).Cells("id_articulo").Value
+                            idSeleccionado = DataGridVenta.Rows(e.RowIndex).Cells("id_articulo").Value
                             id_padre = DataGridVenta.Rows(e.RowIndex).Cells("id_depende_extra").Value
                             IDPromo = DataGridVenta.Rows(e.RowIndex).Cells("id_promocion").Value.ToString
                             ' Same swap rule as ordinary lines: id_cambio holds the article to
                             ' offer and id_articulo the product being replaced.
                             If Not DataGridVenta.Rows(e.RowIndex).Cells("id_cambio").Value.ToString = "" Then
-                                cantidadSeleccionada = DataGridVenta.Rows(e.RowIndex).Cells("id_cambio").Value
+                                idSeleccionado = DataGridVenta.Rows(e.RowIndex).Cells("id_cambio").Value
                                 id_producto_cambio = DataGridVenta.Rows(e.RowIndex).Cells("id_articulo").Value
                                 esCambio = True
                             Else
-                                id_producto_cambio = cantidadSeleccionada
+                                id_producto_cambio = idSeleccionado
                             End If
-                            CrearBotonesPromocion(cantidadSeleccionada, True, IDPromo, esCambio, id_padre)
+                            CrearBotonesPromocion(idSeleccionado, True, IDPromo, esCambio, id_padre)
                         Else
                             MostrarBotonesFamilia(0)
                         End If
