@@ -78,12 +78,12 @@ Partial Public Class FormVentaNew
                         ' matches if aplica also has an empty entry.
                         arregloIds = Replace(arregloIds, "'", "")
                         Dim arregloInst As String() = (arregloIds.Split(","))
-                        Dim arreglo2 As String() = aplicaPromo.Split(",")
+                        Dim arregloAplica As String() = aplicaPromo.Split(",")
 
                         ' Passes if at least one id in aplica is also in arregloIds. With no
                         ' shared id, the promotion's rows are removed.
                         pasaValdacion = False
-                        For Each s1 As String In arreglo2
+                        For Each s1 As String In arregloAplica
                             For Each s2 As String In arregloInst
                                 If s1 = s2 Then
                                     pasaValdacion = True

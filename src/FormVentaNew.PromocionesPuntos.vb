@@ -18,8 +18,8 @@ Partial Public Class FormVentaNew
             If row.Cells("COMPUESTO").Value = "padre" And row.Cells("promo").Value = "1" And row.Cells("id_promocion").Value.ToString <> "" Then
                 If row.Cells("APLICA").Value.ToString <> "" Then
                     Dim ArregloAPLICA As String = row.Cells("APLICA").Value
-                    Dim palabros As String() = ArregloAPLICA.Split(","c)
-                    If palabros.Contains(DataGridVenta("ID_ARTICULO", DataGridVenta.CurrentRow.Index).Value) Then
+                    Dim idsAplica As String() = ArregloAPLICA.Split(","c)
+                    If idsAplica.Contains(DataGridVenta("ID_ARTICULO", DataGridVenta.CurrentRow.Index).Value) Then
                         existePromoCompuesta = True
                         If ShowMessage.ShowMsg("SE ELIMINARA EL " & row.Cells("ARTICULO").Value & " DE LA LISTA ¿DESEA CONTINUAR?", "",
                                    ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
