@@ -501,12 +501,12 @@ Partial Public Class FormVentaNew
 
     ''' <summary>
     ''' Saves the grid as a pending sale through ventas.VentasPendientes, then clears the form.
-    ''' operacion fills two of that call's arguments, and totalRow is always passed as 0.
+    ''' operacion fills two of that call's arguments, and idTipoPago is always passed as 0.
     ''' </summary>
     Sub guardarPendiente(totalEfectivo As Decimal, operacion As String)
 
         Dim horaEntrega As String = ""
-        Dim totalRow As Integer = 0
+        Dim idTipoPago As Integer = 0
 
         Try
 
@@ -546,9 +546,9 @@ Partial Public Class FormVentaNew
                 If Trim(lblD_Venta.Text) <> "" Then GoTo imprimeNoVenta
                 If consumo = True Then
                     'En caso de consumo es pagado hay que abrir el formulario de pago
-                    .VentasPendientes(totalRow, lbIDTarjeta.Text, txtTarjetaPuntos.Text, lbIDTarjetaPuntosSuc.Text, lbIDCliente.Text, lbIDClienteSuc.Text, txtCliente.Text, txtTotalVenta.Text, totalEfectivo, txtSaldo.Text, CInt(txtPuntosGenerados.Text), CInt(txtPuntosGastados.Text), CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, funciones.ConvertirFechaHoraaMysql(horaEntrega), cmbSucursales.SelectedValue, empaquetar, operacion, horaAcodar)
+                    .VentasPendientes(idTipoPago, lbIDTarjeta.Text, txtTarjetaPuntos.Text, lbIDTarjetaPuntosSuc.Text, lbIDCliente.Text, lbIDClienteSuc.Text, txtCliente.Text, txtTotalVenta.Text, totalEfectivo, txtSaldo.Text, CInt(txtPuntosGenerados.Text), CInt(txtPuntosGastados.Text), CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, funciones.ConvertirFechaHoraaMysql(horaEntrega), cmbSucursales.SelectedValue, empaquetar, operacion, horaAcodar)
                 Else
-                    .VentasPendientes(totalRow, lbIDTarjeta.Text, txtTarjetaPuntos.Text, lbIDTarjetaPuntosSuc.Text, lbIDCliente.Text, lbIDClienteSuc.Text, txtCliente.Text, txtTotalVenta.Text, totalEfectivo, txtSaldo.Text, CInt(txtPuntosGenerados.Text), CInt(txtPuntosGastados.Text), CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, funciones.ConvertirFechaHoraaMysql(horaEntrega), cmbSucursales.SelectedValue, empaquetar, operacion, horaAcodar)
+                    .VentasPendientes(idTipoPago, lbIDTarjeta.Text, txtTarjetaPuntos.Text, lbIDTarjetaPuntosSuc.Text, lbIDCliente.Text, lbIDClienteSuc.Text, txtCliente.Text, txtTotalVenta.Text, totalEfectivo, txtSaldo.Text, CInt(txtPuntosGenerados.Text), CInt(txtPuntosGastados.Text), CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, funciones.ConvertirFechaHoraaMysql(horaEntrega), cmbSucursales.SelectedValue, empaquetar, operacion, horaAcodar)
                 End If
 imprimeNoVenta:
             End With

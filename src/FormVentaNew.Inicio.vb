@@ -79,12 +79,12 @@ Partial Public Class FormVentaNew
     ''' False.
     ''' </summary>
     Private Function fnValidaVtatmpNoTeBajes()
-        Dim mensaje As String
+        Dim valorNoTeBajes As String
         Dim VtaTmpNTB As Boolean = False
         Try
-            mensaje = cnx.DevolverCAMPO(Me.Name, "SELECT NOTEBAJES FROM ventatmp WHERE DATE(FECHAALTA) = CURDATE() AND STATUS = 1 AND NOTEBAJES = 1 LIMIT 1;")
-            If mensaje <> "" Then
-                VtaTmpNTB = CBool(mensaje)
+            valorNoTeBajes = cnx.DevolverCAMPO(Me.Name, "SELECT NOTEBAJES FROM ventatmp WHERE DATE(FECHAALTA) = CURDATE() AND STATUS = 1 AND NOTEBAJES = 1 LIMIT 1;")
+            If valorNoTeBajes <> "" Then
+                VtaTmpNTB = CBool(valorNoTeBajes)
             End If
             If VtaTmpNTB Then
                 ShowMessage.ShowMsg("EXISTE UNA VENTA NO TE BAJES PENDIENTE, FAVOR DE IMPRIMIRLA.")

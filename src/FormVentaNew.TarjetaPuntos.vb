@@ -161,7 +161,7 @@ Partial Public Class FormVentaNew
     ''' </summary>
     Private Sub calcularTarjetadePuntos()
 
-        Dim numSinTarjeta As String
+        Dim numTarjetaAnterior As String
 
         Dim esCortesia As Boolean = False
         Dim esTarjetaCancelada As Boolean = False
@@ -218,7 +218,7 @@ Partial Public Class FormVentaNew
                 If num_tarjeta <> "0" And num_tarjeta <> Trim(txtTarjetaPuntos.Text) Then
 
                     'ESTA PRIMERA ACCION SE EJECUTA POR SI AL AVANZAR SU TARJETA RESULTA QUE EL NÚMERO SIGUE SIENDO EL MISMO
-                    numSinTarjeta = num_tarjeta
+                    numTarjetaAnterior = num_tarjeta
 
                     num_tarjeta = txtTarjetaPuntos.Text
 
@@ -298,7 +298,7 @@ Partial Public Class FormVentaNew
 
                             Else
                                 'deshecha todo lo que tuvo que ver con esta tarjeta nueva y regresa el mismo número de tarjeta, si es que lo había. 
-                                num_tarjeta = numSinTarjeta
+                                num_tarjeta = numTarjetaAnterior
                                 txtTarjetaPuntos.Text = num_tarjeta
 
                             End If
