@@ -82,15 +82,15 @@ Partial Public Class FormVentaCortesiaSupervisor
             ' own.
             data.Close()
             cnx.Desconecta()
-            Dim nombre_articulo_hijo As String
+            Dim id_articulo_padre As String
 
-            For Each nombre_articulo_hijo In Articulos
+            For Each id_articulo_padre In Articulos
                 ' Only components in extra or drink families that are for sale are listed.
                 data = cnx.consulta(" SELECT a2.ID_ARTICULO, a2.NOMBRE as compuesto, if(ac.CANTIDAD is null,1,ac.cantidad) as cantidad " &
                              " FROM compuestodetalle ac " &
                              " INNER JOIN articulo a ON (a.id_articulo=ac.ID_ARTICULOCOMPUESTO) " &
                              " INNER JOIN articulo a2 ON (a2.ID_ARTICULO = ac.id_articulo) " &
-                             " INNER JOIN familia f ON (a2.id_familia = f.id_familia ) WHERE a.id_articulo= " & nombre_articulo_hijo & " AND ( f.extra=1 OR f.bebida=1) " &
+                             " INNER JOIN familia f ON (a2.id_familia = f.id_familia ) WHERE a.id_articulo= " & id_articulo_padre & " AND ( f.extra=1 OR f.bebida=1) " &
                              " AND a.STATUS=1 AND a2.status=1 AND ac.status=1 AND a2.venta=1;")
 
 
@@ -98,7 +98,7 @@ Partial Public Class FormVentaCortesiaSupervisor
                     Do While data.Read()
                         ' Components cost 0, and their quantity is scaled by the parent quantity.
                         ' Example: 2 per unit with cantidad 3 gives 6.
-                        ventas.VentaTable.Rows.Add(Nothing, data.GetValue(2) * cantidad, data.GetValue(0), data.GetValue(1), 0, 0, "hijo", nombre_articulo_hijo, Nothing, data.GetValue(2), 0, Convert.ToInt32(promocion), id_promo, Nothing, Nothing, Nothing)
+                        ventas.VentaTable.Rows.Add(Nothing, data.GetValue(2) * cantidad, data.GetValue(0), data.GetValue(1), 0, 0, "hijo", id_articulo_padre, Nothing, data.GetValue(2), 0, Convert.ToInt32(promocion), id_promo, Nothing, Nothing, Nothing)
                     Loop
                 End If
 
