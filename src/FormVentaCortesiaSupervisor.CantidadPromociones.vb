@@ -16,10 +16,10 @@ Partial Public Class FormVentaCortesiaSupervisor
         Dim id_articulo As Integer
         Dim id_articulo_grid As Integer
         Dim id_promocion_hijo As String  'Si el hijo pertenece a una promoción guardará el ID
-        Dim compuesto As String
+        Dim id_cambio_grid As String
         Dim articulo_grid As String
         Dim tipo_venta As Integer
-        Dim id_cambio As Integer
+        Dim fila_encontrada As Integer
         Dim fila_cambio As Integer = 0
 
 
@@ -30,7 +30,7 @@ Partial Public Class FormVentaCortesiaSupervisor
             id_articulo = DataGridVenta.Item(7, DataGridVenta.CurrentRow.Index).Value
             tipo_venta = DataGridVenta.Item(11, DataGridVenta.CurrentRow.Index).Value
             id_promocion_hijo = DataGridVenta.Item(12, DataGridVenta.CurrentRow.Index).Value.ToString
-            compuesto = DataGridVenta.Item(8, DataGridVenta.CurrentRow.Index).Value.ToString
+            id_cambio_grid = DataGridVenta.Item(8, DataGridVenta.CurrentRow.Index).Value.ToString
             articulo_grid = DataGridVenta.Item(3, DataGridVenta.CurrentRow.Index).Value.ToString
 
             If tipo_venta = 1 Then
@@ -119,12 +119,12 @@ Partial Public Class FormVentaCortesiaSupervisor
                                         ' regresarPosicionBusqueda returns, and a nonzero result
                                         ' is used as a row index. The duplicado flag limits this
                                         ' move to a single child per call.
-                                        id_cambio = funciones.regresarPosicionBusqueda(fila.Cells("id_articulo").Value.ToString, _
+                                        fila_encontrada = funciones.regresarPosicionBusqueda(fila.Cells("id_articulo").Value.ToString, _
                                                          "id_cambio", "id_depende", id_articulo, Nothing, DataGridVenta, (Not tipo_venta = 0))
 
-                                        If id_cambio <> 0 Then
+                                        If fila_encontrada <> 0 Then
                                             DataGridVenta.Item(1, fila.Index).Value += (cantidad * DataGridVenta.Item(9, fila.Index).Value)
-                                            DataGridVenta.Item(1, id_cambio).Value -= (cantidad * DataGridVenta.Item(9, id_cambio).Value)
+                                            DataGridVenta.Item(1, fila_encontrada).Value -= (cantidad * DataGridVenta.Item(9, fila_encontrada).Value)
                                             duplicado = True
                                         End If
 
