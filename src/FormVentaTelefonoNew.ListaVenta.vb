@@ -90,7 +90,7 @@ Partial Public Class FormVentaTelefonoNew
         Try
             ' A setting value of exactly "0" enables the customer fields. Any other value,
             ' including empty, disables them.
-            Dim idsRepartidoresAplicas As String = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
+            Dim operativoComoRepartidor As String = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
             HoradeEntrega()
             If panelConsultaPuntos.Visible = True Then panelConsultaPuntos.Visible = False
             promocion = False
@@ -111,7 +111,7 @@ Partial Public Class FormVentaTelefonoNew
                     txtTelefono.Focus()
                 End If
             End If
-            If idsRepartidoresAplicas = "0" Then
+            If operativoComoRepartidor = "0" Then
                 groupDatosClientes.Enabled = True
             Else
                 groupDatosClientes.Enabled = False

@@ -70,14 +70,14 @@ Partial Public Class FormVentaTelefonoNew
     End Sub
 
     Private Function fnValidarSAD() As Boolean
-        Dim editado As String
+        Dim operativoComoRepartidor As String
         Dim validaSad As Boolean = False
         Try
-            editado = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
+            operativoComoRepartidor = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
             ' The delivery article (1311) is required only when the configuration value is "0" and
             ' the platform value is 2 or less. Otherwise any order passes. On an exception the
             ' result is False.
-            If editado = "0" And Not cmbPlataformas.SelectedValue > 2 Then
+            If operativoComoRepartidor = "0" And Not cmbPlataformas.SelectedValue > 2 Then
                 If DataGridVenta.RowCount > 0 Then
                     For a As Integer = 0 To DataGridVenta.RowCount - 1
                         If DataGridVenta.Rows(a).Cells("ID_ARTICULO").Value = 1311 Then
@@ -134,11 +134,11 @@ Partial Public Class FormVentaTelefonoNew
         Dim datos As New ArrayList
         Dim vales = ""
         Dim validaSad As Boolean = False
-        Dim editado As String
+        Dim operativoComoRepartidor As String
         Dim tipopagoventa As Integer = 0
         Dim fechapromesa As String = ""
         Try
-            editado = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
+            operativoComoRepartidor = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
             ' Platform and consumption orders cannot be left pending. They must be printed through
             ' the charge flow, so they are rejected before any other check.
             If cmbPlataformas.SelectedValue > 2 Then
@@ -158,7 +158,7 @@ Partial Public Class FormVentaTelefonoNew
                         If validaSad = False Then
                             ' The message appears only when the article was actually required.
                             ' Otherwise the save stops silently.
-                            If editado = "0" And Not cmbPlataformas.SelectedValue > 2 Then
+                            If operativoComoRepartidor = "0" And Not cmbPlataformas.SelectedValue > 2 Then
                                 ShowMessage.ShowMsg("AGREGUE EL SERVICIO A DOMICILIO", ShowMsgImage.Alert)
                             End If
                             Exit Sub
@@ -171,7 +171,7 @@ Partial Public Class FormVentaTelefonoNew
                 Else
                     validaSad = fnValidarSAD()
                     If validaSad = False Then
-                        If editado = "0" And Not cmbPlataformas.SelectedValue > 2 Then
+                        If operativoComoRepartidor = "0" And Not cmbPlataformas.SelectedValue > 2 Then
                             ShowMessage.ShowMsg("AGREGUE EL SERVICIO A DOMICILIO", ShowMsgImage.Alert)
                         End If
                         Exit Sub
@@ -377,11 +377,11 @@ Partial Public Class FormVentaTelefonoNew
     Public Function datosCliente() As ArrayList
         Dim resp As String = ""
         Dim resp2 As String = ""
-        Dim editado As String
+        Dim operativoComoRepartidor As String
         Dim datos As New ArrayList
         Dim horaPedidoStr As String = ""
         Try
-            editado = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
+            operativoComoRepartidor = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
             datos.Clear()
             With cliente
                 .telefono = Trim(txtTelefono.Text)

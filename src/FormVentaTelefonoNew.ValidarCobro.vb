@@ -50,11 +50,11 @@ Partial Public Class FormVentaTelefonoNew
             If fnValidaSucursalPlataforma() = False Then
                 Exit Sub
             End If
-            Dim MiReader As String = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
-            If MiReader = "1" Then
+            Dim operativoComoRepartidor As String = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
+            If operativoComoRepartidor = "1" Then
                 pnlOperativoEvento.Visible = True
             Else
-                sbCobrar(MiReader)
+                sbCobrar(operativoComoRepartidor)
             End If
 
         Catch ex As MySqlException
@@ -133,12 +133,12 @@ WHERE f.status = 1 AND f.FAMILIA LIKE '%PLATAFORMA%' AND a.ID_ARTICULO = " & id_
     Private Sub btnAceptaOperativo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptaOperativo.Click
         Dim usuario1 As String = ""
         Dim usuario2 As String = ""
-        Dim MiReader As String = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
+        Dim operativoComoRepartidor As String = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
         usuario1 = cnx.DevolverCAMPO(Me.Name, "SELECT NOMBRE FROM USUARIO WHERE ID_USUARIO = " & cmbOperativoEvento.SelectedValue & ";")
         usuario2 = cnx.DevolverCAMPO(Me.Name, "SELECT APELLIDO FROM USUARIO WHERE ID_USUARIO = " & cmbOperativoEvento.SelectedValue & ";")
         pnlOperativoEvento.Visible = False
-        BusquedaCliente(MiReader, usuario1, usuario2)
-        sbCobrar(MiReader)
+        BusquedaCliente(operativoComoRepartidor, usuario1, usuario2)
+        sbCobrar(operativoComoRepartidor)
     End Sub
 
     Private Sub sbCobrar(Optional ByVal operativosalidaregreso As String = "")
