@@ -21,8 +21,8 @@ Partial Public Class FormVentaTelefonoNew
         Try
 
             Dim dts As DataRow()
-            Dim MiReader As DataTable
-            MiReader = cnx.DataTable("SELECT p.id_promocion, p.nombre, p.imagen " & " FROM promocion p " & "  INNER JOIN promocionsucursal ps ON (p.id_promocion = ps.id_promocion) " &
+            Dim promociones As DataTable
+            promociones = cnx.DataTable("SELECT p.id_promocion, p.nombre, p.imagen " & " FROM promocion p " & "  INNER JOIN promocionsucursal ps ON (p.id_promocion = ps.id_promocion) " &
                                      " left join promocionaplica pa on (pa.ID_PROMOCION = p.ID_PROMOCION) " &
                                      " WHERE (curdate() BETWEEN p.FECHAINICIO AND p.FECHAFIN) AND p.status=1 " &
                                      " AND ps.status=1 AND ps.id_sucursal='" & IDSucursal & "' " &
@@ -30,7 +30,7 @@ Partial Public Class FormVentaTelefonoNew
                                      "AND /*pa.id_articulo is null AND*/ if(pa.ID_ARTICULO IS NULL, 1, pa.ID_ARTICULO IN (" + ArregloIdArticulo + ")) = 1 " &
                                      "and ligadoarticulo=1  GROUP BY p.id_promocion;")
 
-            dts = MiReader.Select("id_promocion=" & CInt(promoID))
+            dts = promociones.Select("id_promocion=" & CInt(promoID))
 
             If (dts.Length > 0) Then
                 existe = True
