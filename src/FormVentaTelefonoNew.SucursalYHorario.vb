@@ -16,9 +16,9 @@ Partial Public Class FormVentaTelefonoNew
     Private Sub cmbSucursales_SelectedValueChanged(sender As Object, e As EventArgs) Handles cmbSucursales.SelectedValueChanged
         Try
 
-            Dim existe As String = ""
+            Dim idsSucursales As String = ""
             Dim tbPlataforma As DataTable = New DataTable
-            Dim arrSP As String = ""
+            Dim idsPlataformas As String = ""
             Dim idSucursalSel As Integer = 0
             Dim nomSucursal As String = ""
 
@@ -43,22 +43,22 @@ Partial Public Class FormVentaTelefonoNew
 
             If tbPlataforma.Rows.Count > 0 Then
                 For x As Integer = 0 To tbPlataforma.Rows.Count - 1
-                    existe = cnx.DevolverCAMPO(Me.Name, "Select Valor From ConfiguracionesAuditoria where configuracion like 'SUCURSALES APLICA PLATAFORMA " & tbPlataforma.Rows(x).Item("plataforma") & "';")
-                    If existe <> "" Then
-                        If cnx.devolverRegistro(Me.Name, "SELECT ID_SUCURSAL FROM sucursal WHERE ID_SUCURSAL IN (" & existe & ") AND ID_SUCURSAL = " & idSucursalSel & ";") = True Then
-                            If arrSP = "" Then
-                                arrSP = tbPlataforma.Rows(x).Item("id_plataforma")
+                    idsSucursales = cnx.DevolverCAMPO(Me.Name, "Select Valor From ConfiguracionesAuditoria where configuracion like 'SUCURSALES APLICA PLATAFORMA " & tbPlataforma.Rows(x).Item("plataforma") & "';")
+                    If idsSucursales <> "" Then
+                        If cnx.devolverRegistro(Me.Name, "SELECT ID_SUCURSAL FROM sucursal WHERE ID_SUCURSAL IN (" & idsSucursales & ") AND ID_SUCURSAL = " & idSucursalSel & ";") = True Then
+                            If idsPlataformas = "" Then
+                                idsPlataformas = tbPlataforma.Rows(x).Item("id_plataforma")
 
                             Else
-                                arrSP = arrSP & "," & tbPlataforma.Rows(x).Item("id_plataforma")
+                                idsPlataformas = idsPlataformas & "," & tbPlataforma.Rows(x).Item("id_plataforma")
 
                             End If
                         End If
                     End If
                 Next
-                If arrSP <> "" Then
+                If idsPlataformas <> "" Then
                     Me.abortaChange = True
-                    cnx.LlenarCombo("SELECT id_plataforma, nombre as plataforma FROM plataforma WHERE status = 1 AND id_plataforma IN (" & arrSP & ");", cmbPlataformas, "plataforma", "id_plataforma")
+                    cnx.LlenarCombo("SELECT id_plataforma, nombre as plataforma FROM plataforma WHERE status = 1 AND id_plataforma IN (" & idsPlataformas & ");", cmbPlataformas, "plataforma", "id_plataforma")
                     Me.abortaChange = False
                 Else
                     Me.abortaChange = True
