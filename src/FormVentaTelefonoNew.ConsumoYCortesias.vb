@@ -296,9 +296,9 @@ Partial Public Class FormVentaTelefonoNew
     Private Sub btnAplicaCortesia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAplicaCortesia.Click
         Dim result As Boolean = False
         Dim consulta As MySql.Data.MySqlClient.MySqlDataReader
-        Dim id_cortesia As Integer = 0
+        Dim idTipoPago As Integer = 0
         ' The same value goes to CobrarVenta on all three courtesy paths.
-        Dim importeCortesia As Integer = 6
+        Dim tipoVentaCortesia As Integer = 6
         Try
             If cmbPlataformas.SelectedValue > 2 Then
                 ShowMessage.ShowMsg("UNA VENTA DE PLATAFORMA NO PUEDE SER DE CORTESÍA", ShowMsgImage.Security)
@@ -310,7 +310,7 @@ Partial Public Class FormVentaTelefonoNew
                     ShowMessage.ShowMsg("YA SE HA REALIZADO EL CORTE, NO PUEDE REGISTRAR CORTESIAS", ShowMsgImage.Security)
                     Exit Sub
                 End If
-                id_cortesia = 0
+                idTipoPago = 0
                 If Not Trim(codigoCortesia) = "" Then
                     If DataGridVenta.RowCount > 0 Then
                         If Trim(txtPara.Text).Length <= 0 Then
@@ -361,7 +361,7 @@ Partial Public Class FormVentaTelefonoNew
                                     ' RelacionVentaCortesia and Autorizaciones take
                                     ' ventas.FolioConfirmacion, which they read after CobrarVenta
                                     ' returns. They must stay after the charge.
-                                    ventas.CobrarVenta(id_cortesia, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, codigoCortesia, DataGridVenta, "FormVenta", 0)
+                                    ventas.CobrarVenta(idTipoPago, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, tipoVentaCortesia, codigoCortesia, DataGridVenta, "FormVenta", 0)
                                     ' The card ids go in the 5th and 6th arguments. The
                                     ' courtesy-code path puts its ids in the 3rd and 4th, and the
                                     ' plain path passes neither.
@@ -383,7 +383,7 @@ Partial Public Class FormVentaTelefonoNew
                                         End If
                                         ventas.consumo = 1
                                         ventas.observacionVenta = Trim(txtMotivoCortesia.Text)
-                                        ventas.CobrarVenta(id_cortesia, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, " CÓDIGO DE CORTESÍA: " & codigoCortesia, DataGridVenta, "FormVenta", 0)
+                                        ventas.CobrarVenta(idTipoPago, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, tipoVentaCortesia, " CÓDIGO DE CORTESÍA: " & codigoCortesia, DataGridVenta, "FormVenta", 0)
                                         ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, Trim(lbIDCortesia.Text), Trim(lbIDSuc.Text), Nothing, Nothing, IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
                                         ' Redeeming after the charge makes the same code fail the
                                         ' canjeado=0 check on any later attempt.
@@ -416,7 +416,7 @@ Partial Public Class FormVentaTelefonoNew
                             End If
                             ventas.consumo = 1
                             ventas.observacionVenta = Trim(txtMotivoCortesia.Text)
-                            ventas.CobrarVenta(id_cortesia, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, importeCortesia, codigoCortesia, DataGridVenta, "FormVenta", 0)
+                            ventas.CobrarVenta(idTipoPago, Nothing, Nothing, Nothing, Nothing, Nothing, Trim(txtPara.Text) & " AUTORIZA: " & Trim(txtAutoriza.Text), txtTotalVenta.Text, txtTotalVenta.Text, 0, 0, 0, tipoVentaCortesia, codigoCortesia, DataGridVenta, "FormVenta", 0)
                             ventas.RelacionVentaCortesia(ventas.FolioConfirmacion, IDSucursal, Nothing, Nothing, Nothing, Nothing, IDUsuarioSupervisor, IDUsuarioSupervisorSuc)
                             cnx.Autorizaciones(IDUsuarioSupervisor, IDUsuarioSupervisorSuc, ventas.FolioConfirmacion, "CORTESIA", Trim(txtMotivoCortesia.Text), IDUsuario, IDUsuarioSuc)
                             Limpiar(False)
