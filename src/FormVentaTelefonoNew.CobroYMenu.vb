@@ -28,7 +28,7 @@ Partial Public Class FormVentaTelefonoNew
         Dim codigoOut As String
         Dim descuento As Integer
         Dim direccion As String
-        Dim dataAAgregar As Integer = 0
+        Dim idTipoPago As Integer = 0
         tarjeta = ""
         numero = ""
         sucursal_tarjeta = ""
@@ -53,7 +53,7 @@ Partial Public Class FormVentaTelefonoNew
             lista.Clear()
 
             If consumo = True Then
-                dataAAgregar = 1
+                idTipoPago = 1
                 lbTipoVenta.Text = "3"
             End If
 
@@ -95,7 +95,7 @@ Partial Public Class FormVentaTelefonoNew
 
                     direccion = cnx.DevolverCAMPO(Me.Name, "Select direccion from ventatmp where id_venta = " & lblD_Venta.Text & " and id_sucursal = " & lbIDVentaSuc.Text & " and id_clienteremoto is not null")
 
-                    If .CobrarVenta(dataAAgregar, tarjeta, numero, sucursal_tarjeta, cliente, clientes, Trim(txtNombre.Text) + " " + Trim(txtApellido.Text), txtTotalVenta.Text, totalEfectivo, 0, 0, 0, CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, 0, False, cliente_tarjeta, direccion, "", fechatmp, idRemoto, codigoOut, descuento, chkRappi.Checked, cmbPlataformas.SelectedValue, lbl_ID_VentaWeb.Text, lbl_ESVENTAAPP.Text, IIf(lbl_ID_VentaWeb.Text <> "" And lbl_ID_VentaWeb.Text <> "0", True, False), txt_ComisionTarjeta.Text) = True Then
+                    If .CobrarVenta(idTipoPago, tarjeta, numero, sucursal_tarjeta, cliente, clientes, Trim(txtNombre.Text) + " " + Trim(txtApellido.Text), txtTotalVenta.Text, totalEfectivo, 0, 0, 0, CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, 0, False, cliente_tarjeta, direccion, "", fechatmp, idRemoto, codigoOut, descuento, chkRappi.Checked, cmbPlataformas.SelectedValue, lbl_ID_VentaWeb.Text, lbl_ESVENTAAPP.Text, IIf(lbl_ID_VentaWeb.Text <> "" And lbl_ID_VentaWeb.Text <> "0", True, False), txt_ComisionTarjeta.Text) = True Then
                         .ActualizarVentaPendiente("VENTA", .FolioConfirmacion, IDSucursal, "VENTA PENDIENTE COBRADA.")
 
                         'GUARDA LA COLONIA PARA REGISTRO.
@@ -119,7 +119,7 @@ Partial Public Class FormVentaTelefonoNew
                 numero = cnx.DevolverCAMPO(Me.Name, "Select numero From tarjetapuntos Where id_cliente = " & cliente & " And id_clientesucursal = " & clientes & " And status = 1")
 
                 With ventas
-                    If .CobrarVenta(dataAAgregar, tarjeta, numero, sucursal_tarjeta, cliente, clientes, Trim(txtNombre.Text) + " " + Trim(txtApellido.Text), txtTotalVenta.Text, totalEfectivo, 0, 0, 0, CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, 0, False, False, "", "", "", "", "", 0, chkRappi.Checked, cmbPlataformas.SelectedValue, lbl_ID_VentaWeb.Text, lbl_ESVENTAAPP.Text, IIf(lbl_ID_VentaWeb.Text <> "" And lbl_ID_VentaWeb.Text <> "0", True, False), txt_ComisionTarjeta.Text) = True Then
+                    If .CobrarVenta(idTipoPago, tarjeta, numero, sucursal_tarjeta, cliente, clientes, Trim(txtNombre.Text) + " " + Trim(txtApellido.Text), txtTotalVenta.Text, totalEfectivo, 0, 0, 0, CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, 0, False, False, "", "", "", "", "", 0, chkRappi.Checked, cmbPlataformas.SelectedValue, lbl_ID_VentaWeb.Text, lbl_ESVENTAAPP.Text, IIf(lbl_ID_VentaWeb.Text <> "" And lbl_ID_VentaWeb.Text <> "0", True, False), txt_ComisionTarjeta.Text) = True Then
                         ventas.ventaColonia(ventas.FolioConfirmacion, IDSucursal, Trim(lbIDColonia.Text), Trim(lbIDColSuc.Text))
 
                         Call Limpiar(False)
