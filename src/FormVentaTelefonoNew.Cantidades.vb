@@ -71,9 +71,8 @@ Partial Public Class FormVentaTelefonoNew
 
                         ' Only rows with a value in column 0 can be deleted from the keyboard.
                         If DataGridVenta.Item(0, DataGridVenta.CurrentRow.Index).Value.ToString <> "" Then
-                            ' 6 is the value of DialogResult.Yes.
                             If ShowMessage.ShowMsg("¿DESEA ELIMINAR ESTE PRODUCTO?", "",
-                                                   ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = 6 Then
+                                                   ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 
                                 ' Promotion rows pass id_promocion and column 7 so the related
                                 ' promotion rows go with them. Other rows pass empty strings.
@@ -325,7 +324,7 @@ fin_padre_real:
                     If DataGridVenta.Item(0, DataGridVenta.CurrentRow.Index).Value <= 1 Or cantidad = 0 Then
                         If ShowMessage.ShowMsg("¿DESEA ELIMINAR ESTE ARTÍCULO?", "",
                                                                         ShowMsgButtons.YesNo,
-                                                                        ShowMsgDefaultButton.Button1) = 6 Then
+                                                                        ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 
                             'if the product is parent of a promo the promocion is destroyed
                             If promo = 1 Then
@@ -466,7 +465,7 @@ fin_padre_real2:
                     If APLICAS.Contains(CStr(DataGridVenta.Item("ID_ARTICULO", DataGridVenta.CurrentRow.Index).Value)) Then
                         encontroEnListaArtCampoAplica = True
                         ''Se le pregunta si desea eliminarlo puesto no puede existir
-                        If ShowMessage.ShowMsg("SE ELIMINARA EL " & fila.Cells("ARTICULO").Value & " DE LA LISTA " & vbCrLf & "¿DESEA CONTINUAR?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = 6 Then
+                        If ShowMessage.ShowMsg("SE ELIMINARA EL " & fila.Cells("ARTICULO").Value & " DE LA LISTA " & vbCrLf & "¿DESEA CONTINUAR?", "", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                             'se elimina de la lista
                             'si contesto que si la primer coincidencia de APLICAS,no buscara en las sig filas
                             porEliminar.Add(New Object() {fila.Cells("ID_ARTICULO").Value, fila.Cells("promo").Value, fila.Cells("id_promocion").Value, fila.Cells("ID_DEPENDE").Value})
