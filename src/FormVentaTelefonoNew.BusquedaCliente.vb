@@ -351,9 +351,9 @@ Partial Public Class FormVentaTelefonoNew
                 ' Typing on the colony grid is forwarded to txtColonia, which raises TextChanged
                 ' and reruns the search.
                 txtColonia.Text = txtColonia.Text + e.KeyChar
-            ElseIf e.KeyChar = Convert.ToChar(8) Then
+            ElseIf e.KeyChar = ControlChars.Back Then
                 If txtColonia.Text.Length > 0 Then
-                    ' Character 8 is Backspace and removes the last character.
+                    ' Backspace removes the last character.
                     txtColonia.Text = Mid(txtColonia.Text, 1, Len(txtColonia.Text) - 1)
                 End If
             ElseIf e.KeyChar = Convert.ToChar(Keys.Space) Then
@@ -374,7 +374,7 @@ Partial Public Class FormVentaTelefonoNew
 
             ElseIf e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Escape) Then
                 txtExtension.Focus()
-            ElseIf e.KeyChar = Convert.ToChar(8) Then
+            ElseIf e.KeyChar = ControlChars.Back Then
 
             ElseIf e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then
                 ' Marks that the client is being chosen from the grid.

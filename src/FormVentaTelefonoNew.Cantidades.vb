@@ -59,7 +59,7 @@ Partial Public Class FormVentaTelefonoNew
         End If
 
         'Detectar si se presiono la tecla SUPR.
-        If e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Delete Then
 
             e.Handled = True
             'Borrar el detalle de la venta siempre y cuando no se este mostrando la pantalla de cobrar.

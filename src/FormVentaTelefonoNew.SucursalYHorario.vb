@@ -225,7 +225,7 @@ Partial Public Class FormVentaTelefonoNew
             If Char.IsLetter(e.KeyChar) Or Char.IsNumber(e.KeyChar) Then
                 txtCalle.Text = txtCalle.Text & e.KeyChar
             Else
-                If e.KeyChar = Convert.ToChar(8) Then
+                If e.KeyChar = ControlChars.Back Then
                     If txtCalle.Text.Length > 0 Then txtCalle.Text = Mid(txtCalle.Text, 1, Len(txtCalle.Text) - 1)
                 ElseIf e.KeyChar = Convert.ToChar(Keys.Space) Then
                     txtCalle.Text = txtCalle.Text & " "
