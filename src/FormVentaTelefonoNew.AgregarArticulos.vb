@@ -140,10 +140,8 @@ Partial Public Class FormVentaTelefonoNew
                 If funciones.BuscarTextoGridVenta(result, "ID_ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion) = False Then
                     If promocion And promocion And Not consumo Then
                         If id_padre <> 0 Then
-                            Dim id_padre_promocion As Integer
-                            id_padre_promocion = id_padre
                             'No está agregado el articulo
-                            If funciones.BuscarPromocion(resultPrecio, "ARTICULO", "id_depende", id_padre_promocion, DataGridVenta, promocion) = False Then
+                            If funciones.BuscarPromocion(resultPrecio, "ARTICULO", "id_depende", id_padre, DataGridVenta, promocion) = False Then
                                 AgregaArticuloyCompuesto(result, id_producto_cambio)
                             Else
                                 cantidadAgregada = DataGridVenta.Item(0, DataGridVenta.CurrentRow.Index).Value

@@ -180,11 +180,7 @@ Partial Public Class FormVentaTelefonoNew
 
                     If bandera = True Then
                         With ventas
-                            Dim tarjeta As Boolean
-
-                            tarjeta = ventas.BuscarTarjeta(Trim(txtNumTarjeta.Text))
-
-                            If tarjeta Then
+                            If ventas.BuscarTarjeta(Trim(txtNumTarjeta.Text)) Then
                                 txtClientePuntos.Text = .sNOMBRE
                                 txtSaldoActual.Text = .dSALDO
                                 fechaAltaPuntos.Text = .fechaAltaTarjeta
@@ -194,9 +190,7 @@ Partial Public Class FormVentaTelefonoNew
 
                         btnAltaTarjeta.Enabled = False
                     Else
-                        Dim resp As Boolean
-                        resp = (ShowMessage.ShowMsg("EL NÚMERO DE TARJETA NO SE ENCONTRÓ.", "¿DESEA DARLO DE ALTA?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes)
-                        If resp Then
+                        If ShowMessage.ShowMsg("EL NÚMERO DE TARJETA NO SE ENCONTRÓ.", "¿DESEA DARLO DE ALTA?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                             Call btnAltaTarjeta_Click(sender, e)
                         Else
                             btnAltaTarjeta.Enabled = False

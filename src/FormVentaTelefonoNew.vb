@@ -235,13 +235,11 @@ Partial Public Class FormVentaTelefonoNew
 
     Private Sub BotonFamiliaClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim ButtonSelec As String
             'Limpiar datos seleccionados de producto con dependiente
             id_producto_cambio = 0
             id_padre = 0
-            ButtonSelec = CType(sender, Button).Name
 
-            CrearBotonesArticulos(ButtonSelec, 0, False)
+            CrearBotonesArticulos(CType(sender, Button).Name, 0, False)
 
         Catch ex As MySqlException
             cnx.Log(ex.Message, Me.Name, "BotonFamiliaClick")
