@@ -23,17 +23,17 @@ Partial Public Class FormVentaTelefonoNew
 #Region "Botones de productos"
 
     Private Sub BotonArticuloClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim result As String = ""
+        Dim idArticulo As String = ""
         Dim compuestoCambio As Boolean = False
         Dim cantidadAgregada As Decimal = 0.0
         Try
             Dim repartidor As String = cnx.DevolverCAMPO(Me.Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
 
-            result = DirectCast(sender, Button).Name 'Continuamente manejamos el nomb
-            Dim resultPrecio As String = DirectCast(sender, Button).Tag
+            idArticulo = DirectCast(sender, Button).Name 'Continuamente manejamos el nomb
+            Dim nombreArticulo As String = DirectCast(sender, Button).Tag
 
             'Aquí agregamos la validación de Cambios
-            If result = 1311 Then
+            If idArticulo = 1311 Then
                 ' A True result means delivery is already on the order, and the click always ends
                 ' here so it is never charged twice. The warning only shows when the courier
                 ' setting is "0" and the platform value is 2 or less.
@@ -64,9 +64,9 @@ Partial Public Class FormVentaTelefonoNew
                 ' False means the chosen item is not yet under this parent and combo, so a new
                 ' component row is added. The original item's row is then found again, since the
                 ' search moves CurrentRow.
-                If funciones.BuscarGridVentaCambio(result, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False) = False Then
+                If funciones.BuscarGridVentaCambio(idArticulo, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False) = False Then
                     If funciones.MensajeRespuesta("¿Desea hacer cambio del producto?") = MsgBoxResult.Ok Then
-                        AgregaCompuestoCambio(result, id_padre, IDPromo)
+                        AgregaCompuestoCambio(idArticulo, id_padre, IDPromo)
                         funciones.BuscarGridVentaCambio(id_producto_cambio, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
 
                         ' The column 9 check moves one unit when column 9 is above 1, and
@@ -95,7 +95,7 @@ Partial Public Class FormVentaTelefonoNew
                     ' to take the same amount off.
                     If funciones.MensajeRespuesta("¿Desea hacer cambio del producto?") = MsgBoxResult.Ok Then
 
-                        funciones.BuscarGridVentaCambio(result, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
+                        funciones.BuscarGridVentaCambio(idArticulo, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
 
 
                         If DataGridVenta.Item(9, DataGridVenta.CurrentRow.Index).Value > 1 Then
@@ -131,18 +131,18 @@ Partial Public Class FormVentaTelefonoNew
                 'Ocultamos los compuestos del producto que hizo "cambios"
 
                 If compuestoCambio Then
-                    funciones.BuscarGridVentaCambio(result, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
+                    funciones.BuscarGridVentaCambio(idArticulo, "ID_ARTICULO", "ID_DEPENDE", id_padre, IDPromo, DataGridVenta, promocion, False)
                 End If
                 ' IDPromo is cleared so the next swap does not search inside this combo.
                 IDPromo = ""
             Else
                 ' False means the item is not in the grid yet.
-                If funciones.BuscarTextoGridVenta(result, "ID_ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion) = False Then
+                If funciones.BuscarTextoGridVenta(idArticulo, "ID_ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion) = False Then
                     If promocion And promocion And Not consumo Then
                         If id_padre <> 0 Then
                             'No está agregado el articulo
-                            If funciones.BuscarPromocion(resultPrecio, "ARTICULO", "id_depende", id_padre, DataGridVenta, promocion) = False Then
-                                AgregaArticuloyCompuesto(result, id_producto_cambio)
+                            If funciones.BuscarPromocion(nombreArticulo, "ARTICULO", "id_depende", id_padre, DataGridVenta, promocion) = False Then
+                                AgregaArticuloyCompuesto(idArticulo, id_producto_cambio)
                             Else
                                 cantidadAgregada = DataGridVenta.Item(0, DataGridVenta.CurrentRow.Index).Value
                                 ' Column 0 of the found row is capped at cantidadPromo, so clicks
@@ -153,8 +153,8 @@ Partial Public Class FormVentaTelefonoNew
                             End If
                         Else
                             'No está agregado el articulo
-                            If funciones.BuscarTextoGridVenta(resultPrecio, "ARTICULO", Nothing, 0, DataGridVenta, promocion) = False Then
-                                AgregaArticuloyCompuesto(result, id_producto_cambio)
+                            If funciones.BuscarTextoGridVenta(nombreArticulo, "ARTICULO", Nothing, 0, DataGridVenta, promocion) = False Then
+                                AgregaArticuloyCompuesto(idArticulo, id_producto_cambio)
                             Else
                                 cantidadAgregada = DataGridVenta.Item(0, DataGridVenta.CurrentRow.Index).Value
                                 ' When column 2 equals column 7, the row carries its own id as
@@ -179,16 +179,16 @@ Partial Public Class FormVentaTelefonoNew
                         End If
                     Else
                         If consumo Then
-                            mostrarOcultarPanelConsumo(result, id_producto_cambio, resultPrecio, True)
+                            mostrarOcultarPanelConsumo(idArticulo, id_producto_cambio, nombreArticulo, True)
                         Else
-                            AgregaArticuloyCompuesto(result, id_producto_cambio)
+                            AgregaArticuloyCompuesto(idArticulo, id_producto_cambio)
                         End If
                     End If
                     CalcularTotalVenta()
                     ventas.colorearGrid("CANTIDAD", DataGridVenta)
                     'Ocultamos los compuestos del producto que hizo "cambios"
 
-                    funciones.BuscarTextoGridVenta(resultPrecio, "ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion)
+                    funciones.BuscarTextoGridVenta(nombreArticulo, "ARTICULO", "ID_DEPENDE", id_padre, DataGridVenta, promocion)
                 Else
                     ' An item already in the grid either reopens the consumption panel with that
                     ' row's column 2 and 3 values or adds one unit.
