@@ -254,7 +254,7 @@ Partial Public Class FormVentaTelefonoNew
         Dim RecordCount As Integer = 0
         Dim TodosArticulos As MySqlDataReader
         Dim WHEREARTICULOS As String = ""
-        Dim tag As Integer = 0
+        Dim id_plataforma As Integer = 0
         Try
 
             promocion = promo
@@ -279,9 +279,9 @@ Partial Public Class FormVentaTelefonoNew
             End If
 
             ' Only platform values above 2 pick platform-specific prices; any other value leaves
-            ' tag at 0, so the price join looks up platform id 0.
+            ' id_plataforma at 0, so the price join looks up platform id 0.
             If cmbPlataformas.SelectedValue > 2 Then
-                tag = cmbPlataformas.SelectedValue
+                id_plataforma = cmbPlataformas.SelectedValue
             End If
             '+++++++++++++++++++++++++++++++++++
 
@@ -291,7 +291,7 @@ Partial Public Class FormVentaTelefonoNew
                 ' porcentaje is null it is plain precioventa.
                 TodosArticulos = cnx.consulta(" select a.ID_ARTICULO,IFNULL(DESCRIPCION_TICKET,if(NOMBRE is null,'S/NOMBRE',nombre)) as nombre,IMAGEN,IFNULL(p.precio,IfNULL(ROUND((if(precioventa is null,0.00,precioventa) * (porcentaje/100))+if(precioventa is null,0.00,precioventa)),if(precioventa is null,0.00,precioventa))) PRECIOVENTA, PUNTOS FROM ARTICULO A " & _
                                      vbCrLf & " INNER JOIN ARTICULOPORSUCURSAL APS ON (APS.ID_ARTICULO = A.ID_ARTICULO)" & _
-                                      vbCrLf & "LEFT JOIN plataforma_articulo_precio p on p.id_articulo = a.id_articulo AND p.id_plataforma = " & tag & _
+                                      vbCrLf & "LEFT JOIN plataforma_articulo_precio p on p.id_articulo = a.id_articulo AND p.id_plataforma = " & id_plataforma & _
                                       vbCrLf & " WHERE a.STATUS = 1 AND APS.STATUS = 1 " & _
                                       vbCrLf & " and A.ID_FAMILIA = '" & IDFamilia & "' " & _
                                       vbCrLf & " And A.venta=1 And a.precioventa != '0.00' AND APS.ID_SUCURSAL='" & IDSucursal & "' " & WHEREARTICULOS & _
@@ -303,7 +303,7 @@ Partial Public Class FormVentaTelefonoNew
                 If cambio Then
                     TodosArticulos = cnx.consulta("select a.ID_ARTICULO, IFNULL(DESCRIPCION_TICKET, NOMBRE) as NOMBRE, imagen, IFNULL(p.precio,IfNULL(ROUND((if(precioventa is null,0.00,precioventa) * (porcentaje/100))+if(precioventa is null,0.00,precioventa)),if(precioventa is null,0.00,precioventa))) PRECIOVENTA, puntos  " & _
                                                   vbCrLf & "from articulo a" & _
-                                                  vbCrLf & "LEFT JOIN plataforma_articulo_precio p on p.id_articulo = a.id_articulo AND p.id_plataforma = " & tag &
+                                                  vbCrLf & "LEFT JOIN plataforma_articulo_precio p on p.id_articulo = a.id_articulo AND p.id_plataforma = " & id_plataforma &
                                                   vbCrLf & "where a.status=1 AND a.ID_ARTICULO='" & IDFamilia & "' AND (a.venta = 1 OR a.PARACAMBIO = 1);")
                 Else
                     ' Here column 3 is cd.ID_ARTICULO, not a price, so BotonArticulo(2, i) holds
