@@ -137,7 +137,7 @@ Partial Public Class FormVentaTelefonoNew
             Dim promo As Integer
             Dim cant As Integer
             Dim ID_ARTICULO As Integer
-            Dim ID_VENTA As Integer
+            Dim idDepende As Integer
             Dim tipoCompuesto As String
             Dim idCambio As Integer
             Dim articulo As String
@@ -160,7 +160,7 @@ Partial Public Class FormVentaTelefonoNew
 
             'Validar el detalle de Promocion para el buscador Regresar Posiciones del GridVenta
             ID_ARTICULO = DataGridVenta.Item(2, DataGridVenta.CurrentRow.Index).Value
-            ID_VENTA = DataGridVenta.Item(7, DataGridVenta.CurrentRow.Index).Value
+            idDepende = DataGridVenta.Item(7, DataGridVenta.CurrentRow.Index).Value
             promo = DataGridVenta.Item(11, DataGridVenta.CurrentRow.Index).Value
             idPromocionArticulo = DataGridVenta.Item(12, DataGridVenta.CurrentRow.Index).Value.ToString()
             tipoCompuesto = DataGridVenta.Item(8, DataGridVenta.CurrentRow.Index).Value.ToString()
@@ -168,7 +168,7 @@ Partial Public Class FormVentaTelefonoNew
 
             ' The index is saved because deleting rows above can shift or remove the current row.
             ' Selection is restored from it at the end.
-            Dim must As Integer = DataGridVenta.CurrentRow.Index
+            Dim filaSeleccionada As Integer = DataGridVenta.CurrentRow.Index
 
             ' Only the increase path for a promotion row stops at the Exit Sub below. With suma
             ' False a promotion row falls through to the general decrease logic further down.
@@ -183,16 +183,16 @@ Partial Public Class FormVentaTelefonoNew
                     'Recorremos la lista de promociones obteniendo la CANTIDAD_PADRE_REAL
                     For index = 0 To DataGridVenta.RowCount - 1
                         ' This takes the first non-empty, non-promotion row whose column 2 equals
-                        ' ID_VENTA. The GoTo leaves the loop at that first match.
-                        If (Trim(DataGridVenta.Item(0, index).Value.ToString()) <> "") And (DataGridVenta.Item(2, index).Value = ID_VENTA) And DataGridVenta.Item(11, index).Value = 0 Then
+                        ' idDepende. The GoTo leaves the loop at that first match.
+                        If (Trim(DataGridVenta.Item(0, index).Value.ToString()) <> "") And (DataGridVenta.Item(2, index).Value = idDepende) And DataGridVenta.Item(11, index).Value = 0 Then
                             cant_padre_real = DataGridVenta.Item(0, index).Value
                             GoTo fin_padre_real
                         End If
                     Next
 fin_padre_real:
-                    ' Only the row whose article equals its own ID_VENTA is treated as the main
+                    ' Only the row whose article equals its own idDepende is treated as the main
                     ' relation row. Every other promotion row takes the Else branch.
-                    If ID_ARTICULO = ID_VENTA Then
+                    If ID_ARTICULO = idDepende Then
                         If buscarPromocion(idPromocionArticulo) = True Then
 
 
@@ -308,7 +308,7 @@ fin_padre_real:
 
                         'Buscamos los relacionados (hijos) de este padre que esta siendo modificado
                         '-----Hijo.Campo:           Padre.Campo:
-                        If ((filas.Cells("cantidad_extra").Value.ToString <> "" And filas.Cells("compuesto").Value.ToString = "hijo" And filas.Cells("id_depende").Value.ToString = ID_VENTA) And (filas.Cells("promo").Value = promo) And (filas.Cells("id_promocion").Value.ToString = idPromocionArticulo)) Then
+                        If ((filas.Cells("cantidad_extra").Value.ToString <> "" And filas.Cells("compuesto").Value.ToString = "hijo" And filas.Cells("id_depende").Value.ToString = idDepende) And (filas.Cells("promo").Value = promo) And (filas.Cells("id_promocion").Value.ToString = idPromocionArticulo)) Then
                             ' Each matching hijo moves by its own column 9 multiplier. For
                             ' example, cantidad 1 with a child multiplier of 2 raises that child's
                             ' column 1 by 2.
@@ -328,9 +328,9 @@ fin_padre_real:
 
                             'if the product is parent of a promo the promocion is destroyed
                             If promo = 1 Then
-                                ' A promotion row passes ID_VENTA so EliminaProductoLista can
+                                ' A promotion row passes idDepende so EliminaProductoLista can
                                 ' remove the whole promotion. Other rows pass an empty string.
-                                EliminaProductoLista(ID_ARTICULO, promo, idPromocionArticulo, ID_VENTA)
+                                EliminaProductoLista(ID_ARTICULO, promo, idPromocionArticulo, idDepende)
                             Else
                                 ' Before a non-promotion row is deleted, any promotion padre that
                                 ' lists it in APLICA must be confirmed for removal. Answering No
@@ -364,7 +364,7 @@ fin_padre_real:
                             For Each filas As DataGridViewRow In DataGridVenta.Rows
                                 'Buscamos los relacionados (hijos) de este padre que esta siendo modificado
                                 '-----Hijo.Campo:           Padre.Campo:
-                                If ((filas.Cells("cantidad_extra").Value.ToString <> "" And filas.Cells("compuesto").Value.ToString = "hijo" And filas.Cells("id_depende").Value.ToString = ID_VENTA) And (filas.Cells("promo").Value = promo) And (filas.Cells("id_promocion").Value.ToString = idPromocionArticulo)) Then
+                                If ((filas.Cells("cantidad_extra").Value.ToString <> "" And filas.Cells("compuesto").Value.ToString = "hijo" And filas.Cells("id_depende").Value.ToString = idDepende) And (filas.Cells("promo").Value = promo) And (filas.Cells("id_promocion").Value.ToString = idPromocionArticulo)) Then
                                     DataGridVenta.Item(1, filas.Index).Value -= (cantidad * DataGridVenta.Item(9, filas.Index).Value)
                                     If DataGridVenta.Item(1, filas.Index).Value < 0 Then
                                         If existeProductoEnLista = False Then
@@ -373,7 +373,7 @@ fin_padre_real:
                                             ' regresarPosicionBusqueda. An index of 0 counts as no
                                             ' match. existeProductoEnLista limits this transfer to
                                             ' one per call.
-                                            i = funciones.regresarPosicionBusqueda(filas.Cells("id_articulo").Value.ToString, "id_cambio", "id_depende", ID_VENTA, Nothing, DataGridVenta, promo)
+                                            i = funciones.regresarPosicionBusqueda(filas.Cells("id_articulo").Value.ToString, "id_cambio", "id_depende", idDepende, Nothing, DataGridVenta, promo)
                                             If i <> 0 Then
                                                 DataGridVenta.Item(1, filas.Index).Value += cantidad * DataGridVenta.Item(9, filas.Index).Value
                                                 DataGridVenta.Item(1, i).Value -= cantidad * DataGridVenta.Item(9, i).Value
@@ -390,14 +390,14 @@ fin_padre_real:
 
                         ' This keeps a promotion row from exceeding its parent. If the parent
                         ' drops from 3 to 2 while the promotion row with column 7 equal to
-                        ' ID_VENTA still holds 3, that row is lowered by cantidad and its amount
+                        ' idDepende still holds 3, that row is lowered by cantidad and its amount
                         ' is recomputed.
                         cant_padre_real_tmp = DataGridVenta.Item(0, DataGridVenta.CurrentRow.Index).Value
                         cant_padre_real = 0
                         'aumentar o disminuir pudiendo tener articulos hijos
                         For index = 0 To DataGridVenta.RowCount - 1
                             'muevite en la fila del grid
-                            If (Trim(DataGridVenta.Item(0, index).Value.ToString()) <> "") And (DataGridVenta.Item(7, index).Value = ID_VENTA) And (DataGridVenta.Item(11, index).Value = 1) Then
+                            If (Trim(DataGridVenta.Item(0, index).Value.ToString()) <> "") And (DataGridVenta.Item(7, index).Value = idDepende) And (DataGridVenta.Item(11, index).Value = 1) Then
                                 'si es padre
                                 cant_padre_real = DataGridVenta.Item(0, index).Value
                                 pos_padre_real = index
@@ -422,12 +422,12 @@ fin_padre_real2:
 
             ventas.colorearGrid("cantidad", DataGridVenta)
 
-            funciones.BuscarTextoGridVenta(articulo, "articulo", "id_depende", ID_VENTA, DataGridVenta, promocion)
+            funciones.BuscarTextoGridVenta(articulo, "articulo", "id_depende", idDepende, DataGridVenta, promocion)
 
             ' The saved row is reselected when it still exists. Otherwise selection falls back to
             ' the first row, and nothing is selected when the grid is empty.
-            If DataGridVenta.Rows.Count > 0 And DataGridVenta.RowCount - 1 >= must Then
-                DataGridVenta.CurrentCell = DataGridVenta.Item(1, must)
+            If DataGridVenta.Rows.Count > 0 And DataGridVenta.RowCount - 1 >= filaSeleccionada Then
+                DataGridVenta.CurrentCell = DataGridVenta.Item(1, filaSeleccionada)
             Else
                 If DataGridVenta.Rows.Count > 0 Then
                     DataGridVenta.CurrentCell = DataGridVenta.Item(1, 0)
