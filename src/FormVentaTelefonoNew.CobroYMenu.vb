@@ -17,8 +17,8 @@ Partial Public Class FormVentaTelefonoNew
     ''' </summary>
     ''' <param name="totalEfectivo">Monto pagado en efectivo</param>
     Public Sub cobrarVentaTelefono(ByVal totalEfectivo As Decimal, ByVal operacion As String, Optional ByVal fechatmp As String = "")
-        Dim cliente As String = ""
-        Dim clientes As String = ""
+        Dim idCliente As String = ""
+        Dim idClienteSuc As String = ""
         Dim tarjeta As String
         Dim numero As String
         Dim sucursal_tarjeta As String
@@ -89,13 +89,13 @@ Partial Public Class FormVentaTelefonoNew
                     lista = datosCliente()
 
                     lbIDCliente.Text = lista(0)
-                    cliente = lbIDCliente.Text
+                    idCliente = lbIDCliente.Text
                     lbIDClienteSuc.Text = lista(1)
-                    clientes = lbIDClienteSuc.Text
+                    idClienteSuc = lbIDClienteSuc.Text
 
                     direccion = cnx.DevolverCAMPO(Me.Name, "Select direccion from ventatmp where id_venta = " & lblD_Venta.Text & " and id_sucursal = " & lbIDVentaSuc.Text & " and id_clienteremoto is not null")
 
-                    If .CobrarVenta(idTipoPago, tarjeta, numero, sucursal_tarjeta, cliente, clientes, Trim(txtNombre.Text) + " " + Trim(txtApellido.Text), txtTotalVenta.Text, totalEfectivo, 0, 0, 0, CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, 0, False, cliente_tarjeta, direccion, "", fechatmp, idRemoto, codigoOut, descuento, chkRappi.Checked, cmbPlataformas.SelectedValue, lbl_ID_VentaWeb.Text, lbl_ESVENTAAPP.Text, IIf(lbl_ID_VentaWeb.Text <> "" And lbl_ID_VentaWeb.Text <> "0", True, False), txt_ComisionTarjeta.Text) = True Then
+                    If .CobrarVenta(idTipoPago, tarjeta, numero, sucursal_tarjeta, idCliente, idClienteSuc, Trim(txtNombre.Text) + " " + Trim(txtApellido.Text), txtTotalVenta.Text, totalEfectivo, 0, 0, 0, CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, 0, False, cliente_tarjeta, direccion, "", fechatmp, idRemoto, codigoOut, descuento, chkRappi.Checked, cmbPlataformas.SelectedValue, lbl_ID_VentaWeb.Text, lbl_ESVENTAAPP.Text, IIf(lbl_ID_VentaWeb.Text <> "" And lbl_ID_VentaWeb.Text <> "0", True, False), txt_ComisionTarjeta.Text) = True Then
                         .ActualizarVentaPendiente("VENTA", .FolioConfirmacion, IDSucursal, "VENTA PENDIENTE COBRADA.")
 
                         'GUARDA LA COLONIA PARA REGISTRO.
@@ -109,17 +109,17 @@ Partial Public Class FormVentaTelefonoNew
                 lista = datosCliente()
 
                 lbIDCliente.Text = lista(0)
-                cliente = lbIDCliente.Text
+                idCliente = lbIDCliente.Text
 
                 lbIDClienteSuc.Text = lista(1)
-                clientes = lbIDClienteSuc.Text
+                idClienteSuc = lbIDClienteSuc.Text
 
-                tarjeta = cnx.DevolverCAMPO(Me.Name, "Select id_tarjetapuntos From tarjetapuntos Where id_cliente = " & cliente & " And id_clientesucursal = " & clientes & " And status = 1")
-                sucursal_tarjeta = cnx.DevolverCAMPO(Me.Name, "Select id_sucursal From tarjetapuntos Where id_cliente = " & cliente & " And id_clientesucursal = " & clientes & " And status = 1")
-                numero = cnx.DevolverCAMPO(Me.Name, "Select numero From tarjetapuntos Where id_cliente = " & cliente & " And id_clientesucursal = " & clientes & " And status = 1")
+                tarjeta = cnx.DevolverCAMPO(Me.Name, "Select id_tarjetapuntos From tarjetapuntos Where id_cliente = " & idCliente & " And id_clientesucursal = " & idClienteSuc & " And status = 1")
+                sucursal_tarjeta = cnx.DevolverCAMPO(Me.Name, "Select id_sucursal From tarjetapuntos Where id_cliente = " & idCliente & " And id_clientesucursal = " & idClienteSuc & " And status = 1")
+                numero = cnx.DevolverCAMPO(Me.Name, "Select numero From tarjetapuntos Where id_cliente = " & idCliente & " And id_clientesucursal = " & idClienteSuc & " And status = 1")
 
                 With ventas
-                    If .CobrarVenta(idTipoPago, tarjeta, numero, sucursal_tarjeta, cliente, clientes, Trim(txtNombre.Text) + " " + Trim(txtApellido.Text), txtTotalVenta.Text, totalEfectivo, 0, 0, 0, CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, 0, False, False, "", "", "", "", "", 0, chkRappi.Checked, cmbPlataformas.SelectedValue, lbl_ID_VentaWeb.Text, lbl_ESVENTAAPP.Text, IIf(lbl_ID_VentaWeb.Text <> "" And lbl_ID_VentaWeb.Text <> "0", True, False), txt_ComisionTarjeta.Text) = True Then
+                    If .CobrarVenta(idTipoPago, tarjeta, numero, sucursal_tarjeta, idCliente, idClienteSuc, Trim(txtNombre.Text) + " " + Trim(txtApellido.Text), txtTotalVenta.Text, totalEfectivo, 0, 0, 0, CInt(lbTipoVenta.Text), operacion, DataGridVenta, Me.Name, 0, False, False, "", "", "", "", "", 0, chkRappi.Checked, cmbPlataformas.SelectedValue, lbl_ID_VentaWeb.Text, lbl_ESVENTAAPP.Text, IIf(lbl_ID_VentaWeb.Text <> "" And lbl_ID_VentaWeb.Text <> "0", True, False), txt_ComisionTarjeta.Text) = True Then
                         ventas.ventaColonia(ventas.FolioConfirmacion, IDSucursal, Trim(lbIDColonia.Text), Trim(lbIDColSuc.Text))
 
                         Call Limpiar(False)
