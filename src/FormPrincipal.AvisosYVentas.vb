@@ -308,7 +308,7 @@ Partial Public Class FormPrincipal
                         .DrawTextFocusRect = False
                         .KeepVisibleOnMouseOver = True
                         .ReShowOnMouseOver = True
-                        .Show("", datos, Integer.Parse(300), Integer.Parse(1000), Integer.Parse(300))
+                        .Show("", datos, 300, 1000, 300)
                     End With
                 End If
             End If

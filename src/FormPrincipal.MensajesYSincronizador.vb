@@ -225,7 +225,7 @@ Partial Public Class FormPrincipal
                 If infoPlantilla.Rows.Count > 0 Then
                     mensaje = "LA PLANTILLA ES:"
                     For i = 0 To infoPlantilla.Rows.Count - 1
-                        mensaje = mensaje & String.Concat(Environment.NewLine)
+                        mensaje = mensaje & Environment.NewLine
                         mensaje = mensaje & infoPlantilla.Rows(i).Item("CANTIDAD") & " " & infoPlantilla.Rows(i).Item("TIPO")
                     Next
 
