@@ -14,7 +14,6 @@ Partial Public Class FormPrincipal
         Dim dtMostrador As New DataTable
         Dim fechaActual As DateTime
         Dim fechaEntrega As DateTime
-        Dim timerFechaActual As String = ""
         Dim minutos As Integer = 0
         Dim isNuevaAlarma As Boolean = False
 
@@ -53,8 +52,7 @@ Partial Public Class FormPrincipal
             ' The current time comes from the database server, the same clock that FECHAENTREGA is
             ' compared against. Both values are time-only strings, so both parse onto today's
             ' date.
-            timerFechaActual = cnx.DevolverCAMPO("formPrincipal", "SELECT DATE_FORMAT(now(), '%H:%i:%s');")
-            fechaActual = DateTime.Parse(timerFechaActual)
+            fechaActual = DateTime.Parse(cnx.DevolverCAMPO("formPrincipal", "SELECT DATE_FORMAT(now(), '%H:%i:%s');"))
 
             For Each row As DataRow In dtMostrador.Rows
 

@@ -326,8 +326,7 @@ Partial Public Class FormPrincipal
             ' The setting holds two comma-separated parts: a flag and the last IPv4 octet of the
             ' authorized PC. For example, "1,25" allows only an address ending in .25. A value
             ' without a comma throws at GetValue(1), and the exception is logged.
-            Dim listaFuncionaciones = cnx.DevolverCAMPO(Me.Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP PC INVENTARIO FISICO';")
-            Dim inventarioFisico As String = listaFuncionaciones.Split(",").GetValue(0)
+            Dim inventarioFisico As String = cnx.DevolverCAMPO(Me.Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP PC INVENTARIO FISICO';").Split(",").GetValue(0)
             Dim ipAutorizada As String = cnx.DevolverCAMPO(Me.Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP PC INVENTARIO FISICO';").Split(",").GetValue(1)
 
             'Busca la direccion de la PC

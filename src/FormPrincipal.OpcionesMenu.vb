@@ -395,8 +395,6 @@ Partial Public Class FormPrincipal
             Dim consulta As String
 
             Dim IP As String = ""
-            Dim ips_alloweds As String
-            Dim ipPC As String
 
             consulta = "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP PC INICIO CAJA';"
             ' Each GetValue call runs the same query again. Both parts must be present, or
@@ -408,13 +406,11 @@ Partial Public Class FormPrincipal
 
                 IP = Dns.GetHostEntry(My.Computer.Name).AddressList.FirstOrDefault(Function(a) a.ToString().Contains(".")).ToString
 
-                ips_alloweds = status2
-                ipPC = IP
                 ' The setting is read as "flag,last octet". For example, "1,25" lets only a PC
                 ' whose first IPv4 address ends in .25 open the register. With a flag other than
                 ' "1", any PC may open it. If no IPv4 address is found, or the value has no comma,
                 ' an exception is thrown, logged below, and the dialog is not shown.
-                If ips_alloweds <> ipPC.Split(".").GetValue(3) Then
+                If status2 <> IP.Split(".").GetValue(3) Then
                     ShowMessage.ShowMsg("NO SE PUEDE ABRIR EL INICIO DE CAJA EN ESTE EQUIPO", ShowMsgImage.Alert)
                     Exit Sub
                 End If

@@ -336,13 +336,11 @@ Partial Public Class FormPrincipal
     Private Sub Timer_Update_Tick(sender As Object, e As EventArgs) Handles Timer_Update.Tick
         Dim activar As String
         Dim timer As String = ""
-        Dim ip_server As String = ""
         Dim ip As String = ""
         ' The activation setting is looked up with a LIKE pattern, while the IP setting below is
         ' looked up by its exact name.
         activar = cnx.DevolverCAMPO(Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ACTIVAR TIMER ACTIVA SYNC%';")
-        ip_server = "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP SINCRONIZADOR SUCURSAL';"
-        timer = cnx.DevolverCAMPO(Name, ip_server)
+        timer = cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP SINCRONIZADOR SUCURSAL';")
         Try
             ' Takes the first IPv4 address that DNS resolves for this computer's name.
             Dim ipv4 As IPAddress = Dns.GetHostEntry(My.Computer.Name).AddressList.FirstOrDefault(Function(a) a.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork)
