@@ -300,7 +300,7 @@ Partial Public Class FormPrincipal
 
     Private Sub solicitaPollo()
         Dim ip As String = ""
-        Dim mensaje As String
+        Dim solicitudActiva As String
         Dim pantalla As String
         Dim horaInicio As Date
         Dim horaFin As Date
@@ -320,10 +320,10 @@ Partial Public Class FormPrincipal
             sql = "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'SOLICITA POLLO';"
             ' The value is "flag/register". For example, "1/25" turns the request on for the
             ' register whose IPv4 address ends in 25.
-            mensaje = cnx.DevolverCAMPO(Me.Name, sql).Split("/").GetValue(0)
+            solicitudActiva = cnx.DevolverCAMPO(Me.Name, sql).Split("/").GetValue(0)
             pantalla = cnx.DevolverCAMPO(Me.Name, sql).Split("/").GetValue(1)
 
-            If mensaje <> "1" Then
+            If solicitudActiva <> "1" Then
                 Exit Sub
             End If
 

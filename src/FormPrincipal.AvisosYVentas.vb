@@ -120,11 +120,11 @@ Partial Public Class FormPrincipal
     ''' which is also shown by the 4 p.m. reminder.
     ''' </summary>
     Private Sub alertarPedidoAceite()
-        Dim bDias As Boolean = False
+        Dim bAlerta As Boolean = False
 
-        bDias = CBool(cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'ALERTA PEDIDO ACEITE';"))
+        bAlerta = CBool(cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'ALERTA PEDIDO ACEITE';"))
 
-        If bDias = True Then
+        If bAlerta = True Then
             Dim tblAlerta As DataTable = cnx.DataTable("SELECT id_freidora, tamano FROM freidoras where DATE_SUB(date(fechaProximoPedido),INTERVAL 1 DAY)=CURDATE();")
 
             For Each row As DataRow In tblAlerta.Rows

@@ -271,7 +271,7 @@ Partial Public Class FormPrincipal
 #End Region
 
 #Region "Clientes"
-    Private Sub tFormAltaClientes_Click(ByVal senfder As System.Object, ByVal e As System.EventArgs) Handles tFormAltaClientes.Click
+    Private Sub tFormAltaClientes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tFormAltaClientes.Click
         FormAltaClientes.ShowDialog()
     End Sub
 #End Region
@@ -318,8 +318,8 @@ Partial Public Class FormPrincipal
 
         Dim ipPC = ""
 
-        Dim tablaMetodos As New DataTable
-        Dim haymetodos As Boolean
+        Dim tablaPlataformas As New DataTable
+        Dim hayMerma As Boolean
         Dim mensajeDePlataformas As String = ""
         Try
 
@@ -379,16 +379,16 @@ Partial Public Class FormPrincipal
                 gridPendientes.Rows.Add("FOLIOS PENDIENTES DE CANCELAR POR EL COORDINADOR: " & folioPendientesCancelar & " ")
             End If
 
-            tablaMetodos = venta.ventasplataformas
+            tablaPlataformas = venta.ventasplataformas
 
-            If tablaMetodos.Rows.Count > 0 Then
+            If tablaPlataformas.Rows.Count > 0 Then
 
                 ' This builds one "PLATAFORMA: VENTAS" line per row, separated by CRLF.
-                For i As Integer = 0 To tablaMetodos.Rows.Count - 1
+                For i As Integer = 0 To tablaPlataformas.Rows.Count - 1
                     If mensajeDePlataformas = "" Then
-                        mensajeDePlataformas = tablaMetodos.Rows(i).Item("PLATAFORMA") & ": " & tablaMetodos.Rows(i).Item("VENTAS")
+                        mensajeDePlataformas = tablaPlataformas.Rows(i).Item("PLATAFORMA") & ": " & tablaPlataformas.Rows(i).Item("VENTAS")
                     Else
-                        mensajeDePlataformas &= Chr(13) & Chr(10) & tablaMetodos.Rows(i).Item("PLATAFORMA") & ": " & tablaMetodos.Rows(i).Item("VENTAS")
+                        mensajeDePlataformas &= Chr(13) & Chr(10) & tablaPlataformas.Rows(i).Item("PLATAFORMA") & ": " & tablaPlataformas.Rows(i).Item("VENTAS")
                     End If
                 Next
 
@@ -443,8 +443,8 @@ Partial Public Class FormPrincipal
             End If
 
             ' With today's merma recorded, the exit form opens without any supervisor step.
-            haymetodos = ValidarEnvioMerma()
-            If haymetodos = False Then
+            hayMerma = ValidarEnvioMerma()
+            If hayMerma = False Then
                 If ShowMessage.ShowMsg("No se ha capturado la Merma del Dia. ¿Desea Continuar?", "", ShowMsgButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                     cnx.permisoCoordinador()
 

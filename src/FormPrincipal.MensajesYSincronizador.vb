@@ -88,7 +88,7 @@ Partial Public Class FormPrincipal
     ''' </summary>
     Private Sub enviaMsjCambioAceite()
 
-        Dim SurtirRedBull As DataTable
+        Dim freidorasPorSurtir As DataTable
         Dim horaConfig As TimeSpan
         Dim horaActual As TimeSpan
         Dim mensaje As String = ""
@@ -107,17 +107,17 @@ Partial Public Class FormPrincipal
                 cnx.manipuladorDatos("UPDATE configuracionesauditoria SET VALOR = 1 WHERE CONFIGURACION = 'MSJ TELEGRAM CAMBIO DE ACEITE ENVIADO';", False)
                 ' Each row is one active fryer due today, with its size and the number of buckets
                 ' to order.
-                SurtirRedBull = cnx.DataTable("SELECT TAMANO, NUMERO_LATAS_PEDIR FROM freidoras WHERE STATUS = 1 AND DATE(fechaProximoPedido) = CURDATE();")
+                freidorasPorSurtir = cnx.DataTable("SELECT TAMANO, NUMERO_LATAS_PEDIR FROM freidoras WHERE STATUS = 1 AND DATE(fechaProximoPedido) = CURDATE();")
 
                 ' With no fryer due today nothing is sent, yet the flag stays at 1 for the day.
-                If SurtirRedBull.Rows.Count > 0 Then
-                    If SurtirRedBull.Rows.Count = 1 Then
+                If freidorasPorSurtir.Rows.Count > 0 Then
+                    If freidorasPorSurtir.Rows.Count = 1 Then
                         ' A single fryer gets a singular or plural bucket word based on its own
                         ' count.
-                        If SurtirRedBull.Rows(0).Item("NUMERO_LATAS_PEDIR") = 1 Then
-                            mensaje = "1 FREIDORA " & SurtirRedBull.Rows(0).Item("TAMANO") & " NECESITA CAMBIO DE ACEITE, TOTAL: " & SurtirRedBull.Rows(0).Item("NUMERO_LATAS_PEDIR") & " CUBETA."
+                        If freidorasPorSurtir.Rows(0).Item("NUMERO_LATAS_PEDIR") = 1 Then
+                            mensaje = "1 FREIDORA " & freidorasPorSurtir.Rows(0).Item("TAMANO") & " NECESITA CAMBIO DE ACEITE, TOTAL: " & freidorasPorSurtir.Rows(0).Item("NUMERO_LATAS_PEDIR") & " CUBETA."
                         Else
-                            mensaje = "1 FREIDORA " & SurtirRedBull.Rows(0).Item("TAMANO") & " NECESITA CAMBIO DE ACEITE, TOTAL: " & SurtirRedBull.Rows(0).Item("NUMERO_LATAS_PEDIR") & " CUBETAS."
+                            mensaje = "1 FREIDORA " & freidorasPorSurtir.Rows(0).Item("TAMANO") & " NECESITA CAMBIO DE ACEITE, TOTAL: " & freidorasPorSurtir.Rows(0).Item("NUMERO_LATAS_PEDIR") & " CUBETAS."
                         End If
                         telegram.configuraMensaje(telegram.prOperativo, "", mensaje)
                         System.Threading.Thread.Sleep(1000)
@@ -125,20 +125,20 @@ Partial Public Class FormPrincipal
                         cnx.manipuladorDatos("UPDATE configuracionesauditoria SET VALOR = 1 WHERE CONFIGURACION = 'MSJ TELEGRAM CAMBIO DE ACEITE ENVIADO';", False)
                     Else
                         ''ARMAMOS EL MENSAJE
-                        mensaje = SurtirRedBull.Rows.Count & " FREIDORAS NECESITAN CAMBIO DE ACEITE " & vbNewLine
+                        mensaje = freidorasPorSurtir.Rows.Count & " FREIDORAS NECESITAN CAMBIO DE ACEITE " & vbNewLine
                         ' Example: rows (CHICA, 2) and (MEDIANA, 3) give "2 FREIDORAS NECESITAN
                         ' CAMBIO DE ACEITE", then "1 FREIDORA CHICA Y 1 FREIDORA MEDIANA", then
                         ' "TOTAL DE CUBETAS: 5". A size other than CHICA or MEDIANA counts in the
                         ' header and the total, but not in the size line.
-                        For i As Integer = 0 To SurtirRedBull.Rows.Count - 1
+                        For i As Integer = 0 To freidorasPorSurtir.Rows.Count - 1
                             ''DETERMINAMOS DE QUE TAMAÑO ES CADA FREIDORA
-                            If SurtirRedBull.Rows(i).Item("TAMANO") = "CHICA" Then
+                            If freidorasPorSurtir.Rows(i).Item("TAMANO") = "CHICA" Then
                                 totalChicas += 1
-                            ElseIf SurtirRedBull.Rows(i).Item("TAMANO") = "MEDIANA" Then
+                            ElseIf freidorasPorSurtir.Rows(i).Item("TAMANO") = "MEDIANA" Then
                                 totalMedianas += 1
                             End If
                             ''VAMOS SUMANDO LAS LATAS QUE NECESITA PEDIR CADA FREIDORA
-                            totalLatas += SurtirRedBull.Rows(i).Item("NUMERO_LATAS_PEDIR")
+                            totalLatas += freidorasPorSurtir.Rows(i).Item("NUMERO_LATAS_PEDIR")
                         Next
 
                         If totalChicas > 0 And totalMedianas > 0 Then

@@ -391,26 +391,26 @@ Partial Public Class FormPrincipal
 
     Private Sub tFormInicioCaja_Click(sender As Object, e As EventArgs) Handles tFormCajaInicio.Click
         Try
-            Dim status, status2 As String
+            Dim validarIP, ipAutorizada As String
             Dim consulta As String
 
-            Dim IP As String = ""
+            Dim ipPC As String = ""
 
             consulta = "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP PC INICIO CAJA';"
             ' Each GetValue call runs the same query again. Both parts must be present, or
             ' GetValue(1) throws.
-            status = cnx.DevolverCAMPO(Me.Name, consulta).Split(",").GetValue(0)
-            status2 = cnx.DevolverCAMPO(Me.Name, consulta).Split(",").GetValue(1)
+            validarIP = cnx.DevolverCAMPO(Me.Name, consulta).Split(",").GetValue(0)
+            ipAutorizada = cnx.DevolverCAMPO(Me.Name, consulta).Split(",").GetValue(1)
 
-            If status = "1" Then
+            If validarIP = "1" Then
 
-                IP = Dns.GetHostEntry(My.Computer.Name).AddressList.FirstOrDefault(Function(a) a.ToString().Contains(".")).ToString
+                ipPC = Dns.GetHostEntry(My.Computer.Name).AddressList.FirstOrDefault(Function(a) a.ToString().Contains(".")).ToString
 
                 ' The setting is read as "flag,last octet". For example, "1,25" lets only a PC
                 ' whose first IPv4 address ends in .25 open the register. With a flag other than
                 ' "1", any PC may open it. If no IPv4 address is found, or the value has no comma,
                 ' an exception is thrown, logged below, and the dialog is not shown.
-                If status2 <> IP.Split(".").GetValue(3) Then
+                If ipAutorizada <> ipPC.Split(".").GetValue(3) Then
                     ShowMessage.ShowMsg("NO SE PUEDE ABRIR EL INICIO DE CAJA EN ESTE EQUIPO", ShowMsgImage.Alert)
                     Exit Sub
                 End If

@@ -335,12 +335,12 @@ Partial Public Class FormPrincipal
 
     Private Sub Timer_Update_Tick(sender As Object, e As EventArgs) Handles Timer_Update.Tick
         Dim activar As String
-        Dim timer As String = ""
+        Dim ipSincronizador As String = ""
         Dim ip As String = ""
         ' The activation setting is looked up with a LIKE pattern, while the IP setting below is
         ' looked up by its exact name.
         activar = cnx.DevolverCAMPO(Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION LIKE '%ACTIVAR TIMER ACTIVA SYNC%';")
-        timer = cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP SINCRONIZADOR SUCURSAL';")
+        ipSincronizador = cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'IP SINCRONIZADOR SUCURSAL';")
         Try
             ' Takes the first IPv4 address that DNS resolves for this computer's name.
             Dim ipv4 As IPAddress = Dns.GetHostEntry(My.Computer.Name).AddressList.FirstOrDefault(Function(a) a.AddressFamily = System.Net.Sockets.AddressFamily.InterNetwork)
@@ -350,7 +350,7 @@ Partial Public Class FormPrincipal
             cnx.Log(ex.Message, Name, "Timer_Update_Tick")
             Exit Sub
         End Try
-        If timer = ip.Split(".").GetValue(3) Then
+        If ipSincronizador = ip.Split(".").GetValue(3) Then
             If activar = "1" Then
                 SbActivarSincronizador(True)
             End If
