@@ -432,7 +432,7 @@ Partial Public Class FormPedidosEspeciales
             txtEfectivo.Focus()
             ' The leading $ is trimmed and the total is reformatted with two decimals, which is
             ' the format the later comparisons parse back.
-            txtTotalVenta.Text = Format(CDbl(txtTotal.Text.ToString.TrimStart("$")) * 1, "##,##0.00")
+            txtTotalVenta.Text = Format(CDbl(txtTotal.Text.TrimStart("$")) * 1, "##,##0.00")
 
             ' The amount still owed is filled in only when there are earlier advances and they are
             ' below the total.

@@ -171,7 +171,7 @@ Partial Public Class FormPedidosEspeciales
             Dim setEnviarSucursal As String = ""
             Dim consultaAnticipo As String = ""
 
-            If CDec(txtTotal.Text.ToString.TrimStart("$")) < CDec(txtAnticipoTotales.Text) Then
+            If CDec(txtTotal.Text.TrimStart("$")) < CDec(txtAnticipoTotales.Text) Then
                 resp = ShowMessage.ShowMsg("MODIFICAR PEDIDO ESPECIAL", "EL TOTAL A PAGAR ES MENOR QUE EL ANTICIPO DADO." & vbCrLf & "¿DESEA MODIFICAR EL ANTICIPO DADO CON ANTERIORIDAD?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1)
                 If resp = DialogResult.Yes Then
                     cambioAnticipo = True
@@ -211,7 +211,7 @@ Partial Public Class FormPedidosEspeciales
             sql = "UPDATE pedidoespecial SET id_cliente = '" & MySqlHelper.EscapeString(lblIdCliente.Text) &
             "', id_clientesucursal = '" & MySqlHelper.EscapeString(lblIdClienteSucursal.Text) & "'" &
             ", anticipo = '" & Format((txtAnticipoDado.Text * 1), "####0.00") & "'" &
-            " ,pagototal = '" & txtTotal.Text.ToString.TrimStart("$") & "'" &
+            " ,pagototal = '" & txtTotal.Text.TrimStart("$") & "'" &
             ", id_usuarioactualiza = '" & IDUsuario & "'" &
             ", id_sucursalactualiza = '" & IDSucursal & "' " &
             ",id_usuariosucursalactualiza = '" & IDUsuarioSuc & "' " &

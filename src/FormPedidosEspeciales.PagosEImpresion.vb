@@ -59,7 +59,7 @@ Partial Public Class FormPedidosEspeciales
             funciones.Centrar(pnlTarjeta)
             ' The total is shown with a leading "$", which CDbl cannot parse, so it is trimmed
             ' first. The format turns 1234.5 into "1,234.50".
-            txtTotalVenta.Text = Format((CDbl(txtTotal.Text.ToString.TrimStart("$")) * 1), "##,##0.00")
+            txtTotalVenta.Text = Format((CDbl(txtTotal.Text.TrimStart("$")) * 1), "##,##0.00")
             ' The advance is subtracted only when it is positive and below the total. An advance
             ' that covers the total leaves the missing amount at 0.00.
             If CDec(txtAnticipoTotales.Text) > 0 Then
@@ -103,7 +103,7 @@ Partial Public Class FormPedidosEspeciales
             pnlFormaPago.Visible = False
             funciones.Centrar(pnlTarjeta)
             lblFormaPago.Text = "PAGO EN EFECTIVO O TARJETA"
-            txtTotalVenta.Text = Format((CDbl(txtTotal.Text.ToString.TrimStart("$")) * 1), "##,##0.00")
+            txtTotalVenta.Text = Format((CDbl(txtTotal.Text.TrimStart("$")) * 1), "##,##0.00")
             If CDec(txtAnticipoTotales.Text) > 0 Then
                 ' Unlike card mode, nothing checks the advance against the total here. An advance
                 ' above the total gives a negative missing amount.
