@@ -273,7 +273,7 @@ Partial Public Class FormPedidosEspeciales
 
                 If CDec(txtEfectivo.Text) <= txtTotalVenta.Text Then
 
-                    i = funciones.regresarPosicion(2, "id_tipopagoventa", gridPagos)
+                    i = funciones.regresarPosicion(Id_Tipo_Pago, "id_tipopagoventa", gridPagos)
 
                     If i >= 0 Then
                         efectivo = gridPagos.Item("IMPORTE", i).Value + CDec((txtEfectivo.Text))
