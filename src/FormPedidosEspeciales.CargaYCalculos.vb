@@ -79,11 +79,9 @@ Partial Public Class FormPedidosEspeciales
                     fecha = Split(rowsReader.GetValue(2), " ", -1)
 
                     dtFechaEntrega.Value = Date.Parse(rowsReader.GetValue(2))
-                    Dim horario As String
-                    horario = rowsReader.GetValue(3)
                     ' Column 3 is 12-hour text with AM/PM and goes into the combo as text, not as
                     ' a parsed value.
-                    cmbHorarios.Text = horario
+                    cmbHorarios.Text = rowsReader.GetValue(3)
 
                 End If
                 rowsReader.Close()

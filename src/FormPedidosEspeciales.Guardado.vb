@@ -353,8 +353,7 @@ Partial Public Class FormPedidosEspeciales
             End If
 
             ' Only the first matching setting is read. Without one, no minimum is checked.
-            Dim sql2 As String = " SELECT valor FROM configuracionesauditoria WHERE configuracion LIKE '%PEDIDO_ESPECIAL_ANTICIPO_MINIMO%'"
-            dr2 = cnx.consulta(sql2)
+            dr2 = cnx.consulta(" SELECT valor FROM configuracionesauditoria WHERE configuracion LIKE '%PEDIDO_ESPECIAL_ANTICIPO_MINIMO%'")
             Dim anticipoMinimo As Decimal = 0
             Dim piezasVendidas As Decimal = 0
             Dim total As Decimal = 0

@@ -240,9 +240,7 @@ Partial Public Class FormPedidosEspeciales
         ' Column 6 adds one unit and column 7 removes one. The stock check uses the proposed
         ' quantity before it is applied.
         If e.ColumnIndex = 6 And e.RowIndex > -1 Then
-            Dim flag As Boolean
-            flag = validarExistenciaGrid(gridProducto.Rows(gridProducto.CurrentRow.Index).Cells("Cantidad").Value + 1)
-            If flag = True Then
+            If validarExistenciaGrid(gridProducto.Rows(gridProducto.CurrentRow.Index).Cells("Cantidad").Value + 1) = True Then
                 Exit Sub
             End If
             gridProducto.Rows(gridProducto.CurrentRow.Index).Cells("Cantidad").Value += 1
