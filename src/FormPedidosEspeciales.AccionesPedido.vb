@@ -226,12 +226,12 @@ Partial Public Class FormPedidosEspeciales
         Try
 
             Dim registro As String = ""
-            Dim cambiarsta_pagado As String = " ,pagado = 0"
+            Dim setPagado As String = " ,pagado = 0"
 
             ' The order is marked paid once the new advance plus the earlier advances reach the
             ' total. For example, 200 + 300 against 500 sets pagado = 1.
             If CDec(txtAnticipoDado.Text) + CDec(txtAnticipoTotales.Text) >= CDec(txtTotal.Text) Then
-                cambiarsta_pagado = " ,pagado = 1"
+                setPagado = " ,pagado = 1"
             End If
 
             ' The total is shown with thousands separators, so commas are stripped before it is
@@ -247,7 +247,7 @@ Partial Public Class FormPedidosEspeciales
             " ,observaciones = '" & MySqlHelper.EscapeString(txtObservaciones.Text) & "'" & _
             " ,id_sucursalenviar = '" & MySqlHelper.EscapeString(Convert.ToString(cmbSucursal.SelectedValue)) & "'" & _
             " ,fechaentrega = '" & MySqlHelper.EscapeString(funciones.ConvertirFechaaMysql(dtFechaEntrega.Value) & " " & funciones.ConvertirHoraaMysql(cmbHorarios.Text)) & "'" & _
-            cambiarsta_pagado & _
+            setPagado & _
             " WHERE id_pedidoespecial = '" & MySqlHelper.EscapeString(lblIdOrden.Text) & "' AND id_sucursal = '" & MySqlHelper.EscapeString(txtIdOrdenSucursal.Text) & "'"
 
             cnx.manipuladorDatos(registro, False)

@@ -4,22 +4,22 @@ Partial Public Class FormPedidosEspeciales
 
     Public Sub buscarPedido(Optional buscarEvento As Boolean = True)
         Try
-            Dim textoMostrar As String = ""
+            Dim filtroEntregado As String = ""
             Dim sql As String
             sql = ""
             ' Delivered orders have entregado = 2; the pending list takes both 0 and 1.
             If chkEntregados.Checked Then
-                textoMostrar = " AND p.entregado = 2"
+                filtroEntregado = " AND p.entregado = 2"
 
             Else
-                textoMostrar = " AND p.entregado IN(0,1)"
+                filtroEntregado = " AND p.entregado IN(0,1)"
             End If
             If buscarEvento Then
                 limpiar()
                 ' @contador is seeded in the derived table with COUNT(*) + 1 over all special
                 ' orders and is decremented once per produced row, so "# orden" counts down from
                 ' the total number of orders.
-                sql = "SELECT p.id_pedidoespecial,p.id_sucursal,@contador := @contador - 1 AS '# orden',CONCAT(c.nombre,' ',c.apellido) AS Nombre,t.telefono, (SELECT IFNULL(SUM(anticipo),0.00) FROM anticipos WHERE id_pedidoespecial = p.id_pedidoespecial AND id_pedidoespecialsucursal = p.id_sucursal AND status = 1) AS ANTICIPO,pagototal,IFNULL(fechaentrega,'-') AS 'Fecha entrega'   ,p.id_pedidoespecial AS 'orden sucursal' ,s.nombre AS 'enviado a' ,id_sucursalenviar FROM pedidoespecial p INNER JOIN sucursal s ON s.id_sucursal = p.id_sucursalenviar INNER JOIN (SELECT @contador := (SELECT COUNT(*) + 1 FROM pedidoespecial)) cnt INNER JOIN cliente c ON c.id_cliente = p.id_cliente AND c.id_sucursal = p.id_clientesucursal INNER JOIN telefono t ON t.id_telefono  = c.id_telefono AND t.id_sucursal = c.id_telefonosucursal WHERE p.status in(1,2) " & textoMostrar & " ORDER BY p.id_pedidoespecial DESC;"
+                sql = "SELECT p.id_pedidoespecial,p.id_sucursal,@contador := @contador - 1 AS '# orden',CONCAT(c.nombre,' ',c.apellido) AS Nombre,t.telefono, (SELECT IFNULL(SUM(anticipo),0.00) FROM anticipos WHERE id_pedidoespecial = p.id_pedidoespecial AND id_pedidoespecialsucursal = p.id_sucursal AND status = 1) AS ANTICIPO,pagototal,IFNULL(fechaentrega,'-') AS 'Fecha entrega'   ,p.id_pedidoespecial AS 'orden sucursal' ,s.nombre AS 'enviado a' ,id_sucursalenviar FROM pedidoespecial p INNER JOIN sucursal s ON s.id_sucursal = p.id_sucursalenviar INNER JOIN (SELECT @contador := (SELECT COUNT(*) + 1 FROM pedidoespecial)) cnt INNER JOIN cliente c ON c.id_cliente = p.id_cliente AND c.id_sucursal = p.id_clientesucursal INNER JOIN telefono t ON t.id_telefono  = c.id_telefono AND t.id_sucursal = c.id_telefonosucursal WHERE p.status in(1,2) " & filtroEntregado & " ORDER BY p.id_pedidoespecial DESC;"
                 ' The picked row fills the branch and order boxes. If nothing is picked,
                 ' lblIdOrden stays empty, a new id is fetched instead and the load stops.
                 ClassBusquedas.ConsultaPedidosEspeciales(cnx.DataTable(sql), {txtIdOrdenSucursal, txtOrden, Me.lblIdOrden}, {1, 0, 0}, Me, 5, True)

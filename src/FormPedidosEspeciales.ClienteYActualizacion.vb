@@ -150,14 +150,14 @@ Partial Public Class FormPedidosEspeciales
             End If
             Dim resp = ShowMessage.ShowMsg("MODIFICAR PEDIDO ESPECIAL", "¿DESEA MODIFICAR ESTE PEDIDO?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1)
             If resp = DialogResult.No Then Exit Sub
-            Dim validaFalse As Boolean = True
+            Dim sinArticulos As Boolean = True
             For Each row As DataGridViewRow In gridProducto.Rows
                 If row.Cells("modificado").Value <> 3 Then
-                    validaFalse = False
+                    sinArticulos = False
                 End If
             Next
 
-            If validaFalse = True Then
+            If sinArticulos = True Then
                 ShowMessage.ShowMsg("PORFAVOR, AGREGUE ARTICULOS AL PEDIDO")
                 Exit Sub
             End If

@@ -254,7 +254,7 @@ Partial Public Class FormPedidosEspeciales
 
             Dim consulta As String = ""
             Dim resp As Integer
-            Dim i As Integer = 0
+            Dim totalRollos As Integer = 0
 
             ' id_sucursal is always the current branch; the parameter only fills
             ' id_pedidoespecialsucursal.
@@ -262,25 +262,25 @@ Partial Public Class FormPedidosEspeciales
                 sucursal = IDSucursal
             End If
 
-            For Each dgv As DataGridViewRow In gridProducto.Rows
+            For Each fila As DataGridViewRow In gridProducto.Rows
 
 
                 ' Only rows flagged modificado = "1" are inserted; other rows are skipped.
-                If dgv.Cells("modificado").Value = "1" Then
+                If fila.Cells("modificado").Value = "1" Then
                     consulta = "INSERT INTO pedidoespecialdetalle SET id_sucursal = '" & IDSucursal & "'" + _
                                            " ,id_pedidoespecial = '" & ID & "'" + _
                                             " ,id_pedidoespecialsucursal = '" & textoSql(sucursal) & "'" + _
-                                            " ,id_articulo = '" & textoSql(dgv.Cells("id_articulo").Value) & "'" & _
-                                            " ,cantidad = '" & textoSql(dgv.Cells("cantidad").Value) & "'" & _
-                                            " ,costo = '" & textoSql(dgv.Cells("precio").Value) & "'" & _
+                                            " ,id_articulo = '" & textoSql(fila.Cells("id_articulo").Value) & "'" & _
+                                            " ,cantidad = '" & textoSql(fila.Cells("cantidad").Value) & "'" & _
+                                            " ,costo = '" & textoSql(fila.Cells("precio").Value) & "'" & _
                                               " ,fechaalta = NOW()" & _
                                                " ,IDUNICO = '" & textoSql(sIDUNICO) & "'"
                     resp = cnx.manipuladorDatos(consulta, True)
 
                     ' Quantities of article 598 are summed and passed once to
                     ' ReducirExistenciaRollos after the loop, even when the sum is zero.
-                    If dgv.Cells("id_articulo").Value = 598 Then
-                        i = i + CInt(dgv.Cells("cantidad").Value)
+                    If fila.Cells("id_articulo").Value = 598 Then
+                        totalRollos = totalRollos + CInt(fila.Cells("cantidad").Value)
                     End If
                     cnx.Bitacora(resp, "pedidoespecialdetalle", "INSERT")
                 End If
@@ -288,7 +288,7 @@ Partial Public Class FormPedidosEspeciales
             Next
 
 
-            ReducirExistenciaRollos(i)
+            ReducirExistenciaRollos(totalRollos)
 
 
         Catch ex As Exception

@@ -170,13 +170,13 @@ Partial Public Class FormPedidosEspeciales
                 .Forma = 36
             End With
 
-            Dim artpedidosespeciales As String = ""
+            Dim mostrarRollos As String = ""
             Dim cantidadRollos As String = ""
 
             ' The setting comes back as text, and only the exact value "1" turns on the roll
             ' counter and its timer.
-            artpedidosespeciales = cnx.DevolverCAMPO(Me.Name, "SELECT valor FROM configuracionesauditoria WHERE CONFIGURACION = 'MOSTRAR CANTIDAD ROLLOS DISPONIBLES PUNTO VENTA';")
-            If artpedidosespeciales = "1" Then
+            mostrarRollos = cnx.DevolverCAMPO(Me.Name, "SELECT valor FROM configuracionesauditoria WHERE CONFIGURACION = 'MOSTRAR CANTIDAD ROLLOS DISPONIBLES PUNTO VENTA';")
+            If mostrarRollos = "1" Then
                 Timer1.Enabled = True
                 lblRollosDisponibles.Visible = True
                 lblCantidadRollos.Visible = True

@@ -21,7 +21,7 @@ Partial Public Class FormPedidosEspeciales
 
     Private Function llenarTicket(ByVal IDpedido As String, ByVal sucursal As String, Optional ByVal reimpresion As Boolean = False) As DataSet
         Dim ESCategoria As String
-        Dim condicionCategoria As String = ""
+        Dim consulta As String = ""
         Dim ds As New DSPedidoEspecial
         ESCategoria = ""
 
@@ -29,14 +29,14 @@ Partial Public Class FormPedidosEspeciales
             Dim dado As String = ""
             ' This uses the current branch IDSucursal, not the sucursal argument, and only
             ' branches with venta = 1.
-            condicionCategoria = "SELECT UPPER(s.nombre) nombre,UPPER(CONCAT(s.calle, ' ','#', s.numero)) AS direccion,UPPER(CONCAT(c.nombre, ' ','CP: ', cp.cp)) AS colonia, UPPER(CONCAT(cd.ciudad,',',est.estado,'  ','TEL',':',s.telefono)) AS ciudad FROM sucursal s INNER JOIN colonia c ON c.id_colonia = s.id_colonia INNER JOIN cp ON cp.id_cp = c.id_cp INNER JOIN ciudad cd ON cd.id_ciudad = cp.id_ciudad INNER JOIN estado est ON est.id_estado = cd.id_estado WHERE venta = 1 AND s.id_sucursal = '" & IDSucursal & "';"
-            cnx.DataAdapter(condicionCategoria).Fill(ds, "Sucursal")
+            consulta = "SELECT UPPER(s.nombre) nombre,UPPER(CONCAT(s.calle, ' ','#', s.numero)) AS direccion,UPPER(CONCAT(c.nombre, ' ','CP: ', cp.cp)) AS colonia, UPPER(CONCAT(cd.ciudad,',',est.estado,'  ','TEL',':',s.telefono)) AS ciudad FROM sucursal s INNER JOIN colonia c ON c.id_colonia = s.id_colonia INNER JOIN cp ON cp.id_cp = c.id_cp INNER JOIN ciudad cd ON cd.id_ciudad = cp.id_ciudad INNER JOIN estado est ON est.id_estado = cd.id_estado WHERE venta = 1 AND s.id_sucursal = '" & IDSucursal & "';"
+            cnx.DataAdapter(consulta).Fill(ds, "Sucursal")
 
-            condicionCategoria = "SELECT s.nombre AS nombre FROM  pedidoespecial p INNER JOIN sucursal s ON s.id_sucursal = p.id_sucursalenviar WHERE p.id_pedidoespecial = '" & EscaparValorSql(IDpedido) & "' AND p.id_sucursal = '" & EscaparValorSql(sucursal) & "';"
-            cnx.DataAdapter(condicionCategoria).Fill(ds, "SucursalEnvio")
+            consulta = "SELECT s.nombre AS nombre FROM  pedidoespecial p INNER JOIN sucursal s ON s.id_sucursal = p.id_sucursalenviar WHERE p.id_pedidoespecial = '" & EscaparValorSql(IDpedido) & "' AND p.id_sucursal = '" & EscaparValorSql(sucursal) & "';"
+            cnx.DataAdapter(consulta).Fill(ds, "SucursalEnvio")
 
-            condicionCategoria = "SELECT CONCAT(c.nombre, ' ', c.apellido) AS nombre,t.telefono AS telefono, CONCAT(c.calle,' ',CONCAT('#',c.numero),' ',UPPER(col.nombre)) AS direccion FROM cliente c  INNER JOIN telefono t ON t.id_telefono = c.id_telefono INNER JOIN colonia col ON col.id_colonia = c.id_colonia AND col.id_sucursal = c.ID_COLONIASUCURSAL WHERE c.id_cliente = '" & EscaparValorSql(lblIdCliente.Text) & "' and c.id_sucursal = '" & EscaparValorSql(lblIdClienteSucursal.Text) & "' LIMIT 1;"
-            cnx.DataAdapter(condicionCategoria).Fill(ds, "Cliente")
+            consulta = "SELECT CONCAT(c.nombre, ' ', c.apellido) AS nombre,t.telefono AS telefono, CONCAT(c.calle,' ',CONCAT('#',c.numero),' ',UPPER(col.nombre)) AS direccion FROM cliente c  INNER JOIN telefono t ON t.id_telefono = c.id_telefono INNER JOIN colonia col ON col.id_colonia = c.id_colonia AND col.id_sucursal = c.ID_COLONIASUCURSAL WHERE c.id_cliente = '" & EscaparValorSql(lblIdCliente.Text) & "' and c.id_sucursal = '" & EscaparValorSql(lblIdClienteSucursal.Text) & "' LIMIT 1;"
+            cnx.DataAdapter(consulta).Fill(ds, "Cliente")
 
             'SI ES REIMPRESION
             If reimpresion Then
@@ -57,11 +57,11 @@ Partial Public Class FormPedidosEspeciales
             ' Only active rows (status = 1) of the order, its detail and its deposits are read,
             ' grouped per article. Faltante is the order total minus the summed deposits. Line
             ' totals are truncated before formatting, so 3 × 12.345 = 37.035 prints as 37.03.
-            condicionCategoria = "SELECT FORMAT(p.pagototal, 2) AS 'pagototal',FORMAT('" & EscaparValorSql(dado) & "',2) AS 'dado',FORMAT(SUM(ant.anticipo), 2) AS 'total_anticipos',p.pagototal - SUM(ant.anticipo) AS faltante ,a.nombre AS articulo,FORMAT(pd.cantidad,0) AS cantidad,pd.costo,FORMAT(TRUNCATE(pd.cantidad * pd.costo, 2),2) AS total,CONCAT(c.nombre, ' ', c.apellido) AS cliente ,DATE_FORMAT(CURDATE(), '%d/%m/%Y') AS fecha,TIME(NOW()) AS hora,CONCAT(p.id_pedidoespecial, '-', p.id_sucursal) AS folio FROM pedidoespecial p INNER JOIN anticipos ant ON ant.id_pedidoespecial = p.id_pedidoespecial AND ant.id_pedidoespecialsucursal = p.id_sucursal INNER JOIN pedidoespecialdetalle pd ON pd.id_pedidoespecial = p.id_pedidoespecial AND pd.id_pedidoespecialsucursal = p.id_sucursal INNER JOIN articulo a ON a.id_articulo = pd.id_articulo  INNER JOIN cliente c ON c.id_cliente = p.id_cliente AND c.id_sucursal = p.id_clientesucursal WHERE p.id_pedidoespecial = '" & EscaparValorSql(IDpedido) & "' AND p.id_sucursal = '" & EscaparValorSql(sucursal) & "' AND p.status = 1 AND pd.status = 1 AND ant.status = 1 GROUP BY pd.id_articulo;"
-            cnx.DataAdapter(condicionCategoria).Fill(ds, "PedidosEspeciales")
+            consulta = "SELECT FORMAT(p.pagototal, 2) AS 'pagototal',FORMAT('" & EscaparValorSql(dado) & "',2) AS 'dado',FORMAT(SUM(ant.anticipo), 2) AS 'total_anticipos',p.pagototal - SUM(ant.anticipo) AS faltante ,a.nombre AS articulo,FORMAT(pd.cantidad,0) AS cantidad,pd.costo,FORMAT(TRUNCATE(pd.cantidad * pd.costo, 2),2) AS total,CONCAT(c.nombre, ' ', c.apellido) AS cliente ,DATE_FORMAT(CURDATE(), '%d/%m/%Y') AS fecha,TIME(NOW()) AS hora,CONCAT(p.id_pedidoespecial, '-', p.id_sucursal) AS folio FROM pedidoespecial p INNER JOIN anticipos ant ON ant.id_pedidoespecial = p.id_pedidoespecial AND ant.id_pedidoespecialsucursal = p.id_sucursal INNER JOIN pedidoespecialdetalle pd ON pd.id_pedidoespecial = p.id_pedidoespecial AND pd.id_pedidoespecialsucursal = p.id_sucursal INNER JOIN articulo a ON a.id_articulo = pd.id_articulo  INNER JOIN cliente c ON c.id_cliente = p.id_cliente AND c.id_sucursal = p.id_clientesucursal WHERE p.id_pedidoespecial = '" & EscaparValorSql(IDpedido) & "' AND p.id_sucursal = '" & EscaparValorSql(sucursal) & "' AND p.status = 1 AND pd.status = 1 AND ant.status = 1 GROUP BY pd.id_articulo;"
+            cnx.DataAdapter(consulta).Fill(ds, "PedidosEspeciales")
 
-            condicionCategoria = "SELECT fechaentrega as Fecha_Entrega FROM pedidoespecial WHERE id_pedidoespecial = '" & EscaparValorSql(IDpedido) & "' AND id_sucursal = '" & EscaparValorSql(sucursal) & "';"
-            cnx.DataAdapter(condicionCategoria).Fill(ds, "FechaEntrega")
+            consulta = "SELECT fechaentrega as Fecha_Entrega FROM pedidoespecial WHERE id_pedidoespecial = '" & EscaparValorSql(IDpedido) & "' AND id_sucursal = '" & EscaparValorSql(sucursal) & "';"
+            cnx.DataAdapter(consulta).Fill(ds, "FechaEntrega")
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "llenarTicket")
         End Try
