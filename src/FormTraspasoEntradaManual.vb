@@ -567,8 +567,7 @@ Public Class FormTraspasoEntradaManual
 
         Try
 
-            Dim sPrecio As String = cnx.DevolverCAMPO(Name, " SELECT PRECIOUNITARIO from  compraprecioarticulo WHERE ID_SUCURSAL = " & ModuloVariablesGlobales.IDSucursal & "  AND ID_ARTICULO = " & IDArticulo & " AND CANTIDAD > 0 ORDER BY FECHAALTA; ")
-            Return sPrecio
+            Return cnx.DevolverCAMPO(Name, " SELECT PRECIOUNITARIO from  compraprecioarticulo WHERE ID_SUCURSAL = " & ModuloVariablesGlobales.IDSucursal & "  AND ID_ARTICULO = " & IDArticulo & " AND CANTIDAD > 0 ORDER BY FECHAALTA; ")
 
         Catch myEx As MySqlException
             cnx.Log(myEx.Message, Name, "ObtenerPrecio()")

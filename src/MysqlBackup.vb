@@ -58,7 +58,6 @@ Public Class MysqlBackup
 
     Private Function GetMyIp() As String
         'Return the local IP address.
-        Dim host As String = (From ip In System.Net.Dns.GetHostEntry(My.Computer.Name).AddressList Where ip.AddressFamily = AddressFamily.InterNetwork).FirstOrDefault().ToString()
-        Return host
+        Return (From ip In System.Net.Dns.GetHostEntry(My.Computer.Name).AddressList Where ip.AddressFamily = AddressFamily.InterNetwork).FirstOrDefault().ToString()
     End Function
 End Class
