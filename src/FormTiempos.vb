@@ -203,8 +203,7 @@ dr.GetValue(17))
             ' "", and splitting "" gives one empty item, which is skipped. Only folios already in
             ' dtPedidoActivo are marked and painted black with white text.
             Dim listaDesactivadas = cnx.DevolverCAMPO(Me.Name, "SELECT IFNULL(VALOR,'') FROM configuracionesauditoria WHERE configuracion = 'FOLIOS SALIDAS REPARTO DESACTIVADAS';")
-            Dim myString As String = listaDesactivadas
-            Dim words As String() = myString.Split(New Char() {","c})
+            Dim words As String() = listaDesactivadas.Split(New Char() {","c})
             Dim FoliosDesactivados() As DataRow
             If words.Length > 0 Then
                 For i = 0 To words.Length - 1
