@@ -203,20 +203,20 @@ dr.GetValue(17))
             ' "", and splitting "" gives one empty item, which is skipped. Only folios already in
             ' dtPedidoActivo are marked and painted black with white text.
             Dim listaDesactivadas = cnx.DevolverCAMPO(Me.Name, "SELECT IFNULL(VALOR,'') FROM configuracionesauditoria WHERE configuracion = 'FOLIOS SALIDAS REPARTO DESACTIVADAS';")
-            Dim words As String() = listaDesactivadas.Split(New Char() {","c})
+            Dim folios As String() = listaDesactivadas.Split(New Char() {","c})
             Dim FoliosDesactivados() As DataRow
-            If words.Length > 0 Then
-                For i = 0 To words.Length - 1
+            If folios.Length > 0 Then
+                For i = 0 To folios.Length - 1
 
-                    If words(i) <> "" Then
-                        FoliosDesactivados = dtPedidoActivo.Select("id_venta = " & words(i))
+                    If folios(i) <> "" Then
+                        FoliosDesactivados = dtPedidoActivo.Select("id_venta = " & folios(i))
 
                         If FoliosDesactivados.Length > 0 Then
                             FoliosDesactivados(0).Item("inactivo") = 1
 
                             For j = 0 To gridSalidas.RowCount - 1
 
-                                If words(i) = gridSalidas.Rows(j).Cells(2).Value Then
+                                If folios(i) = gridSalidas.Rows(j).Cells(2).Value Then
                                     gridSalidas.Rows(j).DefaultCellStyle.BackColor = Color.FromArgb(-16777216)
                                     gridSalidas.Rows(j).DefaultCellStyle.ForeColor = Color.FromArgb(-1)
                                     Exit For
