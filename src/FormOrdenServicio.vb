@@ -211,11 +211,11 @@ Public Class FormOrdenServicio
         cnx.LlenarCombo("SELECT 0 AS id_departamentos,'SELECCIONE UN DEPAR.' AS nombre union SELECT id_departamentos,nombre FROM departamentos WHERE status = 1 and servicio = 1", cmbDepartamento, "nombre", "id_departamentos")
         Dim consulta2 As String = "SELECT nombre FROM sucursal WHERE id_sucursal = " & CStr(IDSucursal)
 
-        Dim DatoNCFC As String
-        DatoNCFC = cnx.DevolverCAMPO(Me.Name, consulta2)
+        Dim nombreSucursal As String
+        nombreSucursal = cnx.DevolverCAMPO(Me.Name, consulta2)
         obtenerId()
         txtFecha.Text = DateTime.Now
-        txtProblema.Text = DatoNCFC
+        txtProblema.Text = nombreSucursal
         lbl_idsucursal.Text = IDSucursal
 
     End Sub
