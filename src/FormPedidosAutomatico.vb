@@ -647,8 +647,8 @@ Public Class FormPedidosAutomatico
     End Sub
 
     Private Sub FormPedidos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' 27 is Escape. KeyPreview is on, so the form sees the key before the focused control.
-        If e.KeyValue = 27 Then
+        ' KeyPreview is on, so the form sees the key before the focused control.
+        If e.KeyValue = Keys.Escape Then
             Me.TSSalir_Click(sender, e)
         End If
     End Sub

@@ -290,7 +290,7 @@ Public Class FormProduccion
 
 
     Private Sub FormProduccion_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyValue = 27 Then
+        If e.KeyValue = Keys.Escape Then
             TSSalir_Click(sender, e)
         End If
     End Sub

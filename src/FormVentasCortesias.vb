@@ -338,11 +338,10 @@ Public Class FormVentasCortesias
     End Sub
 
     Private Sub FormVentasCortesias_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        ' 27 is Escape and 119 is F8. KeyPreview lets the form see these keys before the focused
-        ' control does.
-        If e.KeyValue = 27 Then
+        ' KeyPreview lets the form see Escape and F8 before the focused control does.
+        If e.KeyValue = Keys.Escape Then
             TSSalir_Click(sender, e)
-        ElseIf e.KeyValue = 119 Then
+        ElseIf e.KeyValue = Keys.F8 Then
             ' F8 saves only when the Guardar button is usable, matching a click.
             If TSGuardar.Enabled = True And TSGuardar.Visible = True Then
                 TSGuardar_Click(sender, e)
