@@ -23,8 +23,8 @@ Public Class FormVideos
             If Type.GetType("Mono.Runtime") Is Nothing Then
                 Process.Start(archivo)
             Else
-                ' Mono 6.8 finds xdg-open for a file that is not a program but returns before it starts it
-                ' (mono/mono#17204), so the file is handed to xdg-open here as Mono would: a failure is an error.
+                ' Mono 6.8 finds xdg-open for a file that is not a program but returns before it starts it,
+                ' so the file is handed to xdg-open here as Mono would: a failure is an error.
                 Dim abrir As Process = Process.Start("xdg-open", """" & archivo & """")
                 abrir.WaitForExit()
                 If abrir.ExitCode <> 0 Then Throw New ComponentModel.Win32Exception(abrir.ExitCode)
