@@ -23,9 +23,9 @@ Public Class UserControlAcidez
 
 
             'Creación de un textBox Para el ingreso de la cantidad del Aceite
-            Dim myTestTextBox As New TextBox
+            Dim txtFreidora As New TextBox
 
-            With myTestTextBox
+            With txtFreidora
                 .Width = 150
                 .Height = 20
                 .Location = New System.Drawing.Point(25, 54)
@@ -87,7 +87,7 @@ Public Class UserControlAcidez
             ' Controls added before InitializeComponent get lower indexes than pnlFreidora, so
             ' they are drawn above the designer panel.
             Me.Controls.Add(LBLFRE)
-            Me.Controls.Add(myTestTextBox)
+            Me.Controls.Add(txtFreidora)
 
             Me.Controls.Add(btnPedido)
 
@@ -105,7 +105,7 @@ Public Class UserControlAcidez
 
             'Modificando la cantidad de Aceite solicitado
 
-            AddHandler myTestTextBox.TextChanged, AddressOf eventoActivarGuardar
+            AddHandler txtFreidora.TextChanged, AddressOf eventoActivarGuardar
 
 
         Catch ex As Exception
