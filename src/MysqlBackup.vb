@@ -22,11 +22,11 @@ Public Class MysqlBackup
         Dim actual As String = DateTime.Now.ToString("dd.MM.yyyy.HH.mm.ss") 'formato del nombre del achivo con fecha y hora.
 
         Dim IP As String = GetMyIp()
-        Dim newip As String = cnx.DevolverCAMPO("", "SELECT IP FROM sucursal WHERE id_sucursal = " & IDSucursal & " AND activa = 1")
-        If IP = newip Then
+        Dim ipSucursal As String = cnx.DevolverCAMPO("", "SELECT IP FROM sucursal WHERE id_sucursal = " & IDSucursal & " AND activa = 1")
+        If IP = ipSucursal Then
             ' Creates the branch folder under the synced root if it is missing.
-            Dim th As Boolean = System.IO.Directory.Exists("C:\Dropbox\" & ModuloVariablesGlobales.nombreSuc)
-            If Not th Then
+            Dim existeCarpeta As Boolean = System.IO.Directory.Exists("C:\Dropbox\" & ModuloVariablesGlobales.nombreSuc)
+            If Not existeCarpeta Then
                 System.IO.Directory.CreateDirectory("C:\Dropbox\" & ModuloVariablesGlobales.nombreSuc)
             End If
 
