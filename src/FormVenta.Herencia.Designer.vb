@@ -1,4 +1,0 @@
-Partial Class FormVenta
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class FormVentaTelefono
-    Inherits System.Windows.Forms.Form
-
-End Class
