@@ -252,7 +252,7 @@ Partial Public Class FormPrincipal
     Private Sub TimerBackup_Tick(sender As Object, e As EventArgs) Handles TimerBackup.Tick
         ' A new MysqlBackup is created on every tick.
         Dim mysqlbackup As New MysqlBackup
-        mysqlbackup.q()
+        mysqlbackup.Respaldar()
 
     End Sub
 

@@ -17,7 +17,7 @@ Public Class MysqlBackup
     ''' Dumps table consultasql only when this machine's IPv4 equals the active branch's registered
     ''' IP; otherwise does nothing.
     ''' </summary>
-    Public Sub q()
+    Public Sub Respaldar()
         ' "HH" is the 24-hour clock, so 3:07:09 AM and PM give "03.07.09" and "15.07.09" in the name.
         Dim actual As String = DateTime.Now.ToString("dd.MM.yyyy.HH.mm.ss") 'formato del nombre del achivo con fecha y hora.
 
