@@ -185,7 +185,7 @@ Public Class FormAltaClientes
     ''' </summary>
     Private Function Alta(ByVal conDomicilio As Boolean) As Boolean
         Dim numero As String
-        Dim datinotazt As ClassVenta
+        Dim ventas As ClassVenta
         Try
             If conDomicilio Then
                 ' Both colony ids are empty only when the text was typed rather than picked, so
@@ -240,9 +240,9 @@ Public Class FormAltaClientes
             End With
             If Trim(txtTarjetaPuntos.Text) <> "" Then
                 If formularioRetorna = "FormVenta" Or formularioRetorna = "FormVentaNew" Then
-                    datinotazt = New ClassVenta
-                    With datinotazt
-                        datinotazt.BuscarTarjeta(Trim(numero))
+                    ventas = New ClassVenta
+                    With ventas
+                        ventas.BuscarTarjeta(Trim(numero))
                         ' The card's points are removed from the sales screen list before its
                         ' fields are refilled from the lookup.
                         FormVentaNew.EliminaPuntosLista(Trim(numero))

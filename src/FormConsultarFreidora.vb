@@ -22,7 +22,7 @@ Public Class FormConsultarFreidora
     End Sub
 
     Private Sub TSGuardar_Click(sender As Object, e As EventArgs) Handles TSGuardar.Click
-        Dim bgualo As Boolean = False
+        Dim guardado As Boolean = False
         Try
             ' And, not AndAlso, runs both checks, so the user can see both error messages in one
             ' click.
@@ -33,8 +33,8 @@ Public Class FormConsultarFreidora
                             "DIAS PARA EL PEDIDO: " & txtDiasParaPedir.Value & vbNewLine &
                             "FECHA DEL ULTIMO PEDIDO: " & dtpUltimoPedido.Text & vbNewLine &
                             "FECHA DEL PROXIMO PEDIDO: " & dtpProximoPedido.Text, "¿DESEA CONTINUAR?", ShowMsgButtons.YesNo, ShowMsgDefaultButton.Button1) = DialogResult.Yes Then
-                    bgualo = cnx.manipuladorDatos("UPDATE freidoras set tamano='" & cmbFreidora.SelectedItem() & "', numero_latas_pedir=" & txtPedirLatas.Value & ", diasparapedido=" & txtDiasParaPedir.Value & ", fechaUltimoPedido='" & funciones.ConvertirFechaaMysql(dtpUltimoPedido.Value) & "', fechaProximoPedido='" & funciones.ConvertirFechaaMysql(dtpProximoPedido.Value) & "' WHERE id_freidora=" & CInt(txtIdFreidora.Text) & ";", False)
-                    If bgualo Then
+                    guardado = cnx.manipuladorDatos("UPDATE freidoras set tamano='" & cmbFreidora.SelectedItem() & "', numero_latas_pedir=" & txtPedirLatas.Value & ", diasparapedido=" & txtDiasParaPedir.Value & ", fechaUltimoPedido='" & funciones.ConvertirFechaaMysql(dtpUltimoPedido.Value) & "', fechaProximoPedido='" & funciones.ConvertirFechaaMysql(dtpProximoPedido.Value) & "' WHERE id_freidora=" & CInt(txtIdFreidora.Text) & ";", False)
+                    If guardado Then
                         ShowMessage.ShowMsg("SE GUARDÓ CORRECTAMENTE LA INFORMACIÓN DE LA FREIDORA.", ShowMsgImage.Confirm)
                         ' Clearing the form hides TSGuardar, so another save needs a new search.
                         Limpiar()

@@ -377,7 +377,7 @@ LIMIT 0 , 1;")
     Private Sub TSGuardar_Click(sender As Object, e As EventArgs) Handles TSGuardar.Click
         Dim fecha As Date
         Dim textosplit() As String
-        Dim textoundpretoes1 As String = ""
+        Dim contadorIntentos As String = ""
 
         validartelemarketing = cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'HOJA CORTE VALIDAR TELEMARKETING';")
         funciones.RecorrerControles(Me, True)
@@ -412,9 +412,9 @@ LIMIT 0 , 1;")
 
             ' The counter is stored as "<date>,<attempts>". textosplit(1) is read unconditionally,
             ' so the stored value must contain a comma.
-            textoundpretoes1 = cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion LIKE '%CONTADOR INTENTOS HOJA CORTE VIRTUAL%'")
+            contadorIntentos = cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion LIKE '%CONTADOR INTENTOS HOJA CORTE VIRTUAL%'")
 
-            textosplit = textoundpretoes1.Split(","c)
+            textosplit = contadorIntentos.Split(","c)
 
             If textosplit.Length > 0 Then
                 fecha = CDate(textosplit(0))
@@ -423,8 +423,8 @@ LIMIT 0 , 1;")
                 ' so each day starts with one comparison and one retry.
                 If Date.Parse(fecha) <> CDate(Date.Now.ToShortDateString) Then
                     cnx.manipuladorDatos("update configuracionesauditoria set valor = '" & funciones.ConvertirFechaaMysql(Date.Now) & ",0' where configuracion like '%CONTADOR INTENTOS HOJA CORTE VIRTUAL%'", False)
-                    textoundpretoes1 = cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion LIKE '%CONTADOR INTENTOS HOJA CORTE VIRTUAL%'")
-                    textosplit = textoundpretoes1.Split(","c)
+                    contadorIntentos = cnx.DevolverCAMPO(Name, "SELECT valor FROM configuracionesauditoria WHERE configuracion LIKE '%CONTADOR INTENTOS HOJA CORTE VIRTUAL%'")
+                    textosplit = contadorIntentos.Split(","c)
                     fecha = textosplit(0)
                     intentos = textosplit(1)
                 End If
