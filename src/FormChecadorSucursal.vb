@@ -218,8 +218,8 @@ Public Class FormChecadorSucursal
         End If
 
         lblNombre.Text = rowe(7)
-        Dim smaniana = Now.ToString.Substring(0, 2) & Now.ToString.Substring(3, 2)
-        If smaniana = rowe(8).ToString Then
+        Dim diaMesHoy = Now.ToString.Substring(0, 2) & Now.ToString.Substring(3, 2)
+        If diaMesHoy = rowe(8).ToString Then
             lblCumple.Text = "¡ FELIZ CUMPLEAÑOS !"
         Else
             lblCumple.Text = ""

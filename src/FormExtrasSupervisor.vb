@@ -253,35 +253,35 @@ Public Class FormExtrasSupervisor
         End Try
     End Function
     Private Sub MostrarPedido(ByVal idPedido As Integer)
-        Dim cnx2s As MySqlDataReader = Nothing
+        Dim reader As MySqlDataReader = Nothing
         Dim sucursal As Integer
         Dim extras As Integer
         Try
             LimpiarArticulo()
             gridPedido.Rows.Clear()
-            cnx2s = cnx.consulta("select a.id_articulo, a.nombre, pd.cantidad, pd.rango, pd.unidad, pd.total, p.id_sucursalpedido, p.extra " &
+            reader = cnx.consulta("select a.id_articulo, a.nombre, pd.cantidad, pd.rango, pd.unidad, pd.total, p.id_sucursalpedido, p.extra " &
                                  " from pedidosucursal p " &
                                  " inner join sucursal s on (s.id_sucursal = p.id_sucursalpedido) " &
                                  " inner join pedidosucursaldetalle pd on  (pd.id_pedidosucursal = p.id_pedidosucursal and pd.ID_PEDIDOSUCURSALSUCURSAL = p.id_sucursal) " &
                                  " inner join articulo a on (a.id_articulo = pd.id_articulo) " &
                                  " where date(p.fechaalta)=date(now()) and p.status=1 and pd.status=1 " &
                                  " and p.extra<>0 and p.id_sucursal='" & IDSucursal & "' and p.id_pedidosucursal='" & idPedido & "';")
-            If cnx2s.HasRows Then
-                While cnx2s.Read()
-                    sucursal = cnx2s.GetValue(6)
-                    extras = cnx2s.GetValue(7)
-                    gridPedido.Rows.Add(cnx2s.GetValue(0), cnx2s.GetValue(1), cnx2s.GetValue(2), cnx2s.GetValue(3), cnx2s.GetValue(4), "", cnx2s.GetValue(5), cnx2s.GetValue(6), Nothing)
+            If reader.HasRows Then
+                While reader.Read()
+                    sucursal = reader.GetValue(6)
+                    extras = reader.GetValue(7)
+                    gridPedido.Rows.Add(reader.GetValue(0), reader.GetValue(1), reader.GetValue(2), reader.GetValue(3), reader.GetValue(4), "", reader.GetValue(5), reader.GetValue(6), Nothing)
                 End While
 
                 cmbPedido.SelectedValue = sucursal
 
 
             End If
-            cnx2s.Close()
+            reader.Close()
             cnx.Desconecta()
         Catch ex As Exception
             cnx.Log(ex.Message, Name, "DataTablePedidos")
-            If cnx2s IsNot Nothing AndAlso Not cnx2s.IsClosed Then cnx2s.Close()
+            If reader IsNot Nothing AndAlso Not reader.IsClosed Then reader.Close()
             cnx.Desconecta()
         End Try
     End Sub
