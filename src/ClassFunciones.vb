@@ -1015,7 +1015,7 @@ Public Class ClassFunciones
         Return Posicion_Encontrar
     End Function
 
-    Public Function RespaldoInformacionSqlconsulta(ByVal ElGrid As DataGridView, ByVal patch As String) As Boolean
+    Public Function RespaldoInformacionSqlconsulta(ByVal ElGrid As DataGridView, ByVal path As String) As Boolean
         Dim X As Microsoft.Office.Interop.Excel.Application = _
        New Microsoft.Office.Interop.Excel.Application
         Dim hoja_trabajo As Microsoft.Office.Interop.Excel.Worksheet
@@ -1051,7 +1051,7 @@ Public Class ClassFunciones
 
             hoja_trabajo.Columns.AutoFit()
 
-            libros_trabajo.SaveAs(patch)
+            libros_trabajo.SaveAs(path)
             hoja_trabajo = Nothing
             libros_trabajo = Nothing
             ' Unlike GridAExcel, this shows no progress and no messages and always closes Excel

@@ -4,11 +4,11 @@ Public Class Classlogin
     Public Bandera_Server As Boolean
 
     ''' <summary>
-    ''' Reads only the first line of a fixed path; patch is not used. Spaces are removed, then the
+    ''' Reads only the first line of a fixed file; path is not used. Spaces are removed, then the
     ''' line splits on "-": "server-TYPE" gives the server and TYPE. A missing or blank type becomes
     ''' NORMAL.
     ''' </summary>
-    Public Sub Consulta_TXT(ByVal patch As String)
+    Public Sub Consulta_TXT(ByVal path As String)
 
         Dim lector_txt As System.IO.StreamReader = Nothing
 
@@ -64,7 +64,7 @@ Public Class Classlogin
     ''' Overwrites the whole file with the text box value, so a printer type survives only if the
     ''' box holds it after a "-".
     ''' </summary>
-    Sub Genera_TXT(ByVal patch As String)
+    Sub Genera_TXT(ByVal path As String)
         Dim txt As String
 
         txt = FormLogin.ServerTextBox.Text
