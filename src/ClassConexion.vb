@@ -631,7 +631,7 @@ Public Class ClassConexion
                                 ' Branch order matters. Rows with pasoporel 0 and notebajes 1
                                 ' count toward mostrador before the two telephone branches can
                                 ' take them. Received rows count only when diferencia is at or
-                                ' below CInt(minutosAviso) converted to seconds.
+                                ' below minutosAviso converted to seconds.
                                 ' Values other than 0 and 1 are not counted.
                                 For Each venta As DataRow In tablaPendientes.Rows
 
@@ -639,7 +639,7 @@ Public Class ClassConexion
                                         pendMostrador += 1
                                         mostrarAlerta = True
                                     ElseIf venta("pasoporel") = 1 And venta("recibido") = 1 Then
-                                        If venta("diferencia") <= CInt(minutosAviso) * 60 Then
+                                        If venta("diferencia") <= minutosAviso * 60 Then
                                             pendMostrador += 1
                                             mostrarAlerta = True
                                         End If
@@ -647,7 +647,7 @@ Public Class ClassConexion
                                         pendMostrador += 1
                                         mostrarAlerta = True
                                     ElseIf venta("pasoporel") = 0 And venta("recibido") = 1 And venta("notebajes") = 1 Then '0,1,1
-                                        If venta("diferencia") <= CInt(minutosAviso) * 60 Then
+                                        If venta("diferencia") <= minutosAviso * 60 Then
                                             pendMostrador += 1
                                             mostrarAlerta = True
                                         End If
@@ -655,7 +655,7 @@ Public Class ClassConexion
                                         pendTelefono += 1
                                         mostrarAlerta = True
                                     ElseIf venta("pasoporel") = 0 And venta("recibido") = 1 Then ' 0, 1
-                                        If venta("diferencia") <= CInt(minutosAviso) * 60 Then
+                                        If venta("diferencia") <= minutosAviso * 60 Then
                                             pendTelefono += 1
                                             mostrarAlerta = True
                                         End If

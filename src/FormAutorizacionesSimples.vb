@@ -331,7 +331,7 @@ Public Class FormAutorizacionesSimples
                 Case "REPARTIDOR"
                     Dim operativoRepartidor As String = cnx.DevolverCAMPO(Name, "SELECT VALOR FROM configuracionesauditoria WHERE CONFIGURACION = 'OPERATIVO COMO REPARTIDOR';")
 
-                    If operativoRepartidor = CStr("0") Then
+                    If operativoRepartidor = "0" Then
                         If bandera Then
                             rs = cnx.consulta(" SELECT u.id_usuario, u.id_sucursal FROM usuario u " &
                                 " INNER JOIN tipousuario tu on (u.id_tipousuario = tu.id_tipousuario) " &
@@ -379,7 +379,7 @@ Public Class FormAutorizacionesSimples
                             End If
                         End If
 
-                        If operativoRepartidor = CStr("0") Then
+                        If operativoRepartidor = "0" Then
                             IDRepartidor = rs.GetValue(0)
                             IDRepartidorSuc = rs.GetValue(1)
                         Else

@@ -225,7 +225,7 @@ Public Class FormConsultaSaldosRepartidor
             If TxtTotalEfectivo.Text = "" Then
                 TxtTotalEfectivo.Text = ralationTotalPedidosEspecialEfectivo
             Else
-                TxtTotalEfectivo.Text = CDec(TxtTotalEfectivo.Text) + CDec(ralationTotalPedidosEspecialEfectivo)
+                TxtTotalEfectivo.Text = CDec(TxtTotalEfectivo.Text) + ralationTotalPedidosEspecialEfectivo
             End If
 
             txtTotalTarjeta.Text = cnx.DevolverCAMPO(Me.Name, "select sum(vdp.importereal) from venta v inner join ventadetallepago vdp on (vdp.id_venta=v.id_venta and vdp.id_ventasucursal=v.id_sucursal) where v.status = 1 And vdp.status = 1 and date(v.fechaalta)=curdate() and v.id_tipoventa = (select id_tipoventa from tipoventa where status=1 and domicilio=1) and vdp.id_tipopagoventa=2 and todopagado=0 and v.id_sucursal='" & IDSucursal & "';")
@@ -235,7 +235,7 @@ Public Class FormConsultaSaldosRepartidor
             If txtTotal.Text = "" Then
                 txtTotal.Text = ralationTotalPedidosEspecialEfectivo
             Else
-                txtTotal.Text = CDec(txtTotal.Text) + CDec(ralationTotalPedidosEspecialEfectivo)
+                txtTotal.Text = CDec(txtTotal.Text) + ralationTotalPedidosEspecialEfectivo
             End If
 
             ' Cleared after the load so a later Retiro cannot reuse a driver chosen before the

@@ -72,11 +72,11 @@ Public Class FormCorteParcial
                     End If
                     reader2.Close()
                     cnx.Desconecta()
-                    txtDiferenciaNTB.Text = Format(CDec(difNoTeBajes), "#0.00")
+                    txtDiferenciaNTB.Text = Format(difNoTeBajes, "#0.00")
                 End If
 
                 txtTotalGasto.Text = gastos
-                txtDiferenciaM.Text = Format(CDec(dif), "#0.00")
+                txtDiferenciaM.Text = Format(dif, "#0.00")
 
                 If dif > 0 Then
                     cnx.manipuladorDatos("insert into faltante set id_sucursal='" & IDSucursal & "', cantidad='" & dif & "', id_usuario='" & Trim(lbIDusuario.Text) & "', id_usuariosucursal='" & Trim(lbIDusuariosucursal.Text) & "', id_sucursalfaltante='" & IDSucursal & "', observacionfaltante='SOBRANTE DE CORTE DE CAJA',fechafaltante=now(), cobrado=1,fechaalta=now(),status=1,sobrante=1;", False)
