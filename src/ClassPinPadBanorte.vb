@@ -221,65 +221,65 @@ Public Class ClassPinPadBanorte
             ' The argument order must match the column order of dtRespuestaPinpad. Rows.Add fills
             ' columns by position.
             dtRespuesta.Rows.Add(msj.ToString,
-                                 msj_error.ToString.ToString,
-                                 texto.ToString.ToString,
-                                 afiliacion.ToString.ToString,
-                                 numero_control.ToString.ToString,
-                                 tipo_tarjeta.ToString.ToString,
-                                 marca_tarjeta.ToString.ToString,
-                                 banco_emisor.ToString.ToString,
-                                 resultado_aprobacion.ToString.ToString,
-                                 codigo_aprobacion.ToString.ToString,
-                                 fecha_solicitud.ToString.ToString,
-                                 fecha_respuesta_cte.ToString.ToString,
-                                 fecha_respuesta_banco.ToString.ToString,
-                                 bin.ToString.ToString,
-                                 PAN.ToString.ToString,
-                                 fecha_expiracion.ToString.ToString,
-                                 entry_mode.ToString.ToString,
-                                 comm.ToString.ToString,
-                                 referenciaBanorte.ToString.ToString)
+                                 msj_error.ToString,
+                                 texto.ToString,
+                                 afiliacion.ToString,
+                                 numero_control.ToString,
+                                 tipo_tarjeta.ToString,
+                                 marca_tarjeta.ToString,
+                                 banco_emisor.ToString,
+                                 resultado_aprobacion.ToString,
+                                 codigo_aprobacion.ToString,
+                                 fecha_solicitud.ToString,
+                                 fecha_respuesta_cte.ToString,
+                                 fecha_respuesta_banco.ToString,
+                                 bin.ToString,
+                                 PAN.ToString,
+                                 fecha_expiracion.ToString,
+                                 entry_mode.ToString,
+                                 comm.ToString,
+                                 referenciaBanorte.ToString)
 
             ' Log text only. It shows the PAN except its last four characters and hides the expiry
             ' date entirely.
             Dim respuesta As String = "Resultado Payw: " & msj.ToString & vbNewLine &
-                "Payw Code: " & msj_error.ToString.ToString & vbNewLine &
-                "Texto: " & texto.ToString.ToString & vbNewLine &
-                "Afiliacion: " & afiliacion.ToString.ToString & vbNewLine &
-                "Numero Control: " & numero_control.ToString.ToString & vbNewLine &
-                "Tipo Tarjeta: " & tipo_tarjeta.ToString.ToString & vbNewLine &
-                "Marca Tarjeta: " & marca_tarjeta.ToString.ToString & vbNewLine &
-                "Banco Emisor: " & banco_emisor.ToString.ToString & vbNewLine &
-                "Resultado Aut: " & resultado_aprobacion.ToString.ToString & vbNewLine &
-                "Codigo Aut: " & codigo_aprobacion.ToString.ToString & vbNewLine &
-                "Fecha Solicitud Aut: " & fecha_solicitud.ToString.ToString & vbNewLine &
-                "Fecha Respuesta Cte: " & fecha_respuesta_cte.ToString.ToString & vbNewLine &
-                "Fecha Respuesta Aut: " & fecha_respuesta_banco.ToString.ToString & vbNewLine &
-                "BIN: " & bin.ToString.ToString & vbNewLine &
+                "Payw Code: " & msj_error.ToString & vbNewLine &
+                "Texto: " & texto.ToString & vbNewLine &
+                "Afiliacion: " & afiliacion.ToString & vbNewLine &
+                "Numero Control: " & numero_control.ToString & vbNewLine &
+                "Tipo Tarjeta: " & tipo_tarjeta.ToString & vbNewLine &
+                "Marca Tarjeta: " & marca_tarjeta.ToString & vbNewLine &
+                "Banco Emisor: " & banco_emisor.ToString & vbNewLine &
+                "Resultado Aut: " & resultado_aprobacion.ToString & vbNewLine &
+                "Codigo Aut: " & codigo_aprobacion.ToString & vbNewLine &
+                "Fecha Solicitud Aut: " & fecha_solicitud.ToString & vbNewLine &
+                "Fecha Respuesta Cte: " & fecha_respuesta_cte.ToString & vbNewLine &
+                "Fecha Respuesta Aut: " & fecha_respuesta_banco.ToString & vbNewLine &
+                "BIN: " & bin.ToString & vbNewLine &
                 "PAN: " & enmascararDato(PAN.ToString, 4) & vbNewLine &
                 "Fecha Exp: " & enmascararDato(fecha_expiracion.ToString, 0) & vbNewLine &
-                "Entry Mode: " & entry_mode.ToString.ToString & vbNewLine &
-                "Comm: " & comm.ToString.ToString & vbNewLine &
-                "Referencia: " & referenciaBanorte.ToString.ToString
+                "Entry Mode: " & entry_mode.ToString & vbNewLine &
+                "Comm: " & comm.ToString & vbNewLine &
+                "Referencia: " & referenciaBanorte.ToString
 
             ' Any non-empty Payw code opens a modal notice, which blocks the calling thread until
             ' the cashier closes it. Logging and the return happen only after that.
-            If msj_error.ToString.ToString <> "" Then
+            If msj_error.ToString <> "" Then
                 Dim codigoError As Integer
                 Dim validaErrorBanorte As Boolean = False
                 ' A non-numeric code skips the lookup and is reported as unknown. Stored codes are
                 ' negated before comparison: a reply code of 5 matches a stored CODIGO of -5.
-                If Integer.TryParse(msj_error.ToString.ToString, codigoError) Then
+                If Integer.TryParse(msj_error.ToString, codigoError) Then
                     validaErrorBanorte = cnx.devolverRegistro("ClassPinPadBanorte", "SELECT ID_PINPADLISTAERRORES FROM PINPADLISTAERRORES WHERE (CODIGO)*-1 = " & codigoError.ToString & ";")
                 End If
                 If validaErrorBanorte = True Then
                     Dim avisoPinPad As New FormAvisoPinPad
-                    avisoPinPad.lblRespuesta.Text = texto.ToString.ToString
+                    avisoPinPad.lblRespuesta.Text = texto.ToString
                     avisoPinPad.ShowDialog()
                     avisoPinPad.Dispose()
                 Else
                     Dim avisoPinPad As New FormAvisoPinPad
-                    avisoPinPad.lblRespuesta.Text = "CODIGO DESCONOCIDO: " & msj_error.ToString.ToString & vbNewLine & texto.ToString.ToString
+                    avisoPinPad.lblRespuesta.Text = "CODIGO DESCONOCIDO: " & msj_error.ToString & vbNewLine & texto.ToString
                     avisoPinPad.ShowDialog()
                     avisoPinPad.Dispose()
                 End If
