@@ -781,45 +781,36 @@ Public Class ClassFunciones
         ' Parsing uses the current culture. Text that is not a date throws FormatException to the
         ' caller.
         Dim Fechatmp1 As Date = Convert.ToDateTime(Fechatmp)
-        Dim fecha As String
 
         ' For 7 May 2013 14:05:09 this gives "2013-05-07", the DATE form MySQL accepts.
-        fecha = String.Format("{0:yyyy-MM-dd}", Fechatmp1)
-        Return fecha
+        Return String.Format("{0:yyyy-MM-dd}", Fechatmp1)
     End Function
     'Convertir Fehas a Mysql 
     Public Function ConvertirFechaHoraaMysql(ByVal Fechatmp As String) As String
         Dim Fechatmp1 As Date = Convert.ToDateTime(Fechatmp)
-        Dim fecha As String
 
         ' For 7 May 2013 14:05:09 this gives "2013-05-07 14:05:09", in 24-hour DATETIME form.
-        fecha = String.Format("{0:yyyy-MM-dd HH:mm:ss}", Fechatmp1)
-        Return fecha
+        Return String.Format("{0:yyyy-MM-dd HH:mm:ss}", Fechatmp1)
     End Function
     Public Function ConvertirFechaHoraparaLog(ByVal Fechatmp As String) As String
         Dim Fechatmp1 As Date = Convert.ToDateTime(Fechatmp)
-        Dim fecha As String
 
         ' Same as the MySQL form but with no colons, so "2013-05-07 140509" can be used in a
         ' Windows file name.
-        fecha = String.Format("{0:yyyy-MM-dd HHmmss}", Fechatmp1)
-        Return fecha
+        Return String.Format("{0:yyyy-MM-dd HHmmss}", Fechatmp1)
     End Function
 
 
     Public Function ConvertirHoraaMysql(ByVal Fechatmp As String) As String
         Dim Fechatmp1 As Date = Convert.ToDateTime(Fechatmp)
-        Dim fecha As String
 
         ' Only hours and minutes in 24-hour form, so 14:05:09 becomes "14:05".
-        fecha = String.Format("{0:HH:mm}", Fechatmp1)
-        Return fecha
+        Return String.Format("{0:HH:mm}", Fechatmp1)
     End Function
 
     'Cargar imagenes al grid
     Public Function Bytes_Imagen(ByVal Imagen As Byte()) As Drawing.Image
         Dim mstream As System.IO.MemoryStream
-        Dim img As Image
 
         Try
             ' A Nothing array or bytes that are not a readable image both return Nothing.
@@ -827,8 +818,7 @@ Public Class ClassFunciones
                 mstream = New System.IO.MemoryStream(Imagen)
                 ' GDI+ needs the source stream to stay open for the whole life of an image made
                 ' with FromStream, so mstream is left undisposed here.
-                img = Image.FromStream(mstream)
-                Return img
+                Return Image.FromStream(mstream)
             End If
 
             Return Nothing
@@ -843,7 +833,6 @@ Public Class ClassFunciones
 
 
         Dim fechaTmp As String = ""
-        Dim fechaRes As String = ""
         ' The LongDate text depends on the current culture. The Mid keeps what follows the first
         ' ", ", so "jueves, 7 de mayo de 2013" becomes "7 de mayo de 2013". With no comma, InStr
         ' gives 0, Mid starts at 2, and only the first character is dropped.
@@ -854,10 +843,7 @@ Public Class ClassFunciones
         fechaTmp = Mid(fechaTmp, InStr(fechaTmp, ",") + 2, Len(fechaTmp))
 
 
-        fechaRes = fechaTmp
-
-
-        Return fechaRes
+        Return fechaTmp
 
     End Function
 
@@ -1298,12 +1284,10 @@ Public Class ClassFunciones
 
 
     Public Function verificarUsaPantalla() As Boolean
-        Dim res As Boolean = False
         Dim cnx As New ClassConexion
         Try
             ' Only an active branch row is read. Any error gives False.
-            res = cnx.DevolverCAMPO("ClassFunciones_VerificaUsoPantalla", "SELECT USAPANTALLA FROM SUCURSAL WHERE ID_SUCURSAL=" & IDSucursal & " AND ACTIVA=1;")
-            Return res
+            Return cnx.DevolverCAMPO("ClassFunciones_VerificaUsoPantalla", "SELECT USAPANTALLA FROM SUCURSAL WHERE ID_SUCURSAL=" & IDSucursal & " AND ACTIVA=1;")
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassFunciones", "verificarUsaPantalla()")
             Return False
@@ -1427,11 +1411,9 @@ Public Class ClassFunciones
         Return result
     End Function
     Public Function gridAdatatable2(ByVal dgt As DataGridView) As DataTable
-        Dim resultado As New DataTable()
         ' This returns the grid's own bound DataTable, not a copy. Changes to the result show up
         ' in the grid. A DataSource that is not a DataTable makes the cast throw.
-        resultado = CType(dgt.DataSource, DataTable)
-        Return resultado
+        Return CType(dgt.DataSource, DataTable)
     End Function
 
     Public Sub SinPunto(ByVal e As System.Windows.Forms.KeyPressEventArgs)
