@@ -98,7 +98,6 @@ Public Class ClassComplentosPedido
         Dim ArticulosNoSubirVencidos As String
         Dim articulosExcluidos As String
         Dim comando As MySqlCommand
-        Dim dr As MySqlDataReader
         Dim campoExistencia As String
         Try
             If IDArticulo <> "" Then
@@ -173,9 +172,8 @@ Public Class ClassComplentosPedido
             cnx.Conecta()
 
             comando = New MySqlCommand(consulta, cnx.conexion)
-            dr = comando.ExecuteReader
 
-            Return dr
+            Return comando.ExecuteReader
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassComplentosPedido", "getInformacionPedido")
             Return Nothing
@@ -545,14 +543,12 @@ DROP TABLE IF EXISTS `TablaCantidadArticuloFecha`;"
     Public Function ReturnArticulosAumento(ByVal IDAumento As String) As MySqlDataReader
         Dim comando As MySqlCommand
         Dim consulta As String
-        Dim dr As MySqlDataReader
         Try
             consulta = "SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = @IDAumento AND status = 1 ORDER BY id_articulo"
             cnx.Conecta()
             comando = New MySqlCommand(consulta, cnx.conexion)
             comando.Parameters.AddWithValue("@IDAumento", IDAumento)
-            dr = comando.ExecuteReader
-            Return dr
+            Return comando.ExecuteReader
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassComplementosPedido", "ReturnArticulosAumento")
             Return Nothing

@@ -117,8 +117,7 @@ Public Class ClassConexion
     Public Function consulta(ByVal sentenciaSql As String) As MySqlDataReader
         Conecta()
         'Función que realiza el proceso de consulta Select del Sql
-        Dim readerComando As MySqlDataReader = creadorSentencia(sentenciaSql).ExecuteReader
-        Return readerComando
+        Return creadorSentencia(sentenciaSql).ExecuteReader
 
     End Function
 
@@ -310,8 +309,7 @@ Public Class ClassConexion
     ''' </summary>
     Public Function consultaFUNCTION(ByVal sentenciaSql As String) As MySqlDataReader
         'Función que realiza el proceso de consulta Select del Sql
-        Dim readerComando As MySqlDataReader = creadorSentencia(sentenciaSql).ExecuteReader
-        Return readerComando
+        Return creadorSentencia(sentenciaSql).ExecuteReader
     End Function
 
     Public Sub PermisosBotones(ByVal Forma As Form, ByVal Insertar As ToolStripButton, ByVal Guardar As ToolStripButton, ByVal Eliminar As ToolStripButton, ByVal Excel As ToolStripButton)

@@ -92,9 +92,7 @@ Public Class ClassPedidoAutomaticoAceite
 
     Private Function correos() As String
         Try
-            Dim corre As String
-            corre = cnx.DevolverCAMPO("", "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'CORREO AVISO ACEITE';")
-            Return corre
+            Return cnx.DevolverCAMPO("", "SELECT valor FROM configuracionesauditoria WHERE configuracion = 'CORREO AVISO ACEITE';")
 
         Catch ex As Exception
             cnx.Log(ex.Message, "correos", "correos")

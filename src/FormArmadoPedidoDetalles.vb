@@ -281,11 +281,9 @@ Public Class FormArmadoPedidoDetalles
     ''' conversion. For example, 1970-01-02 00:00 gives 86400.
     ''' </summary>
     Public Shared Function GetUnixTimestamp(ByVal Timestamp As DateTime) As Double
-        Dim UnixTimestamp As Double
         Dim ComparedDate As DateTime = New DateTime(1970, 1, 1, 0, 0, 0, 0)
         Dim timespan As TimeSpan = (Timestamp - ComparedDate)
-        UnixTimestamp = timespan.TotalSeconds
-        Return UnixTimestamp
+        Return timespan.TotalSeconds
     End Function
 
 End Class
