@@ -400,7 +400,7 @@ Public Class BusquedaGrid
                     FormFaltantesSucursal.lbIDusuariosucursal.Text = IDColumnSuc()
                     Me.closeList()
                     Exit Sub
-                ElseIf Me.Forma = 34 Then
+                ElseIf Me.Forma = enumFormasBuscar.NIVELES_PRODUCCION Then
                     FormNivelesProduccion.lblIdNivelesProduccion.Text = IDColumn
                     .Text = ValueColumn
                 ElseIf Me.Forma = 35 Then

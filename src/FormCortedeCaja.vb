@@ -324,7 +324,7 @@ Public Class FormCortedeCaja
 
 
             '*** ENVIO DE SUCESOS
-            If dia = 6 Then
+            If dia = DayOfWeek.Saturday Then
                 dtdiasem = cnx.DataTable("Select ID_Suceso, su.ID_Sucursal, Sistema, s.nombre as Sucursal, procedimiento, su.detalles, u.nombre as Usuario, su.fechaalta From Sucesos su inner join sucursal s on su.id_sucursal = s.id_sucursal inner join usuario u on su.id_usuario = u.id_usuario and su.id_usuariosucursal = u.id_sucursal inner join criterios_aceptacion ca on su.id_criterioaceptacion = ca.id_criterioaceptacion Where enviado = 0 and ca.tipo_informe in ('DIARIO', 'SEMANAL');")
                 susceso = "Informe Semanal y Diario de Sucesos"
             Else
