@@ -554,10 +554,10 @@ Public Class FormAltaUsuarios
         LlenarComboPerfil()
     End Sub
     Private Sub FormAltaUsuarios_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyValue = 27 Then
+        If e.KeyValue = Keys.Escape Then
             TSSalir_Click(sender, e)
         End If
-        If e.KeyValue = 120 Then
+        If e.KeyValue = Keys.F9 Then
             If TSInsertar.Visible And TSInsertar.Enabled Then TSInsertar_Click(sender, e) Else If TSGuardar.Visible And TSGuardar.Enabled Then TSGuardar_Click(sender, e)
         End If
     End Sub

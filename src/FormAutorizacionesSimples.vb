@@ -9,7 +9,7 @@ Public Class FormAutorizacionesSimples
 
 
     Private Sub txtUsuario_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtUsuario.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If Trim(txtUsuario.Text) = "" Then
                 txtUsuario.Focus()
                 ShowMsg("FAVOR DE INGRESAR SU USUARIO", ShowMsgImage.Alert)

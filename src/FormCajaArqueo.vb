@@ -9,7 +9,7 @@ Public Class FormCajaArqueo
     End Sub
 
     Private Sub FormCajaArqueo_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyValue = 27 Then
+        If e.KeyValue = Keys.Escape Then
             Me.Close()
         End If
     End Sub

@@ -9,7 +9,7 @@ Public Class FormConsultaPedidos
 
     Private Sub FormConsultaPedidos_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview lets the form see Escape (27) before the focused control does.
-        If e.KeyValue = 27 Then
+        If e.KeyValue = Keys.Escape Then
             Me.Close()
         End If
     End Sub
@@ -109,8 +109,7 @@ Public Class FormConsultaPedidos
 
     Private Sub listaPedidos_KeyDown(sender As Object, e As KeyEventArgs) Handles listaPedidos.KeyDown
         Try
-            ' 13 is the Enter key.
-            If e.KeyValue = 13 Then
+            If e.KeyValue = Keys.Enter Then
                 MostrarPedido(listaPedidos.SelectedValue)
             End If
 

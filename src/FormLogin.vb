@@ -277,7 +277,7 @@ Public Class FormLogin
     End Sub
 
     Private Sub UsernameTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles UsernameTextBox.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If Trim(UsernameTextBox.Text) = "" Then
                 UsernameTextBox.Focus()
                 ShowMessage.ShowMsg("FAVOR DE INGRESAR SU USUARIO", ShowMsgImage.Alert)
@@ -288,7 +288,7 @@ Public Class FormLogin
     End Sub
 
     Private Sub PasswordTextBox_KeyPress(sender As Object, e As KeyPressEventArgs) Handles PasswordTextBox.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             If Trim(PasswordTextBox.Text) = "" Then
                 PasswordTextBox.Focus()
                 ShowMessage.ShowMsg("FAVOR DE INGRESAR SU CONTRASEÑA", ShowMsgImage.Alert)
