@@ -126,7 +126,7 @@ Public Class FormCompraProveedor
         ' The column is checked again here because DataGridView reuses one editing TextBox for all
         ' text columns. Keys are limited to digits, backspace and a single decimal point.
         If columna = 2 Or columna = 3 Then
-            Dim key As Char = CType(e.KeyChar, Char)
+            Dim key As Char = e.KeyChar
             Dim txt As TextBox = CType(sender, TextBox)
             If (Char.IsNumber(key) Or key = ChrW(Keys.Back)) Or (key = "." And Not txt.Text.Contains(".")) Then
                 e.Handled = False
