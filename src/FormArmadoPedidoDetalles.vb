@@ -131,7 +131,7 @@ Public Class FormArmadoPedidoDetalles
     Sub consultaDetallesVenta()
         Try
             Dim Reader As MySqlDataReader
-            Dim IDvandatdetalle As Integer
+            Dim IDventadetalle As Integer
             CrearDataTableVenta()
             If Trim(lbIdVenta.Text) <> "" Then
                 '===================================================================================================
@@ -164,7 +164,7 @@ Public Class FormArmadoPedidoDetalles
                 ' before this loop runs, so one reader is never left open while the sub-item query
                 ' starts.
                 For Each venta As DataRow In VentaTableSub.Rows
-                    IDvandatdetalle = venta.Item(0)
+                    IDventadetalle = venta.Item(0)
                     ' Main item rows carry COMPUESTO 0, which colorearGrid compares.
                     VentaTable.Rows.Add(venta.Item(0), venta.Item(1), venta.Item(2), venta.Item(3), venta.Item(4), venta.Item(5), venta.Item(6))
                     '===================================================================================================
@@ -173,7 +173,7 @@ Public Class FormArmadoPedidoDetalles
                     Reader = cnx.consulta("select vds.id_ventadetalle, vds.cantidad, vds.id_articulo, a.nombre, vds.observacion,vds.cambio " &
                                         " from ventadetallesub vds " &
                                         " inner join articulo a on (a.id_articulo = vds.id_articulo) " &
-                                        " where vds.id_ventadetalle='" & IDvandatdetalle & "'" &
+                                        " where vds.id_ventadetalle='" & IDventadetalle & "'" &
                                         " and vds.id_sucursal='" & IDSucursal & "' and vds.status=1;")
                     If Reader.HasRows Then
                         While Reader.Read

@@ -263,7 +263,7 @@ Public Class FormCorteParcial
 
 
     Private Sub FormCorteParcial_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-        Dim idU As String = ""
+        Dim fechaTurno As String = ""
         Try
             txtDiferenciaM.Text = ""
             txtTotalGasto.Text = "0.00"
@@ -280,8 +280,8 @@ Public Class FormCorteParcial
             End If
 
             lbFecha.Text = cnx.DevolverCAMPO(Me.Name, "select fechaalta from cajaturno where status=1 and date(fechaalta)=date(now()) and id_cajaturno='" & ID_TURNO & "' and id_sucursal='" & ID_TURNOSUCURSAL & "' and finturno=0; ")
-            idU = funciones.ConvertirFechaHoraaMysql(lbFecha.Text)
-            If Trim(idU).Length > 0 Then
+            fechaTurno = funciones.ConvertirFechaHoraaMysql(lbFecha.Text)
+            If Trim(fechaTurno).Length > 0 Then
                 TSGuardar.Visible = True
                 Dim con10 As MySqlDataReader = cnx.consulta("select c.id_usuario,c.id_usuariosucursal, concat(nombre,' ',ifnull(u.apellido,'')) as usuario from cajaturno c inner join usuario u on (u.id_usuario=c.id_usuario and u.id_sucursal=c.id_usuariosucursal) where date(c.fechaalta)=date(now()) and c.id_sucursal='" & IDSucursal & "' and c.id_cajaturno='" & ID_TURNO & "' and c.id_sucursal='" & ID_TURNOSUCURSAL & "' and c.status=1 and c.finturno=0;")
                 If con10.HasRows Then
