@@ -91,17 +91,17 @@ Public Class FormChecadorSucursal
             End If
         End If
     End Sub
-    Public Function mostrarimagen(ByVal val1 As Array, ByVal val2 As String, ByVal val3 As String)
+    Public Function mostrarimagen(ByVal imagen As Array, ByVal nombre As String, ByVal cumpleanos As String)
         Try
             Dim dFechahoy As Date = cnx.DevolverCAMPO(Me.Name, "SELECT CURRENT_DATE();")
             CheckForIllegalCrossThreadCalls = False
-            If val1 IsNot DBNull.Value Then
-                foto.Image = funciones.Bytes_Imagen(val1)
+            If imagen IsNot DBNull.Value Then
+                foto.Image = funciones.Bytes_Imagen(imagen)
             Else
                 foto.Image = My.Resources.perfil
             End If
-            lblNombre.Text = val2
-            If dFechahoy = CDate(val3) Then
+            lblNombre.Text = nombre
+            If dFechahoy = CDate(cumpleanos) Then
                 lblCumple.Text = "¡ FELIZ CUMPLEAÑOS !"
             Else
                 lblCumple.Text = ""
