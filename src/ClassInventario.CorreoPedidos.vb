@@ -45,9 +45,9 @@ Partial Public Class ClassInventario
                                 & "<td>TOTAL</td> " _
                                 & "</tr>"
 
-                    ' dr restarts at 1 for each order, so every table's first detail row is light
-                    ' blue and the second yellow.
-                    Dim dr As Integer = 1
+                    ' numFila restarts at 1 for each order, so every table's first detail row is
+                    ' light blue and the second yellow.
+                    Dim numFila As Integer = 1
 
                     ' Quantities with no fractional part are truncated to integers and others to
                     ' three decimals, so 5.000 shows as 5 and 2.5 as 2.500. Lines with cantidad
@@ -62,7 +62,7 @@ Partial Public Class ClassInventario
                     If reader.HasRows Then
                         While reader.Read
 
-                            If dr Mod 2 = 0 Then
+                            If numFila Mod 2 = 0 Then
                                 strFila &= "<tr style=""background-color:#FFC"">"
 
                             Else
@@ -75,7 +75,7 @@ Partial Public Class ClassInventario
                                        & "<td>" & reader.GetValue(2) & "</td>" _
                                         & "<td>" & reader.GetValue(3) & "</td>" _
                                         & "</tr>"
-                            dr += 1
+                            numFila += 1
                         End While
 
 

@@ -9,7 +9,7 @@ Partial Public Class ClassInventario
     Public Function inventarioFisico(ByVal fechaInventario As String, ByVal sucursal As Integer) As ArrayList
         Dim InventarioInicial As String = ""
         Dim id_sucursal As Integer
-        Dim c As MySqlDataReader
+        Dim reader As MySqlDataReader
         Dim lista As New ArrayList
         Dim linea As String = ""
         Dim val As Integer
@@ -51,7 +51,7 @@ Partial Public Class ClassInventario
                 ' they combine. Positions matter as well: DIFERENCIA is column 15 and l.linea is
                 ' column 16, and both are read by index below. The SOBRANTE and FALTANTE text sits
                 ' inside a SQL comment and adds no columns.
-                c = cnx.consulta("SELECT " & InventarioInicial & " @ENTRADA := (SELECT IF(SUM(IMD.CANTIDAD) IS NULL,0,TRUNCATE(SUM(IMD.CANTIDAD),4)) " _
+                reader = cnx.consulta("SELECT " & InventarioInicial & " @ENTRADA := (SELECT IF(SUM(IMD.CANTIDAD) IS NULL,0,TRUNCATE(SUM(IMD.CANTIDAD),4)) " _
                                  & " FROM INVENTARIOMOVIMIENTO IM  " _
                                  & " INNER JOIN INVENTARIOMOVIMIENTODETALLE IMD ON (IMD.ID_INVENTARIOMOVIMIENTO = IM.ID_INVENTARIOMOVIMIENTO AND IMD.ID_INVENTARIOMOVIMIENTOSUCURSAL = IM.ID_SUCURSAL) " _
                                  & " WHERE(IM.ID_SUCURSAL = '" & id_sucursal & "' And IM.STATUS = 1 And IMD.STATUS = 1 And IMD.ID_ARTICULO = A.ID_ARTICULO) " _
@@ -148,8 +148,8 @@ Partial Public Class ClassInventario
                                  & " /*AND A.ID_TIPOINVENTARIO = (SELECT ID_TIPOINVENTARIO FROM TIPOINVENTARIO WHERE DIAS=1 AND STATUS=1 LIMIT 0,1)*/ " _
                                  & " ORDER BY /*IF(A.ID_FAMILIA IS NULL, A.ID_LINEA, F.ID_LINEA),*/ A.CLAVE ASC;")
 
-                If c.HasRows Then
-                    While c.Read
+                If reader.HasRows Then
+                    While reader.Read
                         ' DIFERENCIA is FISICO minus FINAL, and FINAL is TOTALDISPONIBLE minus
                         ' (sales + consumption + courtesy + transfers out + waste), plus
                         ' production gained, minus production used. Example: opening 10, purchases
@@ -157,8 +157,8 @@ Partial Public Class ClassInventario
                         ' then consumption 1, transfers out 2 and waste 1, so 17 - 13 = 4.
                         ' Production adds 4 and uses 1, so FINAL is 7. A physical count of 5 gives
                         ' DIFERENCIA -2, a shortage.
-                        If c.GetValue(15) < 0 Then
-                            linea = c.GetValue(16)
+                        If reader.GetValue(15) < 0 Then
+                            linea = reader.GetValue(16)
                             ' IndexOf keeps each line only once. Lines appear in the order of the
                             ' first shortage found, which follows A.CLAVE.
                             val = lista.IndexOf(linea)
@@ -168,7 +168,7 @@ Partial Public Class ClassInventario
                         End If
                     End While
                 End If
-                c.Close()
+                reader.Close()
                 cnx.Desconecta()
             End If
         Catch ex As MySql.Data.MySqlClient.MySqlException

@@ -349,7 +349,7 @@ Partial Public Class ClassInventario
         Dim sID_TABLA As String
         Dim sLote As String = ""
         Dim sCodigoBarra As String = ""
-        Dim iTipomovimiento As String
+        Dim tipoOperacion As String
         Try
             sTabla = ""
             sID_TABLA = ""
@@ -389,10 +389,10 @@ Partial Public Class ClassInventario
 
             ' TIPOOPERACION 2, or a production conversion, sends the price step down the exit path
             ' (MOVIMIENTOENTRADA 0). Any other type is costed as an entry.
-            iTipomovimiento = cnx.DevolverCAMPO("ClassInventario", " SELECT TIPOOPERACION from TIPOMOVIMIENTOINVENTARIO where  ID_TIPOMOVIMIENTOINVENTARIO = " & iID_TIPOMOVIMIENTOINVENTARIO & " ;")
+            tipoOperacion = cnx.DevolverCAMPO("ClassInventario", " SELECT TIPOOPERACION from TIPOMOVIMIENTOINVENTARIO where  ID_TIPOMOVIMIENTOINVENTARIO = " & iID_TIPOMOVIMIENTOINVENTARIO & " ;")
 
-            If iTipomovimiento IsNot DBNull.Value Or ProduccionConversion = True Then 'Agregado para quitar movimiento de produccion
-                If iTipomovimiento = 2 Or ProduccionConversion = True Then
+            If tipoOperacion IsNot DBNull.Value Or ProduccionConversion = True Then 'Agregado para quitar movimiento de produccion
+                If tipoOperacion = 2 Or ProduccionConversion = True Then
                     MovimientoInventarioPrecio(dCANTIDAD, Tabla, ID_Tabla, TablaDetallePrecio, 0)
                 Else
                     MovimientoInventarioPrecio(dCANTIDAD, Tabla, ID_Tabla, TablaDetallePrecio)
