@@ -1,7 +1,7 @@
 Imports MySql.Data.MySqlClient
 Partial Public Class ClassInventario
     Function ReporteInventarioFisicoEnGuardar(grid As DataGridView, gridInvFisico As DataGridView, fechaInventario As String, sucursal As Integer) As ArrayList
-        Dim sql As String, So As String = ""
+        Dim nombreArticulo As String, linea As String = ""
         Dim dtInventario As New DataTable("inventario"), dtCompras As New DataTable("compras")
         Dim dtVentasM As New DataTable("ventasM"), dtVentasT As New DataTable("ventasT")
         Dim dtVentasCortesia As New DataTable("ventasCortesia"), dtVentasConsumo As New DataTable("ventasConsumo")
@@ -11,8 +11,8 @@ Partial Public Class ClassInventario
         Dim sucursales As Integer
         Dim LineasDif As New ArrayList
         Dim fechaUltima As String = ""
-        Dim i, y As Integer
-        Dim dtdisp As New DataTable()
+        Dim i, indexlineas As Integer
+        Dim listaArticulosDif As New DataTable()
         Try
             sucursales = sucursal
             fechaInventario = MySqlHelper.EscapeString(If(fechaInventario, ""))
@@ -204,9 +204,9 @@ Partial Public Class ClassInventario
                 grid.DataSource = dtInventario
             End If
 
-            dtdisp.Columns.Add("ID")
-            dtdisp.Columns.Add("Dato")
-            dtdisp.Columns.Add("Diferencia")
+            listaArticulosDif.Columns.Add("ID")
+            listaArticulosDif.Columns.Add("Dato")
+            listaArticulosDif.Columns.Add("Diferencia")
             ' The list of product lines is built from the grid, not from dtInventario, so it
             ' reflects any values edited in the cells.
             If grid.RowCount > 0 Then
@@ -214,10 +214,10 @@ Partial Public Class ClassInventario
                     ' Any shortage, even a fractional one, adds its product line. The IndexOf
                     ' check keeps each line only once in the returned list.
                     If filas.Cells("diferencia").Value < 0 Then
-                        So = filas.Cells("linea").Value
-                        y = LineasDif.IndexOf(So)
-                        If y = -1 Then
-                            LineasDif.Add(So)
+                        linea = filas.Cells("linea").Value
+                        indexlineas = LineasDif.IndexOf(linea)
+                        If indexlineas = -1 Then
+                            LineasDif.Add(linea)
                         End If
                     End If
                     ' Both shortages and surpluses of at least one whole unit go into the detail
@@ -227,8 +227,8 @@ Partial Public Class ClassInventario
                         ' Cells(0) is the id_articulo column because it is the first column
                         ' selected at 103. The name is fetched again per article, once for each
                         ' listed row.
-                        sql = cnx.DevolverCAMPO("ClassInventario", "select nombre from articulo where id_articulo = " & filas.Cells(0).Value)
-                        dtdisp.Rows.Add(filas.Cells("id_articulo").Value, sql, filas.Cells("diferencia").Value)
+                        nombreArticulo = cnx.DevolverCAMPO("ClassInventario", "select nombre from articulo where id_articulo = " & filas.Cells(0).Value)
+                        listaArticulosDif.Rows.Add(filas.Cells("id_articulo").Value, nombreArticulo, filas.Cells("diferencia").Value)
                     End If
                 Next
             End If
@@ -239,7 +239,7 @@ Partial Public Class ClassInventario
         End Try
         ' This runs after the Try block, so the shared list is replaced on every call. After an
         ' error it may be empty or only partly filled.
-        FormMovimientoInventarioSalida.DTListaArticulosDif = dtdisp
+        FormMovimientoInventarioSalida.DTListaArticulosDif = listaArticulosDif
         Return LineasDif
     End Function
 

@@ -16,7 +16,7 @@ Partial Public Class ClassInventario
         Dim tablaVentasT As New DataTable("ventasT")
         Dim tablaVentasCortesia As New DataTable("ventasCortesia")
         Dim tablaVentasConsumo As New DataTable("ventasConsumo")
-        Dim tablaTraspasosAlida As New DataTable("traspasosalida")
+        Dim tablaTraspasosSalida As New DataTable("traspasosalida")
         Dim tablaTraspasosEntrada As New DataTable("traspasoentrada")
         Dim tablaMerma As New DataTable("merma")
         Dim tablaProduccionAumenta As New DataTable("produccionaumenta")
@@ -80,7 +80,7 @@ Partial Public Class ClassInventario
             tablaVentasT.Rows.Clear()
             tablaVentasConsumo.Rows.Clear()
             tablaVentasCortesia.Rows.Clear()
-            tablaTraspasosAlida.Rows.Clear()
+            tablaTraspasosSalida.Rows.Clear()
             tablaTraspasosEntrada.Rows.Clear()
             tablaMerma.Rows.Clear()
             tablaProduccionAumenta.Rows.Clear()
@@ -215,7 +215,7 @@ Partial Public Class ClassInventario
                   " inner join inventariomovimientodetalle imd on (imd.id_inventariomovimiento = im.id_inventariomovimiento and imd.id_inventariomovimientosucursal = im.id_sucursal)" &
                   " where im.id_sucursal = '" + CStr(sucAnterior) + "' And im.status = 1 And imd.status = 1 And im.id_tipomovimientoinventario = 2 and date(im.fechaalta)=date('" + fechaInventario + "')" &
                   " group by imd.id_articulo;")
-                tablaTraspasosAlida = cnx.DataTable("select imd.id_articulo,ifnull(sum(imd.cantidad),0)  as cantidad" &
+                tablaTraspasosSalida = cnx.DataTable("select imd.id_articulo,ifnull(sum(imd.cantidad),0)  as cantidad" &
                  " from inventariomovimiento im " &
                  " inner join inventariomovimientodetalle imd on (imd.id_inventariomovimiento = im.id_inventariomovimiento and imd.id_inventariomovimientosucursal = im.id_sucursal) " &
                  " where im.id_sucursal = '" + CStr(sucAnterior) + "' and im.status = 1 and imd.status = 1 and im.id_tipomovimientoinventario =1 and date(im.fechaalta) =date('" + fechaInventario + "')" &
@@ -248,67 +248,67 @@ Partial Public Class ClassInventario
                 ' loop assigns the value rather than adding to it. A negative position is skipped,
                 ' so movements for articles outside the listed inventory are not shown.
                 For Each fila As DataRow In tablaCompras.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("Compras", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("Compras", pos).Value = fila("cantidad")
                     End If
                 Next
                 For Each fila As DataRow In tablaVentasM.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("Mostrador", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("Mostrador", pos).Value = fila("cantidad")
                     End If
                 Next
                 For Each fila As DataRow In tablaVentasT.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("Telefono", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("Telefono", pos).Value = fila("cantidad")
                     End If
                 Next
                 For Each fila As DataRow In tablaVentasConsumo.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("Consumo", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("Consumo", pos).Value = fila("cantidad")
                     End If
                 Next
 
                 For Each fila As DataRow In tablaVentasCortesia.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("Cortesia", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("Cortesia", pos).Value = fila("cantidad")
                     End If
                 Next
 
                 For Each fila As DataRow In tablaTraspasosEntrada.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("TraspasoEntrada", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("TraspasoEntrada", pos).Value = fila("cantidad")
                     End If
                 Next
-                For Each fila As DataRow In tablaTraspasosAlida.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("TraspasoSalida", fila1).Value = fila("cantidad")
+                For Each fila As DataRow In tablaTraspasosSalida.Rows
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("TraspasoSalida", pos).Value = fila("cantidad")
                     End If
                 Next
 
                 For Each fila As DataRow In tablaMerma.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("Merma", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("Merma", pos).Value = fila("cantidad")
                     End If
                 Next
                 For Each fila As DataRow In tablaProduccionAumenta.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("ProduccionAumenta", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("ProduccionAumenta", pos).Value = fila("cantidad")
                     End If
                 Next
 
                 For Each fila As DataRow In tablaProduccionDisminuye.Rows
-                    Dim fila1 As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
-                    If fila1 >= 0 Then
-                        grid.Item("ProduccionDisminuye", fila1).Value = fila("cantidad")
+                    Dim pos As Integer = funciones.regresarPosicion(CStr(fila("id_articulo")), "id_articulo", grid)
+                    If pos >= 0 Then
+                        grid.Item("ProduccionDisminuye", pos).Value = fila("cantidad")
                     End If
                 Next
                 ' This must run after every movement loop, because it reads the cells those loops

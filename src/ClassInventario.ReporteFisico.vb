@@ -8,7 +8,7 @@ Partial Public Class ClassInventario
     ''' </summary>
     Public Function ReporteInventarioFisico(ByVal grid As DataGridView, ByVal fechaInventario As String, ByVal sucursal As Integer) As ArrayList
 
-        Dim almacen As String
+        Dim nombreArticulo As String
         Dim joinStr As String = ""
         Dim inicial As String = ""
         Dim inventarioperpetuo As String = ""
@@ -414,9 +414,9 @@ Partial Public Class ClassInventario
                         ' Cells(0) is read as the article id, so id_articulo must stay the first
                         ' column of the main query. This runs one extra query per differing
                         ' article.
-                        almacen = cnx.DevolverCAMPO("ClassInventario", "select nombre from articulo where id_articulo = " & filita.Cells(0).Value)
+                        nombreArticulo = cnx.DevolverCAMPO("ClassInventario", "select nombre from articulo where id_articulo = " & filita.Cells(0).Value)
 
-                        listaArticulos.Rows.Add(filita.Cells("id_articulo").Value, almacen, filita.Cells("diferencia").Value)
+                        listaArticulos.Rows.Add(filita.Cells("id_articulo").Value, nombreArticulo, filita.Cells("diferencia").Value)
 
                     End If
 
