@@ -12,7 +12,6 @@ Partial Public Class ClassInventario
         Dim reader As MySqlDataReader
         Dim lista As New ArrayList
         Dim linea As String = ""
-        Dim val As Integer
         Try
             ' The escaped date is spliced into every query below.
             If fechaInventario IsNot Nothing Then fechaInventario = MySqlHelper.EscapeString(fechaInventario)
@@ -161,8 +160,7 @@ Partial Public Class ClassInventario
                             linea = reader.GetValue(16)
                             ' IndexOf keeps each line only once. Lines appear in the order of the
                             ' first shortage found, which follows A.CLAVE.
-                            val = lista.IndexOf(linea)
-                            If val = -1 Then
+                            If lista.IndexOf(linea) = -1 Then
                                 lista.Add(linea)
                             End If
                         End If

@@ -134,10 +134,8 @@ Partial Public Class ClassInventario
         End Try
     End Sub
     Function DevolverExistencia(ByVal Formulario As String) As Double
-        Dim EXISTENCIA As Double
         Try
-            EXISTENCIA = cnx.DevolverCAMPO(Formulario, "select EXISTENCIA from inventario where ID_ARTICULO='" & iID_ARTICULO & "' and ID_SUCURSAL='" & IDSucursal & "';")
-            Return EXISTENCIA
+            Return cnx.DevolverCAMPO(Formulario, "select EXISTENCIA from inventario where ID_ARTICULO='" & iID_ARTICULO & "' and ID_SUCURSAL='" & IDSucursal & "';")
         Catch ex As MySqlException
             cnx.Desconecta()
             cnx.Log(ex.Message, "ClassInventario", "DevolverExistencia")

@@ -11,7 +11,7 @@ Partial Public Class ClassInventario
         Dim sucursales As Integer
         Dim LineasDif As New ArrayList
         Dim fechaUltima As String = ""
-        Dim i, indexlineas As Integer
+        Dim i As Integer
         Dim listaArticulosDif As New DataTable()
         Try
             sucursales = sucursal
@@ -215,8 +215,7 @@ Partial Public Class ClassInventario
                     ' check keeps each line only once in the returned list.
                     If filas.Cells("diferencia").Value < 0 Then
                         linea = filas.Cells("linea").Value
-                        indexlineas = LineasDif.IndexOf(linea)
-                        If indexlineas = -1 Then
+                        If LineasDif.IndexOf(linea) = -1 Then
                             LineasDif.Add(linea)
                         End If
                     End If

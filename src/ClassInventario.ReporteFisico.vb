@@ -29,7 +29,6 @@ Partial Public Class ClassInventario
         Dim linea As String = ""
 
         Dim lineas As ArrayList = New ArrayList
-        Dim indexlineas As Integer
 
         Dim listaArticulos As DataTable = New DataTable
         Dim inventarioFinal As DataTable = New DataTable
@@ -402,8 +401,7 @@ Partial Public Class ClassInventario
                 For Each filita As DataGridViewRow In grid.Rows
                     If filita.Cells("diferencia").Value < 0 Then
                         linea = filita.Cells("linea").Value
-                        indexlineas = lineas.IndexOf(linea)
-                        If indexlineas = -1 Then
+                        If lineas.IndexOf(linea) = -1 Then
                             lineas.Add(linea)
                         End If
 
