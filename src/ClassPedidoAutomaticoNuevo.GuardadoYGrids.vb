@@ -117,7 +117,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
 
 	Private Sub GuardarPedidoEspecial(Enviado As Boolean)
 		'ID_SUCURSALPEDIDO, FECHAALTA, CANTIDADPEDIDA, ENVIADO, SURTIDO, ID_ARTICULO, CANTIDADSUGERIDA, CANTIDADTOTAL, RANGO, ESPECIAL)
-		Dim regtotales As Integer
+		Dim idPedidoEspecial As Integer
 		Dim enviadoaux As Integer = 0
 		Dim EnviadoS As String = ""
 		especial = 1
@@ -131,13 +131,13 @@ Partial Public Class ClassPedidoAutomaticoNuevo
 					.FechaRegistroPedido = funciones.ConvertirFechaHoraaMysql(Now)
 					.iID_SUCURSALPEDIDO = SucursalProveedor
 					.Especial = especial
-					' Here the new id is kept in regtotales, and ID_PEDIDO keeps whatever
+					' Here the new id is kept in idPedidoEspecial, and ID_PEDIDO keeps whatever
 					' GuardarPedido last set.
-					regtotales = .AltaPedido(1, 0, 0)
-					If regtotales > 0 Then
+					idPedidoEspecial = .AltaPedido(1, 0, 0)
+					If idPedidoEspecial > 0 Then
 						'Se guarda el encabezado del pedido
 						For Each row As DataGridViewRow In DatagridPedidosEspecial.Rows
-							.iID_PEDIDOSUCURSAL = regtotales
+							.iID_PEDIDOSUCURSAL = idPedidoEspecial
 							If row.Cells("ID_ARTICULO").Value = 0 Or row.Cells("ID_ARTICULO").Value = Nothing Then Continue For
 							'se guarda el detalle del pedido
 							.iID_ARTICULO = CType(row.Cells("id_articulo").Value, Integer)

@@ -7,14 +7,14 @@ Partial Public Class ClassPedidoAutomaticoNuevo
         Dim co As String = "can"
 
         Dim QUERY As String = ""
-        Dim consulta As String = ""
+        Dim FechasP As String = ""
         Dim agrego As Boolean = False
         Dim dtt As New DataTable
 
 
         Dim fechaHoy As String = Date.Now.ToString("yyyy-MM-dd")
         Dim fechaManana As String
-        Dim porcentajeaumento As String = ""
+        Dim NoDias As String = ""
         Dim query_historial_sql As String
 
 
@@ -23,23 +23,22 @@ Partial Public Class ClassPedidoAutomaticoNuevo
         Dim idFestivo As String = cnx.DevolverCAMPO("", "SELECT id_festivo FROM aumentopedido WHERE fecha_festivo = '" & fechaManana & "' AND id_area = " & SucursalProveedor & " AND status = 1")
 
 
-        porcentajeaumento = cnx.DevolverCAMPO("", "select valor from configuracionesauditoria where configuracion='DIAS_PEDIDO' limit 1;")
+        NoDias = cnx.DevolverCAMPO("", "select valor from configuracionesauditoria where configuracion='DIAS_PEDIDO' limit 1;")
         ' This defaults to one date when DIAS_PEDIDO is not configured.
-        If porcentajeaumento.Length = 0 Then porcentajeaumento = "1"
+        If NoDias.Length = 0 Then NoDias = "1"
         Try
 
 
             ' This builds every date from 1900-01-01 onward by adding 0 to 99999 days. It keeps
             ' dates before tomorrow (so today can be included) whose weekday matches the day after
-            ' fechaManana, newest first. Despite its name, porcentajeaumento here is the number of
-            ' dates to keep, read from DIAS_PEDIDO. For example, run on a Monday, it takes the
-            ' most recent Wednesdays.
-            dtt = cnx.DataTable("select fechas from (select adddate('1900-01-01',t4.i*10000 + t3.i*1000 + t2.i*100 + t1.i*10 + t0.i) fechas from (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t0, (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t1, (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t2, (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t3, (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t4) v where fechas <  DATE_ADD(date(now()),INTERVAL 1 day) and dayofweek(fechas) = dayofweek(DATE_ADD(date('" & fechaManana & "'),INTERVAL 1 day)) order by fechas desc limit " & porcentajeaumento & ";")
+            ' fechaManana, newest first. NoDias is the number of dates to keep, read from
+            ' DIAS_PEDIDO. For example, run on a Monday, it takes the most recent Wednesdays.
+            dtt = cnx.DataTable("select fechas from (select adddate('1900-01-01',t4.i*10000 + t3.i*1000 + t2.i*100 + t1.i*10 + t0.i) fechas from (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t0, (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t1, (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t2, (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t3, (select 0 i union select 1 union select 2 union select 3 union select 4 union select 5 union select 6 union select 7 union select 8 union select 9) t4) v where fechas <  DATE_ADD(date(now()),INTERVAL 1 day) and dayofweek(fechas) = dayofweek(DATE_ADD(date('" & fechaManana & "'),INTERVAL 1 day)) order by fechas desc limit " & NoDias & ";")
             For Each dr As DataRow In dtt.Rows
-                If consulta.Length > 0 Then
-                    consulta += ","
+                If FechasP.Length > 0 Then
+                    FechasP += ","
                 End If
-                consulta = consulta & "'" & dr(0) & "'"
+                FechasP = FechasP & "'" & dr(0) & "'"
 
                 ' Each date adds a LEFT JOIN holding that day's per-item total, aliased can, can2,
                 ' can3 and so on. These become the cantidad1 to cantidad4 columns.
@@ -75,7 +74,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
             ' past can4 are built but not read. promedio divides by the number of dates; for
             ' example, a total of 37 over 4 dates gives round(9.25) = 9. The columns feed Rows.Add
             ' by position 0 to 14, so their order must not change.
-            query_historial_sql = "SELECT im.id_sucursal, imd.id_articulo, a.nombre, ifnull(can.cantidad, 0) as 'cantidad1', ifnull(can2.cantidad, 0) as 'cantidad2', ifnull(can3.cantidad, 0) as 'cantidad3', ifnull(can4.cantidad, 0) as 'cantidad4', sum(imd.cantidad) AS 'cantidadtotal', round((sum(imd.cantidad) / " & dtt.Rows.Count & "), 0) as promedio, '20' as Porcentaje, ifnull(ar.rango, 1) as rango, ifnull(i.existencia,0) AS existencia,0 as aumento, concat(ifnull(u.unidad,'PIEZA'),' ',ifnull(ar.rango, '')) as unidad,0 as aumento1 FROM inventariomovimiento im INNER JOIN inventariomovimientodetalle imd ON im.id_inventariomovimiento = imd.id_inventariomovimiento INNER JOIN articulo a ON imd.id_articulo = a.id_articulo  INNER JOIN linea l ON a.id_linea = l.id_linea  INNER JOIN area are ON l.id_area = are.id_area LEFT JOIN articulorango ar ON a.id_articulo = ar.id_articulo LEFT JOIN unidad u ON ar.id_unidad = u.id_unidad " & QUERY & " LEFT JOIN  inventario i ON i.id_articulo = imd.id_articulo WHERE DATE(im.fechaalta) in (" + consulta + ")  AND are.id_sucursalproveedor = " & SucursalProveedor & " AND a.status = 1  AND im.status = 1  AND im.id_tipomovimientoinventario in (12,15) GROUP BY id_articulo ORDER BY imd.ID_ARTICULO;"
+            query_historial_sql = "SELECT im.id_sucursal, imd.id_articulo, a.nombre, ifnull(can.cantidad, 0) as 'cantidad1', ifnull(can2.cantidad, 0) as 'cantidad2', ifnull(can3.cantidad, 0) as 'cantidad3', ifnull(can4.cantidad, 0) as 'cantidad4', sum(imd.cantidad) AS 'cantidadtotal', round((sum(imd.cantidad) / " & dtt.Rows.Count & "), 0) as promedio, '20' as Porcentaje, ifnull(ar.rango, 1) as rango, ifnull(i.existencia,0) AS existencia,0 as aumento, concat(ifnull(u.unidad,'PIEZA'),' ',ifnull(ar.rango, '')) as unidad,0 as aumento1 FROM inventariomovimiento im INNER JOIN inventariomovimientodetalle imd ON im.id_inventariomovimiento = imd.id_inventariomovimiento INNER JOIN articulo a ON imd.id_articulo = a.id_articulo  INNER JOIN linea l ON a.id_linea = l.id_linea  INNER JOIN area are ON l.id_area = are.id_area LEFT JOIN articulorango ar ON a.id_articulo = ar.id_articulo LEFT JOIN unidad u ON ar.id_unidad = u.id_unidad " & QUERY & " LEFT JOIN  inventario i ON i.id_articulo = imd.id_articulo WHERE DATE(im.fechaalta) in (" + FechasP + ")  AND are.id_sucursalproveedor = " & SucursalProveedor & " AND a.status = 1  AND im.status = 1  AND im.id_tipomovimientoinventario in (12,15) GROUP BY id_articulo ORDER BY imd.ID_ARTICULO;"
             Dim rs3 As MySqlDataReader = cnx.consulta(query_historial_sql)
             Try
             If rs3.HasRows Then

@@ -9,7 +9,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
     Private Sub CargaPedido(ByVal FechaPedido As String, ByVal especial As Boolean)
         Dim extraer As Double
 
-        Dim i As String
+        Dim idFestivo As String
         Dim ds As MySql.Data.MySqlClient.MySqlDataReader
         ' Cont starts at 1 and Orden at "can" so that the first date alias has no number.
         Dim Cont As Integer = 1
@@ -34,7 +34,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
         Dim FechaPedidoSql As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(FechaPedido)
         ' Picks an active increase for this supplier area that has not ended by the order date.
         ' Only the end date is checked, and an empty result means no holiday increase applies.
-        i = cnx.DevolverCAMPO("", "SELECT id_festivo FROM aumentopedido WHERE fecha_fin >= '" & FechaPedidoSql & "' AND id_area = " & SucursalProveedor & " AND status = 1")
+        idFestivo = cnx.DevolverCAMPO("", "SELECT id_festivo FROM aumentopedido WHERE fecha_fin >= '" & FechaPedidoSql & "' AND id_area = " & SucursalProveedor & " AND status = 1")
         Dim NoDias = cnx.DevolverCAMPO("", "select valor from configuracionesauditoria where configuracion='DIAS_PEDIDO' limit 1;")
         ' dtEspecial lives between calls. It is cleared when the supplier branch changes, so stock
         ' figures recorded for one supplier's order are not applied to another.
@@ -155,10 +155,10 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                 ' Only articles listed in this holiday's detail rows are recalculated. Every other
                 ' row keeps the empty aumento and aumento1 the query returned. When a holiday
                 ' applies, no rows are recorded in dtEspecial here.
-                If i <> "" Then
+                If idFestivo <> "" Then
                     ' The holiday id was read as text. Long.Parse turns it into a number before it
                     ' enters the SQL and throws on anything else, which the outer Catch logs.
-                    ds = cnx.consulta("SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = " & Long.Parse(i) & " AND status = 1 ORDER BY id_articulo")
+                    ds = cnx.consulta("SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = " & Long.Parse(idFestivo) & " AND status = 1 ORDER BY id_articulo")
                     If ds.HasRows Then
                         While ds.Read
                             If ds.GetValue(2) = TipoAumento.Porcentaje Then
@@ -576,9 +576,9 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                     Next
                     dt_pedidotmp.Rows.Clear()
                 End If
-                If i <> "" Then
+                If idFestivo <> "" Then
                     ' Only active detail rows of the holiday are read.
-                    ds = cnx.consulta("SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = " & Long.Parse(i) & " AND status = 1 ORDER BY id_articulo")
+                    ds = cnx.consulta("SELECT id_festivo,id_articulo,tipoaumento,aumento FROM aumentopedido_detalle WHERE id_festivo = " & Long.Parse(idFestivo) & " AND status = 1 ORDER BY id_articulo")
                     If ds.HasRows Then
                         While ds.Read
                             If ds.GetValue(2) = TipoAumento.Porcentaje Then
