@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class FormMermaSucursal
     Inherits System.Windows.Forms.Form
 
-    Private Sub FormMovimientoInventarioSalida_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormMermaSucursal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         mClassArticulo = New BusquedaGrid
         With mClassArticulo
@@ -308,7 +308,7 @@ Partial Public Class FormMermaSucursal
         btnBusquedaArticulo.Enabled = True
         ' Running Load again replaces both search helpers with new, identically configured
         ' instances.
-        FormMovimientoInventarioSalida_Load(sender, e)
+        FormMermaSucursal_Load(sender, e)
     End Sub
 
     Private Sub limpiar()

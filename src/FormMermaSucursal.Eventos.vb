@@ -61,7 +61,7 @@ Partial Public Class FormMermaSucursal
         EliminarGrid()
     End Sub
 
-    Private Sub FormMovimientoInventarioSalida_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub FormMermaSucursal_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         ' Permissions are applied first, before the grids, combo and folio are filled.
         perfil.PermisosVentana(Me)
         limpiarGrid()
@@ -304,7 +304,7 @@ Partial Public Class FormMermaSucursal
         MostrarMerma()
     End Sub
 
-    Private Sub FormMovimientoInventarioSalida_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FormMermaSucursal_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
                 TSSalir.PerformClick()
