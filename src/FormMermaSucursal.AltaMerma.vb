@@ -270,17 +270,17 @@ Partial Public Class FormMermaSucursal
     End Sub
 
     Public Sub sbObtenerMaximo()
-        Dim lsRES = ""
+        Dim maximo = ""
 
         Try
             ' Reset first so a failed lookup or a missing inventory row leaves "0" (no limit)
             ' instead of the previous article's maximum.
             lblMaximo.Text = "0"
             ' Val and CLng turn an empty or non-numeric label into 0.
-            lsRES = cnx.DevolverCAMPO(Me.Name, "SELECT MAXIMO_AUTOMATICO FROM INVENTARIO WHERE ID_ARTICULO = " & CLng(Val(lblIDArticulo.Text)) & ";")
+            maximo = cnx.DevolverCAMPO(Me.Name, "SELECT MAXIMO_AUTOMATICO FROM INVENTARIO WHERE ID_ARTICULO = " & CLng(Val(lblIDArticulo.Text)) & ";")
 
-            If lsRES <> "" Then
-                lblMaximo.Text = lsRES
+            If maximo <> "" Then
+                lblMaximo.Text = maximo
             End If
 
         Catch ex As Exception
@@ -327,26 +327,26 @@ Partial Public Class FormMermaSucursal
     End Sub
 
     Private Sub RetiroMerma()
-        Dim _id As String
+        Dim idHistorialMerma As String
         Try
-            Dim _permiso = cnx.devolverRegistro(Name, "select im.id_inventariomovimiento  from inventariomovimiento im  " _
+            Dim hayMerma = cnx.devolverRegistro(Name, "select im.id_inventariomovimiento  from inventariomovimiento im  " _
                        & " where im.ID_TIPOMOVIMIENTOINVENTARIO = (select ID_TIPOMOVIMIENTOINVENTARIO from tipomovimientoinventario where merma=1 and status=1 limit 1) " _
                        & " and im.id_sucursal=" & IDSucursal & " and date(im.fechaalta)='" & funciones.ConvertirFechaaMysql(dtpFecha.Value.ToShortDateString) & "' and im.status=1 " _
                        & " order by im.fechaalta desc limit 1; ")
             ' When no waste movement exists for the selected date the user is only informed; the
             ' lookup below still runs.
-            If Not _permiso Then
+            If Not hayMerma Then
                 ShowMessage.ShowMsg("No se ha capturado la merma con la fecha seleccionada", ShowMsgImage.Info, "MI TIENDA")
             End If
 
-            _id = cnx.DevolverCAMPO(Me.Name, "SELECT id_historial_merma FROM historial_merma WHERE id_sucursal = " & IDSucursal & " AND DATE(fechamerma) = '" & funciones.ConvertirFechaaMysql(dtpFecha.Value) & "' limit 1;")
+            idHistorialMerma = cnx.DevolverCAMPO(Me.Name, "SELECT id_historial_merma FROM historial_merma WHERE id_sucursal = " & IDSucursal & " AND DATE(fechamerma) = '" & funciones.ConvertirFechaaMysql(dtpFecha.Value) & "' limit 1;")
             ' A withdrawal already recorded for the selected date blocks a repeat, except when
             ' that date is today.
-            If _id <> "" And dtpFecha.Value.ToShortDateString <> DateTime.Now.ToShortDateString Then
+            If idHistorialMerma <> "" And dtpFecha.Value.ToShortDateString <> DateTime.Now.ToShortDateString Then
                 ShowMessage.ShowMsg("La merma con la fecha seleccionada ya ha sido retirada", ShowMsgImage.Info, "MI TIENDA")
             Else
                 ' 0 is passed when no withdrawal record exists for the date.
-                ObtenerArticulosMerma(IIf(_id = "", 0, _id), _permiso)
+                ObtenerArticulosMerma(IIf(idHistorialMerma = "", 0, idHistorialMerma), hayMerma)
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "RetiroMerma")
