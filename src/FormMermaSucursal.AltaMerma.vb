@@ -254,14 +254,12 @@ Partial Public Class FormMermaSucursal
 #Region "CONFIGURACIÓN MERMA"
     Public Sub Mostrarunidad()
         compra = New ClassCompra
-        Dim unidad As String
         With compra
             ' Must run after an article is selected, since the unit is looked up by the ID in
             ' lblIDArticulo.
             .iID_ARTICULO = lblIDArticulo.Text
 
-            unidad = .DevolverUnidadPrincipal
-            txtUnidad.Text = unidad
+            txtUnidad.Text = .DevolverUnidadPrincipal
             ' The quantity is cleared so an amount typed for the previous article is not carried
             ' over.
             txtCantidad.Clear()
