@@ -14,38 +14,38 @@ Partial Public Class FormMovimientoInventarioSalida
             FormPrincipal.bgwEspera.RunWorkerAsync()
             TSGuardar.Enabled = False
             Dim fechaMysql As String = funciones.ConvertirFechaaMysql(fecha)
-            Dim folio As Integer = 0
-            Dim Old_Value As Decimal
-            Dim Old_ValueBack As Decimal
+            Dim idArticulo As Integer = 0
+            Dim cantidadFisica As Decimal
+            Dim cantidadMerma As Decimal
             For i As Integer = 0 To gridInventarioFisico.Rows.Count - 1
                 If gridInventarioFisico.Rows(i).Cells(1).Value.ToString = "" Then
-                    folio = 0
+                    idArticulo = 0
                 Else
-                    folio = gridInventarioFisico.Rows(i).Cells(1).Value
+                    idArticulo = gridInventarioFisico.Rows(i).Cells(1).Value
                 End If
 
                 If gridInventarioFisico.Rows(i).Cells(4).Value.ToString = "" Then
-                    Old_ValueBack = 0
+                    cantidadMerma = 0
                 ElseIf gridInventarioFisico.Rows(i).Cells(4).Value.ToString = "." Then
-                    Old_ValueBack = 0
+                    cantidadMerma = 0
                 Else
                     Try
-                        Old_ValueBack = gridInventarioFisico.Rows(i).Cells(4).Value
+                        cantidadMerma = gridInventarioFisico.Rows(i).Cells(4).Value
                     Catch ex As Exception
-                        Old_ValueBack = 0
+                        cantidadMerma = 0
                     End Try
                 End If
 
                 ' An empty count, a lone "." or a value that will not convert is saved as 0.
                 If gridInventarioFisico.Rows(i).Cells(5).Value.ToString = "" Then
-                    Old_Value = 0
+                    cantidadFisica = 0
                 ElseIf gridInventarioFisico.Rows(i).Cells(5).Value.ToString = "." Then
-                    Old_Value = 0
+                    cantidadFisica = 0
                 Else
                     Try
-                        Old_Value = gridInventarioFisico.Rows(i).Cells(5).Value
+                        cantidadFisica = gridInventarioFisico.Rows(i).Cells(5).Value
                     Catch ex As Exception
-                        Old_Value = 0
+                        cantidadFisica = 0
                     End Try
                 End If
 
@@ -55,9 +55,9 @@ Partial Public Class FormMovimientoInventarioSalida
 
                     ' Repeated saves on the same day do not duplicate the article, because the
                     ' insert runs only when no active row exists for today.
-                    If Not cnx.devolverRegistro(Me.Name, "select id_articulo from inventariofisico where id_articulo='" & folio & "' and  date(fechaalta)=date(now()) and status=1 and id_sucursal='" & IDSucursal & "';") Then
-                        cnx.manipuladorDatos(" INSERT INTO inventariofisico SET ID_ARTICULO='" & folio & "', " & _
-                                             " captura='" & Old_Value & "',fisico='" & Old_Value & "', FECHAALTA=NOW(), STATUS=1, " & _
+                    If Not cnx.devolverRegistro(Me.Name, "select id_articulo from inventariofisico where id_articulo='" & idArticulo & "' and  date(fechaalta)=date(now()) and status=1 and id_sucursal='" & IDSucursal & "';") Then
+                        cnx.manipuladorDatos(" INSERT INTO inventariofisico SET ID_ARTICULO='" & idArticulo & "', " & _
+                                             " captura='" & cantidadFisica & "',fisico='" & cantidadFisica & "', FECHAALTA=NOW(), STATUS=1, " & _
                                              " ID_USUARIO='" & IDUsuario & "', ID_USUARIOSUCURSAL='" & IDUsuarioSuc & "', " & _
                                              " COSTO='" & CDec(gridInventarioFisico.Rows(i).Cells(6).Value) & "', " & _
                             " OBSERVACION='" & MySqlHelper.EscapeString("" & gridInventarioFisico.Rows(i).Cells(8).Value) & "', " & _
@@ -69,9 +69,9 @@ Partial Public Class FormMovimientoInventarioSalida
                     ' An empty id in cell 0 means the row has no inventariofisico record yet, so
                     ' it is inserted instead of updated.
                     If Trim(gridInventarioFisico.Rows(i).Cells(0).Value.ToString) = "" Then
-                        If Not cnx.devolverRegistro(Me.Name, "select id_articulo from inventariofisico where id_articulo='" & folio & "' and  date(fechaalta)=date(now()) and status=1 and id_sucursal='" & IDSucursal & "';") Then
-                            cnx.manipuladorDatos(" INSERT INTO inventariofisico SET ID_ARTICULO='" & folio & "', " & _
-                                                 " captura='" & Old_Value & "', fisico='" & Old_Value & "', FECHAALTA=NOW(), STATUS=1, " & _
+                        If Not cnx.devolverRegistro(Me.Name, "select id_articulo from inventariofisico where id_articulo='" & idArticulo & "' and  date(fechaalta)=date(now()) and status=1 and id_sucursal='" & IDSucursal & "';") Then
+                            cnx.manipuladorDatos(" INSERT INTO inventariofisico SET ID_ARTICULO='" & idArticulo & "', " & _
+                                                 " captura='" & cantidadFisica & "', fisico='" & cantidadFisica & "', FECHAALTA=NOW(), STATUS=1, " & _
                                                  " ID_USUARIO='" & IDUsuario & "', ID_USUARIOSUCURSAL='" & IDUsuarioSuc & "', " & _
                                                  " COSTO='" & CDec(gridInventarioFisico.Rows(i).Cells(6).Value) & "', " & _
                                 " OBSERVACION='" & MySqlHelper.EscapeString("" & gridInventarioFisico.Rows(i).Cells(8).Value) & "', " & _
@@ -80,10 +80,10 @@ Partial Public Class FormMovimientoInventarioSalida
                     Else
                         ' The ENVIADO=0 condition stops a count that was already sent from being
                         ' overwritten.
-                        cnx.manipuladorDatos(" UPDATE inventariofisico SET   captura='" & Old_Value & "',fisico='" & Old_Value & "', ACTUALIZACION=now(), " & _
+                        cnx.manipuladorDatos(" UPDATE inventariofisico SET   captura='" & cantidadFisica & "',fisico='" & cantidadFisica & "', ACTUALIZACION=now(), " & _
                         " ID_USUARIO='" & IDUsuario & "', ID_USUARIOSUCURSAL='" & IDUsuarioSuc & "', " & _
                         " OBSERVACION='" & MySqlHelper.EscapeString("" & gridInventarioFisico.Rows(i).Cells(8).Value) & "' " & _
-                        " WHERE ID_ARTICULO='" & folio & "' AND ID_SUCURSAL='" & IDSucursal & "' " & _
+                        " WHERE ID_ARTICULO='" & idArticulo & "' AND ID_SUCURSAL='" & IDSucursal & "' " & _
                         " AND ENVIADO=0 AND " & _
                         " STATUS=1 AND ID_INVENTARIOFISICO='" & MySqlHelper.EscapeString("" & gridInventarioFisico.Rows(i).Cells(0).Value) & "'; ", False)
                     End If
@@ -111,7 +111,7 @@ Partial Public Class FormMovimientoInventarioSalida
     ''' row is checked, so all offending rows get marked, not just the first.
     ''' </summary>
     Private Function validarInvFisico() As Boolean
-        Dim existe As Boolean = True
+        Dim valido As Boolean = True
         Try
             For Each row As DataGridViewRow In gridInventarioFisico.Rows
                 ' An empty or lone "." count is written back as 0, so the row saves as zero
@@ -126,14 +126,14 @@ Partial Public Class FormMovimientoInventarioSalida
                     row.DefaultCellStyle.ForeColor = Color.White
                     row.Cells("FISICO").Style.ForeColor = Color.Black
                     row.Cells("FISICO").Style.BackColor = Color.White
-                    existe = False
+                    valido = False
                 End If
             Next
-            If existe Then
-                Return existe
+            If valido Then
+                Return valido
             Else
                 ShowMessage.ShowMsg("EXISTEN ARTICULOS CON INVENTARIO INCORRECTO, VERIFIQUE POR FAVOR.", ShowMsgImage.Alert)
-                Return existe
+                Return valido
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "validarInvFisico")
