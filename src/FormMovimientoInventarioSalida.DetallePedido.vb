@@ -9,9 +9,9 @@ Partial Public Class FormMovimientoInventarioSalida
 
     Private Sub AgregarArticulosDetalles()
         Try
-            ' index carries the approving supervisor's id into the row's ID_USUARIOMAXIMO value.
-            ' It stays 0 when no approval was needed.
-            Dim index As Integer = 0
+            ' idUsuarioMaximo carries the approving supervisor's id into the row's
+            ' ID_USUARIOMAXIMO value. It stays 0 when no approval was needed.
+            Dim idUsuarioMaximo As Integer = 0
             ' The pass over GroupArticulosDetalle runs before any checks. If it leaves validar
             ' True, the add is abandoned. The flag is cleared first so it does not also block the
             ' next attempt.
@@ -47,7 +47,7 @@ Partial Public Class FormMovimientoInventarioSalida
                 If (CDec(txtCantidadPedida.Text) * CDec(lblRango.Text)) > (CDec(lblMaximo_Automatico.Text) + (CDec(lblMaximo_Automatico.Text) * CDec(lblPorcentaje_Extra.Text))) Then
                     If ShowMessage.ShowMsg("LA CANTIDAD CAPTURADA SUPERA SUS MÁXIMOS, FAVOR DE VERIFICAR...", "¿DESEA CONTINUAR CON LA CANTIDAD CAPTURADA?", ShowMsgButtons.YesNo) = DialogResult.Yes Then
                         If AutorizarMaximo("COORDINADOR") Then
-                            index = IDUsuarioSupervisor
+                            idUsuarioMaximo = IDUsuarioSupervisor
                         Else
                             txtCantidadPedida.Focus()
                             Exit Sub
@@ -77,7 +77,7 @@ Partial Public Class FormMovimientoInventarioSalida
                    1, 0,
                    txtCantidadPedida.Text,
                    0, 0,
-                   lblMaximo_Automatico.Text, lblPorcentaje_Extra.Text, index
+                   lblMaximo_Automatico.Text, lblPorcentaje_Extra.Text, idUsuarioMaximo
                })
 
 
@@ -98,12 +98,13 @@ Partial Public Class FormMovimientoInventarioSalida
                     If fila.Cells("id_articulo").Value.ToString = lblIDArticuloPedido.Text And fila.Visible = True Then
 
                         ' The combined quantity is checked only when no approval was given above
-                        ' (index = 0). For example, 3 already listed plus 2 new, with rango 2,
-                        ' gives 10 units against a limit of 12, which passes without a prompt.
-                        If index = 0 And CDec(lblMaximo_Automatico.Text) > 0 And (CDec(fila.Cells("cantidad").Value) + CDec(txtCantidadPedida.Text)) * CDec(fila.Cells("rango").Value) > (CDec(lblMaximo_Automatico.Text) + (CDec(lblMaximo_Automatico.Text) * CDec(lblPorcentaje_Extra.Text))) Then
+                        ' (idUsuarioMaximo = 0). For example, 3 already listed plus 2 new, with
+                        ' rango 2, gives 10 units against a limit of 12, which passes without a
+                        ' prompt.
+                        If idUsuarioMaximo = 0 And CDec(lblMaximo_Automatico.Text) > 0 And (CDec(fila.Cells("cantidad").Value) + CDec(txtCantidadPedida.Text)) * CDec(fila.Cells("rango").Value) > (CDec(lblMaximo_Automatico.Text) + (CDec(lblMaximo_Automatico.Text) * CDec(lblPorcentaje_Extra.Text))) Then
                             If ShowMessage.ShowMsg("LA SUMA DE LA CANTIDAD CAPTURADA Y LA CANTIDAD DE LISTA SUPERA SUS MÁXIMOS, FAVOR DE VERIFICAR...", "¿DESEA CONTINUAR CON LA CANTIDAD CAPTURADA?", ShowMsgButtons.YesNo) = DialogResult.Yes Then
                                 If AutorizarMaximo("COORDINADOR") Then
-                                    index = IDUsuarioSupervisor
+                                    idUsuarioMaximo = IDUsuarioSupervisor
                                     ' abortachange stops grdPedidoDetalles_CellValueChanged from
                                     ' re-running its checks while these cells are written by code.
                                     ' It must be set back to False afterwards, or later user edits
@@ -113,7 +114,7 @@ Partial Public Class FormMovimientoInventarioSalida
                                     fila.Cells("CantidadTotal").Value = CDec(fila.Cells("cantidad").Value) * CDec(fila.Cells("rango").Value)
                                     fila.Cells("ARTICULOCANTIDADEXTRA").Value = CDec(fila.Cells("ARTICULOCANTIDADEXTRA").Value) + CDec(txtCantidadPedida.Text)
                                     fila.Cells("Modificado").Value = 1
-                                    fila.Cells("ID_USUARIOMAXIMO").Value = index
+                                    fila.Cells("ID_USUARIOMAXIMO").Value = idUsuarioMaximo
                                     lblIDArticuloPedido.Text = ""
                                     txtArticuloPedido.Text = ""
                                     txtCantidadPedida.Text = ""
@@ -136,7 +137,7 @@ Partial Public Class FormMovimientoInventarioSalida
                         fila.Cells("CantidadTotal").Value = CDec(fila.Cells("cantidad").Value) * CDec(fila.Cells("rango").Value)
                         fila.Cells("ARTICULOCANTIDADEXTRA").Value = CDec(fila.Cells("ARTICULOCANTIDADEXTRA").Value) + CDec(txtCantidadPedida.Text)
                         fila.Cells("Modificado").Value = 1
-                        fila.Cells("ID_USUARIOMAXIMO").Value = index
+                        fila.Cells("ID_USUARIOMAXIMO").Value = idUsuarioMaximo
                         lblIDArticuloPedido.Text = ""
                         txtArticuloPedido.Text = ""
                         txtCantidadPedida.Text = ""
