@@ -177,12 +177,12 @@ Partial Public Class FormMovimientoInventarioSalida
         Try
             If Char.IsLetter(e.KeyChar) Or Char.IsNumber(e.KeyChar) Then
                 txtArticuloPedido.Text = txtArticuloPedido.Text + e.KeyChar
-            ElseIf e.KeyChar = Convert.ToChar(8) Then
+            ElseIf e.KeyChar = Convert.ToChar(Keys.Back) Then
 
                 If txtArticuloPedido.Text.Length > 0 Then
                     txtArticuloPedido.Text = Mid(txtArticuloPedido.Text, 1, Len(txtArticuloPedido.Text) - 1)
                 End If
-            ElseIf e.KeyChar = Convert.ToChar(32) Then
+            ElseIf e.KeyChar = Convert.ToChar(Keys.Space) Then
                 txtArticuloPedido.Text = txtArticuloPedido.Text + " "
             End If
         Catch ex As Exception

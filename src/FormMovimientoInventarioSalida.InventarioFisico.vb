@@ -241,7 +241,7 @@ Partial Public Class FormMovimientoInventarioSalida
                 Dim txtb As TextBox
                 txtb = CType(sender, TextBox)
 
-                If Char.IsNumber(kc) Or AscW(kc) = 8 Or (kc = "." And Not txtb.Text.Contains(".")) Then
+                If Char.IsNumber(kc) Or AscW(kc) = Keys.Back Or (kc = "." And Not txtb.Text.Contains(".")) Then
                     e.Handled = False
                 Else
                     e.Handled = True

@@ -96,7 +96,7 @@ ORDER BY a.nombre;")
                     Exit For
                 End If
             Next
-            If NumDiaPedido = 5 And Automatico = 1 Then
+            If NumDiaPedido = DayOfWeek.Friday And Automatico = 1 Then
                 Sabado = cnx.DevolverCAMPO(Me.Name, "Select sabado from surtido_pedidoautomatico where id_sucursal = " & IDSucursal)
                 If Sabado = 0 Then
                     Dias(1) = Nothing
