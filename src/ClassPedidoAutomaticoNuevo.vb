@@ -223,7 +223,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                                 ' minimo 10 and rango 6 give a gap of 6, so aumento
                                                 ' is 1 pack and aumento1 is 6.
                                                 faltante = Math.Abs(DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value - DatagridPedidosEspecial.Rows(Cont).Cells("minimo").Value)
-                                                DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = faltante
                                                 DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
                                                 DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value * DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value
                                             Else
@@ -249,7 +249,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                                     If faltante < 0 Then
                                                         faltante = Math.Abs(faltante)
                                                     End If
-                                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = faltante
                                                     DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
                                                     DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value * DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value
                                                 Else
@@ -315,7 +315,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                         If DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value <= DatagridPedidosEspecial.Rows(Cont).Cells("minimo").Value And DatagridPedidosEspecial.Rows(Cont).Cells("minimo").Value > 0 Then
                                             If DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value > 0 Then
                                                 faltante = Math.Abs(DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value - DatagridPedidosEspecial.Rows(Cont).Cells("minimo").Value)
-                                                DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = faltante
                                                 DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
                                                 DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value * DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value
                                             Else
@@ -331,7 +331,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                                     If faltante < 0 Then
                                                         faltante = Math.Abs(faltante)
                                                     End If
-                                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = faltante
                                                     DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
                                                     DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value * DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value
                                                 Else
@@ -405,7 +405,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                     'ahora ver si existe en el inventario
 
                                     faltante = Math.Abs(CType(DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value - DatagridPedidosEspecial.Rows(Cont).Cells("minimo").Value, Double))
-                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = faltante
                                     DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
                                     DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value * DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value
                                 Else
@@ -421,7 +421,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                         If faltante < 0 Then
                                             faltante = Math.Abs(faltante)
                                         End If
-                                        DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                        DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = faltante
                                         DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
                                         DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value * DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value
                                     Else
@@ -497,7 +497,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                             If DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value > 0 Then
                                                 'ver si existe el inventario
                                                 faltante = Math.Abs(CType(DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value - DatagridPedidosEspecial.Rows(Cont).Cells("minimo").Value, Double))
-                                                DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = faltante
                                                 DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
                                                 DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value * DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value
                                             Else
@@ -513,7 +513,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                                     If faltante < 0 Then
                                                         faltante = Math.Abs(faltante)
                                                     End If
-                                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = faltante
                                                     DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
                                                     DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value * DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value
                                                 Else
@@ -632,7 +632,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                                     'aqui se esta bajo el mínimo de las cajas
                                                     'ahora ver si existe en el inventario
                                                     faltante = Math.Abs(CType(DatagridPedidos.Rows(Cont).Cells("existencia").Value - DatagridPedidos.Rows(Cont).Cells("minimo").Value, Double))
-                                                    DatagridPedidos.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                    DatagridPedidos.Rows(Cont).Cells("aumento1").Value = faltante
                                                     DatagridPedidos.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidos.Rows(Cont).Cells("aumento1").Value / DatagridPedidos.Rows(Cont).Cells("rango").Value)
                                                     DatagridPedidos.Rows(Cont).Cells("aumento1").Value = DatagridPedidos.Rows(Cont).Cells("aumento").Value * DatagridPedidos.Rows(Cont).Cells("rango").Value
                                                 Else
@@ -648,7 +648,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                                         If faltante < 0 Then
                                                             faltante = Math.Abs(faltante)
                                                         End If
-                                                        DatagridPedidos.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                        DatagridPedidos.Rows(Cont).Cells("aumento1").Value = faltante
                                                         DatagridPedidos.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidos.Rows(Cont).Cells("aumento1").Value / DatagridPedidos.Rows(Cont).Cells("rango").Value)
                                                         DatagridPedidos.Rows(Cont).Cells("aumento1").Value = DatagridPedidos.Rows(Cont).Cells("aumento").Value * DatagridPedidos.Rows(Cont).Cells("rango").Value
                                                     Else
@@ -713,7 +713,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                                     'aqui se esta bajo el mínimo de las cajas
                                                     'ahora ver si existe en el inventario
                                                     faltante = Math.Abs(CType(DatagridPedidos.Rows(Cont).Cells("existencia").Value - DatagridPedidos.Rows(Cont).Cells("minimo").Value, Double))
-                                                    DatagridPedidos.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                    DatagridPedidos.Rows(Cont).Cells("aumento1").Value = faltante
                                                     DatagridPedidos.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidos.Rows(Cont).Cells("aumento1").Value / DatagridPedidos.Rows(Cont).Cells("rango").Value)
                                                     DatagridPedidos.Rows(Cont).Cells("aumento1").Value = DatagridPedidos.Rows(Cont).Cells("aumento").Value * DatagridPedidos.Rows(Cont).Cells("rango").Value
                                                 Else
@@ -729,7 +729,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                                         If faltante < 0 Then
                                                             faltante = Math.Abs(faltante)
                                                         End If
-                                                        DatagridPedidos.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                                        DatagridPedidos.Rows(Cont).Cells("aumento1").Value = faltante
                                                         DatagridPedidos.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidos.Rows(Cont).Cells("aumento1").Value / DatagridPedidos.Rows(Cont).Cells("rango").Value)
                                                         DatagridPedidos.Rows(Cont).Cells("aumento1").Value = DatagridPedidos.Rows(Cont).Cells("aumento").Value * DatagridPedidos.Rows(Cont).Cells("rango").Value
                                                     Else
@@ -893,7 +893,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                     'aqui se esta bajo el mínimo de las cajas
                                     'ahora ver si existe en el inventario
                                     faltante = Math.Abs(CType(DatagridPedidos.Rows(Cont).Cells("existencia").Value - DatagridPedidos.Rows(Cont).Cells("minimo").Value, Double))
-                                    DatagridPedidos.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                    DatagridPedidos.Rows(Cont).Cells("aumento1").Value = faltante
                                     DatagridPedidos.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidos.Rows(Cont).Cells("aumento1").Value / DatagridPedidos.Rows(Cont).Cells("rango").Value)
                                     DatagridPedidos.Rows(Cont).Cells("aumento1").Value = DatagridPedidos.Rows(Cont).Cells("aumento").Value * DatagridPedidos.Rows(Cont).Cells("rango").Value
                                 Else
@@ -909,7 +909,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                         If faltante < 0 Then
                                             faltante = Math.Abs(faltante)
                                         End If
-                                        DatagridPedidos.Rows(Cont).Cells("aumento1").Value = CType(faltante, Double)
+                                        DatagridPedidos.Rows(Cont).Cells("aumento1").Value = faltante
                                         DatagridPedidos.Rows(Cont).Cells("aumento").Value = Math.Ceiling(DatagridPedidos.Rows(Cont).Cells("aumento1").Value / DatagridPedidos.Rows(Cont).Cells("rango").Value)
                                         DatagridPedidos.Rows(Cont).Cells("aumento1").Value = DatagridPedidos.Rows(Cont).Cells("aumento").Value * DatagridPedidos.Rows(Cont).Cells("rango").Value
                                     Else
