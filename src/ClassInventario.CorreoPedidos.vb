@@ -17,7 +17,7 @@ Partial Public Class ClassInventario
         Try
             ' The column order here (id, date, branch name, extra label) is what row(0) through
             ' row(3) rely on below. Only orders with status 1 and enviado 1 are listed.
-            dt = cnx.DataTable("select p.id_pedidosucursal,p.fechaalta,s.nombre,if(p.extra=1,' (EXTRA):',if(p.extra=2,' (PREVIO):',':')) as extra from pedidosucursal p inner join sucursal s on (s.id_sucursal=p.id_sucursalpedido) where date(p.fechaalta)='" + MySqlHelper.EscapeString(If(Convert.ToString(funciones.ConvertirFechaaMysql(fechaPedido)), "")) + "' and p.status=1 and p.enviado=1 and p.id_sucursal='" & IDSucursal & "';")
+            dt = cnx.DataTable("select p.id_pedidosucursal,p.fechaalta,s.nombre,if(p.extra=1,' (EXTRA):',if(p.extra=2,' (PREVIO):',':')) as extra from pedidosucursal p inner join sucursal s on (s.id_sucursal=p.id_sucursalpedido) where date(p.fechaalta)='" + MySqlHelper.EscapeString(If(funciones.ConvertirFechaaMysql(fechaPedido), "")) + "' and p.status=1 and p.enviado=1 and p.id_sucursal='" & IDSucursal & "';")
             If dt.Rows.Count > 0 Then
                 strCorreo &= "<h1 style=""text-align: center; font-weight:bold;"">Pedidos del d&iacute;a " & fechaPedido & " </h1> "
                 For Each row As Object In dt.Rows
