@@ -341,7 +341,7 @@ Partial Public Class FormMovimientoInventarioSalida
                 id_articulo = If(gridInventarioFisico.Rows(r).Cells(1).Value.ToString = "", 0, CInt(gridInventarioFisico.Rows(r).Cells(1).Value))
                 If id_articulo <> 0 And gridInventarioFisico.Rows(r).Cells(0).Value.ToString <> "" Then
                     cnx.manipuladorDatos(" UPDATE inventariofisico SET   ACTUALIZACION=NOW(),  ID_USUARIO='" & IDUsuario & "', ID_USUARIOSUCURSAL='" & IDUsuarioSuc & "',  ENVIADO=1  WHERE " & _
-                    "ID_ARTICULO='" & CStr(id_articulo) & "' AND ID_SUCURSAL='" & IDSucursal & "'  AND STATUS=1 AND ID_INVENTARIOFISICO='" & MySqlHelper.EscapeString(gridInventarioFisico.Rows(r).Cells(0).Value.ToString) & "'; ", False)
+                    "ID_ARTICULO='" & id_articulo & "' AND ID_SUCURSAL='" & IDSucursal & "'  AND STATUS=1 AND ID_INVENTARIOFISICO='" & MySqlHelper.EscapeString(gridInventarioFisico.Rows(r).Cells(0).Value.ToString) & "'; ", False)
                 End If
             Next
             actualizarInvFinal = cnx.DevolverCAMPO("ClassInventario", "SELECT invperpetuo FROM sucursal WHERE id_sucursal = " & IDSucursal)
