@@ -925,7 +925,11 @@ Public Class ClassFunciones
             End If
             ' mysqldump is expected next to the executable. -R adds stored routines to the dump
             ' and -r writes the output to the quoted file in the branch folder.
-            Dim oStartInfo As New ProcessStartInfo(AppDomain.CurrentDomain.BaseDirectory + "\mysqldump.exe", " --host=" & IP_System & " --user=root --password=YOUR_DB_PASSWORD  lannenex -R -r  """ & dir & "\" & nombreSuc & "_" & NData & ".sql"" ")
+            Dim oStartInfo As New ProcessStartInfo(AppDomain.CurrentDomain.BaseDirectory + "\mysqldump.exe", " --host=" & IP_System & " --user=root  lannenex -R -r  """ & dir & "\" & nombreSuc & "_" & NData & ".sql"" ")
+            ' The password goes to mysqldump in its environment, not on the command line that process listings show.
+            oStartInfo.UseShellExecute = False
+            oStartInfo.CreateNoWindow = True
+            oStartInfo.EnvironmentVariables("MYSQL_PWD") = "YOUR_DB_PASSWORD"
             oStartInfo.WindowStyle = ProcessWindowStyle.Hidden
             p.StartInfo = oStartInfo
             ' Start does not wait for the dump to finish. A True result means mysqldump was
