@@ -12,7 +12,7 @@ bash stubs/programas/instalar.sh "$out" "$(dirname "$runner")"
 bash stubs/telegram/start.sh >/tmp/servicios-telegram.log 2>&1 & telegram=$!
 bash stubs/smtp/start.sh >/tmp/servicios-smtp.log 2>&1 & smtp=$!
 trap 'kill $telegram $smtp 2>/dev/null || true' EXIT
-for i in $(seq 60); do (echo >/dev/tcp/127.0.0.1/8081) 2>/dev/null && (echo >/dev/tcp/127.0.0.1/465) 2>/dev/null && break; sleep 1; done
+for i in $(seq 60); do (echo >/dev/tcp/127.0.0.1/8081) 2>/dev/null && (echo >/dev/tcp/127.0.0.1/587) 2>/dev/null && break; sleep 1; done
 export MONO_IOMAP=all
 # The program writes and reads dates as day/month/year: it runs in the branches' culture (Spanish, Mexico).
 export LANG=es_MX.UTF-8

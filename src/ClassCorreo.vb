@@ -18,7 +18,7 @@ Public Class ClassCorreo
         With smtp
             .Credentials = New System.Net.NetworkCredential("notificaciones@empresa.example", "<CONTRASENA_CORREO>")
             .Host = COR
-            .Port = 465
+            .Port = 587
             .EnableSsl = True
         End With
 

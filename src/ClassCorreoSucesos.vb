@@ -130,7 +130,7 @@ SELECT @PivotCorreos;")
         With smtp
             .Credentials = New System.Net.NetworkCredential("notificaciones@empresa.example", "<CONTRASENA_CORREO>")
             .Host = HOST
-            .Port = 465
+            .Port = 587
             .EnableSsl = True
         End With
 
@@ -177,7 +177,7 @@ SELECT @PivotCorreos;")
         With smtp
             .Credentials = New System.Net.NetworkCredential("notificaciones@empresa.example", "<CONTRASENA_CORREO>")
             .Host = HOST
-            .Port = 465
+            .Port = 587
             .EnableSsl = True
         End With
 

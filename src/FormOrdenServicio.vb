@@ -49,7 +49,7 @@ Public Class FormOrdenServicio
         With client
             .Credentials = New Net.NetworkCredential("notificaciones@empresa.example", "<CONTRASENA_CORREO>")
             .Host = cnx.DevolverCAMPO("ClassCorreoSucesos", "Select valor from configuracionesauditoria where configuracion = 'IP o HOST CORREO ELECTRONICO'")
-            .Port = 465
+            .Port = 587
             .EnableSsl = True
         End With
 
