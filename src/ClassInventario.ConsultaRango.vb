@@ -11,12 +11,12 @@ Partial Public Class ClassInventario
                 With retornoInventario
                     ' ID_ARTICULO is Decimal here, but Int32 in the grid table built by
                     ' ConsultaInventarioNuevo.
-                    .Columns.Add("ID_ARTICULO", Type.GetType("System.DECIMAL"))
-                    .Columns.Add("DIFERENCIA", Type.GetType("System.DECIMAL"))
-                    .Columns.Add("SOBRANTE", Type.GetType("System.DECIMAL"))
-                    .Columns.Add("FALTANTE", Type.GetType("System.DECIMAL"))
+                    .Columns.Add("ID_ARTICULO", Type.GetType("System.Decimal"))
+                    .Columns.Add("DIFERENCIA", Type.GetType("System.Decimal"))
+                    .Columns.Add("SOBRANTE", Type.GetType("System.Decimal"))
+                    .Columns.Add("FALTANTE", Type.GetType("System.Decimal"))
                     ' FECHA is kept as text, the same way the grid column names carry their date.
-                    .Columns.Add("FECHA", Type.GetType("System.STRING"))
+                    .Columns.Add("FECHA", Type.GetType("System.String"))
                 End With
             End If
         Catch ex As MySql.Data.MySqlClient.MySqlException
@@ -86,7 +86,7 @@ Partial Public Class ClassInventario
                         ' inventarioinicial=1 is used.
                         If cnx.devolverRegistro("ClassInventario", "select * from inventariomovimiento where date(fechaalta) = date('" & fechas & "') and  id_sucursal='" & sucursalActual & "' and status=1  and id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where  inventarioinicial=1 and status=1 limit 0,1);") Then
                             'Si se hicieron movimiento de inventario inicial tomaremos esto para sacar las iniciales del dia
-                            campoiniciales = " @INICIAL := if((select IF(imd.CANTIDAD IS NULL,0,TRUNCATE(IMD.CANTIDAD,4)) from inventariomovimiento im  inner join inventariomovimientodetalle imd on (im.ID_INVENTARIOMOVIMIENTO = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal)  where date(im.fechaalta) = date('" & fechas & "') and im.id_sucursal='" & sucursalActual & "' and im.status=1 and imd.status=1  and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where inventarioinicial=1 and status=1 limit 0,1)  and id_articulo=a.id_articulo) is null,0,(select IF(imd.CANTIDAD IS NULL,0,TRUNCATE(IMD.CANTIDAD,4)) from inventariomovimiento im  inner join inventariomovimientodetalle imd on (im.ID_INVENTARIOMOVIMIENTO = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal)  where date(im.fechaalta) = date('" & fechas & "') and im.id_sucursal='" & sucursalActual & "' and im.status=1 and imd.status=1  and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where inventarioinicial=1 and status=1 limit 0,1)  and id_articulo=a.id_articulo)) as INICIAL, "
+                            campoiniciales = " @INICIAL := if((select IF(SUM(imd.CANTIDAD) IS NULL,0,TRUNCATE(SUM(IMD.CANTIDAD),4)) from inventariomovimiento im  inner join inventariomovimientodetalle imd on (im.ID_INVENTARIOMOVIMIENTO = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal)  where date(im.fechaalta) = date('" & fechas & "') and im.id_sucursal='" & sucursalActual & "' and im.status=1 and imd.status=1  and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where inventarioinicial=1 and status=1 limit 0,1)  and id_articulo=a.id_articulo) is null,0,(select IF(SUM(imd.CANTIDAD) IS NULL,0,TRUNCATE(SUM(IMD.CANTIDAD),4)) from inventariomovimiento im  inner join inventariomovimientodetalle imd on (im.ID_INVENTARIOMOVIMIENTO = imd.id_inventariomovimiento and im.id_sucursal=imd.id_sucursal)  where date(im.fechaalta) = date('" & fechas & "') and im.id_sucursal='" & sucursalActual & "' and im.status=1 and imd.status=1  and im.id_tipomovimientoinventario=(select id_tipomovimientoinventario from tipomovimientoinventario where inventarioinicial=1 and status=1 limit 0,1)  and id_articulo=a.id_articulo)) as INICIAL, "
 
                         Else
                             'Si no hizo movimientos htaremos consulta para sacar iniciales

@@ -113,6 +113,28 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
+    Public Sub InventarioAuditoria_SumaElInventarioInicialCargadoEnDosLineas()
+        Ejecutar("INSERT INTO inventariomovimiento SET id_tipomovimientoinventario = 8, fechaalta = '2001-03-09 22:30:00', id_sucursal = 1, id_usuario = 1, id_usuariosucursal = 1, status = 1, detalles = ''",
+                 "INSERT INTO inventariomovimientodetalle SET id_sucursal = 1, id_inventariomovimiento = LAST_INSERT_ID(), id_inventariomovimientosucursal = 1, id_articulo = 202, produccion = 0, conversion = 0, cantidad = 4, fechaalta = '2001-03-09 22:30:00', status = 1")
+        Using f As New FormInventarioAuditoria
+            f.Show()
+            Application.DoEvents()
+            f.DateInicio.Value = Dia.AddDays(-1)
+            f.DateFin.Value = Dia.AddDays(-1)
+            f.TSBuscar.PerformClick()
+            Assert.Equal(-4D, CDec(Fila(f.DataGridInventario, "CLAVE", "B202").Cells("FALTANTE2001-03-09").Value))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TablaDeConciliacion_SeCreaConSusColumnas()
+        Dim inventario As New ClassInventario()
+        inventario.creatableInventario()
+        Dim tabla = CType(GetType(ClassInventario).GetField("retornoInventario", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(inventario), DataTable)
+        Assert.Equal({"ID_ARTICULO", "DIFERENCIA", "SOBRANTE", "FALTANTE", "FECHA"}, tabla.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName))
+    End Sub
+
+    <Fact>
     Public Sub InventarioFisicoHistorico_ListaLosConteosDelPeriodo()
         Using f As New FormInventarioFisicoHistorico
             f.Show()
