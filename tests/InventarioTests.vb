@@ -127,6 +127,14 @@ Public Class InventarioTests
     End Sub
 
     <Fact>
+    Public Sub InventarioFisico_SumaElInventarioInicialCargadoEnDosLineas()
+        Ejecutar("INSERT INTO inventariomovimiento SET id_tipomovimientoinventario = 8, fechaalta = '2001-03-09 22:30:00', id_sucursal = 1, id_usuario = 1, id_usuariosucursal = 1, status = 1, detalles = ''",
+                 "INSERT INTO inventariomovimientodetalle SET id_sucursal = 1, id_inventariomovimiento = LAST_INSERT_ID(), id_inventariomovimientosucursal = 1, id_articulo = 202, produccion = 0, conversion = 0, cantidad = 4, fechaalta = '2001-03-09 22:30:00', status = 1")
+        ' 14 opened, 10 counted: the line of article 202 is short.
+        Assert.Equal({"PRODUCTO TERMINADO"}, New ClassInventario().inventarioFisico("2001-03-09", 1).Cast(Of String)())
+    End Sub
+
+    <Fact>
     Public Sub TablaDeConciliacion_SeCreaConSusColumnas()
         Dim inventario As New ClassInventario()
         inventario.creatableInventario()
