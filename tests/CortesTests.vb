@@ -169,6 +169,38 @@ Public Class CortesTests
     End Sub
 
     <Fact>
+    Public Sub CorteDelDiaNoVeDiferenciaEnElInventarioQueCuadra()
+        AbrirTurno()
+        Campo("UPDATE cajaturno SET finturno=1, horafinturno=NOW() WHERE id_cajaturno=" & ID_TURNO)
+        Campo("UPDATE corte SET status=0 WHERE id_sucursal=1")
+        Campo("UPDATE ventainterna SET surtido=1 WHERE id_sucursalventa=1")
+        ' Only tortillas (article 4) are stocked, none in the system: 5 are loaded today as initial
+        ' stock, a conversion yields 3 more, and 8 are counted.
+        Campo("UPDATE inventario SET status=(id_articulo=4), existencia=IF(id_articulo=4,0,existencia) WHERE id_sucursal=1")
+        Campo("UPDATE inventariomovimientodetalle SET status=0 WHERE id_sucursal=1 AND id_articulo=4")
+        Campo("UPDATE inventariofisico SET status=0 WHERE id_sucursal=1 AND id_articulo=4")
+        Campo("INSERT INTO inventariomovimiento SET id_sucursal=1, id_tipomovimientoinventario=8, fechaalta=NOW(), id_usuario=1, id_usuariosucursal=1, status=1")
+        Campo("INSERT INTO inventariomovimientodetalle SET id_sucursal=1, id_inventariomovimiento=(SELECT MAX(id_inventariomovimiento) FROM inventariomovimiento), id_inventariomovimientosucursal=1, id_articulo=4, produccion=0, conversion=0, cantidad=5, fechaalta=NOW(), status=1")
+        Campo("INSERT INTO inventariomovimiento SET id_sucursal=1, id_tipomovimientoinventario=11, fechaalta=NOW(), id_usuario=1, id_usuariosucursal=1, status=1")
+        Campo("INSERT INTO inventariomovimientodetalle SET id_sucursal=1, id_inventariomovimiento=(SELECT MAX(id_inventariomovimiento) FROM inventariomovimiento), id_inventariomovimientosucursal=1, id_articulo=4, produccion=0, conversion=1, cantidad=3, fechaalta=NOW(), status=1")
+        Campo("INSERT INTO inventariofisico SET id_sucursal=1, id_articulo=4, fisico=8, fechaalta=NOW(), status=1, enviado=1")
+        Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_suceso),0) FROM sucesos"))
+        Try
+            Dim f As New FormCortedeCaja()
+            f.Show()
+            Application.DoEvents()
+            f.txtIDTelefono.Text = "1"
+            f.lbIDtelefonoSuc.Text = "1"
+            Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
+            Assert.Equal(1, CInt(Campo("SELECT corte FROM caja WHERE id_caja=" & IDCaja)))
+            Assert.Equal(0L, CLng(Campo("SELECT COUNT(*) FROM sucesos WHERE detalles='EXISTE DIFERENCIA(S) EN EL INVENTARIO' AND id_suceso>" & antes)))
+            f.Close()
+        Finally
+            Campo("UPDATE inventario SET status=1 WHERE id_sucursal=1")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub HojaDeCorteVirtualSeAutorizaCuandoCuadraConLosRetiros()
         AbrirTurno()
         Campo("DELETE FROM hojacortevirtual WHERE id_sucursal=1 AND date(fechaalta)=curdate()")
