@@ -87,18 +87,23 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                 ' names the main query reads.
                 Orden = "can" & Cont
             Next
+            While Cont <= 4
+                FechaAnterior &= " LEFT JOIN (SELECT NULL AS id_articulo, NULL AS cantidad) as " & Orden & " ON " & Orden & ".id_articulo = imd.id_articulo"
+                Cont += 1
+                Orden = "can" & Cont
+            End While
 
             ' Rows are added to the grids by position, so the column order of this select is the
-            ' column order of the grid. The select reads can through can4, so it needs at least
-            ' four dates. With fewer, the missing aliases make MySQL reject the statement and the
-            ' outer Catch logs it. Only movement types 12 and 15 count, and articles 19 and 987
-            ' are always left out. promedio divides the total by 4 and rounds to four decimals;
+            ' column order of the grid. The select reads can through can4; any of them not built
+            ' from a date is joined above as an empty table, so MySQL accepts fewer than four
+            ' dates. Only movement types 12 and 15 count, and articles 19 and 987 are always left
+            ' out. promedio divides the total by the number of dates and rounds to four decimals;
             ' for example, 10, 12, 8 and 10 give cantidadtotal 40 and promedio 10. aumento and
             ' aumento1 start as empty text, and Minimo and Maximo are 0 when not set. unidad is
             ' the unit name, or PIEZA, joined to rango; a unit PIEZA with rango 6 gives "PIEZA 6",
             ' and without an articulorango row it is PIEZA followed by a space.
             cons = "SELECT im.id_sucursal, imd.id_articulo, a.nombre, ifnull(can.cantidad, 0) as 'cantidad1', ifnull(can2.cantidad, 0) as 'cantidad2', ifnull(can3.cantidad, 0) as 'cantidad3', ifnull(can4.cantidad, 0) as 'cantidad4', " &
-                "sum(imd.cantidad) AS 'cantidadtotal', round((sum(imd.cantidad) / 4), 4) as promedio, '20' as Porcentaje, ifnull(ar.rango, 1) as rango, " &
+                "sum(imd.cantidad) AS 'cantidadtotal', round((sum(imd.cantidad) / " & dtfechasp.Rows.Count & "), 4) as promedio, '20' as Porcentaje, ifnull(ar.rango, 1) as rango, " &
                 "ifnull(i.existencia,0) AS existencia, '' as aumento, concat(ifnull(u.unidad,'PIEZA'),' ',ifnull(ar.rango, '')) as unidad, '' as aumento1, ifnull(i.minimo_automatico, 0) as Minimo, " &
                 "ifnull(i.maximo_automatico, 0) as Maximo FROM inventariomovimiento im " &
                             "INNER JOIN inventariomovimientodetalle imd " & _
@@ -473,7 +478,9 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                     End If
 
                                     ' This is the same zero rule as before, now judged on the
-                                    ' stock carried over from the regular grid.
+                                    ' stock carried over from the regular grid, against the
+                                    ' raised demand in units that column 8 kept.
+                                    DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = DatagridPedidosEspecial.Rows(Cont).Cells(8).Value
                                     If DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value > DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value And DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value > DatagridPedidosEspecial.Rows(Cont).Cells("minimo").Value Then
                                         DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = 0
                                         DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = 0
@@ -485,8 +492,8 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                                         End If
                                     Else
 
-                                        ' The recalculation starts from the aumento already
-                                        ' computed for this special row, which is in packs.
+                                        ' The recalculation starts again from the raised demand
+                                        ' in units.
                                         DatagridPedidosEspecial.Rows(Cont).Cells(8).Value = DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value
                                         DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value = Math.Abs(DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value - DatagridPedidosEspecial.Rows(Cont).Cells("existencia").Value)
                                         DatagridPedidosEspecial.Rows(Cont).Cells("aumento1").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(Cont).Cells("aumento").Value / DatagridPedidosEspecial.Rows(Cont).Cells("rango").Value)
