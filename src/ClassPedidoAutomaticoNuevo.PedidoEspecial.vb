@@ -120,6 +120,9 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                             For i As Integer = 0 To DatagridPedidosEspecial.RowCount - 1
                                 If DatagridPedidosEspecial.Rows(i).Cells.Item("id_articulo").Value = rs2.GetValue(1) Then
                                     DatagridPedidosEspecial.Rows(i).Cells("aumento").Value = Math.Ceiling(((DatagridPedidosEspecial.Rows(i).Cells("promedio").Value * rs2.GetValue(3)) / 100) + DatagridPedidosEspecial.Rows(i).Cells("promedio").Value)
+                                    ' Column 8 keeps this raised demand in units, as in CargaPedido, for the
+                                    ' pass below that weighs it against the stock left by the regular order.
+                                    DatagridPedidosEspecial.Rows(i).Cells(8).Value = DatagridPedidosEspecial.Rows(i).Cells("aumento").Value
                                     DatagridPedidosEspecial.Rows(i).Cells("aumento1").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(i).Cells("aumento").Value / DatagridPedidosEspecial.Rows(i).Cells("rango").Value)
                                     ' Stock that is null or negative counts as 0.
                                     If DatagridPedidosEspecial.Rows(i).Cells("existencia").Value Is DBNull.Value Or DatagridPedidosEspecial.Rows(i).Cells("existencia").Value < 0 Then DatagridPedidosEspecial.Rows(i).Cells("existencia").Value = 0
@@ -151,6 +154,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                             For i As Integer = 0 To DatagridPedidosEspecial.RowCount - 1
                                 If DatagridPedidosEspecial.Rows(i).Cells.Item("id_articulo").Value = rs2.GetValue(1) Then
                                     DatagridPedidosEspecial.Rows(i).Cells("aumento").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(i).Cells("promedio").Value + rs2.GetValue(3))
+                                    DatagridPedidosEspecial.Rows(i).Cells(8).Value = DatagridPedidosEspecial.Rows(i).Cells("aumento").Value
                                     DatagridPedidosEspecial.Rows(i).Cells("aumento1").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(i).Cells("aumento").Value / DatagridPedidosEspecial.Rows(i).Cells("rango").Value)
                                     If DatagridPedidosEspecial.Rows(i).Cells("existencia").Value Is DBNull.Value Or DatagridPedidosEspecial.Rows(i).Cells("existencia").Value < 0 Then DatagridPedidosEspecial.Rows(i).Cells("existencia").Value = 0
                                     If DatagridPedidosEspecial.Rows(i).Cells("existencia").Value > DatagridPedidosEspecial.Rows(i).Cells("aumento").Value Then
@@ -179,6 +183,7 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                     ' With no holiday defined, the default is a 40% increase. For example,
                     ' promedio 10 gives ceil(14) = 14.
                     DatagridPedidosEspecial.Rows(i).Cells("aumento").Value = Math.Ceiling(((DatagridPedidosEspecial.Rows(i).Cells("promedio").Value * 40) / 100) + DatagridPedidosEspecial.Rows(i).Cells("promedio").Value)
+                    DatagridPedidosEspecial.Rows(i).Cells(8).Value = DatagridPedidosEspecial.Rows(i).Cells("aumento").Value
                     DatagridPedidosEspecial.Rows(i).Cells("aumento1").Value = Math.Ceiling(DatagridPedidosEspecial.Rows(i).Cells("aumento").Value / DatagridPedidosEspecial.Rows(i).Cells("rango").Value)
                     If DatagridPedidosEspecial.Rows(i).Cells("existencia").Value Is DBNull.Value Or DatagridPedidosEspecial.Rows(i).Cells("existencia").Value < 0 Then DatagridPedidosEspecial.Rows(i).Cells("existencia").Value = 0
                     If DatagridPedidosEspecial.Rows(i).Cells("existencia").Value > DatagridPedidosEspecial.Rows(i).Cells("aumento").Value Then
@@ -215,8 +220,9 @@ Partial Public Class ClassPedidoAutomaticoNuevo
                         DatagridPedidos.Rows(c).Cells("existencia").Value = DatagridPedidos.Rows(c).Cells("existencia").Value - DatagridPedidos.Rows(c).Cells("promedio").Value
                         DatagridPedidosEspecial.Rows(i).Cells("existencia").Value = DatagridPedidos.Rows(c).Cells("existencia").Value
                         If DatagridPedidosEspecial.Rows(i).Cells("existencia").Value Is DBNull.Value Or DatagridPedidosEspecial.Rows(i).Cells("existencia").Value < 0 Then DatagridPedidosEspecial.Rows(i).Cells("existencia").Value = 0
-                        ' This repeats the stock comparison and package rounding on the aumento
-                        ' value left by the first pass.
+                        ' aumento is set back to the raised demand in units kept in column 8, and
+                        ' the stock comparison and package rounding are repeated on the new stock.
+                        DatagridPedidosEspecial.Rows(i).Cells("aumento").Value = DatagridPedidosEspecial.Rows(i).Cells(8).Value
                         If DatagridPedidosEspecial.Rows(i).Cells("existencia").Value > DatagridPedidosEspecial.Rows(i).Cells("aumento").Value Then
                             DatagridPedidosEspecial.Rows(i).Cells("aumento").Value = 0
                             DatagridPedidosEspecial.Rows(i).Cells("aumento1").Value = 0
