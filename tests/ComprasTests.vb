@@ -249,4 +249,26 @@ Public Class ComprasTests
         End Try
     End Sub
 
+    ''' <summary>Today's conversion that produces 4 of POLLO CRUDO adds 4 to its stock in the automatic order (Compras > Pedidos Automaticos).</summary>
+    <Fact>
+    Public Sub PedidoAutomaticoCuentaUnaVezLaConversionProducida()
+        Dim leer As Func(Of Decimal) = Function()
+                                           Menu("tFormPedidosAutomatico_Click")
+                                           Application.DoEvents()
+                                           Dim f As FormPedidosAutomatico = Application.OpenForms.OfType(Of FormPedidosAutomatico)().Single()
+                                           Dim valor As Decimal = CDec(f.DataGridPedidos.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ID_ARTICULO").Value.ToString = "6").Cells("EXISTENCIA").Value)
+                                           f.Close()
+                                           Return valor
+                                       End Function
+        Dim antes As Decimal = leer()
+        Dim movimiento As Object = Campo("INSERT INTO inventariomovimiento SET id_sucursal = 1, id_tipomovimientoinventario = 11, fechaalta = NOW(), status = 1, tabla = 'PRUEBA'; SELECT LAST_INSERT_ID();")
+        Try
+            Campo("INSERT INTO inventariomovimientodetalle SET id_sucursal = 1, id_inventariomovimiento = " & movimiento & ", id_inventariomovimientosucursal = 1, id_articulo = 6, produccion = 0, conversion = 1, cantidad = 4, fechaalta = NOW(), status = 1")
+            Assert.Equal(antes + 4, leer())
+        Finally
+            Campo("DELETE FROM inventariomovimientodetalle WHERE id_inventariomovimiento = " & movimiento)
+            Campo("DELETE FROM inventariomovimiento WHERE id_inventariomovimiento = " & movimiento)
+        End Try
+    End Sub
+
 End Class
