@@ -14,10 +14,10 @@ Partial Public Class ClassVenta
 
 
     ''' <summary>
-    ''' Each step logs and swallows its own errors, so the caller is never told of a failure, and
-    ''' steps already run stay applied.
+    ''' Each step logs its own errors and returns False; the first step that fails stops the
+    ''' cancellation and False is returned. Steps already run stay applied.
     ''' </summary>
-    Public Sub CancelarVentaMostrador(ByVal ID_venta As Integer, ByVal grid As DataGridView, Optional ByVal observacion As String = "")
+    Public Function CancelarVentaMostrador(ByVal ID_venta As Integer, ByVal grid As DataGridView, Optional ByVal observacion As String = "") As Boolean
         Dim suc As Integer
 
         Try
@@ -30,10 +30,10 @@ Partial Public Class ClassVenta
 
 
             'REALIZA LA CANCELACION EN LA BD VENTA
-            cancelacionVentaGral(ID_venta, suc, grid, observacion)
+            If Not cancelacionVentaGral(ID_venta, suc, grid, observacion) Then Return False
             ' Runs after the general cancellation, then points are reversed last; each step
             ' filters by the same sale id and branch.
-            cancelacionVentaMovInventario(ID_venta, suc, grid, observacion)
+            If Not cancelacionVentaMovInventario(ID_venta, suc, grid, observacion) Then Return False
 
             'cancela el servicio pendiente para que no aparezca en el punto de venta
             cnx.Desconecta()
@@ -51,12 +51,14 @@ Partial Public Class ClassVenta
             End If
 
 
-            cancelacionTarjetaPuntos(ID_venta, suc, grid, observacion)
+            If Not cancelacionTarjetaPuntos(ID_venta, suc, grid, observacion) Then Return False
 
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassVenta", "CancelarVentaMostrador")
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
 
     Public Function cancelacionVentaGral(ByVal ID_venta As Integer, ByVal suc As Integer, ByVal grid As DataGridView, Optional ByVal observacion As String = "") As Boolean
         Try
@@ -149,7 +151,7 @@ Partial Public Class ClassVenta
     End Function
 
     'cancelacion de pago con tarjeta de puntos.
-    Public Function cancelacionTarjetaPuntos(ByVal ID_venta As Integer, ByVal suc As Integer, ByVal grid As DataGridView, Optional ByVal observacion As String = "")
+    Public Function cancelacionTarjetaPuntos(ByVal ID_venta As Integer, ByVal suc As Integer, ByVal grid As DataGridView, Optional ByVal observacion As String = "") As Boolean
         Try
             ' el select asigna el saldo que se uso para una compra,
             ' -- el select es para descontar los puntos ganados  en una compra para tarjetaPuntos.
