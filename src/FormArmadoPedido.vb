@@ -182,6 +182,7 @@ Public Class FormArmadoPedido
             Timer1.Start()
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "listaPedidos")
+            Timer1.Start()
         End Try
     End Sub
 
@@ -235,6 +236,7 @@ Public Class FormArmadoPedido
             For Each form2 As Form In panelBolsa.Controls.OfType(Of Form)()
                 If formulario.Name.Equals(form2.Name) Then
                     esta = True
+                    formulario = form2
                     form2.Focus()
                 End If
             Next
@@ -249,7 +251,7 @@ Public Class FormArmadoPedido
                 End If
 
             Else
-                My.Forms.FormArmadoPedidoDetalles.FormArmadoPedidoDetalles_KeyDown(sender, e)
+                CType(formulario, FormArmadoPedidoDetalles).FormArmadoPedidoDetalles_KeyDown(sender, e)
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "listaPaquetes_KeyDown")
@@ -418,6 +420,7 @@ Public Class FormArmadoPedido
             For Each form2 As Form In panelBolsa.Controls.OfType(Of Form)()
                 If formulario.Name.Equals(form2.Name) Then
                     esta = True
+                    formulario = form2
                     form2.Focus()
                 End If
             Next
@@ -430,7 +433,7 @@ Public Class FormArmadoPedido
                 End If
 
             Else
-                My.Forms.FormArmadoPedidoDetalles.FormArmadoPedidoDetalles_KeyDown(sender, e)
+                CType(formulario, FormArmadoPedidoDetalles).FormArmadoPedidoDetalles_KeyDown(sender, e)
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "listaPaquetesMostrador_KeyDown")

@@ -384,6 +384,49 @@ Public Class RepartoTests
         End Try
     End Sub
 
+    ' A sale line with no production flag makes the production check of a refresh fail: the
+    ' list's refresh timer still runs afterwards.
+    <Fact>
+    Public Sub ArmadoDePedidoSigueRefrescandoTrasUnError()
+        Sesion()
+        Dim folio As Integer = CInt(Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & VentaTelefono(Cliente("5556" & Now.ToString("HHmmss")))))
+        Campo("UPDATE venta SET armado=0 WHERE id_venta=" & folio)
+        Try
+            Dim f As New FormArmadoPedido()
+            f.Show()
+            Application.DoEvents()
+            Campo("INSERT INTO ventadetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=1, cantidad=1, costo=180, produccion=NULL, status=1, fechaalta=NOW()")
+            Evento(f, "Timer1_Tick")
+            Assert.True(f.Timer1.Enabled)
+            f.Close()
+        Finally
+            Campo("UPDATE venta SET armado=1 WHERE id_venta=" & folio)
+        End Try
+    End Sub
+
+    ' A key pressed in the order list while a sale's detail is open goes to that detail: + adds a bag.
+    <Fact>
+    Public Sub TeclaEnLaListaLlegaAlDetalleAbierto()
+        Sesion()
+        Dim folio As Integer = CInt(Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & VentaTelefono(Cliente("5557" & Now.ToString("HHmmss")))))
+        Campo("UPDATE venta SET armado=0 WHERE id_venta=" & folio)
+        Campo("INSERT INTO ventadetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=1, cantidad=1, costo=180, status=1, fechaalta=NOW()")
+        Try
+            Dim f As New FormArmadoPedido()
+            f.Show()
+            Application.DoEvents()
+            f.listaPaquetes.CurrentCell = f.listaPaquetes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = folio).Cells(1)
+            f.mostrarDetalles()
+            Dim d As FormArmadoPedidoDetalles = f.panelBolsa.Controls.OfType(Of FormArmadoPedidoDetalles)().Single()
+            Dim bolsas As Integer = CInt(d.txtBolsa.Text)
+            GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.listaPaquetes, {New KeyEventArgs(Keys.Add)})
+            Assert.Equal(bolsas + 1, CInt(d.txtBolsa.Text))
+            f.Close()
+        Finally
+            Campo("UPDATE venta SET armado=1 WHERE id_venta=" & folio)
+        End Try
+    End Sub
+
     ' Job 26: a courtesy authorised by a supervisor is saved as a sale of type 6 with its line and
     ' its relation row; the supervisor's report lists the unredeemed vouchers it authorised.
     <Fact>
