@@ -47,8 +47,9 @@ Public Class FormRecordatorio
         ' order stable.
         Dim sql As String = "SELECT CONCAT(c.nombre,' ', TRIM(c.apellido)) AS nombre,DATE(diaevento),informacion,count(*) from programacionevento pv inner join cliente c on c.id_cliente = pv.id_cliente WHERE pv.status = 1 group by id_programacionevento order by id_programacionevento;"
         worktable = cnx.DataTable(sql)
+        ' With no active events there is no row to show: the counter and labels stay empty.
+        If worktable.Rows.Count = 0 Then Return
         lblTotal.Text = posicion + 1 & "/" & worktable.Rows.Count
-        ' With no active events, Rows(0) throws.
         lblCliente.Text = worktable.Rows(0).Item(0)
         lblDia.Text = worktable.Rows(0).Item(1)
         lblInformacion.Text = worktable.Rows(0).Item(2)
@@ -71,6 +72,7 @@ Public Class FormRecordatorio
     End Sub
 
     Private Sub btnAdelante_Click(sender As Object, e As EventArgs) Handles btnAdelante.Click
+        If worktable.Rows.Count = 0 Then Return
 
 
         ' Wraps from the last row to the first; with 3 rows, 2 becomes 0 and shows "1/3".
@@ -87,6 +89,7 @@ Public Class FormRecordatorio
     End Sub
 
     Private Sub btnAtras_Click(sender As Object, e As EventArgs) Handles btnAtras.Click
+        If worktable.Rows.Count = 0 Then Return
 
         ' Wraps from the first row to the last.
         If posicion <= 0 Then

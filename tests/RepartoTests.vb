@@ -427,6 +427,17 @@ Public Class RepartoTests
         End Try
     End Sub
 
+    ' The event reminder opens when no scheduled event is active (the seed schedules none).
+    <Fact>
+    Public Sub RecordatorioSinEventosActivosAbre()
+        Sesion()
+        Dim f As New FormRecordatorio()
+        f.Show()
+        Application.DoEvents()
+        Assert.True(f.Visible)
+        f.Close()
+    End Sub
+
     ' Job 26: a courtesy authorised by a supervisor is saved as a sale of type 6 with its line and
     ' its relation row; the supervisor's report lists the unredeemed vouchers it authorised.
     <Fact>
