@@ -233,6 +233,25 @@ Public Class ComprasTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A supervisor's extra order whose second line has no range (its article's unit was not found)
+    ''' is not left half saved: the order is cancelled and the supervisor is told.
+    ''' </summary>
+    <Fact>
+    Public Sub PedidoExtraConUnaLineaFallidaNoQuedaAMedias()
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_pedidosucursal), 0) FROM pedidosucursal")
+        Mensajes.Clear()
+        Dim f As New FormExtrasSupervisor()
+        f.Show()
+        Application.DoEvents()
+        f.gridPedido.Rows.Add("4", "TORTILLAS", 2D, "1", "", "KILO", "2.0000", f.cmbPedido.SelectedValue, Nothing)
+        f.gridPedido.Rows.Add("202", "POLLO", 1D, "", "", "", "0.0000", f.cmbPedido.SelectedValue, Nothing)
+        f.TSEnviar.PerformClick()
+        f.Close()
+        Assert.Equal(0, CInt(Campo("SELECT COUNT(*) FROM pedidosucursal WHERE status = 1 AND id_pedidosucursal > " & ultimo)))
+        Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL PEDIDO"))
+    End Sub
+
     <Fact>
     Public Sub ElSupervisorAbrePedidoPrevioYExtras()
         ' The seeded supervisor's profile, as FormLogin reads it with the user and password on branch 1.
