@@ -195,12 +195,13 @@ Partial Public Class ClassVenta
 
                 If ids.Length > 0 Then
                     ' group_concat yields ids like "15,16,20". Each piece goes through CInt, so a
-                    ' non-numeric piece throws and stops the loop. The remaining sales stay
-                    ' uncancelled and the function returns False.
+                    ' non-numeric piece throws and stops the loop, as does a sale whose
+                    ' cancellation fails. The remaining sales stay uncancelled and the function
+                    ' returns False.
                     Dim arrVentas As String() = ids.Split(","c)
 
                     For Each venta As String In arrVentas
-                        CancelarVentaMostrador(CInt(venta), Nothing, "VENTA CANCELADA POR ERROR INTERNO, REVISIÓN POR EL DEPTO. DE SISTEMAS.")
+                        If Not CancelarVentaMostrador(CInt(venta), Nothing, "VENTA CANCELADA POR ERROR INTERNO, REVISIÓN POR EL DEPTO. DE SISTEMAS.") Then Return False
                     Next
                 End If
             End If

@@ -134,4 +134,21 @@ Public Class CajaTests
         Assert.Equal("ERROR AL CAPTURAR LA VENTA", CStr(Campo("SELECT m.motivo FROM sucesos s INNER JOIN sucesos_motivos m ON (m.id_motivo = s.id_motivo) WHERE s.detalles = 'CANCELACION DE VENTA CON FOLIO: " & folio & "-DOMICILIO'")))
     End Sub
 
+    <Fact>
+    Public Sub VentaConErrorQueNoSeCancelaNoDevuelveSuInventario()
+        Sesion()
+        Campo("INSERT INTO venta SET id_sucursal=1, id_tipoventa=1, fechaalta=NOW(), status=2, id_usuario=1, id_usuariosucursal=1")
+        Dim folio As Integer = CInt(Campo("SELECT MAX(id_venta) FROM venta"))
+        Campo("INSERT INTO ventadetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=2, cantidad=1, costo=80, status=1, fechaalta=NOW()")
+        Campo("INSERT INTO inventariomovimiento SET id_sucursal=1, tabla='VENTA', id_tabla=" & folio & ", status=1, fechaalta=NOW()")
+        ' A database error in the first cancellation step: a table it joins can't be read.
+        Campo("RENAME TABLE ventadetallesub TO ventadetallesub_fuera")
+        Try
+            Assert.False(New ClassVenta().cancelarVentasConError())
+        Finally
+            Campo("RENAME TABLE ventadetallesub_fuera TO ventadetallesub")
+        End Try
+        Assert.Equal("2|1", CStr(Campo("SELECT CONCAT(v.status, '|', m.status) FROM venta v JOIN inventariomovimiento m ON (m.tabla='VENTA' AND m.id_tabla=v.id_venta) WHERE v.id_venta=" & folio)))
+    End Sub
+
 End Class
