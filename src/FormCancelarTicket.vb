@@ -22,7 +22,10 @@ Public Class FormCancelarTicket
                 ' other than empty or zero. Otherwise the click does nothing further.
                 If Trim(lbIdCaja.Text) <> "" And Trim(lbIdCajaSuc.Text <> "") And (Trim(lbIdCaja.Text) <> "0" And Trim(lbIdCajaSuc.Text <> "0")) Then
 
-                    venta.CancelarVentaMostrador(Trim(txtFolio.Text), DataGridVenta, Trim(txtMotivo.Text))
+                    If Not venta.CancelarVentaMostrador(Trim(txtFolio.Text), DataGridVenta, Trim(txtMotivo.Text)) Then
+                        ShowMessage.ShowMsg("NO SE PUDO CANCELAR EL FOLIO, CONTÁCTE A SISTEMAS POR FAVOR.", ShowMsgImage.Critical)
+                        Exit Sub
+                    End If
 
                     ' Runs after the cancellation because the grid is passed to it. Resetting
                     ' clears the fields and ids, so the same ticket cannot be cancelled again

@@ -312,6 +312,30 @@ Public Class CortesTests
     End Sub
 
     <Fact>
+    Public Sub CancelarTicketQueFallaNoSeDaPorCancelado()
+        AbrirTurno()
+        Dim folio As Integer = Vender(1, 160D)
+        Dim f As New FormCancelarTicket()
+        f.Show()
+        Application.DoEvents()
+        f.txtFolio.Text = CStr(folio)
+        Evento(f, "txtFolio_KeyDown", New KeyEventArgs(Keys.Enter))
+        f.txtMotivo.Text = "EL CLIENTE YA NO LO QUISO"
+        Mensajes.Clear()
+        ' A database error in the first cancellation step: a table it joins can't be read.
+        Campo("RENAME TABLE ventadetallesub TO ventadetallesub_fuera")
+        Try
+            f.TSCancelar.PerformClick()
+        Finally
+            Campo("RENAME TABLE ventadetallesub_fuera TO ventadetallesub")
+        End Try
+        Assert.Contains(Mensajes, Function(m) m.Contains("NO SE PUDO CANCELAR EL FOLIO"))
+        Assert.DoesNotContain(Mensajes, Function(m) m.Contains("SE CANCELÓ CON ÉXITO"))
+        Assert.Equal(1, CInt(Campo("SELECT status FROM venta WHERE id_venta=" & folio)))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub CoordinadorCancelaElFolioPendiente()
         AbrirTurno()
         Dim folio As Integer = Vender(1, 160D)
