@@ -60,8 +60,11 @@ Public Class FormFormatoCancelarFolioVenta
                     data.Close()
                     cnx.Desconecta()
 
-                    ' This runs before the stock update, so if it throws, no stock is returned.
-                    ventas.CancelarVentaMostrador(Trim(txtFolio.Text), Nothing, Trim(txtMotivo.Text))
+                    ' This runs before the stock update, so if it fails, no stock is returned.
+                    If Not ventas.CancelarVentaMostrador(Trim(txtFolio.Text), Nothing, Trim(txtMotivo.Text)) Then
+                        ShowMessage.ShowMsg("NO SE PUDO COMPLETAR LA CANCELACIÓN DEL FOLIO.", ShowMsgImage.Alert)
+                        Exit Sub
+                    End If
                     For Each actualizacionStock As String In actualizacionesStock
                         cnx.manipuladorDatos(actualizacionStock, False)
                     Next
