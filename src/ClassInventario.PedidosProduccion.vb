@@ -55,7 +55,8 @@ Partial Public Class ClassInventario
         Catch ex As MySqlException
             cnx.Desconecta()
             cnx.Log(ex.Message, "ClassInventario", ":AltaPedidoDetalle()")
-
+            ' FormExtrasSupervisor cancels the order the line belongs to.
+            Throw
         End Try
     End Sub
     Public Sub ActualizarPedido(Optional ByVal iEnviando As Integer = 0)

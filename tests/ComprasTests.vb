@@ -252,6 +252,26 @@ Public Class ComprasTests
         Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL PEDIDO"))
     End Sub
 
+    ''' <summary>The same when a line can't be written.</summary>
+    <Fact>
+    Public Sub PedidoExtraConUnaLineaQueNoSeGuardaNoQuedaAMedias()
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_pedidosucursal), 0) FROM pedidosucursal")
+        Mensajes.Clear()
+        Dim f As New FormExtrasSupervisor()
+        f.Show()
+        Application.DoEvents()
+        f.gridPedido.Rows.Add("4", "TORTILLAS", 2D, "1", "", "KILO", "2.0000", f.cmbPedido.SelectedValue, Nothing)
+        Campo("RENAME TABLE pedidosucursaldetalle TO pedidosucursaldetalle_fuera")
+        Try
+            f.TSEnviar.PerformClick()
+        Finally
+            Campo("RENAME TABLE pedidosucursaldetalle_fuera TO pedidosucursaldetalle")
+        End Try
+        f.Close()
+        Assert.Equal(0, CInt(Campo("SELECT COUNT(*) FROM pedidosucursal WHERE status = 1 AND id_pedidosucursal > " & ultimo)))
+        Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL PEDIDO"))
+    End Sub
+
     <Fact>
     Public Sub ElSupervisorAbrePedidoPrevioYExtras()
         ' The seeded supervisor's profile, as FormLogin reads it with the user and password on branch 1.
