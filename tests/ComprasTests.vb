@@ -239,34 +239,34 @@ Public Class ComprasTests
     ''' </summary>
     <Fact>
     Public Sub PedidoExtraConUnaLineaFallidaNoQuedaAMedias()
-        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_pedidosucursal), 0) FROM pedidosucursal")
-        Mensajes.Clear()
-        Dim f As New FormExtrasSupervisor()
-        f.Show()
-        Application.DoEvents()
-        f.gridPedido.Rows.Add("4", "TORTILLAS", 2D, "1", "", "KILO", "2.0000", f.cmbPedido.SelectedValue, Nothing)
-        f.gridPedido.Rows.Add("202", "POLLO", 1D, "", "", "", "0.0000", f.cmbPedido.SelectedValue, Nothing)
-        f.TSEnviar.PerformClick()
-        f.Close()
-        Assert.Equal(0, CInt(Campo("SELECT COUNT(*) FROM pedidosucursal WHERE status = 1 AND id_pedidosucursal > " & ultimo)))
-        Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL PEDIDO"))
+        PedidoExtraQueFallaNoQuedaAMedias(Sub(f)
+                                              f.gridPedido.Rows.Add("202", "POLLO", 1D, "", "", "", "0.0000", f.cmbPedido.SelectedValue, Nothing)
+                                              f.TSEnviar.PerformClick()
+                                          End Sub)
     End Sub
 
     ''' <summary>The same when a line can't be written.</summary>
     <Fact>
     Public Sub PedidoExtraConUnaLineaQueNoSeGuardaNoQuedaAMedias()
+        PedidoExtraQueFallaNoQuedaAMedias(Sub(f)
+                                              Campo("RENAME TABLE pedidosucursaldetalle TO pedidosucursaldetalle_fuera")
+                                              Try
+                                                  f.TSEnviar.PerformClick()
+                                              Finally
+                                                  Campo("RENAME TABLE pedidosucursaldetalle_fuera TO pedidosucursaldetalle")
+                                              End Try
+                                          End Sub)
+    End Sub
+
+    ''' <summary>Opens the supervisor's extra order with a line of tortillas, lets enviar send it, and checks that no order is left and the supervisor is told.</summary>
+    Private Sub PedidoExtraQueFallaNoQuedaAMedias(enviar As Action(Of FormExtrasSupervisor))
         Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_pedidosucursal), 0) FROM pedidosucursal")
         Mensajes.Clear()
         Dim f As New FormExtrasSupervisor()
         f.Show()
         Application.DoEvents()
         f.gridPedido.Rows.Add("4", "TORTILLAS", 2D, "1", "", "KILO", "2.0000", f.cmbPedido.SelectedValue, Nothing)
-        Campo("RENAME TABLE pedidosucursaldetalle TO pedidosucursaldetalle_fuera")
-        Try
-            f.TSEnviar.PerformClick()
-        Finally
-            Campo("RENAME TABLE pedidosucursaldetalle_fuera TO pedidosucursaldetalle")
-        End Try
+        enviar(f)
         f.Close()
         Assert.Equal(0, CInt(Campo("SELECT COUNT(*) FROM pedidosucursal WHERE status = 1 AND id_pedidosucursal > " & ultimo)))
         Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL PEDIDO"))
