@@ -133,7 +133,18 @@ Public Class FormCortedeCaja
 
                     txtDiferenciaT.Text = diferenciaT
 
-                    guardarCorte(total, tel, consumo, cortesia, todoPagado, totalVentasTC, diferenciaM, diferenciaT)
+                    If Not guardarCorte(total, tel, consumo, cortesia, todoPagado, totalVentasTC, diferenciaM, diferenciaT) Then
+                        ' The cut row was not stored: the register is marked uncut again and the cut stops.
+                        cmd = New MySqlCommand("UPDATE caja SET CORTE = 0 WHERE ID_SUCURSAL = @idSucursal AND STATUS = 1 AND ID_CAJA = @idCaja AND NOT EXISTS (SELECT id_corte FROM corte WHERE status = 1 AND id_caja = @idCaja AND id_cajasuc = @idCajaSuc);", cnx.conexion)
+                        cmd.Parameters.AddWithValue("@idSucursal", IDSucursal)
+                        cmd.Parameters.AddWithValue("@idCaja", IDCaja)
+                        cmd.Parameters.AddWithValue("@idCajaSuc", IDCajaSuc)
+                        cnx.Conecta()
+                        cmd.ExecuteNonQuery()
+                        cnx.Desconecta()
+                        ShowMessage.ShowMsg("Surgió un problema al realizar el corte, " & vbCrLf & "reporte al Departamento de Sistemas por favor.", ShowMsgImage.Critical)
+                        Exit Sub
+                    End If
 
                     TSCorregir.Enabled = False
                     TSGuardar.Enabled = False
@@ -187,11 +198,13 @@ Public Class FormCortedeCaja
                 TSGuardar.Enabled = True
             End If
 
-            Dim idcriterio As Integer = cnx.DevolverCAMPO(Me.Name, "Select id_criterioaceptacion From tipo_suceso Where clave = '" & Me.Name & "' And sistema = 'SISTEMA PUNTO DE VENTA';")
-            Dim idtiposuceso As Integer = cnx.DevolverCAMPO(Me.Name, "Select id_tiposuceso From tipo_suceso Where clave = '" & Me.Name & "' And sistema = 'SISTEMA PUNTO DE VENTA';")
-            Dim idmotivo As Integer = cnx.DevolverCAMPO(Me.Name, "select id_motivo as ID, motivo as descripcion From sucesos_motivos where id_tiposuceso = " & idtiposuceso & " limit 1; ")
+            If guardoCorte Then
+                Dim idcriterio As Integer = cnx.DevolverCAMPO(Me.Name, "Select id_criterioaceptacion From tipo_suceso Where clave = '" & Me.Name & "' And sistema = 'SISTEMA PUNTO DE VENTA';")
+                Dim idtiposuceso As Integer = cnx.DevolverCAMPO(Me.Name, "Select id_tiposuceso From tipo_suceso Where clave = '" & Me.Name & "' And sistema = 'SISTEMA PUNTO DE VENTA';")
+                Dim idmotivo As Integer = cnx.DevolverCAMPO(Me.Name, "select id_motivo as ID, motivo as descripcion From sucesos_motivos where id_tiposuceso = " & idtiposuceso & " limit 1; ")
 
-            cnx.GuardarSuceso(IDSucursal, "PUNTO DE VENTA", Me.Name, "CORTE DE CAJA FINAL", idcriterio, idmotivo, "CORTE DE CAJA FINAL REALIZADO", IDUsuario, IDUsuarioSucursal, 3)
+                cnx.GuardarSuceso(IDSucursal, "PUNTO DE VENTA", Me.Name, "CORTE DE CAJA FINAL", idcriterio, idmotivo, "CORTE DE CAJA FINAL REALIZADO", IDUsuario, IDUsuarioSucursal, 3)
+            End If
         Catch ex As Exception
             ShowMessage.ShowMsg("Surgió un problema al realizar el corte, " & vbCrLf & "reporte al Departamento de Sistemas por favor.", ShowMsgImage.Critical)
             cnx.Log(ex.Message, Me.Name, "corte")
@@ -333,6 +346,7 @@ Public Class FormCortedeCaja
             End If
 
             If dtdiasem.Rows.Count > 0 Then
+                correoSucesos.ArmarCorreo(susceso, dtdiasem)
                 For Each fila As DataRow In dtdiasem.Rows
                     cnx.manipuladorDatos("update sucesos set enviado = 1 where id_suceso = " & fila(0) & " and id_sucursal = " & fila(1), False)
                 Next

@@ -164,7 +164,52 @@ Public Class CortesTests
         Assert.True(CLng(Campo("SELECT COUNT(*) FROM inventariomovimiento WHERE id_sucursal=1 AND status=1 AND detalles='CORTE DE INVENTARIO' AND date(fechaalta)=curdate()")) > 0)
         ' The cut's inventory e-mail, dated with the cut's hour (AM/PM), reaches the mail server's maildir.
         Assert.Contains(IO.Directory.GetFiles("/tmp/servicios/correo/new").Except(correos), Function(m) Text.RegularExpressions.Regex.IsMatch(IO.File.ReadAllText(m), "Subject: Reporte de Inventario de Sucursal .+ [AP]M"))
+        ' So does the report of the events not yet sent, the cut's own among them.
+        Assert.Contains(IO.Directory.GetFiles("/tmp/servicios/correo/new").Except(correos), Function(m) Text.RegularExpressions.Regex.IsMatch(IO.File.ReadAllText(m), "Subject: Informe .*Sucesos"))
         Assert.False(f.TSGuardar.Enabled)
+        f.Close()
+    End Sub
+
+    ''' <summary>Today's finished shift with the physical count sent, ready for the day's cut.</summary>
+    Private Shared Function AbrirCorteDelDia() As FormCortedeCaja
+        AbrirTurno()
+        Campo("UPDATE cajaturno SET finturno=1, horafinturno=NOW() WHERE id_cajaturno=" & ID_TURNO)
+        Campo("UPDATE corte SET status=0 WHERE id_sucursal=1")
+        Campo("UPDATE ventainterna SET surtido=1 WHERE id_sucursalventa=1")
+        Campo("INSERT INTO inventariofisico SET id_sucursal=1, id_articulo=1, fisico=0, fechaalta=NOW(), status=1, enviado=1")
+        Dim f As New FormCortedeCaja()
+        f.Show()
+        Application.DoEvents()
+        Mensajes.Clear()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub CorteDelDiaDetenidoPorLasValidacionesNoSeDaPorRealizado()
+        Dim f As FormCortedeCaja = AbrirCorteDelDia()
+        Dim antes As Long = CLng(Campo("SELECT IFNULL(MAX(id_suceso),0) FROM sucesos"))
+        ' No phone responsible is chosen.
+        Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
+        Assert.Contains(Mensajes, Function(m) m.Contains("SELECCIONE EL USUARIO RESPONSABLE EN TELEFONO"))
+        Assert.Equal(0L, CLng(Campo("SELECT COUNT(*) FROM sucesos WHERE detalles='CORTE DE CAJA FINAL REALIZADO' AND id_suceso>" & antes)))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CorteDelDiaQueNoSeGuardaDejaLaCajaSinCorte()
+        Dim f As FormCortedeCaja = AbrirCorteDelDia()
+        f.txtIDTelefono.Text = "1"
+        f.lbIDtelefonoSuc.Text = "1"
+        ' A database error on inserting the cut's row.
+        Campo("CREATE TRIGGER corte_falla BEFORE INSERT ON corte FOR EACH ROW SIGNAL SQLSTATE '45000'")
+        Try
+            Autorizar("ADMIN", "admin", Sub() f.TSGuardar.PerformClick())
+        Finally
+            Campo("DROP TRIGGER corte_falla")
+        End Try
+        Assert.Equal(0, CInt(Campo("SELECT corte FROM caja WHERE id_caja=" & IDCaja)))
+        Assert.Contains(Mensajes, Function(m) m.Contains("Surgió un problema al realizar el corte"))
+        Assert.DoesNotContain(Mensajes, Function(m) m.Contains("CORTE REALIZADO CON ÉXITO"))
         f.Close()
     End Sub
 
