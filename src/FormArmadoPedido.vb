@@ -267,8 +267,9 @@ Public Class FormArmadoPedido
             If listaPaquetes.RowCount > 0 Then
                 'Instanciamos el formulario items del formulario armado de pedido
                 Dim FormInventario As FormArmadoPedidoDetalles = New FormArmadoPedidoDetalles
-                ' Only one detail form is kept in panelBolsa; any earlier one is removed first.
-                panelBolsa.Controls.Clear()
+                ' Only one detail form is kept in panelBolsa; any earlier one is removed and disposed
+                ' first, which also stops its clock timer.
+                funciones.LiberarControles(panelBolsa)
                 ' MdiParent needs IsMdiContainer = True, which the designer sets on this form.
                 FormInventario.MdiParent = Me
                 FormInventario.Top = 15
@@ -302,7 +303,7 @@ Public Class FormArmadoPedido
             If listaPaquetesMostrador.RowCount > 0 Then
                 'Instanciamos el formulario items del formulario armado de pedido
                 Dim FormInventario As FormArmadoPedidoDetalles = New FormArmadoPedidoDetalles
-                panelBolsa.Controls.Clear()
+                funciones.LiberarControles(panelBolsa)
                 FormInventario.MdiParent = Me
                 FormInventario.Top = 15
                 FormInventario.Left = 15
@@ -370,7 +371,7 @@ Public Class FormArmadoPedido
                     listaPaquetes.Rows.Clear()
                     listaPaquetesMostrador.Rows.Clear()
                     listaPedidos()
-                    panelBolsa.Controls.Clear()
+                    funciones.LiberarControles(panelBolsa)
                 End If
 
             End If
@@ -379,7 +380,7 @@ Public Class FormArmadoPedido
                 listaPaquetes.Rows.Clear()
                 listaPaquetesMostrador.Rows.Clear()
                 listaPedidos()
-                panelBolsa.Controls.Clear()
+                funciones.LiberarControles(panelBolsa)
             End If
 
         Catch ex As Exception

@@ -427,6 +427,29 @@ Public Class RepartoTests
         End Try
     End Sub
 
+    ' Opening a second sale's detail releases the first one, so its clock timer stops.
+    <Fact>
+    Public Sub OtroDetalleLiberaElAnterior()
+        Sesion()
+        Dim folio As Integer = CInt(Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & VentaTelefono(Cliente("5558" & Now.ToString("HHmmss")))))
+        Campo("UPDATE venta SET armado=0 WHERE id_venta=" & folio)
+        Campo("INSERT INTO ventadetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=1, cantidad=1, costo=180, status=1, fechaalta=NOW()")
+        Try
+            Dim f As New FormArmadoPedido()
+            f.Show()
+            Application.DoEvents()
+            f.listaPaquetes.CurrentCell = f.listaPaquetes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = folio).Cells(1)
+            f.mostrarDetalles()
+            Dim d As FormArmadoPedidoDetalles = f.panelBolsa.Controls.OfType(Of FormArmadoPedidoDetalles)().Single()
+            f.mostrarDetalles()
+            Assert.True(d.IsDisposed)
+            Assert.False(d.Timer1.Enabled)
+            f.Close()
+        Finally
+            Campo("UPDATE venta SET armado=1 WHERE id_venta=" & folio)
+        End Try
+    End Sub
+
     ' The event reminder opens when no scheduled event is active (the seed schedules none).
     <Fact>
     Public Sub RecordatorioSinEventosActivosAbre()
