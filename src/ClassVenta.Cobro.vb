@@ -481,12 +481,12 @@ Partial Public Class ClassVenta
                          "codigoout = '" & EscaparSql(Codigoout) & "', " & _
                          "comisiontarjeta = '" & comisionTarjeta & "', " & _
                         "importereal='" & Format(CDec(FormPagoVenta.gridPagos.Rows(fila).Cells("IMPORTEREAL").Value), "###0.00") & "', status=1, fechaalta=now();", False)
-                        If pasoporel = True And FormPagoVenta.gridPagos.Rows(fila).Cells("ID_TIPOPAGOVENTA").Value = 2 And id_venta <> "" Then
+                        If pasoporel = 1 And FormPagoVenta.gridPagos.Rows(fila).Cells("ID_TIPOPAGOVENTA").Value = 2 And id_venta <> "" Then
                             'actualizar la ventatmp
                             cnx.manipuladorDatos("UPDATE ventatmpdetallepago SET ID_TIPOPAGOVENTA = 2, IMPORTE = '" & Format(CDec(totalVenta) + comisionTarjeta, "###0.00") & "', " &
                             "IMPORTEREAL = '" & Format(CDec(totalVenta) + comisionTarjeta, "###0.00") & "', DETALLE = 'PAGO CON TARJETA', " &
                             "ID_SUCURSALACTUALIZA = '" & ModuloVariablesGlobales.IDSucursal & "', ACTUALIZACION = CURDATE() " &
-                            "WHERE ID_VENTATMP = " & id_venta & " AND ID_SUCURSAL = 1 AND ID_TIPOPAGOVENTA = 1 " &
+                            "WHERE ID_VENTATMP = " & id_venta & " AND ID_SUCURSAL = " & id_ventasucursal & " AND ID_TIPOPAGOVENTA = 1 " &
                             "AND DATE(FECHAALTA) = CURDATE();", False)
                         End If
                     Next

@@ -216,6 +216,30 @@ Public Class VentasTests
     End Sub
 
     <Fact>
+    Public Sub PendienteDeOtraSucursalCobradoConTarjetaPasaSuPagoATarjeta()
+        CajaAbierta()
+        Dim f As FormVentaNew = Mostrador()
+        Tocar(f, "POLLOS")
+        Tocar(f, "TORTILLAS")
+        f.btnPagar.PerformClick()
+        f.checkPasoporel.Checked = True
+        f.txtCliente.Text = "ANA NORTE"
+        Guardar(f.btnGuardar, "20")
+        Dim folio As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp WHERE id_sucursal=1"))
+        ' Branch 2 took the order, and its cash payment, and sent it here to be picked up.
+        Campo("UPDATE ventatmp SET id_sucursal=2 WHERE id_venta=" & folio & "; UPDATE ventatmpdetalle SET id_sucursal=2, id_ventasucursal=2 WHERE id_venta=" & folio & "; UPDATE ventatmpdetallepago SET id_sucursal=2, id_ventatmpsucursal=2 WHERE id_ventatmp=" & folio)
+        f.btnPendientes.PerformClick()
+        f.panelMuestraVentasPendientes.Controls.OfType(Of Button)().First(Function(b) b.Name = folio & "-2").PerformClick()
+        Application.DoEvents()
+        ' Paid by card on pickup: the order's payment row says so.
+        Cobrar(f, Function(s) s.btnTarjeta, Sub(p)
+                                               p.txtOperacion.Text = "123456"
+                                               p.btnCobrar.PerformClick()
+                                           End Sub)
+        Assert.Equal("2|PAGO CON TARJETA|20.00", CStr(Campo("SELECT CONCAT_WS('|', id_tipopagoventa, detalle, importe) FROM ventatmpdetallepago WHERE id_sucursal=2 AND id_ventatmp=" & folio)))
+    End Sub
+
+    <Fact>
     Public Sub TarjetaDePuntosSeConsultaConSuSucursal()
         Sesion()
         Dim numero As String = "77" & DateTime.Now.ToString("HHmmssfff")
