@@ -240,6 +240,22 @@ Public Class VentasTests
     End Sub
 
     <Fact>
+    Public Sub PendienteQueNoSeGuardaLoDice()
+        CajaAbierta()
+        Dim f As FormVentaNew = Mostrador()
+        Tocar(f, "POLLOS")
+        Tocar(f, "TORTILLAS")
+        f.btnPagar.PerformClick()
+        f.checkPasoporel.Checked = True
+        f.txtCliente.Text = "LUIS SINHORA"
+        f.txtHora.Text = ""                      ' no agreed time, and the hour box left empty
+        Dim avisos As Integer = Mensajes.Count
+        Guardar(f.btnGuardar, "20")
+        Assert.Equal(0L, CLng(Campo("SELECT COUNT(*) FROM ventatmp WHERE alias_cliente='LUIS SINHORA'")))
+        Assert.Contains(Mensajes.Skip(avisos), Function(m) m.Contains("NO SE PUDO GUARDAR LA VENTA PENDIENTE"))
+    End Sub
+
+    <Fact>
     Public Sub TarjetaDePuntosSeConsultaConSuSucursal()
         Sesion()
         Dim numero As String = "77" & DateTime.Now.ToString("HHmmssfff")
