@@ -247,6 +247,7 @@ Public Class FormVentasInternas
 
     Private Sub GuardarVentaInterna(Optional ByVal bPantalla As Boolean = False)
         Dim IDF As Integer
+        Dim Descontados As Integer
         Dim msg As String = "SE HA REALIZADO UN TRASPASO DE SALIDA " & vbNewLine _
                                   & "DE: " & nSucursalCompleto _
                                   & " A " & Me.ComboSucursal.Text & vbNewLine _
@@ -291,10 +292,11 @@ Public Class FormVentasInternas
                                 .iID_ARTICULO = dg.Cells("ID_ARTICULO").Value
                                 .dCANTIDAD = dg.Cells("CANTIDAD").Value
                                 .dCANTIDADTOTAL = dg.Cells("CANTIDAD").Value
-                                .InsertarVentaInternaDetalle()
+                                If Not .InsertarVentaInternaDetalle() Then Throw New Exception("NO SE GUARDÓ EL ARTÍCULO " & .iID_ARTICULO)
 
                                 'NUEVO INVENTARIO
                                 DisminuyeInventario(.iID_ARTICULO, .dCANTIDAD)
+                                Descontados += 1
 
                             Next
 
@@ -327,6 +329,17 @@ Public Class FormVentasInternas
            IDCritero, IDSucesosMotivo, "ERROR TRASPASO DE MERCANCIA DE SUCURSAL: " & ex.Message,
            IDUsuario, IDUsuarioSucursal, 0)
         End Try
+        ' A line that failed after the transfer was created cancels the transfer and puts back the
+        ' stock its earlier lines took.
+        If IDF > 0 And Descontados < DataGridVentas.RowCount Then
+            venta.CancelarVenta()
+            For i As Integer = 0 To Descontados - 1
+                inventario.iID_ARTICULO = DataGridVentas.Rows(i).Cells("ID_ARTICULO").Value
+                inventario.dCANTIDADTOTAL = DataGridVentas.Rows(i).Cells("CANTIDAD").Value
+                inventario.ActualizaAumentaInventario()
+            Next
+            ShowMessage.ShowMsg("SURGIO UN ERROR, NO SE GUARDÓ EL TRASPASO", ShowMsgImage.Alert)
+        End If
 
     End Sub
 

@@ -189,6 +189,30 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ''' <summary>A transfer out whose second line can't be written is cancelled, the first line's stock comes back and the user is told.</summary>
+    <Fact>
+    Public Sub TraspasoDeSalidaConUnaLineaQueNoSeGuardaNoQuedaAMedias()
+        Dim antes As Decimal = Existencia(202)
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_ventainterna), 0) FROM ventainterna")
+        Mensajes.Clear()
+        Campo("CREATE TRIGGER falla_linea BEFORE INSERT ON ventainternadetalle FOR EACH ROW IF NEW.id_articulo = 4 THEN SIGNAL SQLSTATE '45000'; END IF")
+        Try
+            Using f As New FormVentasInternas, motivo As Timer = Responder(GetType(FormMotivoSucesos), "btnAceptar")
+                f.Show()
+                Application.DoEvents()
+                f.DataGridVentas.Rows.Add("202", "REFRESCO 600 ML", 2D, "PIEZA")
+                f.DataGridVentas.Rows.Add("4", "TORTILLAS", 1D, "KILO")
+                f.TSGuardar.PerformClick()
+            End Using
+            Assert.Equal(antes, Existencia(202))
+            Assert.Equal(0, CInt(Campo("SELECT COUNT(*) FROM ventainterna v INNER JOIN inventariomovimiento m ON (m.tabla = 'VENTAINTERNA' AND m.id_tabla = v.id_ventainterna) WHERE (v.status = 1 OR m.status = 1) AND v.id_ventainterna > " & ultimo)))
+            Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL TRASPASO"))
+        Finally
+            Campo("DROP TRIGGER falla_linea")
+            Campo("UPDATE inventario SET existencia = " & antes & " WHERE id_sucursal = 1 AND id_articulo = 202")
+        End Try
+    End Sub
+
     ' A transfer's folio typed in the ID box and loaded with F1 shows its header and its lines.
     <Fact>
     Public Sub TraspasoSeCargaPorFolioConF1()
