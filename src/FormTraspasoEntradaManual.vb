@@ -269,6 +269,7 @@ Public Class FormTraspasoEntradaManual
         Dim ArticulosAfectados As String = ""
         Dim IDVentaInterna As Integer
         Dim CriterioAceptacion As Integer
+        Dim Guardados As Integer
 
 
 
@@ -326,8 +327,9 @@ Public Class FormTraspasoEntradaManual
                                 ' AltaPrecioArticulo must run before AltaCompraManual because its
                                 ' returned id is what links the detail to the price record.
                                 IDCompraArticulo = .AltaPrecioArticulo(2)
-                                .AltaCompraManual(IDCompraArticulo)
+                                If IDCompraArticulo = 0 OrElse Not .AltaCompraManual(IDCompraArticulo) Then Throw New Exception("NO SE GUARDÓ EL ARTÍCULO " & .iID_ARTICULO)
                                 AumentoInventario(CInt(.iID_ARTICULO), CDbl(Elerow.Cells("CANTIDAD").Value))
+                                Guardados += 1
                                 ' The article id is converted to Boolean here, so any nonzero id
                                 ' counts as true and the production total is only updated when
                                 ' bUsaPantalla is also true.
@@ -382,6 +384,21 @@ Public Class FormTraspasoEntradaManual
                                               ModuloVariablesGlobales.IDUsuario,
                                               ModuloVariablesGlobales.IDUsuarioSucursal, 0)
         End Try
+        ' A row that failed after the header was created cancels the transfer and its movement,
+        ' and takes back the stock its earlier rows added.
+        If IDVentaInterna > 0 And Guardados < DataGridCompra.RowCount Then
+            Dim cmd As MySqlCommand = cnx.creadorSentencia("UPDATE comprainterna ci LEFT JOIN inventariomovimiento im ON (im.id_tabla = ci.id_comprainterna AND im.tabla = 'COMPRAINTERNA' AND im.id_sucursal = ci.id_sucursal) " &
+                                                           "SET ci.status = 0, ci.actualizacion = NOW(), im.status = 0, im.actualizacion = NOW() WHERE ci.id_comprainterna = ?id AND ci.id_sucursal = ?suc;")
+            cmd.Parameters.AddWithValue("?id", IDVentaInterna)
+            cmd.Parameters.AddWithValue("?suc", ModuloVariablesGlobales.IDSucursal)
+            cnx.Conecta()
+            cmd.ExecuteNonQuery()
+            cnx.Desconecta()
+            For i As Integer = 0 To Guardados - 1
+                inventario.ActualizaDisminuyeInventario(DataGridCompra.Rows(i).Cells("ID_ARTICULO").Value, DataGridCompra.Rows(i).Cells("CANTIDAD").Value)
+            Next
+            ShowMessage.ShowMsg("ERROR AL GUARDAR EL TRASPASO DE ENTRADA", ShowMsgImage.Alert)
+        End If
     End Sub
     Private Sub EliminarArticuloGrid()
         Try

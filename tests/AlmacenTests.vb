@@ -213,6 +213,30 @@ Public Class AlmacenTests
         End Try
     End Sub
 
+    ''' <summary>The same for a manual transfer in: it is cancelled, the first line's stock is taken back and the user is told.</summary>
+    <Fact>
+    Public Sub TraspasoDeEntradaManualConUnaLineaQueNoSeGuardaNoQuedaAMedias()
+        Dim antes As Decimal = Existencia(202)
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_comprainterna), 0) FROM comprainterna")
+        Mensajes.Clear()
+        Campo("CREATE TRIGGER falla_linea BEFORE INSERT ON comprainternadetalle FOR EACH ROW IF NEW.id_articulo = 4 THEN SIGNAL SQLSTATE '45000'; END IF")
+        Try
+            Using f As New FormTraspasoEntradaManual, motivo As Timer = Responder(GetType(FormMotivoSucesos), "btnAceptar")
+                f.Show()
+                Application.DoEvents()
+                f.DataGridCompra.Rows.Add("202", "REFRESCO 600 ML", 2D, "PIEZA", 24D, 12D)
+                f.DataGridCompra.Rows.Add("4", "TORTILLAS", 1D, "KILO", 10D, 10D)
+                f.TSGuardar.PerformClick()
+            End Using
+            Assert.Equal(antes, Existencia(202))
+            Assert.Equal(0, CInt(Campo("SELECT COUNT(*) FROM comprainterna c INNER JOIN inventariomovimiento m ON (m.tabla = 'COMPRAINTERNA' AND m.id_tabla = c.id_comprainterna) WHERE (c.status = 1 OR m.status = 1) AND c.id_comprainterna > " & ultimo)))
+            Assert.Contains(Mensajes, Function(m) m.Contains("ERROR AL GUARDAR EL TRASPASO DE ENTRADA"))
+        Finally
+            Campo("DROP TRIGGER falla_linea")
+            Campo("UPDATE inventario SET existencia = " & antes & " WHERE id_sucursal = 1 AND id_articulo = 202")
+        End Try
+    End Sub
+
     ' A transfer's folio typed in the ID box and loaded with F1 shows its header and its lines.
     <Fact>
     Public Sub TraspasoSeCargaPorFolioConF1()
