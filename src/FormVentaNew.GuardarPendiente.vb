@@ -558,7 +558,7 @@ imprimeNoVenta:
         Catch ex As Exception
 
             cnx.Log(ex.Message, Me.Name, "btnPendiente_Click()")
-            ShowMessage.ShowMsg("NO SE PUDO GUARDAR LA VENTA PENDIENTE. VERIFIQUE E INTENTE DE NUEVO.", ShowMsgImage.Critical)
+            Throw
 
         End Try
 

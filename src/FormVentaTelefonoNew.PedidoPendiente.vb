@@ -342,7 +342,7 @@ Partial Public Class FormVentaTelefonoNew
                 todoPagado = 0
             End If
             ' If datosCliente fails it returns an empty list, so datos(0) throws. The exception is
-            ' logged here and nothing is saved or cleared.
+            ' logged here and passed on to the payment window, which says so; nothing is saved or cleared.
             datos = datosCliente()
             idCliente = datos(0)
             fecha = datos(1)
@@ -361,6 +361,7 @@ Partial Public Class FormVentaTelefonoNew
             ShowMessage.ShowMsg("SE GUARDÓ CORRECTAMENTE", ShowMsgImage.Info)
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "guardarPendienteTelefono()")
+            Throw
         End Try
     End Sub
 

@@ -66,6 +66,10 @@ Public Class VentasTests
                                                                               pago.txtEfectivo.Text = efectivo
                                                                               pago.btnEfectivo.PerformClick()
                                                                               pago.btnGuardar.PerformClick()
+                                                                              If pago.Visible Then               ' not saved: back to the sale
+                                                                                  pago.btnRegresar.PerformClick()
+                                                                                  Global.WindowsApplication1.My.MyProject.Forms.FormSeleccionTipoPago.btnRegresar.PerformClick()
+                                                                              End If
                                                                           End Sub)))
     End Sub
 
@@ -413,6 +417,31 @@ Public Class VentasTests
         Dim folio As Long = CLng(Campo("SELECT IFNULL(MAX(id_venta),0) FROM ventatmp WHERE id_sucursal=1 AND id_cliente=" & idCliente))
         Assert.True(folio > antes, String.Join(" | ", Mensajes))
         Assert.Equal("1.0000|2|80.00,1.0000|1311|30.00", CStr(Campo("SELECT GROUP_CONCAT(cantidad, '|', id_articulo, '|', costo ORDER BY id_articulo) FROM ventatmpdetalle WHERE id_ventasucursal=1 AND id_venta=" & folio)))
+    End Sub
+
+    <Fact>
+    Public Sub PedidoTelefonicoQueNoSeGuardaLoDice()
+        CajaAbierta()
+        Dim numero As String = Nothing
+        Dim idCliente As Long = ClienteConTelefono("EVA", "SINHORA", numero)
+        Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")
+        Dim avisos As Integer = Mensajes.Count
+        Dim f As FormVentaTelefonoNew = PedidoADomicilio()
+        Try
+            f.btnPagar.PerformClick()
+            f.txtTelefono.Text = numero
+            Evento(f, "txtTelefono_KeyPress", New KeyPressEventArgs(ChrW(Keys.Return)))
+            Application.DoEvents()
+            Tocar(f, "SERVICIO A DOMICILIO")
+            Tocar(f, "SERVICIO A DOMICILIO")
+            f.txtHora.Text = ""                      ' the hour box left empty
+            Guardar(f.btnPendiente, "200")
+        Finally
+            f.Dispose()                              ' the unsaved order stays on screen
+            Campo("UPDATE configuracionesauditoria SET valor='0' WHERE id_configuracionesauditoria=23")
+        End Try
+        Assert.Equal(0L, CLng(Campo("SELECT COUNT(*) FROM ventatmp WHERE id_cliente=" & idCliente)))
+        Assert.Contains(Mensajes.Skip(avisos), Function(m) m.Contains("NO SE PUDO GUARDAR LA VENTA PENDIENTE"))
     End Sub
 
     <Fact>
