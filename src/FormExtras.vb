@@ -496,6 +496,7 @@ Public Class FormExtras
     ''' 0 or less, no details are written.
     ''' </summary>
     Private Sub guardarPedido()
+        Dim iID_PEDIDO_SUCURSAL As Integer
 
         Try
             If Me.cmbTipo.SelectedIndex < 0 Then
@@ -515,7 +516,6 @@ Public Class FormExtras
                     'Optengo el id unico de las sucursales
                     .sIDUNICO = cnx.DevolverCAMPO(Me.Name, "SELECT MD5(CONCAT('" & IDSucursal & "','" & .FechaRegistroPedido & "','" & IDUsuario & "','" & .iID_SUCURSALPEDIDO & "'));")
 
-                    Dim iID_PEDIDO_SUCURSAL As Integer
                     Dim extra As Integer = 1
                     ' PREVIO (index 0) is stored as extra=2 and EXTRA (index 1) as extra=1.
                     ' TSEnviar_Click, DataTablePedidos and MostrarPedido read these same values.
@@ -556,6 +556,16 @@ Public Class FormExtras
             End If
         Catch ex As Exception
             cnx.Log(ex.Message, Me.Name, "guardarPedido()")
+            ' A line that failed after the order was created cancels the whole order.
+            If iID_PEDIDO_SUCURSAL > 0 Then
+                Dim cmd As MySql.Data.MySqlClient.MySqlCommand = cnx.creadorSentencia("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = ?suc WHERE id_pedidosucursal = ?id;")
+                cmd.Parameters.AddWithValue("?suc", IDSucursal)
+                cmd.Parameters.AddWithValue("?id", iID_PEDIDO_SUCURSAL)
+                cnx.Conecta()
+                cmd.ExecuteNonQuery()
+                cnx.Desconecta()
+            End If
+            ShowMessage.ShowMsg("SURGIO UN ERROR, NO SE GUARDÓ EL PEDIDO", ShowMsgImage.Alert)
         End Try
     End Sub
 
