@@ -1039,6 +1039,17 @@ where pm.status = 1 and pm.id_sucursal = " & IDSucursal & " AND pm.id_sucursalpe
                 Grid.Rows.Clear()
             Catch ex As MySqlException
                 cnx.Log(ex.Message, "ClassComplementosPedido", "savePedidoAutomatico()")
+                ' A line that failed after the order was created cancels the whole order, and the
+                ' caller is told.
+                If IDPedidoSucursal > 0 Then
+                    Dim cmd As MySqlCommand = cnx.creadorSentencia("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = ?suc WHERE id_pedidosucursal = ?id;")
+                    cmd.Parameters.AddWithValue("?suc", IDSucursal)
+                    cmd.Parameters.AddWithValue("?id", IDPedidoSucursal)
+                    cnx.Conecta()
+                    cmd.ExecuteNonQuery()
+                    cnx.Desconecta()
+                End If
+                Throw
             Catch ex As Exception
                 cnx.Log(ex.Message, "ClassComplementosPedido", "savePedidoAutomatico()")
             End Try
