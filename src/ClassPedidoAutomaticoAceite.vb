@@ -146,15 +146,15 @@ Public Class ClassPedidoAutomaticoAceite
     ''' <summary>
     ''' Creates an extra warehouse order (extra = 1) with one detail line for article 987 and
     ''' returns its id. Returns 0 when AltaPedido gives no id or anything throws. A failure after
-    ''' AltaPedido still leaves the order header stored.
+    ''' AltaPedido cancels the order header.
     ''' </summary>
     Public Function pedirAceite(ByVal Cantidad As Integer) As Integer
+        Dim Idpedido As Integer
         Try
 
             'GENERAR NUEVO PEDIDO PARA ALMACEN
             Dim InventarioPedido As New ClassInventario
             Dim reader As MySqlDataReader
-            Dim Idpedido As Integer
             Dim extra As Integer = 1
 
             With InventarioPedido
@@ -201,6 +201,14 @@ Public Class ClassPedidoAutomaticoAceite
 
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassPedidoAutomaticoAceite", "pedirAceite")
+            If Idpedido > 0 Then
+                Dim cmd As MySqlCommand = cnx.creadorSentencia("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = ?suc WHERE id_pedidosucursal = ?id;")
+                cmd.Parameters.AddWithValue("?suc", IDSucursal)
+                cmd.Parameters.AddWithValue("?id", Idpedido)
+                cnx.Conecta()
+                cmd.ExecuteNonQuery()
+                cnx.Desconecta()
+            End If
             Return 0
         End Try
     End Function
