@@ -24,6 +24,8 @@ Partial Public Class ClassInventario
         Catch ex As MySqlException
             cnx.Desconecta()
             cnx.Log(ex.Message, "ClassInventario", ":AltaPedidoDetalle()")
+            ' Hands the failure to the caller, so that the order the line belongs to can be cancelled.
+            Throw
         End Try
     End Sub
     Function AltaPedidoSupervisor(ByVal ID_SUCURSAL As Integer, ByVal iEnviado As Integer, Optional ByVal extra As Integer = 0, Optional ByVal Automatico As Integer = 0) As Integer

@@ -272,6 +272,26 @@ Public Class ComprasTests
         Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL PEDIDO"))
     End Sub
 
+    ''' <summary>An order saved in Pedidos Automaticos whose lines can't be written is cancelled, and the user is told.</summary>
+    <Fact>
+    Public Sub PedidosAutomaticosConUnaLineaQueNoSeGuardaNoQuedaAMedias()
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_pedidosucursal), 0) FROM pedidosucursal")
+        Mensajes.Clear()
+        Menu("tFormPedidosAutomatico_Click")
+        Application.DoEvents()
+        Dim f As FormPedidosAutomatico = Application.OpenForms.OfType(Of FormPedidosAutomatico)().Single()
+        f.DataGridPedidos.Rows(0).Cells("PEDIDO").Value = 2
+        Campo("RENAME TABLE pedidosucursaldetalle TO pedidosucursaldetalle_fuera")
+        Try
+            f.TSGuardar.PerformClick()
+        Finally
+            Campo("RENAME TABLE pedidosucursaldetalle_fuera TO pedidosucursaldetalle")
+        End Try
+        f.Close()
+        Assert.Equal(0, CInt(Campo("SELECT COUNT(*) FROM pedidosucursal WHERE status = 1 AND id_pedidosucursal > " & ultimo)))
+        Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL PEDIDO"))
+    End Sub
+
     <Fact>
     Public Sub ElSupervisorAbrePedidoPrevioYExtras()
         ' The seeded supervisor's profile, as FormLogin reads it with the user and password on branch 1.
