@@ -224,10 +224,11 @@ Public Class ClassPedido
                 ArticulosdelPedido = ""
             End If
         Catch ex As Exception
-            ' Any failure is logged and swallowed, and the caller gets no signal. A failure before
+            ' Any failure is logged and passed on to the caller. A failure before
             ' savePedidoAutomatico means nothing is saved.
             cnx.Log(ex.Message, "ClassPedido", "setPedidoDetalles")
             ArticulosdelPedido = ""
+            Throw
 
         End Try
 

@@ -292,6 +292,30 @@ Public Class ComprasTests
         Assert.Contains(Mensajes, Function(m) m.Contains("NO SE GUARDÓ EL PEDIDO"))
     End Sub
 
+    ''' <summary>
+    ''' The generated automatic order to the warehouse (a sale of REFRESCO a week before gives it its
+    ''' line, with the configured raise) whose line can't be written is cancelled, and the one that
+    ''' generates it learns that it failed.
+    ''' </summary>
+    <Fact>
+    Public Sub PedidoAutomaticoGeneradoQueNoSeGuardaFallaSinQuedarAMedias()
+        Dim ultimo As Object = Campo("SELECT IFNULL(MAX(id_pedidosucursal), 0) FROM pedidosucursal")
+        Dim movimiento As Object = Campo("INSERT INTO inventariomovimiento SET id_sucursal = 1, id_tipomovimientoinventario = 12, fechaalta = CURDATE() - INTERVAL 6 DAY, status = 1, tabla = 'PRUEBA'; SELECT LAST_INSERT_ID();")
+        Campo("INSERT INTO inventariomovimientodetalle SET id_sucursal = 1, id_inventariomovimiento = " & movimiento & ", id_inventariomovimientosucursal = 1, id_articulo = 202, produccion = 0, conversion = 0, cantidad = 5, fechaalta = NOW(), status = 1")
+        Campo("UPDATE configuracionesauditoria SET valor = '10' WHERE configuracion = 'AUMENTO A PEDIDO AUTOMATICO'")
+        Campo("RENAME TABLE pedidosucursaldetalle TO pedidosucursaldetalle_fuera")
+        Try
+            Dim pedido As New ClassPedido With {.SucursalProveedor = 16, .IDSucursaltmp = 16}
+            Assert.ThrowsAny(Of Exception)(Sub() pedido.setPedidoDetalles(Today.AddDays(1).ToString("yyyy-MM-dd"), True, 0, Now.ToString("yyyy-MM-dd HH:mm:ss"), 1))
+        Finally
+            Campo("RENAME TABLE pedidosucursaldetalle_fuera TO pedidosucursaldetalle")
+            Campo("UPDATE configuracionesauditoria SET valor = '' WHERE configuracion = 'AUMENTO A PEDIDO AUTOMATICO'")
+            Campo("DELETE FROM inventariomovimientodetalle WHERE id_inventariomovimiento = " & movimiento)
+            Campo("DELETE FROM inventariomovimiento WHERE id_inventariomovimiento = " & movimiento)
+        End Try
+        Assert.Equal(0, CInt(Campo("SELECT COUNT(*) FROM pedidosucursal WHERE status = 1 AND id_pedidosucursal > " & ultimo)))
+    End Sub
+
     <Fact>
     Public Sub ElSupervisorAbrePedidoPrevioYExtras()
         ' The seeded supervisor's profile, as FormLogin reads it with the user and password on branch 1.
