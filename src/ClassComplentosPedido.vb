@@ -1042,12 +1042,7 @@ where pm.status = 1 and pm.id_sucursal = " & IDSucursal & " AND pm.id_sucursalpe
                 ' A line that failed after the order was created cancels the whole order, and the
                 ' caller is told.
                 If IDPedidoSucursal > 0 Then
-                    Dim cmd As MySqlCommand = cnx.creadorSentencia("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = ?suc WHERE id_pedidosucursal = ?id;")
-                    cmd.Parameters.AddWithValue("?suc", IDSucursal)
-                    cmd.Parameters.AddWithValue("?id", IDPedidoSucursal)
-                    cnx.Conecta()
-                    cmd.ExecuteNonQuery()
-                    cnx.Desconecta()
+                    Inventario.CancelarPedido(IDPedidoSucursal)
                 End If
                 Throw
             Catch ex As Exception

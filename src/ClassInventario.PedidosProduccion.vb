@@ -14,6 +14,13 @@ Partial Public Class ClassInventario
         Return cmd.LastInsertedId
     End Function
 
+    ''' <summary>Cancels an order (status = 0) whose lines could not all be written.</summary>
+    Public Sub CancelarPedido(ByVal idPedido As Integer)
+        EjecutarComando("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = @suc WHERE id_pedidosucursal = @id;",
+                        New MySqlParameter("@suc", IDSucursal),
+                        New MySqlParameter("@id", idPedido))
+    End Sub
+
     Public Sub AltaPedidoDetalle(ByVal iEnviado As Integer)
         Try
             EjecutarComando(" INSERT INTO PEDIDOSUCURSALDETALLE SET ID_PEDIDOSUCURSAL =  " & iID_PEDIDOSUCURSAL & ",  ID_PEDIDOSUCURSALSUCURSAL = " & IDSucursal & ",  ID_ARTICULO =" & iID_ARTICULO & ",  CANTIDAD = " & dCANTIDAD & ",  CANTIDADSUGERIDA = " & dCANTIDADSUGERIDA & ",  UNIDAD = @unidad,  FECHAALTA = @fechaalta,  ID_SUCURSAL = " & IDSucursal & ", ENVIADO = " & iEnviado & ",  RANGO = " & dRango & ",  IDUNICO = @idunico,  TOTAL = " & dCANTIDADTOTAL & "  ;",

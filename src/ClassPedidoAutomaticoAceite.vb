@@ -202,12 +202,7 @@ Public Class ClassPedidoAutomaticoAceite
         Catch ex As Exception
             cnx.Log(ex.Message, "ClassPedidoAutomaticoAceite", "pedirAceite")
             If Idpedido > 0 Then
-                Dim cmd As MySqlCommand = cnx.creadorSentencia("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = ?suc WHERE id_pedidosucursal = ?id;")
-                cmd.Parameters.AddWithValue("?suc", IDSucursal)
-                cmd.Parameters.AddWithValue("?id", Idpedido)
-                cnx.Conecta()
-                cmd.ExecuteNonQuery()
-                cnx.Desconecta()
+                Call New ClassInventario().CancelarPedido(Idpedido)
             End If
             Return 0
         End Try

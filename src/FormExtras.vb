@@ -558,12 +558,7 @@ Public Class FormExtras
             cnx.Log(ex.Message, Me.Name, "guardarPedido()")
             ' A line that failed after the order was created cancels the whole order.
             If iID_PEDIDO_SUCURSAL > 0 Then
-                Dim cmd As MySql.Data.MySqlClient.MySqlCommand = cnx.creadorSentencia("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = ?suc WHERE id_pedidosucursal = ?id;")
-                cmd.Parameters.AddWithValue("?suc", IDSucursal)
-                cmd.Parameters.AddWithValue("?id", iID_PEDIDO_SUCURSAL)
-                cnx.Conecta()
-                cmd.ExecuteNonQuery()
-                cnx.Desconecta()
+                inventario.CancelarPedido(iID_PEDIDO_SUCURSAL)
             End If
             ShowMessage.ShowMsg("SURGIO UN ERROR, NO SE GUARDÓ EL PEDIDO", ShowMsgImage.Alert)
         End Try

@@ -240,12 +240,7 @@ Public Class FormExtrasSupervisor
             cnx.Log(ex.Message, Name, "guardarPedido()")
             ' A line that failed after the order was created cancels the whole order.
             If idPedidoGenerado > 0 Then
-                Dim cmd As MySqlCommand = cnx.creadorSentencia("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = ?suc WHERE id_pedidosucursal = ?id;")
-                cmd.Parameters.AddWithValue("?suc", IDSucursal)
-                cmd.Parameters.AddWithValue("?id", idPedidoGenerado)
-                cnx.Conecta()
-                cmd.ExecuteNonQuery()
-                cnx.Desconecta()
+                inventario.CancelarPedido(idPedidoGenerado)
             End If
             ShowMessage.ShowMsg("SURGIO UN ERROR, NO SE GUARDÓ EL PEDIDO", ShowMsgImage.Alert)
         End Try

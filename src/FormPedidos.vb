@@ -588,12 +588,7 @@ Public Class FormPedidos
             cnx.Log(ex.Message, Me.Name, "GuardarPedido(" & Enviado & ")")
             ' A line that failed after the order was created cancels the whole order.
             If Estado > 0 Then
-                Dim cmd As MySqlCommand = cnx.creadorSentencia("UPDATE pedidosucursal SET status = 0, id_sucursalactualiza = ?suc WHERE id_pedidosucursal = ?id;")
-                cmd.Parameters.AddWithValue("?suc", IDSucursal)
-                cmd.Parameters.AddWithValue("?id", Estado)
-                cnx.Conecta()
-                cmd.ExecuteNonQuery()
-                cnx.Desconecta()
+                inventario.CancelarPedido(Estado)
             End If
             ShowMessage.ShowMsg("SURGIÓ UN ERROR: NO SE GUARDÓ EL PEDIDO", ShowMsgImage.Critical)
         Catch ex As Exception
