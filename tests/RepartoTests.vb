@@ -404,11 +404,10 @@ Public Class RepartoTests
         End Try
     End Sub
 
-    ' A key pressed in the order list while a sale's detail is open goes to that detail: + adds a bag.
-    <Fact>
-    Public Sub TeclaEnLaListaLlegaAlDetalleAbierto()
+    ''' <summary>A phone sale left to pack, whose detail is opened from FormArmadoPedido's list; prueba gets both windows.</summary>
+    Private Shared Sub ConDetalleAbierto(telefono As String, prueba As Action(Of FormArmadoPedido, FormArmadoPedidoDetalles))
         Sesion()
-        Dim folio As Integer = CInt(Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & VentaTelefono(Cliente("5557" & Now.ToString("HHmmss")))))
+        Dim folio As Integer = CInt(Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & VentaTelefono(Cliente(telefono & Now.ToString("HHmmss")))))
         Campo("UPDATE venta SET armado=0 WHERE id_venta=" & folio)
         Campo("INSERT INTO ventadetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=1, cantidad=1, costo=180, status=1, fechaalta=NOW()")
         Try
@@ -417,37 +416,31 @@ Public Class RepartoTests
             Application.DoEvents()
             f.listaPaquetes.CurrentCell = f.listaPaquetes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = folio).Cells(1)
             f.mostrarDetalles()
-            Dim d As FormArmadoPedidoDetalles = f.panelBolsa.Controls.OfType(Of FormArmadoPedidoDetalles)().Single()
-            Dim bolsas As Integer = CInt(d.txtBolsa.Text)
-            GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.listaPaquetes, {New KeyEventArgs(Keys.Add)})
-            Assert.Equal(bolsas + 1, CInt(d.txtBolsa.Text))
+            prueba(f, f.panelBolsa.Controls.OfType(Of FormArmadoPedidoDetalles)().Single())
             f.Close()
         Finally
             Campo("UPDATE venta SET armado=1 WHERE id_venta=" & folio)
         End Try
     End Sub
 
+    ' A key pressed in the order list while a sale's detail is open goes to that detail: + adds a bag.
+    <Fact>
+    Public Sub TeclaEnLaListaLlegaAlDetalleAbierto()
+        ConDetalleAbierto("5557", Sub(f, d)
+                                      Dim bolsas As Integer = CInt(d.txtBolsa.Text)
+                                      GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.listaPaquetes, {New KeyEventArgs(Keys.Add)})
+                                      Assert.Equal(bolsas + 1, CInt(d.txtBolsa.Text))
+                                  End Sub)
+    End Sub
+
     ' Opening a second sale's detail releases the first one, so its clock timer stops.
     <Fact>
     Public Sub OtroDetalleLiberaElAnterior()
-        Sesion()
-        Dim folio As Integer = CInt(Campo("SELECT id_venta FROM tiempo WHERE id_tiempo=" & VentaTelefono(Cliente("5558" & Now.ToString("HHmmss")))))
-        Campo("UPDATE venta SET armado=0 WHERE id_venta=" & folio)
-        Campo("INSERT INTO ventadetalle SET id_venta=" & folio & ", id_ventasucursal=1, id_sucursal=1, id_articulo=1, cantidad=1, costo=180, status=1, fechaalta=NOW()")
-        Try
-            Dim f As New FormArmadoPedido()
-            f.Show()
-            Application.DoEvents()
-            f.listaPaquetes.CurrentCell = f.listaPaquetes.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells(0).Value) = folio).Cells(1)
-            f.mostrarDetalles()
-            Dim d As FormArmadoPedidoDetalles = f.panelBolsa.Controls.OfType(Of FormArmadoPedidoDetalles)().Single()
-            f.mostrarDetalles()
-            Assert.True(d.IsDisposed)
-            Assert.False(d.Timer1.Enabled)
-            f.Close()
-        Finally
-            Campo("UPDATE venta SET armado=1 WHERE id_venta=" & folio)
-        End Try
+        ConDetalleAbierto("5558", Sub(f, d)
+                                      f.mostrarDetalles()
+                                      Assert.True(d.IsDisposed)
+                                      Assert.False(d.Timer1.Enabled)
+                                  End Sub)
     End Sub
 
     ' The event reminder opens when no scheduled event is active (the seed schedules none).
